@@ -1,0 +1,16 @@
+Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
+Imports PELTALIN.DataAccessModule.PELTALINDataAccess
+Imports PELTALIN.DataAccessModule.PELTALINDataAccess.PELTALINDataSet
+Imports ErrorModule.clsErrorLog
+Imports ErrorModule.clsErrorRecord
+Imports UtilitiesModule
+
+Partial Public Class ImportData
+
+    ''' <summary>
+    ''' Signature for running an import. Original and macro plot GUIDs come in separate append and
+    ''' replace lists, with flags for settings and auditing.
+    ''' </summary>
+    Delegate Sub MyDelegate(ByVal dsImport As PELTALINExportImport, ByVal dataInstance As DataAccessModule.PELTALINDataAccess.IDataInstance, ByVal appendOriginalGuidList As List(Of Guid), ByVal replaceOriginalGuidList As List(Of Guid), ByVal appendMacroPlotGuidList As List(Of Guid), ByVal replaceMacroPlotGuidList As List(Of Guid), ByVal importSettings As Boolean, ByVal auditingEnabled as Boolean)
+
+End Class

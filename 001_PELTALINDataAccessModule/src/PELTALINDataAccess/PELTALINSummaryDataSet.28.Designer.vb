@@ -1,0 +1,535 @@
+Namespace PELTALINDataAccess
+Partial Public Class PELTALINSummaryDataSet
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class DataSumFL_StrataDataTable
+        Inherits Global.System.Data.TypedTableBase(Of DataSumFL_StrataRow)
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Private Sub InitClass()
+            Me.columnStrata = New Global.System.Data.DataColumn("Strata", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnStrata)
+            Me.columnPlotCount = New Global.System.Data.DataColumn("PlotCount", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPlotCount)
+            Me.columnRegUnit = New Global.System.Data.DataColumn("RegUnit", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRegUnit)
+            Me.columnProjUnit = New Global.System.Data.DataColumn("ProjUnit", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProjUnit)
+            Me.columnMacroplot_GUID = New Global.System.Data.DataColumn("Macroplot_GUID", GetType(System.Guid), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMacroplot_GUID)
+            Me.columnMacroplot = New Global.System.Data.DataColumn("Macroplot", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMacroplot)
+            Me.columnMonStatusOrd = New Global.System.Data.DataColumn("MonStatusOrd", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMonStatusOrd)
+            Me.columnMonStatus = New Global.System.Data.DataColumn("MonStatus", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMonStatus)
+            Me.columnOneHr = New Global.System.Data.DataColumn("OneHr", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnOneHr)
+            Me.columnTenHr = New Global.System.Data.DataColumn("TenHr", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTenHr)
+            Me.columnHunHr = New Global.System.Data.DataColumn("HunHr", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnHunHr)
+            Me.columnFineWood = New Global.System.Data.DataColumn("FineWood", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFineWood)
+            Me.columnThSound = New Global.System.Data.DataColumn("ThSound", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThSound)
+            Me.columnThRotten = New Global.System.Data.DataColumn("ThRotten", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThRotten)
+            Me.columnThousandHourDc1Sz1 = New Global.System.Data.DataColumn("ThousandHourDc1Sz1", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc1Sz1)
+            Me.columnThousandHourDc1Sz2 = New Global.System.Data.DataColumn("ThousandHourDc1Sz2", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc1Sz2)
+            Me.columnThousandHourDc1Sz3 = New Global.System.Data.DataColumn("ThousandHourDc1Sz3", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc1Sz3)
+            Me.columnThousandHourDc1Sz4 = New Global.System.Data.DataColumn("ThousandHourDc1Sz4", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc1Sz4)
+            Me.columnThousandHourDc1Sz5 = New Global.System.Data.DataColumn("ThousandHourDc1Sz5", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc1Sz5)
+            Me.columnThousandHourDc2Sz1 = New Global.System.Data.DataColumn("ThousandHourDc2Sz1", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc2Sz1)
+            Me.columnThousandHourDc2Sz2 = New Global.System.Data.DataColumn("ThousandHourDc2Sz2", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc2Sz2)
+            Me.columnThousandHourDc2Sz3 = New Global.System.Data.DataColumn("ThousandHourDc2Sz3", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc2Sz3)
+            Me.columnThousandHourDc2Sz4 = New Global.System.Data.DataColumn("ThousandHourDc2Sz4", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc2Sz4)
+            Me.columnThousandHourDc2Sz5 = New Global.System.Data.DataColumn("ThousandHourDc2Sz5", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc2Sz5)
+            Me.columnThousandHourDc3Sz1 = New Global.System.Data.DataColumn("ThousandHourDc3Sz1", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc3Sz1)
+            Me.columnThousandHourDc3Sz2 = New Global.System.Data.DataColumn("ThousandHourDc3Sz2", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc3Sz2)
+            Me.columnThousandHourDc3Sz3 = New Global.System.Data.DataColumn("ThousandHourDc3Sz3", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc3Sz3)
+            Me.columnThousandHourDc3Sz4 = New Global.System.Data.DataColumn("ThousandHourDc3Sz4", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc3Sz4)
+            Me.columnThousandHourDc3Sz5 = New Global.System.Data.DataColumn("ThousandHourDc3Sz5", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc3Sz5)
+            Me.columnThousandHourDc4Sz1 = New Global.System.Data.DataColumn("ThousandHourDc4Sz1", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc4Sz1)
+            Me.columnThousandHourDc4Sz2 = New Global.System.Data.DataColumn("ThousandHourDc4Sz2", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc4Sz2)
+            Me.columnThousandHourDc4Sz3 = New Global.System.Data.DataColumn("ThousandHourDc4Sz3", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc4Sz3)
+            Me.columnThousandHourDc4Sz4 = New Global.System.Data.DataColumn("ThousandHourDc4Sz4", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc4Sz4)
+            Me.columnThousandHourDc4Sz5 = New Global.System.Data.DataColumn("ThousandHourDc4Sz5", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc4Sz5)
+            Me.columnThousandHourDc5Sz1 = New Global.System.Data.DataColumn("ThousandHourDc5Sz1", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc5Sz1)
+            Me.columnThousandHourDc5Sz2 = New Global.System.Data.DataColumn("ThousandHourDc5Sz2", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc5Sz2)
+            Me.columnThousandHourDc5Sz3 = New Global.System.Data.DataColumn("ThousandHourDc5Sz3", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc5Sz3)
+            Me.columnThousandHourDc5Sz4 = New Global.System.Data.DataColumn("ThousandHourDc5Sz4", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc5Sz4)
+            Me.columnThousandHourDc5Sz5 = New Global.System.Data.DataColumn("ThousandHourDc5Sz5", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnThousandHourDc5Sz5)
+            Me.columnTh_3_6_Snd = New Global.System.Data.DataColumn("Th_3_6_Snd", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_3_6_Snd)
+            Me.columnTh_6_12_Snd = New Global.System.Data.DataColumn("Th_6_12_Snd", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_6_12_Snd)
+            Me.columnTh_12_20_Snd = New Global.System.Data.DataColumn("Th_12_20_Snd", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_12_20_Snd)
+            Me.columnTh_20_35_Snd = New Global.System.Data.DataColumn("Th_20_35_Snd", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_20_35_Snd)
+            Me.columnTh_35_50_Snd = New Global.System.Data.DataColumn("Th_35_50_Snd", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_35_50_Snd)
+            Me.columnTh_GT_50_Snd = New Global.System.Data.DataColumn("Th_GT_50_Snd", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_GT_50_Snd)
+            Me.columnTh_3_6_Rot = New Global.System.Data.DataColumn("Th_3_6_Rot", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_3_6_Rot)
+            Me.columnTh_6_12_Rot = New Global.System.Data.DataColumn("Th_6_12_Rot", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_6_12_Rot)
+            Me.columnTh_12_20_Rot = New Global.System.Data.DataColumn("Th_12_20_Rot", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_12_20_Rot)
+            Me.columnTh_20_35_Rot = New Global.System.Data.DataColumn("Th_20_35_Rot", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_20_35_Rot)
+            Me.columnTh_35_50_Rot = New Global.System.Data.DataColumn("Th_35_50_Rot", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_35_50_Rot)
+            Me.columnTh_GT_50_Rot = New Global.System.Data.DataColumn("Th_GT_50_Rot", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTh_GT_50_Rot)
+            Me.columnTotalWood = New Global.System.Data.DataColumn("TotalWood", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTotalWood)
+            Me.columnDuff = New Global.System.Data.DataColumn("Duff", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDuff)
+            Me.columnLitter = New Global.System.Data.DataColumn("Litter", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLitter)
+            Me.columnTotalAll = New Global.System.Data.DataColumn("TotalAll", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTotalAll)
+            Me.columnDuffDep = New Global.System.Data.DataColumn("DuffDep", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDuffDep)
+            Me.columnLittDep = New Global.System.Data.DataColumn("LittDep", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLittDep)
+            Me.columnTotDep = New Global.System.Data.DataColumn("TotDep", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTotDep)
+            Me.columnFuelBedDep = New Global.System.Data.DataColumn("FuelBedDep", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFuelBedDep)
+            Me.columnStrata.MaxLength = 255
+            Me.columnRegUnit.MaxLength = 50
+            Me.columnProjUnit.MaxLength = 50
+            Me.columnMacroplot.MaxLength = 50
+            Me.columnMonStatus.MaxLength = 150
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Function NewDataSumFL_StrataRow() As DataSumFL_StrataRow
+            Return CType(Me.NewRow,DataSumFL_StrataRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New DataSumFL_StrataRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(DataSumFL_StrataRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent DataSumFL_StrataRowChanged(Me, New DataSumFL_StrataRowChangeEvent(CType(e.Row,DataSumFL_StrataRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent DataSumFL_StrataRowChanging(Me, New DataSumFL_StrataRowChangeEvent(CType(e.Row,DataSumFL_StrataRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent DataSumFL_StrataRowDeleted(Me, New DataSumFL_StrataRowChangeEvent(CType(e.Row,DataSumFL_StrataRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent DataSumFL_StrataRowDeleting(Me, New DataSumFL_StrataRowChangeEvent(CType(e.Row,DataSumFL_StrataRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Sub RemoveDataSumFL_StrataRow(ByVal row As DataSumFL_StrataRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence
+            Dim ds As PELTALINSummaryDataSet = New PELTALINSummaryDataSet
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "DataSumFL_StrataDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class DataSumExpDuffLitt_StrataDataTable
+        Inherits Global.System.Data.TypedTableBase(Of DataSumExpDuffLitt_StrataRow)
+        
+        Private columnStrata As Global.System.Data.DataColumn
+        
+        Private columnRegUnit As Global.System.Data.DataColumn
+        
+        Private columnPlotCount As Global.System.Data.DataColumn
+        
+        Private columnProjUnit As Global.System.Data.DataColumn
+        
+        Private columnMacroplot_GUID As Global.System.Data.DataColumn
+        
+        Private columnMacroplot As Global.System.Data.DataColumn
+        
+        Private columnMonStatusOrd As Global.System.Data.DataColumn
+        
+        Private columnMonStatus As Global.System.Data.DataColumn
+        
+        Private columnLitter As Global.System.Data.DataColumn
+        
+        Private columnLiveMoss As Global.System.Data.DataColumn
+        
+        Private columnDeadMoss As Global.System.Data.DataColumn
+        
+        Private columnUpperDuff As Global.System.Data.DataColumn
+        
+        Private columnLowerDuff As Global.System.Data.DataColumn
+        
+        Private columnLichen As Global.System.Data.DataColumn
+        
+        Private columnTotal As Global.System.Data.DataColumn
+        
+        Private columnLittDep As Global.System.Data.DataColumn
+        
+        Private columnLiveMossDep As Global.System.Data.DataColumn
+        
+        Private columnDeadMossDep As Global.System.Data.DataColumn
+        
+        Private columnUppDuffDep As Global.System.Data.DataColumn
+        
+        Private columnLowDuffDep As Global.System.Data.DataColumn
+        
+        Private columnLichenDep As Global.System.Data.DataColumn
+        
+        Private columnTotalDep As Global.System.Data.DataColumn
+        
+        Private columnFuelBedDep As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "DataSumExpDuffLitt_Strata"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property StrataColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnStrata
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property RegUnitColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRegUnit
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property PlotCountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPlotCount
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property ProjUnitColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProjUnit
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property Macroplot_GUIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMacroplot_GUID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property MacroplotColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMacroplot
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property MonStatusOrdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMonStatusOrd
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property MonStatusColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMonStatus
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LitterColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLitter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LiveMossColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLiveMoss
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property DeadMossColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDeadMoss
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property UpperDuffColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUpperDuff
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LowerDuffColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowerDuff
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LichenColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLichen
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property TotalColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTotal
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LittDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLittDep
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LiveMossDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLiveMossDep
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property DeadMossDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDeadMossDep
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property UppDuffDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUppDuffDep
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LowDuffDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowDuffDep
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property LichenDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLichenDep
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public ReadOnly Property TotalDepColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTotalDep
+            End Get
+        End Property
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Event DataSumExpDuffLitt_StrataRowChanging As DataSumExpDuffLitt_StrataRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Event DataSumExpDuffLitt_StrataRowChanged As DataSumExpDuffLitt_StrataRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Event DataSumExpDuffLitt_StrataRowDeleting As DataSumExpDuffLitt_StrataRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
+        Public Event DataSumExpDuffLitt_StrataRowDeleted As DataSumExpDuffLitt_StrataRowChangeEventHandler
+        
+    End Class
+    
+End Class
+End Namespace

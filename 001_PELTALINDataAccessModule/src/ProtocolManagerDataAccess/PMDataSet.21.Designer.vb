@@ -1,0 +1,413 @@
+Option Strict Off
+Option Explicit On
+
+Namespace ProtocolManagerDataAccess
+Partial Public Class PMDataSet
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class ProtocolDataTable
+        Inherits Global.System.Data.TypedTableBase(Of ProtocolRow)
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Event ProtocolRowChanged As ProtocolRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Event ProtocolRowDeleting As ProtocolRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Event ProtocolRowDeleted As ProtocolRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Overloads Sub AddProtocolRow(ByVal row As ProtocolRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Overloads Function AddProtocolRow(ByVal Protocol_GUID As System.Guid, ByVal Protocol_Name As String, ByVal Protocol_Description As String, ByVal Protocol_Retired As Boolean, ByVal Protocol_Production As Boolean, ByVal parentLU_ContactRowByLU_Contact_Protocol_FK1 As LU_ContactRow) As ProtocolRow
+            Dim rowProtocolRow As ProtocolRow = CType(Me.NewRow,ProtocolRow)
+            Dim columnValuesArray() As Object = New Object() {Protocol_GUID, Protocol_Name, Protocol_Description, Protocol_Retired, Protocol_Production, Nothing}
+            If (Not (parentLU_ContactRowByLU_Contact_Protocol_FK1) Is Nothing) Then
+                columnValuesArray(5) = parentLU_ContactRowByLU_Contact_Protocol_FK1(0)
+            End If
+            rowProtocolRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowProtocolRow)
+            Return rowProtocolRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Function FindByProtocol_GUID(ByVal Protocol_GUID As System.Guid) As ProtocolRow
+            Return CType(Me.Rows.Find(New Object() {Protocol_GUID}),ProtocolRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As ProtocolDataTable = CType(MyBase.Clone,ProtocolDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New ProtocolDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Friend Sub InitVars()
+            Me.columnProtocol_GUID = MyBase.Columns("Protocol_GUID")
+            Me.columnProtocol_Name = MyBase.Columns("Protocol_Name")
+            Me.columnProtocol_Description = MyBase.Columns("Protocol_Description")
+            Me.columnProtocol_Retired = MyBase.Columns("Protocol_Retired")
+            Me.columnProtocol_Production = MyBase.Columns("Protocol_Production")
+            Me.columnProtocol_Contact_GUID = MyBase.Columns("Protocol_Contact_GUID")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Private Sub InitClass()
+            Me.columnProtocol_GUID = New Global.System.Data.DataColumn("Protocol_GUID", GetType(System.Guid), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProtocol_GUID)
+            Me.columnProtocol_Name = New Global.System.Data.DataColumn("Protocol_Name", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProtocol_Name)
+            Me.columnProtocol_Description = New Global.System.Data.DataColumn("Protocol_Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProtocol_Description)
+            Me.columnProtocol_Retired = New Global.System.Data.DataColumn("Protocol_Retired", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProtocol_Retired)
+            Me.columnProtocol_Production = New Global.System.Data.DataColumn("Protocol_Production", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProtocol_Production)
+            Me.columnProtocol_Contact_GUID = New Global.System.Data.DataColumn("Protocol_Contact_GUID", GetType(System.Guid), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProtocol_Contact_GUID)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnProtocol_GUID}, true))
+            Me.columnProtocol_GUID.AllowDBNull = false
+            Me.columnProtocol_GUID.Unique = true
+            Me.columnProtocol_Name.AllowDBNull = false
+            Me.columnProtocol_Name.MaxLength = 255
+            Me.columnProtocol_Description.MaxLength = 400000
+            Me.columnProtocol_Retired.AllowDBNull = false
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Function NewProtocolRow() As ProtocolRow
+            Return CType(Me.NewRow,ProtocolRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New ProtocolRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(ProtocolRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent ProtocolRowChanged(Me, New ProtocolRowChangeEvent(CType(e.Row,ProtocolRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent ProtocolRowChanging(Me, New ProtocolRowChangeEvent(CType(e.Row,ProtocolRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent ProtocolRowDeleted(Me, New ProtocolRowChangeEvent(CType(e.Row,ProtocolRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent ProtocolRowDeleting(Me, New ProtocolRowChangeEvent(CType(e.Row,ProtocolRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Sub RemoveProtocolRow(ByVal row As ProtocolRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As PMDataSet = New PMDataSet()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "ProtocolDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class ProtocolVersionDataTable
+        Inherits Global.System.Data.TypedTableBase(Of ProtocolVersionRow)
+        
+        Private columnProtocolVersion_GUID As Global.System.Data.DataColumn
+        
+        Private columnProtocolVersion_Family_GUID As Global.System.Data.DataColumn
+        
+        Private columnProtocolVersion_Protocol_GUID As Global.System.Data.DataColumn
+        
+        Private columnProtocolVersion_Description As Global.System.Data.DataColumn
+        
+        Private columnProtocolVersion_TimeStamp As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "ProtocolVersion"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property ProtocolVersion_GUIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProtocolVersion_GUID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property ProtocolVersion_Family_GUIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProtocolVersion_Family_GUID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property ProtocolVersion_Protocol_GUIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProtocolVersion_Protocol_GUID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property ProtocolVersion_DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProtocolVersion_Description
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public ReadOnly Property ProtocolVersion_TimeStampColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProtocolVersion_TimeStamp
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0"),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As ProtocolVersionRow
+            Get
+                Return CType(Me.Rows(index),ProtocolVersionRow)
+            End Get
+        End Property
+        
+        Private Sub ProtocolVersionDataTable_ColumnChanging(ByVal sender As System.Object, ByVal e As System.Data.DataColumnChangeEventArgs) Handles Me.ColumnChanging
+            Try 
+                Dim name As String = e.Column.ColumnName
+                If (name = Me.ProtocolVersion_GUIDColumn.ColumnName) Then
+                    Me.ProtocolVersion_GUIDValidation(sender, e)
+                ElseIf (name = Me.ProtocolVersion_Family_GUIDColumn.ColumnName) Then
+                    Me.ProtocolVersion_Family_GUIDValidation(sender, e)
+                ElseIf (name = Me.ProtocolVersion_Protocol_GUIDColumn.ColumnName) Then
+                    Me.ProtocolVersion_Protocol_GUIDValidation(sender, e)
+                ElseIf (name = Me.ProtocolVersion_DescriptionColumn.ColumnName) Then
+                    Me.ProtocolVersion_DescriptionValidation(sender, e)
+                ElseIf (name = Me.ProtocolVersion_TimeStampColumn.ColumnName) Then
+                    Me.ProtocolVersion_TimeStampValidation(sender, e)
+                End If
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
+            End Try
+        End Sub
+        
+        Private Sub ProtocolVersionDataTable_ProtocolVersionRowChanged(ByVal sender As System.Object, ByVal e As ProtocolVersionRowChangeEvent) Handles Me.ProtocolVersionRowChanged
+            Try 
+                If (((e.Action <> Global.System.Data.DataRowAction.Rollback)  _
+                            And (e.Row.RowState <> Global.System.Data.DataRowState.Deleted))  _
+                            And (e.Row.RowState <> Global.System.Data.DataRowState.Detached)) Then
+                    
+                    Dim col As Global.System.Data.DataColumn
+                    For Each col In e.Row.Table.Columns
+                        Me.ProtocolVersionDataTable_ColumnChanging(sender, New Global.System.Data.DataColumnChangeEventArgs(e.Row, col, e.Row.Item(col)))
+                    Next
+                    
+                End If
+                
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
+            End Try
+        End Sub
+        
+        Private Sub ProtocolVersion_GUIDValidation(ByVal sender As System.Object, ByVal e As System.Data.DataColumnChangeEventArgs)
+            Try 
+                If (e.Row.GetColumnError(e.Column) <> Nothing) Then
+                    e.Row.SetColumnError(e.Column, Nothing)
+                End If
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            End Try
+        End Sub
+        
+        Private Sub ProtocolVersion_Family_GUIDValidation(ByVal sender As System.Object, ByVal e As System.Data.DataColumnChangeEventArgs)
+            Try 
+                If (e.Row.GetColumnError(e.Column) <> Nothing) Then
+                    e.Row.SetColumnError(e.Column, Nothing)
+                End If
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            End Try
+        End Sub
+        
+        Private Sub ProtocolVersion_Protocol_GUIDValidation(ByVal sender As System.Object, ByVal e As System.Data.DataColumnChangeEventArgs)
+            Try 
+                If (e.Row.GetColumnError(e.Column) <> Nothing) Then
+                    e.Row.SetColumnError(e.Column, Nothing)
+                End If
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            End Try
+        End Sub
+        
+        Private Sub ProtocolVersion_DescriptionValidation(ByVal sender As System.Object, ByVal e As System.Data.DataColumnChangeEventArgs)
+            Try 
+                If (e.Row.GetColumnError(e.Column) <> Nothing) Then
+                    e.Row.SetColumnError(e.Column, Nothing)
+                End If
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            End Try
+        End Sub
+        
+        Private Sub ProtocolVersion_TimeStampValidation(ByVal sender As System.Object, ByVal e As System.Data.DataColumnChangeEventArgs)
+            Try 
+                If (e.Row.GetColumnError(e.Column) <> Nothing) Then
+                    e.Row.SetColumnError(e.Column, Nothing)
+                End If
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            End Try
+        End Sub
+        
+    End Class
+    
+End Class
+End Namespace

@@ -1,0 +1,9 @@
+Namespace WinControls.MethodEntryControls.AttributeControls
+''' <summary>
+''' Implemented by controls that expose their species pick list item.
+''' </summary>
+Public Interface ComboGridAttributeSpeciesPickListInterface
+    'This control sets the selected values in the speciespicklist from different data sources
+    Function GetSpeciesPicklistControl() As PickListItem
+End Interface
+End Namespace

@@ -1,0 +1,35 @@
+Imports PELTALIN.ErrorModule
+
+Namespace WinForms
+Public Module DebugWindow
+    Public frmDebugForm As System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Each call creates and shows a new window and replaces the previous reference.
+    ''' </summary>
+    Public Sub initialize()
+        frmDebugForm = New System.Windows.Forms.Form()
+
+        Dim txt As New System.Windows.Forms.TextBox()
+        txt.Dock = Windows.Forms.DockStyle.Fill
+        txt.Multiline = True
+        txt.ScrollBars = Windows.Forms.ScrollBars.Both
+        frmDebugForm.Controls.Add(txt)
+
+        frmDebugForm.Show()
+
+    End Sub
+
+    Public Sub AddDebugLine(ByVal line As String)
+        Try
+            If Not frmDebugForm Is Nothing Then
+                ' New lines are prepended, newest on top. This relies on the text box being the
+                ' first control. It does nothing until initialize runs.
+                CType(frmDebugForm.Controls.Item(0), Windows.Forms.TextBox).Text = line & vbCrLf & CType(frmDebugForm.Controls.Item(0), Windows.Forms.TextBox).Text
+            End If
+        Catch ex As Exception
+            MsgBox(" oops ")
+        End Try
+    End Sub
+End Module
+End Namespace
