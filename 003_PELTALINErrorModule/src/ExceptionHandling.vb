@@ -577,7 +577,7 @@ Public MustInherit Class ExceptionHandling
                     ByVal rethrow As Boolean, ByVal particularMessage As String, _
                     ByVal endingMessage As String) As Boolean
         ' Initial Log
-        Dim msg As New Text.StringBuilder
+        Dim msg As New System.Text.StringBuilder
         ' Any exception while building or writing the entry, including one from Tracer, is caught
         ' below. The fallback box then appears even in silent mode, and rethrow is still returned.
         Try
@@ -676,7 +676,7 @@ Public MustInherit Class ExceptionHandling
     End Function
 
     Private Shared Function Tracer() As String
-        Dim msg As New Text.StringBuilder
+        Dim msg As New System.Text.StringBuilder
         ' Passing True captures file names and line numbers, but only where symbol files are
         ' available.
         Dim st As New StackTrace(True)
@@ -696,7 +696,7 @@ Public MustInherit Class ExceptionHandling
     End Function
 
     Private Shared Function PerformanceLogTracer() As String
-        Dim msg As New Text.StringBuilder
+        Dim msg As New System.Text.StringBuilder
         Dim st As New StackTrace(True)
         Dim sf As StackFrame
         Dim fileName As String
