@@ -89,7 +89,7 @@ Partial Public Class ImportData
                     Next
                 Next
 
-                Dim iResult As Short = CShort(DestMDB(dataSet, dataInstance, RegistrationUnitGUID, ProjectUnitGUID, noChangeOrigianlGuids, _
+                Dim iResult As Short = CShort(Import(dataSet, dataInstance, RegistrationUnitGUID, ProjectUnitGUID, noChangeOrigianlGuids, _
                        appendOriginalGuids, replaceOriginalGuids, appendMacroPlotGuids, replaceMacroPlotGuids, importSettings, auditingEnabled))
                 ' Any result other than 1 ends the import here. The temp data set is not cleared
                 ' and NotImportedStr stays empty.

@@ -9,7 +9,7 @@ Partial Public Class PELTALINExportImport
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function AddMasterSpecies_LastModifiedRow(ByVal modify_date As Date) As MasterSpecies_LastModifiedRow
+        Public Overloads Function AddMasterSpecies_LastModifiedRow(ByVal modify_date As Date) As MasterSpecies_LastModifiedRow
             Dim rowMasterSpecies_LastModifiedRow As MasterSpecies_LastModifiedRow = CType(Me.NewRow,MasterSpecies_LastModifiedRow)
             Dim columnValuesArray() As Object = New Object() {modify_date}
             rowMasterSpecies_LastModifiedRow.ItemArray = columnValuesArray

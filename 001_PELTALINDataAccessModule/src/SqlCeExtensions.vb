@@ -6,6 +6,7 @@ Public Module SqlCeExtensions
     ''' <summary>
     ''' Needs a connection that is already open; this method neither opens nor closes it.
     ''' </summary>
+    <Extension()>
     Public Function TableExists(ByVal connection As SqlCeConnection, ByVal tableName As String) As Boolean
 
         If String.IsNullOrEmpty(tableName) Then Throw New ArgumentException("Invalid table name")
@@ -31,6 +32,7 @@ Public Module SqlCeExtensions
         End Using
     End Function
 
+    <Extension()>
     Public Function ColumnExists(ByVal connection As SqlCeConnection, ByVal tableName As String, ByVal columnName As String) As Boolean
 
         If String.IsNullOrEmpty(tableName) Then Throw New ArgumentException("Invalid table name")
@@ -57,6 +59,7 @@ Public Module SqlCeExtensions
 
     End Function
 
+    <Extension()>
     Public Function CharColumnLengthIncreasing(ByVal connection As SqlCeConnection, ByVal tableName As String, ByVal columnName As String, ByVal columnLength As Integer) As Boolean
 
         If String.IsNullOrEmpty(tableName) Then Throw New ArgumentException("Invalid table name")
@@ -102,6 +105,7 @@ Public Module SqlCeExtensions
 
     End Enum
 
+    <Extension()>
     Public Sub EnsureVersion40(ByVal engine As SqlCeEngine, ByVal filename As String)
 
         Dim ver As SqlCeVersion = DetermineVersion(filename)

@@ -130,7 +130,7 @@ Public Class FieldCoordinationControl
             Next
             ' The schema version is written into the first row, so the table must already hold a
             ' row.
-            SourceDataSet = GenerateExportDataSet.GenerateBlackDataSet(_PELTALINDataInstance, SelectedSampleEvents)
+            SourceDataSet = GenerateExportDataSet.GenerateExportDataSet(_PELTALINDataInstance, SelectedSampleEvents)
             'Set the schema version for the PDA
             SourceDataSet.Tables("Schema_Version").Rows(0)("Schema_Version") = "1.02.00.00"
 

@@ -32,6 +32,7 @@ Public Class PDASetupUtilities
             ' LastIndexOf strips the trailing backslash. For example,
             ' "...\AppData\Roaming\PELTALIN\" becomes "...\AppData\Roaming\PELTALIN\PDALogs".
             Dim strWorkingDirectory As String = strAppDataPath.Substring(0, strAppDataPath.LastIndexOf("\")) & "\PDALogs"
+            Directory.CreateDirectory(strWorkingDirectory)
             ' This requires at least one RegistrationUnit row; without one, Rows(0) throws and the
             ' outer Catch logs it.
             Dim strRegistrationUnitGUID As Guid = DirectCast(PELTALINDataInstance.DataSet.RegistrationUnit.Rows(0), PELTALINDataSet.RegistrationUnitRow).RegistrationUnit_GUID
@@ -479,6 +480,7 @@ Public Class PDASetupUtilities
 
         Dim strAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\PELTALIN\"
         Dim strWorkingDirectory As String = strAppDataPath.Substring(0, strAppDataPath.LastIndexOf("\")) & "\PDALogs"
+        Directory.CreateDirectory(strWorkingDirectory)
 
         Try
             Dim PDAConnection As New RAPI

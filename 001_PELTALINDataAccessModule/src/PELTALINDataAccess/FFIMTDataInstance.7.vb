@@ -17,6 +17,20 @@ Partial Public Class FFIMTDataInstance
                               ByVal projectUnitGuids As String,
                               ByVal macroPlotGuids As String,
                               ByVal excludeSampleEventGuids As String) As PELTALINExportImport Implements IDataInstance.GetImport
+        Return GetImport(_ProtocolDataInstance, myConnection, registrationUnitGuids, projectUnitGuids, macroPlotGuids, excludeSampleEventGuids)
+    End Function
+
+    ''' <summary>
+    ''' The work of GetImport, on the given protocol instance: the local data instance reads
+    ''' SQL Server Compact files the same way.
+    ''' </summary>
+    Friend Shared Function GetImport(ByVal _ProtocolDataInstance As ProtocolManagerDataAccess.IPMDataInstance,
+                              ByVal myConnection As String,
+                              ByVal registrationUnitGuids As String,
+                              ByVal projectUnitGuids As String,
+                              ByVal macroPlotGuids As String,
+                              ByVal excludeSampleEventGuids As String) As PELTALINExportImport
+        Dim masterspeciesfile As String = FileSystemTools.GetSpeciesFilePath
         Dim _ExportData As PELTALINExportImport = New PELTALINExportImport
         Try
             ' myConnection is the connection string, and every adapter created below shares this

@@ -6,7 +6,7 @@ Imports PELTALIN.ErrorModule.ExceptionHandling
 
 Namespace PELTALINDataAccess
 Partial Public Class PELTALINDataInstance
-    Implements DataAccessModule.IDataInstance
+    Implements DataAccessModule.PELTALINDataAccess.IDataInstance
 
 #Region " Monitoring Status Functions "
 
@@ -17,7 +17,7 @@ Partial Public Class PELTALINDataInstance
     ''' </summary>
     Public Overridable Function UpdateMonitoringStatus(
                                    Optional ByVal auditingEnabled As Boolean = False,
-                                   Optional ByVal auditDate As DateTime? = Nothing) As Boolean Implements DataAccessModule.IDataInstance.UpdateMonitoringStatus
+                                   Optional ByVal auditDate As DateTime? = Nothing) As Boolean Implements DataAccessModule.PELTALINDataAccess.IDataInstance.UpdateMonitoringStatus
 
         Dim rtnVal As Boolean
         Dim logDate As DateTime
@@ -284,7 +284,7 @@ Partial Public Class PELTALINDataInstance
     ''' following the first other unit that already has such links. All changes stay in the dataset
     ''' until saved.
     ''' </summary>
-    Public Sub ImportAndAssignMonitoringStatuses(ByVal iProjectUnitRow As PELTALINDataSet.ProjectUnitRow, ByVal iMacroPlotRow As PELTALINDataSet.MacroPlotRow) Implements DataAccessModule.IDataInstance.ImportAndAssignMonitoringStatuses
+    Public Sub ImportAndAssignMonitoringStatuses(ByVal iProjectUnitRow As PELTALINDataSet.ProjectUnitRow, ByVal iMacroPlotRow As PELTALINDataSet.MacroPlotRow) Implements DataAccessModule.PELTALINDataAccess.IDataInstance.ImportAndAssignMonitoringStatuses
 
         Dim caseSensitive As Boolean = _dataset.CaseSensitive
         ' Makes every Select comparison below case-insensitive, most of all the name match. The

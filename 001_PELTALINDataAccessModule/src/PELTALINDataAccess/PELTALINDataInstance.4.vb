@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 
 Namespace PELTALINDataAccess
     Partial Public Class PELTALINDataInstance
-        Implements DataAccessModule.IDataInstance
+        Implements DataAccessModule.PELTALINDataAccess.IDataInstance
 
         ''' <summary>
         ''' Saves every pending change in the seven dataset tables in one transaction, in the
@@ -14,7 +14,7 @@ Namespace PELTALINDataAccess
         ''' connection or transaction cannot be started, the outer Catch logs the error and the
         ''' function ends without a Return, which for a Boolean means False.
         ''' </summary>
-        Public Function UpdateProjectUnit(Optional ByVal import As Boolean = False, Optional ByVal auditingEnabled As Boolean = False, Optional ByVal auditDate As Nullable(Of DateTime) = Nothing) As Boolean Implements DataAccessModule.IDataInstance.UpdateProjectUnit
+        Public Function UpdateProjectUnit(Optional ByVal import As Boolean = False, Optional ByVal auditingEnabled As Boolean = False, Optional ByVal auditDate As Nullable(Of DateTime) = Nothing) As Boolean Implements DataAccessModule.PELTALINDataAccess.IDataInstance.UpdateProjectUnit
 
             ' The adapters are created outside the Try, so a failure here reaches the caller
             ' instead of being logged.

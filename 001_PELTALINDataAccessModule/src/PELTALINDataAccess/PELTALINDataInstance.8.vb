@@ -5,7 +5,7 @@ Imports PELTALIN.ErrorModule.ExceptionHandling
 Namespace PELTALINDataAccess
 
     Partial Public Class PELTALINDataInstance
-        Implements PELTALIN.DataAccessModule.IDataInstance
+        Implements PELTALIN.DataAccessModule.PELTALINDataAccess.IDataInstance
 
 #Region "Private variables"
 #End Region

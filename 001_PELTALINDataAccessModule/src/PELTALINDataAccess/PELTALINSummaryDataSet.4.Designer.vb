@@ -9,7 +9,7 @@ Partial Public Class PELTALINSummaryDataSet
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
-    Friend Sub InitVars(ByVal initTable As Boolean)
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
         Me.tablesp_PlotReport = CType(MyBase.Tables("sp_PlotReport"),sp_PlotReportDataTable)
         If (initTable = true) Then
             If (Not (Me.tablesp_PlotReport) Is Nothing) Then

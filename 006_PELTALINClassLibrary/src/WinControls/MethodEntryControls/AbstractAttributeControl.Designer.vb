@@ -1,4 +1,4 @@
-Namespace WinControls.MethodEntryControls
+Namespace WinControls.MethodEntryControls.AttributeControls
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class AbstractAttributeControl
     Inherits System.Windows.Forms.UserControl

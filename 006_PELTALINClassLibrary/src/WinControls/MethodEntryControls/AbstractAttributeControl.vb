@@ -2,7 +2,7 @@ Imports DataAccessModules
 Imports PELTALIN.ErrorModule
 Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls.AttributeControls
 
-Namespace WinControls.MethodEntryControls
+Namespace WinControls.MethodEntryControls.AttributeControls
 ''' <summary>
 ''' Base control for one attribute entry. It holds the binding source, field name, attribute GUID
 ''' and attribute table, shows a caption label with a tooltip, and commits the binding source when
