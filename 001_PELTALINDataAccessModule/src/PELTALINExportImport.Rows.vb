@@ -12,15 +12,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableRegistrationUnit As RegistrationUnitDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableRegistrationUnit = CType(Me.Table,RegistrationUnitDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableRegistrationUnit.RegistrationUnit_GUIDColumn),System.Guid)
@@ -30,8 +26,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_Name() As String
             Get
                 Return CType(Me(Me.tableRegistrationUnit.RegistrationUnit_NameColumn),String)
@@ -41,8 +35,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_Comment() As String
             Get
                 Try 
@@ -56,8 +48,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_UV1() As String
             Get
                 Try 
@@ -71,8 +61,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_UV2() As String
             Get
                 Try 
@@ -86,8 +74,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_UV3() As String
             Get
                 Try 
@@ -101,56 +87,38 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_CommentNull() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_CommentNull()
             Me(Me.tableRegistrationUnit.RegistrationUnit_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_UV1Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_UV1Null()
             Me(Me.tableRegistrationUnit.RegistrationUnit_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_UV2Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_UV2Null()
             Me(Me.tableRegistrationUnit.RegistrationUnit_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_UV3Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_UV3Null()
             Me(Me.tableRegistrationUnit.RegistrationUnit_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetProjectUnitRows() As ProjectUnitRow()
             If (Me.Table.ChildRelations("RegistrationUnit_ProjectUnit_FK") Is Nothing) Then
                 Return New ProjectUnitRow(-1) {}
@@ -159,8 +127,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetLocalSpeciesRows() As LocalSpeciesRow()
             If (Me.Table.ChildRelations("RegistrationUnit_LocalSpecies_FK") Is Nothing) Then
                 Return New LocalSpeciesRow(-1) {}
@@ -169,8 +135,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetCandidatePlotRows() As CandidatePlotRow()
             If (Me.Table.ChildRelations("RegistrationUnit_CandidatePlot_FK") Is Nothing) Then
                 Return New CandidatePlotRow(-1) {}
@@ -183,8 +147,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class RegistrationUnitRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -192,24 +154,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As RegistrationUnitRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As RegistrationUnitRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -225,15 +181,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableProjectUnit As ProjectUnitDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableProjectUnit = CType(Me.Table,ProjectUnitDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableProjectUnit.ProjectUnit_GUIDColumn),System.Guid)
@@ -243,8 +195,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_RegistrationUnitGUID() As System.Guid
             Get
                 Return CType(Me(Me.tableProjectUnit.ProjectUnit_RegistrationUnitGUIDColumn),System.Guid)
@@ -254,8 +204,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Name() As String
             Get
                 Return CType(Me(Me.tableProjectUnit.ProjectUnit_NameColumn),String)
@@ -265,8 +213,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Agency() As String
             Get
                 Try 
@@ -280,8 +226,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Area() As Double
             Get
                 Try 
@@ -295,8 +239,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_DateIn() As Date
             Get
                 Try 
@@ -310,8 +252,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_DateOut() As Date
             Get
                 Try 
@@ -325,8 +265,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Grid() As String
             Get
                 Try 
@@ -340,8 +278,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Objective() As String
             Get
                 Try 
@@ -355,8 +291,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Description() As String
             Get
                 Try 
@@ -370,8 +304,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_CreateCode() As String
             Get
                 Try 
@@ -385,8 +317,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Comment() As String
             Get
                 Try 
@@ -400,8 +330,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_UV1() As String
             Get
                 Try 
@@ -415,8 +343,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_UV2() As String
             Get
                 Try 
@@ -430,8 +356,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_UV3() As String
             Get
                 Try 
@@ -445,8 +369,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Original_GUID() As System.Guid
             Get
                 Try 
@@ -460,8 +382,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_AreaUnits() As String
             Get
                 Try 
@@ -475,8 +395,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_CreatedBy() As String
             Get
                 Try 
@@ -490,8 +408,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_CreatedDate() As Date
             Get
                 Try 
@@ -505,8 +421,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_ModifiedBy() As String
             Get
                 Try 
@@ -520,8 +434,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_ModifiedDate() As Date
             Get
                 Try 
@@ -535,8 +447,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnitRow() As RegistrationUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("RegistrationUnit_ProjectUnit_FK")),RegistrationUnitRow)
@@ -546,224 +456,150 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_AgencyNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AgencyColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_AgencyNull()
             Me(Me.tableProjectUnit.ProjectUnit_AgencyColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_AreaNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AreaColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_AreaNull()
             Me(Me.tableProjectUnit.ProjectUnit_AreaColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_DateInNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DateInColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_DateInNull()
             Me(Me.tableProjectUnit.ProjectUnit_DateInColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_DateOutNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DateOutColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_DateOutNull()
             Me(Me.tableProjectUnit.ProjectUnit_DateOutColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_GridNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_GridColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_GridNull()
             Me(Me.tableProjectUnit.ProjectUnit_GridColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_ObjectiveNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ObjectiveColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_ObjectiveNull()
             Me(Me.tableProjectUnit.ProjectUnit_ObjectiveColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_DescriptionNull()
             Me(Me.tableProjectUnit.ProjectUnit_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CreateCodeNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreateCodeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CreateCodeNull()
             Me(Me.tableProjectUnit.ProjectUnit_CreateCodeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CommentNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CommentNull()
             Me(Me.tableProjectUnit.ProjectUnit_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_UV1Null() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_UV1Null()
             Me(Me.tableProjectUnit.ProjectUnit_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_UV2Null() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_UV2Null()
             Me(Me.tableProjectUnit.ProjectUnit_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_UV3Null() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_UV3Null()
             Me(Me.tableProjectUnit.ProjectUnit_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_Original_GUIDNull()
             Me(Me.tableProjectUnit.ProjectUnit_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_AreaUnitsNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AreaUnitsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_AreaUnitsNull()
             Me(Me.tableProjectUnit.ProjectUnit_AreaUnitsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CreatedByNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CreatedByNull()
             Me(Me.tableProjectUnit.ProjectUnit_CreatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CreatedDateNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreatedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CreatedDateNull()
             Me(Me.tableProjectUnit.ProjectUnit_CreatedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_ModifiedByNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ModifiedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_ModifiedByNull()
             Me(Me.tableProjectUnit.ProjectUnit_ModifiedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_ModifiedDateNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ModifiedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_ModifiedDateNull()
             Me(Me.tableProjectUnit.ProjectUnit_ModifiedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetCandidatePlotRows() As CandidatePlotRow()
             If (Me.Table.ChildRelations("ProjectUnit_CandidatePlot_FK") Is Nothing) Then
                 Return New CandidatePlotRow(-1) {}
@@ -772,8 +608,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_ProjectUnit_MacroPlotRows() As MM_ProjectUnit_MacroPlotRow()
             If (Me.Table.ChildRelations("ProjectUnit_MM_ProjectUnit_MacroPlot_FK") Is Nothing) Then
                 Return New MM_ProjectUnit_MacroPlotRow(-1) {}
@@ -782,8 +616,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMetaDataRows() As MetaDataRow()
             If (Me.Table.ChildRelations("ProjectUnit_MetaData_FK") Is Nothing) Then
                 Return New MetaDataRow(-1) {}
@@ -792,8 +624,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMonitoringStatusRows() As MonitoringStatusRow()
             If (Me.Table.ChildRelations("ProjectUnit_MonitoringStatus_FK") Is Nothing) Then
                 Return New MonitoringStatusRow(-1) {}
@@ -806,8 +636,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class ProjectUnitRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -815,24 +643,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As ProjectUnitRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As ProjectUnitRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -842,15 +664,11 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class LocalSpeciesRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLocalSpecies = CType(Me.Table,LocalSpeciesDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_GUIDColumn),System.Guid)
@@ -860,8 +678,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_RegistrationUnitGUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_RegistrationUnitGUIDColumn),System.Guid)
@@ -871,8 +687,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_MasterSpeciesGUID() As System.Guid
             Get
                 Try 
@@ -886,8 +700,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_AuxSpeciesGUID() As System.Guid
             Get
                 Try 
@@ -901,8 +713,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Symbol() As String
             Get
                 Try 
@@ -916,8 +726,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Description() As String
             Get
                 Try 
@@ -931,8 +739,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_PreferedLifeForm_GUID() As System.Guid
             Get
                 Try 
@@ -946,8 +752,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_CommonName() As String
             Get
                 Try 
@@ -961,8 +765,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_LifeCycle() As String
             Get
                 Try 
@@ -976,8 +778,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UserAdded() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_UserAddedColumn),Boolean)
@@ -987,8 +787,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Nativity() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_NativityColumn),Boolean)
@@ -998,8 +796,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Invasive() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_InvasiveColumn),Boolean)
@@ -1009,8 +805,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Cultural() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_CulturalColumn),Boolean)
@@ -1020,8 +814,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Concern() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_ConcernColumn),Boolean)
@@ -1031,8 +823,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Retired() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_RetiredColumn),Boolean)
@@ -1042,8 +832,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Comment() As String
             Get
                 Try 
@@ -1057,8 +845,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UV1() As String
             Get
                 Try 
@@ -1072,8 +858,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UV2() As String
             Get
                 Try 
@@ -1087,8 +871,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UV3() As String
             Get
                 Try 
@@ -1102,8 +884,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnitRow() As RegistrationUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("RegistrationUnit_LocalSpecies_FK")),RegistrationUnitRow)
@@ -1113,8 +893,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property AuxSpeciesRow() As AuxSpeciesRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("AuxSpecies_LocalSpecies_FK")),AuxSpeciesRow)
@@ -1124,8 +902,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MasterSpeciesRow() As MasterSpeciesRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MasterSpecies_LocalSpecies_FK")),MasterSpeciesRow)
@@ -1135,8 +911,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeFormRow() As LU_LifeFormRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("LU_LifeForm_LocalSpecies_FK")),LU_LifeFormRow)
@@ -1146,98 +920,66 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_MasterSpeciesGUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_MasterSpeciesGUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_MasterSpeciesGUIDNull()
             Me(Me.tableLocalSpecies.LocalSpecies_MasterSpeciesGUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_AuxSpeciesGUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_AuxSpeciesGUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_AuxSpeciesGUIDNull()
             Me(Me.tableLocalSpecies.LocalSpecies_AuxSpeciesGUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_SymbolNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_SymbolColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_SymbolNull()
             Me(Me.tableLocalSpecies.LocalSpecies_SymbolColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_DescriptionNull()
             Me(Me.tableLocalSpecies.LocalSpecies_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_PreferedLifeForm_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_PreferedLifeForm_GUIDNull()
             Me(Me.tableLocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_CommonNameNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_CommonNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_CommonNameNull()
             Me(Me.tableLocalSpecies.LocalSpecies_CommonNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_LifeCycleNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_LifeCycleColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_LifeCycleNull()
             Me(Me.tableLocalSpecies.LocalSpecies_LifeCycleColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_CommentNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_CommentNull()
             Me(Me.tableLocalSpecies.LocalSpecies_CommentColumn) = Global.System.Convert.DBNull
         End Sub
@@ -1246,8 +988,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LocalSpeciesRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1255,24 +995,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LocalSpeciesRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LocalSpeciesRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1283,8 +1017,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class AuxSpeciesRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1292,24 +1024,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As AuxSpeciesRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As AuxSpeciesRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1319,8 +1045,6 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class MasterSpeciesRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MasterSpecies_LifeCycle() As String
             Get
                 Try 
@@ -1334,8 +1058,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MasterSpecies_Preferredname() As Boolean
             Get
                 Return CType(Me(Me.tableMasterSpecies.MasterSpecies_PreferrednameColumn),Boolean)
@@ -1345,164 +1067,110 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_SymbolKeyNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_SymbolKeyColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_SymbolKeyNull()
             Me(Me.tableMasterSpecies.MasterSpecies_SymbolKeyColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_Synonym_SymbolKeyNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_Synonym_SymbolKeyColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_Synonym_SymbolKeyNull()
             Me(Me.tableMasterSpecies.MasterSpecies_Synonym_SymbolKeyColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_SymbolNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_SymbolColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_SymbolNull()
             Me(Me.tableMasterSpecies.MasterSpecies_SymbolColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_DefaultLifeFormGUIDNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_DefaultLifeFormGUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_DefaultLifeFormGUIDNull()
             Me(Me.tableMasterSpecies.MasterSpecies_DefaultLifeFormGUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_ScientificNameNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_ScientificNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_ScientificNameNull()
             Me(Me.tableMasterSpecies.MasterSpecies_ScientificNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_CommonNameNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_CommonNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_CommonNameNull()
             Me(Me.tableMasterSpecies.MasterSpecies_CommonNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_ITIS_TSNNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_ITIS_TSNColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_ITIS_TSNNull()
             Me(Me.tableMasterSpecies.MasterSpecies_ITIS_TSNColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_GenusNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_GenusColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_GenusNull()
             Me(Me.tableMasterSpecies.MasterSpecies_GenusColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_FamilyNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_FamilyColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_FamilyNull()
             Me(Me.tableMasterSpecies.MasterSpecies_FamilyColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_LifeForm1GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_LifeForm1GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_LifeForm1GUIDNull()
             Me(Me.tableMasterSpecies.MasterSpecies_LifeForm1GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_LifeForm2GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_LifeForm2GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_LifeForm2GUIDNull()
             Me(Me.tableMasterSpecies.MasterSpecies_LifeForm2GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_LifeForm3GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_LifeForm3GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_LifeForm3GUIDNull()
             Me(Me.tableMasterSpecies.MasterSpecies_LifeForm3GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMasterSpecies_LifeCycleNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_LifeCycleColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMasterSpecies_LifeCycleNull()
             Me(Me.tableMasterSpecies.MasterSpecies_LifeCycleColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetLocalSpeciesRows() As LocalSpeciesRow()
             If (Me.Table.ChildRelations("MasterSpecies_LocalSpecies_FK") Is Nothing) Then
                 Return New LocalSpeciesRow(-1) {}
@@ -1515,8 +1183,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MasterSpeciesRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1524,24 +1190,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MasterSpeciesRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MasterSpeciesRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1557,15 +1217,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableLU_LifeForm As LU_LifeFormDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_LifeForm = CType(Me.Table,LU_LifeFormDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeForm_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_LifeForm.LU_LifeForm_GUIDColumn),System.Guid)
@@ -1575,8 +1231,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeForm_Name() As String
             Get
                 Return CType(Me(Me.tableLU_LifeForm.LU_LifeForm_NameColumn),String)
@@ -1586,8 +1240,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeForm_Description() As String
             Get
                 Return CType(Me(Me.tableLU_LifeForm.LU_LifeForm_DescriptionColumn),String)
@@ -1597,8 +1249,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetLocalSpeciesRows() As LocalSpeciesRow()
             If (Me.Table.ChildRelations("LU_LifeForm_LocalSpecies_FK") Is Nothing) Then
                 Return New LocalSpeciesRow(-1) {}
@@ -1607,8 +1257,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetAuxSpeciesRows() As AuxSpeciesRow()
             If (Me.Table.ChildRelations("LU_LifeForm_AuxSpecies_FK") Is Nothing) Then
                 Return New AuxSpeciesRow(-1) {}
@@ -1621,8 +1269,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_LifeFormRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1630,24 +1276,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_LifeFormRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_LifeFormRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1663,15 +1303,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableMM_LocalSpecies_SpeciesPickList As MM_LocalSpecies_SpeciesPickListDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMM_LocalSpecies_SpeciesPickList = CType(Me.Table,MM_LocalSpecies_SpeciesPickListDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_SpeciesPickList_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_LocalSpecies_SpeciesPickList.MM_SpeciesPickList_GUIDColumn),System.Guid)
@@ -1681,8 +1317,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_LocalSpecies_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_LocalSpecies_SpeciesPickList.MM_LocalSpecies_GUIDColumn),System.Guid)
@@ -1692,8 +1326,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpeciesRow() As LocalSpeciesRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("LocalSpecies_MM_LocalSpecies_SpeciesPickList_FK")),LocalSpeciesRow)
@@ -1703,8 +1335,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickListRow() As SpeciesPickListRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("SpeciesPickList_MM_LocalSpecies_SpeciesPickList_FK")),SpeciesPickListRow)
@@ -1718,8 +1348,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_LocalSpecies_SpeciesPickListRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1727,24 +1355,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_LocalSpecies_SpeciesPickListRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_LocalSpecies_SpeciesPickListRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1760,15 +1382,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableSpeciesPickList As SpeciesPickListDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSpeciesPickList = CType(Me.Table,SpeciesPickListDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSpeciesPickList.SpeciesPickList_GUIDColumn),System.Guid)
@@ -1778,8 +1396,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_RegistrationUnitGUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSpeciesPickList.SpeciesPickList_RegistrationUnitGUIDColumn),System.Guid)
@@ -1789,8 +1405,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_Name() As String
             Get
                 Return CType(Me(Me.tableSpeciesPickList.SpeciesPickList_NameColumn),String)
@@ -1800,8 +1414,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_Describe() As String
             Get
                 Try 
@@ -1815,8 +1427,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_UV1() As String
             Get
                 Try 
@@ -1830,8 +1440,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_UV2() As String
             Get
                 Try 
@@ -1845,8 +1453,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SpeciesPickList_UV3() As String
             Get
                 Try 
@@ -1860,56 +1466,38 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSpeciesPickList_DescribeNull() As Boolean
             Return Me.IsNull(Me.tableSpeciesPickList.SpeciesPickList_DescribeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSpeciesPickList_DescribeNull()
             Me(Me.tableSpeciesPickList.SpeciesPickList_DescribeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSpeciesPickList_UV1Null() As Boolean
             Return Me.IsNull(Me.tableSpeciesPickList.SpeciesPickList_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSpeciesPickList_UV1Null()
             Me(Me.tableSpeciesPickList.SpeciesPickList_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSpeciesPickList_UV2Null() As Boolean
             Return Me.IsNull(Me.tableSpeciesPickList.SpeciesPickList_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSpeciesPickList_UV2Null()
             Me(Me.tableSpeciesPickList.SpeciesPickList_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSpeciesPickList_UV3Null() As Boolean
             Return Me.IsNull(Me.tableSpeciesPickList.SpeciesPickList_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSpeciesPickList_UV3Null()
             Me(Me.tableSpeciesPickList.SpeciesPickList_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_LocalSpecies_SpeciesPickListRows() As MM_LocalSpecies_SpeciesPickListRow()
             If (Me.Table.ChildRelations("SpeciesPickList_MM_LocalSpecies_SpeciesPickList_FK") Is Nothing) Then
                 Return New MM_LocalSpecies_SpeciesPickListRow(-1) {}
@@ -1922,8 +1510,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SpeciesPickListRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1931,24 +1517,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SpeciesPickListRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SpeciesPickListRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1958,15 +1538,11 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class CandidatePlotRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableCandidatePlot = CType(Me.Table,CandidatePlotDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property CandidatePlot_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableCandidatePlot.CandidatePlot_GUIDColumn),System.Guid)
@@ -1976,8 +1552,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property CandidatePlot_RegistrationUnitGUID() As System.Guid
             Get
                 Return CType(Me(Me.tableCandidatePlot.CandidatePlot_RegistrationUnitGUIDColumn),System.Guid)
@@ -1987,8 +1561,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property CandidatePlot_ProjectUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableCandidatePlot.CandidatePlot_ProjectUnit_GUIDColumn),System.Guid)
@@ -2002,8 +1574,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class CandidatePlotRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2011,24 +1581,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As CandidatePlotRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As CandidatePlotRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2039,8 +1603,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_ProjectUnit_MacroPlotRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2048,24 +1610,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_ProjectUnit_MacroPlotRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_ProjectUnit_MacroPlotRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2075,440 +1631,294 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class MacroPlotRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_LocatedByNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_LocatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_LocatedByNull()
             Me(Me.tableMacroPlot.MacroPlot_LocatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_TypeNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_TypeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_TypeNull()
             Me(Me.tableMacroPlot.MacroPlot_TypeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DD_LatNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DD_LatColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DD_LatNull()
             Me(Me.tableMacroPlot.MacroPlot_DD_LatColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DD_LongNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DD_LongColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DD_LongNull()
             Me(Me.tableMacroPlot.MacroPlot_DD_LongColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UTM_XNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTM_XColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UTM_XNull()
             Me(Me.tableMacroPlot.MacroPlot_UTM_XColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UTM_YNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTM_YColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UTM_YNull()
             Me(Me.tableMacroPlot.MacroPlot_UTM_YColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UTMzoneNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTMzoneColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UTMzoneNull()
             Me(Me.tableMacroPlot.MacroPlot_UTMzoneColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_PDOPNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PDOPColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_PDOPNull()
             Me(Me.tableMacroPlot.MacroPlot_PDOPColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_PrecisionNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PrecisionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_PrecisionNull()
             Me(Me.tableMacroPlot.MacroPlot_PrecisionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DateInNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DateInColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DateInNull()
             Me(Me.tableMacroPlot.MacroPlot_DateInColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DateOutNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DateOutColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DateOutNull()
             Me(Me.tableMacroPlot.MacroPlot_DateOutColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_FutureVisitNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_FutureVisitColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_FutureVisitNull()
             Me(Me.tableMacroPlot.MacroPlot_FutureVisitColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_ElevationNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ElevationColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_ElevationNull()
             Me(Me.tableMacroPlot.MacroPlot_ElevationColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_ElevationUnitsNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ElevationUnitsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_ElevationUnitsNull()
             Me(Me.tableMacroPlot.MacroPlot_ElevationUnitsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_AzimuthNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_AzimuthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_AzimuthNull()
             Me(Me.tableMacroPlot.MacroPlot_AzimuthColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_AspectNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_AspectColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_AspectNull()
             Me(Me.tableMacroPlot.MacroPlot_AspectColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_SlopeHillNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_SlopeHillColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_SlopeHillNull()
             Me(Me.tableMacroPlot.MacroPlot_SlopeHillColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_SlopeTransectNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_SlopeTransectColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_SlopeTransectNull()
             Me(Me.tableMacroPlot.MacroPlot_SlopeTransectColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_StartPointNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_StartPointColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_StartPointNull()
             Me(Me.tableMacroPlot.MacroPlot_StartPointColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DirectionsNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DirectionsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DirectionsNull()
             Me(Me.tableMacroPlot.MacroPlot_DirectionsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_CommentNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_CommentNull()
             Me(Me.tableMacroPlot.MacroPlot_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV1Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV1Null()
             Me(Me.tableMacroPlot.MacroPlot_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV2Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV2Null()
             Me(Me.tableMacroPlot.MacroPlot_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV3Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV3Null()
             Me(Me.tableMacroPlot.MacroPlot_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV4Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV4Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV4Null()
             Me(Me.tableMacroPlot.MacroPlot_UV4Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV5Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV5Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV5Null()
             Me(Me.tableMacroPlot.MacroPlot_UV5Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV6Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV6Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV6Null()
             Me(Me.tableMacroPlot.MacroPlot_UV6Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV7Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV7Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV7Null()
             Me(Me.tableMacroPlot.MacroPlot_UV7Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV8Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV8Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV8Null()
             Me(Me.tableMacroPlot.MacroPlot_UV8Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DatumNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DatumColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DatumNull()
             Me(Me.tableMacroPlot.MacroPlot_DatumColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_MetadataNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_MetadataColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_MetadataNull()
             Me(Me.tableMacroPlot.MacroPlot_MetadataColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_Original_GUIDNull()
             Me(Me.tableMacroPlot.MacroPlot_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_CreatedByNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CreatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_CreatedByNull()
             Me(Me.tableMacroPlot.MacroPlot_CreatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_CreatedDateNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CreatedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_CreatedDateNull()
             Me(Me.tableMacroPlot.MacroPlot_CreatedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_ModifiedByNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ModifiedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_ModifiedByNull()
             Me(Me.tableMacroPlot.MacroPlot_ModifiedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_ModifiedDateNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ModifiedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_ModifiedDateNull()
             Me(Me.tableMacroPlot.MacroPlot_ModifiedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_ProjectUnit_MacroPlotRows() As MM_ProjectUnit_MacroPlotRow()
             If (Me.Table.ChildRelations("MacroPlot_MM_ProjectUnit_MacroPlot_FK") Is Nothing) Then
                 Return New MM_ProjectUnit_MacroPlotRow(-1) {}
@@ -2517,8 +1927,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetSampleEventRows() As SampleEventRow()
             If (Me.Table.ChildRelations("MacroPlot_SampleEvent_FK") Is Nothing) Then
                 Return New SampleEventRow(-1) {}
@@ -2531,8 +1939,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MacroPlotRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2540,24 +1946,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MacroPlotRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MacroPlotRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2567,15 +1967,11 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class MetaDataRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMetaData = CType(Me.Table,MetaDataDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MetaData_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMetaData.MetaData_GUIDColumn),System.Guid)
@@ -2585,8 +1981,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MetaData_ProjectUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMetaData.MetaData_ProjectUnit_GUIDColumn),System.Guid)
@@ -2596,8 +1990,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MetaData_Code() As String
             Get
                 Try 
@@ -2615,8 +2007,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MetaDataRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2624,24 +2014,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MetaDataRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MetaDataRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2651,8 +2035,6 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class MonitoringStatusRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_UV3() As String
             Get
                 Try 
@@ -2666,8 +2048,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Name() As String
             Get
                 Try 
@@ -2681,8 +2061,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Original_GUID() As System.Guid
             Get
                 Try 
@@ -2696,8 +2074,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnitRow() As ProjectUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("ProjectUnit_MonitoringStatus_FK")),ProjectUnitRow)
@@ -2707,128 +2083,86 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_PrefixNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_PrefixColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_PrefixNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_PrefixColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_BaseNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_BaseColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_BaseNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_BaseColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_SuffixNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_SuffixColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_SuffixNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_SuffixColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_OrderNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_OrderColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_OrderNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_OrderColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_CommentNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_CommentNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_UV1Null() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_UV1Null()
             Me(Me.tableMonitoringStatus.MonitoringStatus_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_UV2Null() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_UV2Null()
             Me(Me.tableMonitoringStatus.MonitoringStatus_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_UV3Null() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_UV3Null()
             Me(Me.tableMonitoringStatus.MonitoringStatus_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_NameNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_NameNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_Original_GUIDNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_MonitoringStatus_SampleEventRows() As MM_MonitoringStatus_SampleEventRow()
             If (Me.Table.ChildRelations("MonitoringStatus_MM_MonitoringStatus_SampleEvent_FK") Is Nothing) Then
                 Return New MM_MonitoringStatus_SampleEventRow(-1) {}
@@ -2841,8 +2175,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MonitoringStatusRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2850,24 +2182,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MonitoringStatusRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MonitoringStatusRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2883,15 +2209,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableMM_MonitoringStatus_SampleEvent As MM_MonitoringStatus_SampleEventDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMM_MonitoringStatus_SampleEvent = CType(Me.Table,MM_MonitoringStatus_SampleEventDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_MonitoringStatus_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_MonitoringStatus_SampleEvent.MM_MonitoringStatus_GUIDColumn),System.Guid)
@@ -2901,8 +2223,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_SampleEvent_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_MonitoringStatus_SampleEvent.MM_SampleEvent_GUIDColumn),System.Guid)
@@ -2912,8 +2232,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatusRow() As MonitoringStatusRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MonitoringStatus_MM_MonitoringStatus_SampleEvent_FK")),MonitoringStatusRow)
@@ -2923,8 +2241,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEventRow() As SampleEventRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("SampleEvent_MM_MonitoringStatus_SampleEvent_FK")),SampleEventRow)
@@ -2938,8 +2254,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_MonitoringStatus_SampleEventRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2947,24 +2261,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_MonitoringStatus_SampleEventRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_MonitoringStatus_SampleEventRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2980,15 +2288,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableSampleEvent As SampleEventDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSampleEvent = CType(Me.Table,SampleEventDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSampleEvent.SampleEvent_GUIDColumn),System.Guid)
@@ -2998,8 +2302,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Plot_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSampleEvent.SampleEvent_Plot_GUIDColumn),System.Guid)
@@ -3009,8 +2311,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Date() As Date
             Get
                 Return CType(Me(Me.tableSampleEvent.SampleEvent_DateColumn),Date)
@@ -3020,8 +2320,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_DefaultMonitoringStatus() As String
             Get
                 Try 
@@ -3035,8 +2333,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Who() As String
             Get
                 Try 
@@ -3050,8 +2346,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Comment() As String
             Get
                 Try 
@@ -3065,8 +2359,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_UV1() As String
             Get
                 Try 
@@ -3080,8 +2372,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_UV2() As String
             Get
                 Try 
@@ -3095,8 +2385,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_UV3() As String
             Get
                 Try 
@@ -3110,8 +2398,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Original_GUID() As System.Guid
             Get
                 Try 
@@ -3125,8 +2411,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_TreatmentUnit() As String
             Get
                 Try 
@@ -3140,8 +2424,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_CreatedBy() As String
             Get
                 Try 
@@ -3155,8 +2437,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_CreatedDate() As Date
             Get
                 Try 
@@ -3170,8 +2450,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_ModifiedBy() As String
             Get
                 Try 
@@ -3185,8 +2463,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_ModifiedDate() As Date
             Get
                 Try 
@@ -3200,8 +2476,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlotRow() As MacroPlotRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MacroPlot_SampleEvent_FK")),MacroPlotRow)
@@ -3211,152 +2485,102 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_DefaultMonitoringStatusNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_DefaultMonitoringStatusColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_DefaultMonitoringStatusNull()
             Me(Me.tableSampleEvent.SampleEvent_DefaultMonitoringStatusColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_WhoNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_WhoColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_WhoNull()
             Me(Me.tableSampleEvent.SampleEvent_WhoColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_CommentNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_CommentNull()
             Me(Me.tableSampleEvent.SampleEvent_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_UV1Null() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_UV1Null()
             Me(Me.tableSampleEvent.SampleEvent_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_UV2Null() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_UV2Null()
             Me(Me.tableSampleEvent.SampleEvent_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_UV3Null() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_UV3Null()
             Me(Me.tableSampleEvent.SampleEvent_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_Original_GUIDNull()
             Me(Me.tableSampleEvent.SampleEvent_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_TreatmentUnitNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_TreatmentUnitColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_TreatmentUnitNull()
             Me(Me.tableSampleEvent.SampleEvent_TreatmentUnitColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_CreatedByNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CreatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_CreatedByNull()
             Me(Me.tableSampleEvent.SampleEvent_CreatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_CreatedDateNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CreatedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_CreatedDateNull()
             Me(Me.tableSampleEvent.SampleEvent_CreatedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_ModifiedByNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_ModifiedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_ModifiedByNull()
             Me(Me.tableSampleEvent.SampleEvent_ModifiedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_ModifiedDateNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_ModifiedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_ModifiedDateNull()
             Me(Me.tableSampleEvent.SampleEvent_ModifiedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_SampleEvent_ProtocolRows() As MM_SampleEvent_ProtocolRow()
             If (Me.Table.ChildRelations("SampleEvent_MM_SampleEvent_Protocol_FK") Is Nothing) Then
                 Return New MM_SampleEvent_ProtocolRow(-1) {}
@@ -3365,8 +2589,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_MonitoringStatus_SampleEventRows() As MM_MonitoringStatus_SampleEventRow()
             If (Me.Table.ChildRelations("SampleEvent_MM_MonitoringStatus_SampleEvent_FK") Is Nothing) Then
                 Return New MM_MonitoringStatus_SampleEventRow(-1) {}
@@ -3375,8 +2597,6 @@ Partial Public Class PELTALINExportImport
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetSampleDataRows() As SampleDataRow()
             If (Me.Table.ChildRelations("SampleEvent_SampleData") Is Nothing) Then
                 Return New SampleDataRow(-1) {}
@@ -3389,8 +2609,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SampleEventRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3398,24 +2616,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SampleEventRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SampleEventRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3431,15 +2643,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableLU_DataLevel As LU_DataLevelDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_DataLevel = CType(Me.Table,LU_DataLevelDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataLevel_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_DataLevel.LU_DataLevel_GUIDColumn),System.Guid)
@@ -3449,8 +2657,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataLevel_Name() As String
             Get
                 Try 
@@ -3464,8 +2670,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataLevel_Description() As String
             Get
                 Try 
@@ -3479,26 +2683,18 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_DataLevel_NameNull() As Boolean
             Return Me.IsNull(Me.tableLU_DataLevel.LU_DataLevel_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_DataLevel_NameNull()
             Me(Me.tableLU_DataLevel.LU_DataLevel_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_DataLevel_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_DataLevel_DescriptionNull()
             Me(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -3507,8 +2703,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_DataLevelRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3516,24 +2710,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_DataLevelRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_DataLevelRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3549,15 +2737,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableLU_Unit As LU_UnitDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_Unit = CType(Me.Table,LU_UnitDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_Unit.LU_Unit_GUIDColumn),System.Guid)
@@ -3567,8 +2751,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_Name() As String
             Get
                 Try 
@@ -3582,8 +2764,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_Symbol() As String
             Get
                 Try 
@@ -3597,8 +2777,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_System() As String
             Get
                 Try 
@@ -3612,8 +2790,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_Description() As String
             Get
                 Try 
@@ -3627,8 +2803,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_Format() As String
             Get
                 Try 
@@ -3642,8 +2816,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_Unit_Type() As String
             Get
                 Try 
@@ -3657,74 +2829,50 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_Unit_NameNull() As Boolean
             Return Me.IsNull(Me.tableLU_Unit.LU_Unit_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_Unit_NameNull()
             Me(Me.tableLU_Unit.LU_Unit_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_Unit_SymbolNull() As Boolean
             Return Me.IsNull(Me.tableLU_Unit.LU_Unit_SymbolColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_Unit_SymbolNull()
             Me(Me.tableLU_Unit.LU_Unit_SymbolColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_Unit_SystemNull() As Boolean
             Return Me.IsNull(Me.tableLU_Unit.LU_Unit_SystemColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_Unit_SystemNull()
             Me(Me.tableLU_Unit.LU_Unit_SystemColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_Unit_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLU_Unit.LU_Unit_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_Unit_DescriptionNull()
             Me(Me.tableLU_Unit.LU_Unit_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_Unit_FormatNull() As Boolean
             Return Me.IsNull(Me.tableLU_Unit.LU_Unit_FormatColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_Unit_FormatNull()
             Me(Me.tableLU_Unit.LU_Unit_FormatColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_Unit_TypeNull() As Boolean
             Return Me.IsNull(Me.tableLU_Unit.LU_Unit_TypeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_Unit_TypeNull()
             Me(Me.tableLU_Unit.LU_Unit_TypeColumn) = Global.System.Convert.DBNull
         End Sub
@@ -3733,8 +2881,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_UnitRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3742,24 +2888,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_UnitRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_UnitRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3775,15 +2915,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableLU_DataType As LU_DataTypeDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_DataType = CType(Me.Table,LU_DataTypeDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_DataType.LU_DataType_GUIDColumn),System.Guid)
@@ -3793,8 +2929,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_Name() As String
             Get
                 Try 
@@ -3808,8 +2942,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_Description() As String
             Get
                 Try 
@@ -3823,8 +2955,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_Precision() As Boolean
             Get
                 Return CType(Me(Me.tableLU_DataType.LU_DataType_PrecisionColumn),Boolean)
@@ -3834,8 +2964,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_DefaultValue() As Boolean
             Get
                 Return CType(Me(Me.tableLU_DataType.LU_DataType_DefaultValueColumn),Boolean)
@@ -3845,8 +2973,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_MinimumValue() As Boolean
             Get
                 Return CType(Me(Me.tableLU_DataType.LU_DataType_MinimumValueColumn),Boolean)
@@ -3856,8 +2982,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_MaximumValue() As Boolean
             Get
                 Return CType(Me(Me.tableLU_DataType.LU_DataType_MaximumValueColumn),Boolean)
@@ -3867,8 +2991,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_DataType_ValueLength() As Boolean
             Get
                 Return CType(Me(Me.tableLU_DataType.LU_DataType_ValueLengthColumn),Boolean)
@@ -3878,26 +3000,18 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_DataType_NameNull() As Boolean
             Return Me.IsNull(Me.tableLU_DataType.LU_DataType_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_DataType_NameNull()
             Me(Me.tableLU_DataType.LU_DataType_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_DataType_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLU_DataType.LU_DataType_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_DataType_DescriptionNull()
             Me(Me.tableLU_DataType.LU_DataType_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -3906,8 +3020,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_DataTypeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3915,24 +3027,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_DataTypeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_DataTypeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3948,15 +3054,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableMethodAttributeCode As MethodAttributeCodeDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMethodAttributeCode = CType(Me.Table,MethodAttributeCodeDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttributeCode.MethodAttributeCode_GUIDColumn),System.Guid)
@@ -3966,8 +3068,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_MethodAttribute_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttributeCode.MethodAttributeCode_MethodAttribute_GUIDColumn),System.Guid)
@@ -3977,8 +3077,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_Code() As String
             Get
                 Try 
@@ -3992,8 +3090,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_Text() As String
             Get
                 Try 
@@ -4007,8 +3103,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_Active() As Boolean
             Get
                 Return CType(Me(Me.tableMethodAttributeCode.MethodAttributeCode_ActiveColumn),Boolean)
@@ -4018,8 +3112,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_Order() As Double
             Get
                 Try 
@@ -4033,8 +3125,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_Description() As String
             Get
                 Try 
@@ -4048,8 +3138,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAttributeCode_MethodAttribute_ID() As Integer
             Get
                 Return CType(Me(Me.tableMethodAttributeCode.MethodAttributeCode_MethodAttribute_IDColumn),Integer)
@@ -4059,50 +3147,34 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAttributeCode_CodeNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttributeCode.MethodAttributeCode_CodeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAttributeCode_CodeNull()
             Me(Me.tableMethodAttributeCode.MethodAttributeCode_CodeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAttributeCode_TextNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttributeCode.MethodAttributeCode_TextColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAttributeCode_TextNull()
             Me(Me.tableMethodAttributeCode.MethodAttributeCode_TextColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAttributeCode_OrderNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttributeCode.MethodAttributeCode_OrderColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAttributeCode_OrderNull()
             Me(Me.tableMethodAttributeCode.MethodAttributeCode_OrderColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAttributeCode_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttributeCode.MethodAttributeCode_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAttributeCode_DescriptionNull()
             Me(Me.tableMethodAttributeCode.MethodAttributeCode_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -4111,8 +3183,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MethodAttributeCodeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4120,24 +3190,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MethodAttributeCodeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MethodAttributeCodeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4153,15 +3217,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableSampleAttributeCode As SampleAttributeCodeDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSampleAttributeCode = CType(Me.Table,SampleAttributeCodeDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSampleAttributeCode.SampleAttributeCode_GUIDColumn),System.Guid)
@@ -4171,8 +3231,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_SampleAttribute_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSampleAttributeCode.SampleAttributeCode_SampleAttribute_GUIDColumn),System.Guid)
@@ -4182,8 +3240,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_Code() As System.String
             Get
                 Try 
@@ -4197,8 +3253,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_Text() As System.String
             Get
                 Try 
@@ -4212,8 +3266,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_Active() As Boolean
             Get
                 Return CType(Me(Me.tableSampleAttributeCode.SampleAttributeCode_ActiveColumn),Boolean)
@@ -4223,8 +3275,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_Order() As Double
             Get
                 Try 
@@ -4238,8 +3288,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_Description() As System.String
             Get
                 Try 
@@ -4253,8 +3301,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleAttributeCode_SampleAttribute_ID() As Integer
             Get
                 Return CType(Me(Me.tableSampleAttributeCode.SampleAttributeCode_SampleAttribute_IDColumn),Integer)
@@ -4264,50 +3310,34 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAttributeCode_CodeNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_CodeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAttributeCode_CodeNull()
             Me(Me.tableSampleAttributeCode.SampleAttributeCode_CodeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAttributeCode_TextNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_TextColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAttributeCode_TextNull()
             Me(Me.tableSampleAttributeCode.SampleAttributeCode_TextColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAttributeCode_OrderNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_OrderColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAttributeCode_OrderNull()
             Me(Me.tableSampleAttributeCode.SampleAttributeCode_OrderColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAttributeCode_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAttributeCode_DescriptionNull()
             Me(Me.tableSampleAttributeCode.SampleAttributeCode_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -4316,8 +3346,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SampleAttributeCodeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4325,24 +3353,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SampleAttributeCodeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SampleAttributeCodeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4358,15 +3380,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableMM_SampleEvent_Protocol As MM_SampleEvent_ProtocolDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMM_SampleEvent_Protocol = CType(Me.Table,MM_SampleEvent_ProtocolDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_SampleEvent_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_SampleEvent_Protocol.MM_SampleEvent_GUIDColumn),System.Guid)
@@ -4376,8 +3394,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_Protocol_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_SampleEvent_Protocol.MM_Protocol_GUIDColumn),System.Guid)
@@ -4387,8 +3403,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEventRow() As SampleEventRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("SampleEvent_MM_SampleEvent_Protocol_FK")),SampleEventRow)
@@ -4402,8 +3416,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_SampleEvent_ProtocolRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4411,24 +3423,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_SampleEvent_ProtocolRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_SampleEvent_ProtocolRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4444,15 +3450,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableOrganization As OrganizationDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableOrganization = CType(Me.Table,OrganizationDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Organization_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableOrganization.Organization_GUIDColumn),System.Guid)
@@ -4462,8 +3464,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Organization_OrganizationGroup_GUID() As System.Guid
             Get
                 Try 
@@ -4477,8 +3477,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Organization_Name() As String
             Get
                 Try 
@@ -4492,8 +3490,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Organization_Description() As String
             Get
                 Try 
@@ -4507,8 +3503,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property OrganizationGroupRow() As OrganizationGroupRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("OrganizationGroup_Organization_FK1")),OrganizationGroupRow)
@@ -4518,44 +3512,30 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsOrganization_OrganizationGroup_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableOrganization.Organization_OrganizationGroup_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetOrganization_OrganizationGroup_GUIDNull()
             Me(Me.tableOrganization.Organization_OrganizationGroup_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsOrganization_NameNull() As Boolean
             Return Me.IsNull(Me.tableOrganization.Organization_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetOrganization_NameNull()
             Me(Me.tableOrganization.Organization_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsOrganization_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableOrganization.Organization_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetOrganization_DescriptionNull()
             Me(Me.tableOrganization.Organization_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_Organization_MethodRows() As MM_Organization_MethodRow()
             If (Me.Table.ChildRelations("Organization_MM_Organization_Method_FK1") Is Nothing) Then
                 Return New MM_Organization_MethodRow(-1) {}
@@ -4568,8 +3548,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class OrganizationRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4577,24 +3555,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As OrganizationRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As OrganizationRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4604,15 +3576,11 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class OrganizationGroupRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableOrganizationGroup = CType(Me.Table,OrganizationGroupDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property OrganizationGroup_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableOrganizationGroup.OrganizationGroup_GUIDColumn),System.Guid)
@@ -4622,8 +3590,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property OrganizationGroup_Name() As String
             Get
                 Try 
@@ -4637,8 +3603,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property OrganizationGroup_Description() As String
             Get
                 Try 
@@ -4656,8 +3620,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class OrganizationGroupRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4665,24 +3627,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As OrganizationGroupRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As OrganizationGroupRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4693,8 +3649,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class ProgramRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4702,24 +3656,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As ProgramRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As ProgramRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4730,8 +3678,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class ProjectRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4739,24 +3685,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As ProjectRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As ProjectRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4767,8 +3707,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_Project_ProtocolRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4776,24 +3714,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_Project_ProtocolRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_Project_ProtocolRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4804,8 +3736,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class ProtocolRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4813,24 +3743,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As ProtocolRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As ProtocolRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4841,8 +3765,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_ContactRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4850,24 +3772,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_ContactRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_ContactRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4878,8 +3794,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class ProtocolVersionRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4887,24 +3801,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As ProtocolVersionRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As ProtocolVersionRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4914,20 +3822,14 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class Reference_BookRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetBook_PublicationYearNull()
             Me(Me.tableReference_Book.Book_PublicationYearColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsBook_NotesNull() As Boolean
             Return Me.IsNull(Me.tableReference_Book.Book_NotesColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetBook_NotesNull()
             Me(Me.tableReference_Book.Book_NotesColumn) = Global.System.Convert.DBNull
         End Sub
@@ -4936,8 +3838,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class Reference_BookRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4945,24 +3845,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As Reference_BookRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As Reference_BookRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4978,15 +3872,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableReference_Journal As Reference_JournalDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableReference_Journal = CType(Me.Table,Reference_JournalDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableReference_Journal.Journal_GUIDColumn),System.Guid)
@@ -4996,8 +3886,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_ShortName() As String
             Get
                 Try 
@@ -5011,8 +3899,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_Authors() As String
             Get
                 Try 
@@ -5026,8 +3912,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_ArticleTitle() As String
             Get
                 Try 
@@ -5041,8 +3925,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_Title() As String
             Get
                 Try 
@@ -5056,8 +3938,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_PublicationDate() As Date
             Get
                 Try 
@@ -5071,8 +3951,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_VolumeNumber() As String
             Get
                 Try 
@@ -5086,8 +3964,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_Pages() As String
             Get
                 Try 
@@ -5101,8 +3977,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Journal_Notes() As String
             Get
                 Try 
@@ -5116,98 +3990,66 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_ShortNameNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_ShortNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_ShortNameNull()
             Me(Me.tableReference_Journal.Journal_ShortNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_AuthorsNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_AuthorsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_AuthorsNull()
             Me(Me.tableReference_Journal.Journal_AuthorsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_ArticleTitleNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_ArticleTitleColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_ArticleTitleNull()
             Me(Me.tableReference_Journal.Journal_ArticleTitleColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_TitleNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_TitleColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_TitleNull()
             Me(Me.tableReference_Journal.Journal_TitleColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_PublicationDateNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_PublicationDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_PublicationDateNull()
             Me(Me.tableReference_Journal.Journal_PublicationDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_VolumeNumberNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_VolumeNumberColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_VolumeNumberNull()
             Me(Me.tableReference_Journal.Journal_VolumeNumberColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_PagesNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_PagesColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_PagesNull()
             Me(Me.tableReference_Journal.Journal_PagesColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsJournal_NotesNull() As Boolean
             Return Me.IsNull(Me.tableReference_Journal.Journal_NotesColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetJournal_NotesNull()
             Me(Me.tableReference_Journal.Journal_NotesColumn) = Global.System.Convert.DBNull
         End Sub
@@ -5216,8 +4058,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class Reference_JournalRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -5225,24 +4065,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As Reference_JournalRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As Reference_JournalRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -5258,15 +4092,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableReference_WebSite As Reference_WebSiteDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableReference_WebSite = CType(Me.Table,Reference_WebSiteDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableReference_WebSite.WebSite_GUIDColumn),System.Guid)
@@ -5276,8 +4106,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_ShortName() As String
             Get
                 Try 
@@ -5291,8 +4119,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_Name() As String
             Get
                 Try 
@@ -5306,8 +4132,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_Organization() As String
             Get
                 Try 
@@ -5321,8 +4145,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_DateViewed() As Date
             Get
                 Try 
@@ -5336,8 +4158,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_URL() As String
             Get
                 Try 
@@ -5351,8 +4171,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_Authors() As String
             Get
                 Try 
@@ -5366,8 +4184,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_Date() As Date
             Get
                 Try 
@@ -5381,8 +4197,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property WebSite_Notes() As String
             Get
                 Try 
@@ -5396,98 +4210,66 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_ShortNameNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_ShortNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_ShortNameNull()
             Me(Me.tableReference_WebSite.WebSite_ShortNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_NameNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_NameNull()
             Me(Me.tableReference_WebSite.WebSite_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_OrganizationNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_OrganizationColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_OrganizationNull()
             Me(Me.tableReference_WebSite.WebSite_OrganizationColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_DateViewedNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_DateViewedColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_DateViewedNull()
             Me(Me.tableReference_WebSite.WebSite_DateViewedColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_URLNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_URLColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_URLNull()
             Me(Me.tableReference_WebSite.WebSite_URLColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_AuthorsNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_AuthorsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_AuthorsNull()
             Me(Me.tableReference_WebSite.WebSite_AuthorsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_DateNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_DateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_DateNull()
             Me(Me.tableReference_WebSite.WebSite_DateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsWebSite_NotesNull() As Boolean
             Return Me.IsNull(Me.tableReference_WebSite.WebSite_NotesColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetWebSite_NotesNull()
             Me(Me.tableReference_WebSite.WebSite_NotesColumn) = Global.System.Convert.DBNull
         End Sub
@@ -5496,8 +4278,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class Reference_WebSiteRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -5505,24 +4285,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As Reference_WebSiteRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As Reference_WebSiteRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -5538,15 +4312,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableSchema_Version As Schema_VersionDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSchema_Version = CType(Me.Table,Schema_VersionDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Schema_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSchema_Version.Schema_GUIDColumn),System.Guid)
@@ -5556,8 +4326,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Schema_Name() As String
             Get
                 Try 
@@ -5571,8 +4339,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Schema_Version() As String
             Get
                 Try 
@@ -5586,26 +4352,18 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSchema_NameNull() As Boolean
             Return Me.IsNull(Me.tableSchema_Version.Schema_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSchema_NameNull()
             Me(Me.tableSchema_Version.Schema_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSchema_VersionNull() As Boolean
             Return Me.IsNull(Me.tableSchema_Version.Schema_VersionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSchema_VersionNull()
             Me(Me.tableSchema_Version.Schema_VersionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -5614,8 +4372,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class Schema_VersionRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -5623,24 +4379,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As Schema_VersionRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As Schema_VersionRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -5656,15 +4406,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableDataGridViewSettings As DataGridViewSettingsDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableDataGridViewSettings = CType(Me.Table,DataGridViewSettingsDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property table_name() As String
             Get
                 Return CType(Me(Me.tableDataGridViewSettings.table_nameColumn),String)
@@ -5674,8 +4420,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property column_name() As String
             Get
                 Return CType(Me(Me.tableDataGridViewSettings.column_nameColumn),String)
@@ -5685,8 +4429,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property display_index() As Integer
             Get
                 Try 
@@ -5700,8 +4442,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property frozen_yn() As String
             Get
                 Try 
@@ -5715,8 +4455,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property visible_yn() As String
             Get
                 Try 
@@ -5730,8 +4468,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property column_width() As Integer
             Get
                 Try 
@@ -5745,50 +4481,34 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isdisplay_indexNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.display_indexColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setdisplay_indexNull()
             Me(Me.tableDataGridViewSettings.display_indexColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isfrozen_ynNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.frozen_ynColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setfrozen_ynNull()
             Me(Me.tableDataGridViewSettings.frozen_ynColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isvisible_ynNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.visible_ynColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setvisible_ynNull()
             Me(Me.tableDataGridViewSettings.visible_ynColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Iscolumn_widthNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.column_widthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setcolumn_widthNull()
             Me(Me.tableDataGridViewSettings.column_widthColumn) = Global.System.Convert.DBNull
         End Sub
@@ -5797,8 +4517,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class DataGridViewSettingsRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -5806,24 +4524,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As DataGridViewSettingsRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As DataGridViewSettingsRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -5839,15 +4551,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableFuelConstants_CWD As FuelConstants_CWDDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_CWD = CType(Me.Table,FuelConstants_CWDDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property CWDFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.CWDFuConStColumn),String)
@@ -5857,8 +4565,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh1Column),Double)
@@ -5868,8 +4574,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh2() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh2Column),Double)
@@ -5879,8 +4583,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh3() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh3Column),Double)
@@ -5890,8 +4592,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh4() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh4Column),Double)
@@ -5901,8 +4601,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh5() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh5Column),Double)
@@ -5916,8 +4614,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_CWDRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -5925,24 +4621,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_CWDRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_CWDRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -5958,15 +4648,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableFuelConstants_ExpDL As FuelConstants_ExpDLDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_ExpDL = CType(Me.Table,FuelConstants_ExpDLDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ExpDLFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.ExpDLFuConStColumn),String)
@@ -5976,8 +4662,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LittBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LittBDColumn),Double)
@@ -5987,8 +4671,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LiveMossBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LiveMossBDColumn),Double)
@@ -5998,8 +4680,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DeadMossBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.DeadMossBDColumn),Double)
@@ -6009,8 +4689,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property UpperDuffBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.UpperDuffBDColumn),Double)
@@ -6020,8 +4698,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LowerDuffBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LowerDuffBDColumn),Double)
@@ -6031,8 +4707,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LichenBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LichenBDColumn),Double)
@@ -6046,8 +4720,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_ExpDLRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6055,24 +4727,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_ExpDLRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_ExpDLRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6088,15 +4754,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableFuelConstants_DL As FuelConstants_DLDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_DL = CType(Me.Table,FuelConstants_DLDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DLFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_DL.DLFuConStColumn),String)
@@ -6106,8 +4768,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LittBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_DL.LittBDColumn),Double)
@@ -6117,8 +4777,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DuffBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_DL.DuffBDColumn),Double)
@@ -6132,8 +4790,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_DLRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6141,24 +4797,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_DLRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_DLRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6174,15 +4824,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableFuelConstants_FWD As FuelConstants_FWDDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_FWD = CType(Me.Table,FuelConstants_FWDDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property FWDFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.FWDFuConStColumn),String)
@@ -6192,8 +4838,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property QMD1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.QMD1Column),Double)
@@ -6203,8 +4847,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property QMD10() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.QMD10Column),Double)
@@ -6214,8 +4856,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property QMD100() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.QMD100Column),Double)
@@ -6225,8 +4865,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NHC1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.NHC1Column),Double)
@@ -6236,8 +4874,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NHC10() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.NHC10Column),Double)
@@ -6247,8 +4883,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NHC100() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.NHC100Column),Double)
@@ -6258,8 +4892,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SG1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.SG1Column),Double)
@@ -6269,8 +4901,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SG10() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.SG10Column),Double)
@@ -6280,8 +4910,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SG100() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.SG100Column),Double)
@@ -6295,8 +4923,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_FWDRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6304,24 +4930,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_FWDRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_FWDRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6337,15 +4957,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableFuelConstants_Veg As FuelConstants_VegDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_Veg = CType(Me.Table,FuelConstants_VegDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property VegFuCon() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_Veg.VegFuConColumn),String)
@@ -6355,8 +4971,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property VegBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_Veg.VegBDColumn),Double)
@@ -6370,8 +4984,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_VegRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6379,24 +4991,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_VegRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_VegRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6412,15 +5018,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableLU_LifeCycle As LU_LifeCycleDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_LifeCycle = CType(Me.Table,LU_LifeCycleDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeCycle_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_LifeCycle.LU_LifeCycle_GUIDColumn),System.Guid)
@@ -6430,8 +5032,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeCycle_Name() As String
             Get
                 Return CType(Me(Me.tableLU_LifeCycle.LU_LifeCycle_NameColumn),String)
@@ -6441,8 +5041,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeCycle_Descritpion() As String
             Get
                 Return CType(Me(Me.tableLU_LifeCycle.LU_LifeCycle_DescritpionColumn),String)
@@ -6456,8 +5054,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_LifeCycleRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6465,24 +5061,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_LifeCycleRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_LifeCycleRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6498,15 +5088,11 @@ Partial Public Class PELTALINExportImport
         
         Private tableLU_MacroPlot_Type As LU_MacroPlot_TypeDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_MacroPlot_Type = CType(Me.Table,LU_MacroPlot_TypeDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_MacroPlotType_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_MacroPlot_Type.LU_MacroPlotType_GUIDColumn),System.Guid)
@@ -6516,8 +5102,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_MacroPlotType_Name() As String
             Get
                 Return CType(Me(Me.tableLU_MacroPlot_Type.LU_MacroPlotType_NameColumn),String)
@@ -6527,8 +5111,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_MacroPLotType_Description() As String
             Get
                 Try 
@@ -6542,14 +5124,10 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLU_MacroPLotType_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLU_MacroPlot_Type.LU_MacroPLotType_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLU_MacroPLotType_DescriptionNull()
             Me(Me.tableLU_MacroPlot_Type.LU_MacroPLotType_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -6558,8 +5136,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_MacroPlot_TypeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6567,24 +5143,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_MacroPlot_TypeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_MacroPlot_TypeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6594,8 +5164,6 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class LU_ShapeRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_Shape = CType(Me.Table,LU_ShapeDataTable)
@@ -6605,8 +5173,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_ShapeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6614,24 +5180,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_ShapeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_ShapeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6642,8 +5202,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MasterSpecies_LastModifiedRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6651,24 +5209,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MasterSpecies_LastModifiedRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MasterSpecies_LastModifiedRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6679,8 +5231,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SettingsRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6688,24 +5238,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SettingsRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SettingsRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6716,8 +5260,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MethodVersionRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6725,24 +5267,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MethodVersionRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MethodVersionRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6753,8 +5289,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_Method_ReferenceRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6762,24 +5296,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_Method_ReferenceRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_Method_ReferenceRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6790,8 +5318,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_Organization_MethodRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6799,24 +5325,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_Organization_MethodRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_Organization_MethodRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6827,8 +5347,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_Protocol_MethodRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6836,24 +5354,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_Protocol_MethodRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_Protocol_MethodRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6864,8 +5376,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MethodRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -6873,24 +5383,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MethodRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MethodRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -6900,92 +5404,62 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class SampleAttributeRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_DecimalPlacesNull()
             Me(Me.tableSampleAttribute.SampleAtt_DecimalPlacesColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_CalculationNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_CalculationColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_CalculationNull()
             Me(Me.tableSampleAttribute.SampleAtt_CalculationColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_Value_DefaultNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_Value_DefaultColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_Value_DefaultNull()
             Me(Me.tableSampleAttribute.SampleAtt_Value_DefaultColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_Value_MinimumNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_Value_MinimumColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_Value_MinimumNull()
             Me(Me.tableSampleAttribute.SampleAtt_Value_MinimumColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_Value_LengthNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_Value_LengthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_Value_LengthNull()
             Me(Me.tableSampleAttribute.SampleAtt_Value_LengthColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_DisplayLengthNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_DisplayLengthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_DisplayLengthNull()
             Me(Me.tableSampleAttribute.SampleAtt_DisplayLengthColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_DescriptionNull()
             Me(Me.tableSampleAttribute.SampleAtt_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleAtt_IDNull() As Boolean
             Return Me.IsNull(Me.tableSampleAttribute.SampleAtt_IDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleAtt_IDNull()
             Me(Me.tableSampleAttribute.SampleAtt_IDColumn) = Global.System.Convert.DBNull
         End Sub
@@ -6994,8 +5468,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SampleAttributeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -7003,24 +5475,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SampleAttributeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SampleAttributeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -7030,15 +5496,11 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class MethodAttributeRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMethodAttribute = CType(Me.Table,MethodAttributeDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_GUIDColumn),System.Guid)
@@ -7048,8 +5510,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Method_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_Method_GUIDColumn),System.Guid)
@@ -7059,8 +5519,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_FieldName() As String
             Get
                 Try 
@@ -7074,8 +5532,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Caption() As String
             Get
                 Try 
@@ -7089,8 +5545,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Order() As Double
             Get
                 Try 
@@ -7104,8 +5558,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Unit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_Unit_GUIDColumn),System.Guid)
@@ -7115,8 +5567,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_DataType_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_DataType_GUIDColumn),System.Guid)
@@ -7126,8 +5576,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_DecimalPlaces() As Integer
             Get
                 Try 
@@ -7141,8 +5589,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Calculation() As String
             Get
                 Try 
@@ -7156,8 +5602,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Rolldown() As Boolean
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_RolldownColumn),Boolean)
@@ -7167,8 +5611,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Value_Default() As String
             Get
                 Try 
@@ -7182,8 +5624,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Value_Minimum() As String
             Get
                 Try 
@@ -7197,8 +5637,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Value_Maximum() As String
             Get
                 Try 
@@ -7212,8 +5650,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Value_Length() As Integer
             Get
                 Try 
@@ -7227,8 +5663,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_DisplayLength() As Integer
             Get
                 Try 
@@ -7242,8 +5676,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_AllowNull() As Boolean
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_AllowNullColumn),Boolean)
@@ -7253,8 +5685,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Visible() As Boolean
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_VisibleColumn),Boolean)
@@ -7264,8 +5694,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Description() As String
             Get
                 Try 
@@ -7279,8 +5707,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_DataLevel_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_DataLevel_GUIDColumn),System.Guid)
@@ -7290,8 +5716,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_LimitToList() As Boolean
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_LimitToListColumn),Boolean)
@@ -7301,8 +5725,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_Method_ID() As Integer
             Get
                 Return CType(Me(Me.tableMethodAttribute.MethodAtt_Method_IDColumn),Integer)
@@ -7312,8 +5734,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MethodAtt_ID() As Integer
             Get
                 Try 
@@ -7327,140 +5747,94 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_FieldNameNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_FieldNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_FieldNameNull()
             Me(Me.tableMethodAttribute.MethodAtt_FieldNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_CaptionNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_CaptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_CaptionNull()
             Me(Me.tableMethodAttribute.MethodAtt_CaptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_OrderNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_OrderColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_OrderNull()
             Me(Me.tableMethodAttribute.MethodAtt_OrderColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_DecimalPlacesNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DecimalPlacesColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_DecimalPlacesNull()
             Me(Me.tableMethodAttribute.MethodAtt_DecimalPlacesColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_CalculationNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_CalculationColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_CalculationNull()
             Me(Me.tableMethodAttribute.MethodAtt_CalculationColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_Value_DefaultNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_DefaultColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_Value_DefaultNull()
             Me(Me.tableMethodAttribute.MethodAtt_Value_DefaultColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_Value_MinimumNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_MinimumColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_Value_MinimumNull()
             Me(Me.tableMethodAttribute.MethodAtt_Value_MinimumColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_Value_MaximumNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_MaximumColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_Value_MaximumNull()
             Me(Me.tableMethodAttribute.MethodAtt_Value_MaximumColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_Value_LengthNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_LengthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_Value_LengthNull()
             Me(Me.tableMethodAttribute.MethodAtt_Value_LengthColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_DisplayLengthNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DisplayLengthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_DisplayLengthNull()
             Me(Me.tableMethodAttribute.MethodAtt_DisplayLengthColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMethodAtt_DescriptionNull()
             Me(Me.tableMethodAttribute.MethodAtt_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMethodAtt_IDNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_IDColumn)
         End Function
@@ -7469,8 +5843,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MethodAttributeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -7478,24 +5850,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MethodAttributeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MethodAttributeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -7506,8 +5872,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class AttributeRowRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -7515,24 +5879,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As AttributeRowRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As AttributeRowRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -7543,8 +5901,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SampleRowRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -7552,24 +5908,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SampleRowRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SampleRowRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -7580,8 +5930,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SampleDataRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -7589,24 +5937,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SampleDataRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SampleDataRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -7616,8 +5958,6 @@ Partial Public Class PELTALINExportImport
     
     Partial Public Class AttributeDataRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property AttributeData_Value() As String
             Get
                 Try 
@@ -7631,8 +5971,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleRowRow() As SampleRowRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("SampleRow_AttributeData")),SampleRowRow)
@@ -7642,8 +5980,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property AttributeRowRow() As AttributeRowRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("AttributeRow_AttributeData")),AttributeRowRow)
@@ -7653,26 +5989,18 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsAttributeData_SampleRow_IDNull() As Boolean
             Return Me.IsNull(Me.tableAttributeData.AttributeData_SampleRow_IDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetAttributeData_SampleRow_IDNull()
             Me(Me.tableAttributeData.AttributeData_SampleRow_IDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsAttributeData_ValueNull() As Boolean
             Return Me.IsNull(Me.tableAttributeData.AttributeData_ValueColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetAttributeData_ValueNull()
             Me(Me.tableAttributeData.AttributeData_ValueColumn) = Global.System.Convert.DBNull
         End Sub
@@ -7681,8 +6009,6 @@ Partial Public Class PELTALINExportImport
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class AttributeDataRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -7690,24 +6016,18 @@ Partial Public Class PELTALINExportImport
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As AttributeDataRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As AttributeDataRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction

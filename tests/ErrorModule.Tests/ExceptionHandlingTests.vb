@@ -16,10 +16,10 @@ Public Class ExceptionHandlingTests
         Dim marker As String = Guid.NewGuid().ToString()
         Dim before As Integer = LogText().Length
         Dim failure As New InvalidOperationException(marker, New IOException("inner " & marker))
-        ' Generic functions rethrow by policy, so no dialog opens and the result is the rethrow flag.
-        Assert.False(ExceptionHandling.LogExceptionInFunction(failure, False))
+        ' This overload opens no message box; the result is the rethrow flag.
+        Assert.False(ExceptionHandling.LogExceptionInFunction(failure, "ERR-BEGIN", "ERR-END", False))
         Dim entry As String = LogText().Substring(before)
-        Assert.Contains("ERROR: ", entry)
+        Assert.Contains("ERROR: ERR-BEGIN", entry)
         Assert.Contains("MESSAGE: " & marker, entry)
         Assert.Contains("TYPE: System.InvalidOperationException", entry)
         Assert.Contains("TYPE: System.IO.IOException", entry)
@@ -30,7 +30,7 @@ Public Class ExceptionHandlingTests
     Public Sub LogExceptionInFunction_RethrowsWhenAsked()
         Dim failure As New ArgumentException(Guid.NewGuid().ToString())
         Dim thrown = Assert.Throws(Of ArgumentException)(
-            Function() ExceptionHandling.LogExceptionInFunction(failure, True))
+            Function() ExceptionHandling.LogExceptionInFunction(failure, "ERR-BEGIN", "ERR-END", True))
         Assert.Same(failure, thrown)
         Assert.Contains(failure.Message, LogText())
     End Sub

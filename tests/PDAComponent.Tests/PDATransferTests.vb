@@ -3,12 +3,14 @@ Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataCapturePDAComponent
 Imports Xunit
 
-' The export's schema step (sp_columns/sp_pkeys) and the import's writing of method data need a
-' SQL Server; here the export set is made by GenerateExportDataSet, given the two Schema_Def
-' columns that NewPDA reads, and carried to the stand-in device and back.
+' The export set's schema (GenerateExportDataSet asks SQL Server's sp_columns/sp_pkeys, one query
+' a table) and the import's writing of method data need a SQL Server data instance, which cannot run
+' here; so the export set is given in the shape GenerateExportDataSet makes (the PM tables, the
+' PELTALIN tables, Schema_Def with the two columns NewPDA reads) and carried to the stand-in device
+' and back.
 Public Class PDATransferTests
     Private ReadOnly Device As String = Path.Combine(Path.GetTempPath(), "pda-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly Instance As New PELTALINDataInstance(Nothing, Nothing, False)
+    Private ReadOnly Instance As New OfflineInstance
     Private ReadOnly SampleEvent As PELTALINDataSet.SampleEventRow
 
     ' The device program PDA_IO.exe as the test plays it: an _IN file becomes the device database,
@@ -18,6 +20,18 @@ Public Class PDATransferTests
         "case ""$1"" in *_IN.dat) g=${1%_IN.dat}; cp ""Temp/$1"" ""$g.sdf""; f="""";;" & vbLf &
         "  *_OUT) g=${1%_OUT}; f=""$1.xml""; echo '<NewDataSet />' > ""Temp/$f"";; esac" & vbLf &
         "echo done > ""Temp/${g}_Log.txt""; printf 'Success\n%s\n' ""$f"" > Temp/c; mv Temp/c Temp/Complete.txt" & vbLf
+
+    ' A SQL Server data instance holding its data in memory; its protocol data come from a new local
+    ' project file, so nothing asks for a server.
+    Private Class OfflineInstance
+        Inherits PELTALINDataInstance
+        Public Sub New()
+            Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sdf")
+            SqlCeTools.CreateDatabase(file)
+            DataSet = New PELTALINDataSet
+            ProtocolDataInstance = New PELTALIN.DataAccessModule.ProtocolManagerDataAccess.PMLiteDataInstance(New SqlCEDatabaseInfoObject(file))
+        End Sub
+    End Class
 
     Public Sub New()
         Environment.SetEnvironmentVariable("RAPI_DEVICE_FOLDER", Device)
@@ -54,8 +68,12 @@ Public Class PDATransferTests
     End Function
 
     Private Sub ExportToDevice()
-        Dim export As DataSet = GenerateExportDataSet.GenerateExportDataSet(Instance, New List(Of PELTALINDataSet.SampleEventRow) From {SampleEvent})
-        export.Tables("Schema_Def").Columns.Add("COLUMN_NAME")
+        Dim export As New DataSet
+        For Each dt As DataTable In New PELTALIN.DataAccessModule.ProtocolManagerDataAccess.PMDataSet().Tables
+            export.Tables.Add(dt.TableName).Merge(dt)
+        Next
+        export.Merge(Instance.DataSet)
+        export.Tables.Add("Schema_Def").Columns.Add("COLUMN_NAME")
         export.Tables("Schema_Def").Columns.Add("PKEY")
         PDASetupUtilities.NewPDA(Instance, export)
     End Sub

@@ -8,8 +8,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class AuxSpeciesRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -17,24 +15,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As AuxSpeciesRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As AuxSpeciesRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -45,8 +37,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SpeciesPickListRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -54,24 +44,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SpeciesPickListRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SpeciesPickListRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -82,8 +66,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class CandidatePlotRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -91,24 +73,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As CandidatePlotRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As CandidatePlotRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -118,8 +94,6 @@ Partial Public Class PELTALINDataSet
     
     Partial Public Class LocalSpeciesRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Description() As String
             Get
                 Try 
@@ -133,8 +107,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_CommonName() As String
             Get
                 Try 
@@ -148,8 +120,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_LifeCycle() As String
             Get
                 Try 
@@ -163,8 +133,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UserAdded() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_UserAddedColumn),Boolean)
@@ -174,8 +142,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Nativity() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_NativityColumn),Boolean)
@@ -185,8 +151,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Invasive() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_InvasiveColumn),Boolean)
@@ -196,8 +160,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Cultural() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_CulturalColumn),Boolean)
@@ -207,8 +169,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Concern() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_ConcernColumn),Boolean)
@@ -218,8 +178,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Retired() As Boolean
             Get
                 Return CType(Me(Me.tableLocalSpecies.LocalSpecies_RetiredColumn),Boolean)
@@ -229,8 +187,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_Comment() As String
             Get
                 Try 
@@ -244,8 +200,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UV1() As String
             Get
                 Try 
@@ -259,8 +213,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UV2() As String
             Get
                 Try 
@@ -274,8 +226,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_UV3() As String
             Get
                 Try 
@@ -289,8 +239,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_PreferedLifeForm_GUID() As System.Guid
             Get
                 Try 
@@ -304,8 +252,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LocalSpecies_MasterSpeciesGUID() As System.Guid
             Get
                 Try 
@@ -319,8 +265,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnitRow() As RegistrationUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("RegistrationUnit_LocalSpecies_FK")),RegistrationUnitRow)
@@ -330,8 +274,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property AuxSpeciesRow() As AuxSpeciesRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("AuxSpecies_LocalSpecies_FK")),AuxSpeciesRow)
@@ -341,8 +283,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeFormRow() As LU_LifeFormRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("LU_LifeForm_LocalSpecies_FK")),LU_LifeFormRow)
@@ -352,8 +292,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MasterSpeciesRow() As MasterSpeciesRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MasterSpecies_LocalSpecies_FK")),MasterSpeciesRow)
@@ -363,140 +301,94 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_AuxSpeciesGUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_AuxSpeciesGUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_AuxSpeciesGUIDNull()
             Me(Me.tableLocalSpecies.LocalSpecies_AuxSpeciesGUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_SymbolNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_SymbolColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_SymbolNull()
             Me(Me.tableLocalSpecies.LocalSpecies_SymbolColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_DescriptionNull()
             Me(Me.tableLocalSpecies.LocalSpecies_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_CommonNameNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_CommonNameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_CommonNameNull()
             Me(Me.tableLocalSpecies.LocalSpecies_CommonNameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_LifeCycleNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_LifeCycleColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_LifeCycleNull()
             Me(Me.tableLocalSpecies.LocalSpecies_LifeCycleColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_CommentNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_CommentNull()
             Me(Me.tableLocalSpecies.LocalSpecies_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_UV1Null() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_UV1Null()
             Me(Me.tableLocalSpecies.LocalSpecies_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_UV2Null() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_UV2Null()
             Me(Me.tableLocalSpecies.LocalSpecies_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_UV3Null() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_UV3Null()
             Me(Me.tableLocalSpecies.LocalSpecies_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_PreferedLifeForm_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_PreferedLifeForm_GUIDNull()
             Me(Me.tableLocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsLocalSpecies_MasterSpeciesGUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_MasterSpeciesGUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetLocalSpecies_MasterSpeciesGUIDNull()
             Me(Me.tableLocalSpecies.LocalSpecies_MasterSpeciesGUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_LocalSpecies_SpeciesPickListRows() As MM_LocalSpecies_SpeciesPickListRow()
             If (Me.Table.ChildRelations("LocalSpecies_MM_LocalSpecies_SpeciesPickList_FK") Is Nothing) Then
                 Return New MM_LocalSpecies_SpeciesPickListRow(-1) {}
@@ -509,8 +401,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LocalSpeciesRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -518,24 +408,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LocalSpeciesRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LocalSpeciesRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -551,15 +435,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableLU_LifeCycle As LU_LifeCycleDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_LifeCycle = CType(Me.Table,LU_LifeCycleDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeCycle_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_LifeCycle.LU_LifeCycle_GUIDColumn),System.Guid)
@@ -569,8 +449,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeCycle_Name() As String
             Get
                 Return CType(Me(Me.tableLU_LifeCycle.LU_LifeCycle_NameColumn),String)
@@ -580,8 +458,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeCycle_Descritpion() As String
             Get
                 Return CType(Me(Me.tableLU_LifeCycle.LU_LifeCycle_DescritpionColumn),String)
@@ -595,8 +471,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_LifeCycleRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -604,24 +478,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_LifeCycleRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_LifeCycleRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -637,15 +505,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableLU_LifeForm As LU_LifeFormDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_LifeForm = CType(Me.Table,LU_LifeFormDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeForm_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_LifeForm.LU_LifeForm_GUIDColumn),System.Guid)
@@ -655,8 +519,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeForm_Name() As String
             Get
                 Return CType(Me(Me.tableLU_LifeForm.LU_LifeForm_NameColumn),String)
@@ -666,8 +528,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_LifeForm_Description() As String
             Get
                 Return CType(Me(Me.tableLU_LifeForm.LU_LifeForm_DescriptionColumn),String)
@@ -677,8 +537,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetLocalSpeciesRows() As LocalSpeciesRow()
             If (Me.Table.ChildRelations("LU_LifeForm_LocalSpecies_FK") Is Nothing) Then
                 Return New LocalSpeciesRow(-1) {}
@@ -687,8 +545,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetAuxSpeciesRows() As AuxSpeciesRow()
             If (Me.Table.ChildRelations("LU_LifeForm_AuxSpecies_FK") Is Nothing) Then
                 Return New AuxSpeciesRow(-1) {}
@@ -697,8 +553,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMasterSpeciesRows() As MasterSpeciesRow()
             If (Me.Table.ChildRelations("LU_LifeForm_MasterSpecies_FK") Is Nothing) Then
                 Return New MasterSpeciesRow(-1) {}
@@ -711,8 +565,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_LifeFormRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -720,24 +572,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_LifeFormRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_LifeFormRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -747,15 +593,11 @@ Partial Public Class PELTALINDataSet
     
     Partial Public Class LU_MacroPlot_TypeRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableLU_MacroPlot_Type = CType(Me.Table,LU_MacroPlot_TypeDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_MacroPlotType_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableLU_MacroPlot_Type.LU_MacroPlotType_GUIDColumn),System.Guid)
@@ -765,8 +607,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LU_MacroPlotType_Name() As String
             Get
                 Return CType(Me(Me.tableLU_MacroPlot_Type.LU_MacroPlotType_NameColumn),String)
@@ -780,8 +620,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class LU_MacroPlot_TypeRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -789,24 +627,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As LU_MacroPlot_TypeRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As LU_MacroPlot_TypeRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -816,8 +648,6 @@ Partial Public Class PELTALINDataSet
     
     Partial Public Class MacroPlotRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlot_RegistrationUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMacroPlot.MacroPlot_RegistrationUnit_GUIDColumn),System.Guid)
@@ -827,8 +657,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlot_Original_GUID() As System.Guid
             Get
                 Try 
@@ -842,8 +670,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlot_CreatedBy() As String
             Get
                 Try 
@@ -857,8 +683,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlot_CreatedDate() As Date
             Get
                 Try 
@@ -872,8 +696,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlot_ModifiedBy() As String
             Get
                 Try 
@@ -887,8 +709,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlot_ModifiedDate() As Date
             Get
                 Try 
@@ -902,422 +722,282 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_PurposeNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PurposeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_PurposeNull()
             Me(Me.tableMacroPlot.MacroPlot_PurposeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_LocatedByNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_LocatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_LocatedByNull()
             Me(Me.tableMacroPlot.MacroPlot_LocatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_TypeNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_TypeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_TypeNull()
             Me(Me.tableMacroPlot.MacroPlot_TypeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DD_LatNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DD_LatColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DD_LatNull()
             Me(Me.tableMacroPlot.MacroPlot_DD_LatColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DD_LongNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DD_LongColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DD_LongNull()
             Me(Me.tableMacroPlot.MacroPlot_DD_LongColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UTM_XNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTM_XColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UTM_XNull()
             Me(Me.tableMacroPlot.MacroPlot_UTM_XColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UTM_YNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTM_YColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UTM_YNull()
             Me(Me.tableMacroPlot.MacroPlot_UTM_YColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UTMzoneNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTMzoneColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UTMzoneNull()
             Me(Me.tableMacroPlot.MacroPlot_UTMzoneColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_PDOPNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PDOPColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_PDOPNull()
             Me(Me.tableMacroPlot.MacroPlot_PDOPColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_PrecisionNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PrecisionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_PrecisionNull()
             Me(Me.tableMacroPlot.MacroPlot_PrecisionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DateInNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DateInColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DateInNull()
             Me(Me.tableMacroPlot.MacroPlot_DateInColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DateOutNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DateOutColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DateOutNull()
             Me(Me.tableMacroPlot.MacroPlot_DateOutColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_FutureVisitNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_FutureVisitColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_FutureVisitNull()
             Me(Me.tableMacroPlot.MacroPlot_FutureVisitColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_ElevationNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ElevationColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_ElevationNull()
             Me(Me.tableMacroPlot.MacroPlot_ElevationColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_ElevationUnitsNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ElevationUnitsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_ElevationUnitsNull()
             Me(Me.tableMacroPlot.MacroPlot_ElevationUnitsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_AzimuthNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_AzimuthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_AzimuthNull()
             Me(Me.tableMacroPlot.MacroPlot_AzimuthColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_AspectNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_AspectColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_AspectNull()
             Me(Me.tableMacroPlot.MacroPlot_AspectColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_SlopeHillNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_SlopeHillColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_SlopeHillNull()
             Me(Me.tableMacroPlot.MacroPlot_SlopeHillColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_SlopeTransectNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_SlopeTransectColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_SlopeTransectNull()
             Me(Me.tableMacroPlot.MacroPlot_SlopeTransectColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_StartPointNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_StartPointColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_StartPointNull()
             Me(Me.tableMacroPlot.MacroPlot_StartPointColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DatumNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DatumColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DatumNull()
             Me(Me.tableMacroPlot.MacroPlot_DatumColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_MetadataNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_MetadataColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_MetadataNull()
             Me(Me.tableMacroPlot.MacroPlot_MetadataColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_DirectionsNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DirectionsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_DirectionsNull()
             Me(Me.tableMacroPlot.MacroPlot_DirectionsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_CommentNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_CommentNull()
             Me(Me.tableMacroPlot.MacroPlot_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV1Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV1Null()
             Me(Me.tableMacroPlot.MacroPlot_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV2Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV2Null()
             Me(Me.tableMacroPlot.MacroPlot_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV3Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV3Null()
             Me(Me.tableMacroPlot.MacroPlot_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV4Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV4Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV4Null()
             Me(Me.tableMacroPlot.MacroPlot_UV4Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV5Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV5Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV5Null()
             Me(Me.tableMacroPlot.MacroPlot_UV5Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV6Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV6Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV6Null()
             Me(Me.tableMacroPlot.MacroPlot_UV6Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV7Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV7Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV7Null()
             Me(Me.tableMacroPlot.MacroPlot_UV7Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_UV8Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV8Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_UV8Null()
             Me(Me.tableMacroPlot.MacroPlot_UV8Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_Original_GUIDNull()
             Me(Me.tableMacroPlot.MacroPlot_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_CreatedByNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CreatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_CreatedByNull()
             Me(Me.tableMacroPlot.MacroPlot_CreatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMacroPlot_CreatedDateNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CreatedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMacroPlot_CreatedDateNull()
             Me(Me.tableMacroPlot.MacroPlot_CreatedDateColumn) = Global.System.Convert.DBNull
         End Sub
@@ -1326,8 +1006,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MacroPlotRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1335,24 +1013,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MacroPlotRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MacroPlotRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1363,8 +1035,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MasterSpeciesRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1372,24 +1042,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MasterSpeciesRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MasterSpeciesRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1400,8 +1064,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MetaDataRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1409,24 +1071,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MetaDataRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MetaDataRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1437,8 +1093,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_LocalSpecies_SpeciesPickListRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1446,24 +1100,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_LocalSpecies_SpeciesPickListRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_LocalSpecies_SpeciesPickListRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1473,8 +1121,6 @@ Partial Public Class PELTALINDataSet
     
     Partial Public Class MM_MonitoringStatus_SampleEventRow
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_Macroplot_GUID() As String
             Get
                 Try 
@@ -1488,8 +1134,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatusRow() As MonitoringStatusRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MonitoringStatus_MM_MonitoringStatus_SampleEvent_FK")),MonitoringStatusRow)
@@ -1499,8 +1143,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEventRow() As SampleEventRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("SampleEvent_MM_MonitoringStatus_SampleEvent_FK")),SampleEventRow)
@@ -1510,26 +1152,18 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMM_ProjectUnit_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMM_MonitoringStatus_SampleEvent.MM_ProjectUnit_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMM_ProjectUnit_GUIDNull()
             Me(Me.tableMM_MonitoringStatus_SampleEvent.MM_ProjectUnit_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMM_Macroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMM_MonitoringStatus_SampleEvent.MM_Macroplot_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMM_Macroplot_GUIDNull()
             Me(Me.tableMM_MonitoringStatus_SampleEvent.MM_Macroplot_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
@@ -1538,8 +1172,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_MonitoringStatus_SampleEventRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1547,24 +1179,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_MonitoringStatus_SampleEventRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_MonitoringStatus_SampleEventRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1580,15 +1206,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableMM_ProjectUnit_MacroPlot As MM_ProjectUnit_MacroPlotDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMM_ProjectUnit_MacroPlot = CType(Me.Table,MM_ProjectUnit_MacroPlotDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_ProjectUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_ProjectUnit_MacroPlot.MM_ProjectUnit_GUIDColumn),System.Guid)
@@ -1598,8 +1220,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_MacroPlot_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_ProjectUnit_MacroPlot.MM_MacroPlot_GUIDColumn),System.Guid)
@@ -1609,8 +1229,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlotRow() As MacroPlotRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MacroPlot_MM_ProjectUnit_MacroPlot_FK")),MacroPlotRow)
@@ -1620,8 +1238,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnitRow() As ProjectUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("ProjectUnit_MM_ProjectUnit_MacroPlot_FK")),ProjectUnitRow)
@@ -1635,8 +1251,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_ProjectUnit_MacroPlotRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -1644,24 +1258,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_ProjectUnit_MacroPlotRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_ProjectUnit_MacroPlotRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -1677,15 +1285,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableMonitoringStatus As MonitoringStatusDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMonitoringStatus = CType(Me.Table,MonitoringStatusDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMonitoringStatus.MonitoringStatus_GUIDColumn),System.Guid)
@@ -1695,8 +1299,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_ProjectUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMonitoringStatus.MonitoringStatus_ProjectUnit_GUIDColumn),System.Guid)
@@ -1706,8 +1308,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Prefix() As String
             Get
                 Try 
@@ -1721,8 +1321,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Base() As String
             Get
                 Try 
@@ -1736,8 +1334,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Suffix() As String
             Get
                 Try 
@@ -1751,8 +1347,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Order() As Integer
             Get
                 Try 
@@ -1766,8 +1360,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Comment() As String
             Get
                 Try 
@@ -1781,8 +1373,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_UV1() As String
             Get
                 Try 
@@ -1796,8 +1386,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_UV2() As String
             Get
                 Try 
@@ -1811,8 +1399,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_UV3() As String
             Get
                 Try 
@@ -1826,8 +1412,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Name() As String
             Get
                 Try 
@@ -1841,8 +1425,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MonitoringStatus_Original_GUID() As System.Guid
             Get
                 Try 
@@ -1856,8 +1438,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnitRow() As ProjectUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("ProjectUnit_MonitoringStatus_FK")),ProjectUnitRow)
@@ -1867,128 +1447,86 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_PrefixNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_PrefixColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_PrefixNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_PrefixColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_BaseNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_BaseColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_BaseNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_BaseColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_SuffixNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_SuffixColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_SuffixNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_SuffixColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_OrderNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_OrderColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_OrderNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_OrderColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_CommentNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_CommentNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_UV1Null() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_UV1Null()
             Me(Me.tableMonitoringStatus.MonitoringStatus_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_UV2Null() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_UV2Null()
             Me(Me.tableMonitoringStatus.MonitoringStatus_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_UV3Null() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_UV3Null()
             Me(Me.tableMonitoringStatus.MonitoringStatus_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_NameNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_NameNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsMonitoringStatus_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetMonitoringStatus_Original_GUIDNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_MonitoringStatus_SampleEventRows() As MM_MonitoringStatus_SampleEventRow()
             If (Me.Table.ChildRelations("MonitoringStatus_MM_MonitoringStatus_SampleEvent_FK") Is Nothing) Then
                 Return New MM_MonitoringStatus_SampleEventRow(-1) {}
@@ -2001,8 +1539,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MonitoringStatusRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2010,24 +1546,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MonitoringStatusRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MonitoringStatusRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2043,15 +1573,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableProjectUnit As ProjectUnitDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableProjectUnit = CType(Me.Table,ProjectUnitDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableProjectUnit.ProjectUnit_GUIDColumn),System.Guid)
@@ -2061,8 +1587,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_RegistrationUnitGUID() As System.Guid
             Get
                 Return CType(Me(Me.tableProjectUnit.ProjectUnit_RegistrationUnitGUIDColumn),System.Guid)
@@ -2072,8 +1596,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Name() As String
             Get
                 Return CType(Me(Me.tableProjectUnit.ProjectUnit_NameColumn),String)
@@ -2083,8 +1605,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Agency() As String
             Get
                 Try 
@@ -2098,8 +1618,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_DateIn() As Date
             Get
                 Try 
@@ -2113,8 +1631,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_DateOut() As Date
             Get
                 Try 
@@ -2128,8 +1644,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Grid() As String
             Get
                 Try 
@@ -2143,8 +1657,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Description() As String
             Get
                 Try 
@@ -2158,8 +1670,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_CreateCode() As String
             Get
                 Try 
@@ -2173,8 +1683,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Comment() As String
             Get
                 Try 
@@ -2188,8 +1696,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_UV1() As String
             Get
                 Try 
@@ -2203,8 +1709,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_UV2() As String
             Get
                 Try 
@@ -2218,8 +1722,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_UV3() As String
             Get
                 Try 
@@ -2233,8 +1735,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Area() As Double
             Get
                 Try 
@@ -2248,8 +1748,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_AreaUnits() As String
             Get
                 Try 
@@ -2263,8 +1761,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Objective() As String
             Get
                 Try 
@@ -2278,8 +1774,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_Original_GUID() As System.Guid
             Get
                 Try 
@@ -2293,8 +1787,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_CreatedBy() As String
             Get
                 Try 
@@ -2308,8 +1800,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_CreatedDate() As Date
             Get
                 Try 
@@ -2323,8 +1813,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_ModifiedBy() As String
             Get
                 Try 
@@ -2338,8 +1826,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ProjectUnit_ModifiedDate() As Date
             Get
                 Try 
@@ -2353,8 +1839,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnitRow() As RegistrationUnitRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("RegistrationUnit_ProjectUnit_FK")),RegistrationUnitRow)
@@ -2364,224 +1848,150 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_AgencyNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AgencyColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_AgencyNull()
             Me(Me.tableProjectUnit.ProjectUnit_AgencyColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_DateInNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DateInColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_DateInNull()
             Me(Me.tableProjectUnit.ProjectUnit_DateInColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_DateOutNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DateOutColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_DateOutNull()
             Me(Me.tableProjectUnit.ProjectUnit_DateOutColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_GridNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_GridColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_GridNull()
             Me(Me.tableProjectUnit.ProjectUnit_GridColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DescriptionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_DescriptionNull()
             Me(Me.tableProjectUnit.ProjectUnit_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CreateCodeNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreateCodeColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CreateCodeNull()
             Me(Me.tableProjectUnit.ProjectUnit_CreateCodeColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CommentNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CommentNull()
             Me(Me.tableProjectUnit.ProjectUnit_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_UV1Null() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_UV1Null()
             Me(Me.tableProjectUnit.ProjectUnit_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_UV2Null() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_UV2Null()
             Me(Me.tableProjectUnit.ProjectUnit_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_UV3Null() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_UV3Null()
             Me(Me.tableProjectUnit.ProjectUnit_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_AreaNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AreaColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_AreaNull()
             Me(Me.tableProjectUnit.ProjectUnit_AreaColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_AreaUnitsNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AreaUnitsColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_AreaUnitsNull()
             Me(Me.tableProjectUnit.ProjectUnit_AreaUnitsColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_ObjectiveNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ObjectiveColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_ObjectiveNull()
             Me(Me.tableProjectUnit.ProjectUnit_ObjectiveColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_Original_GUIDNull()
             Me(Me.tableProjectUnit.ProjectUnit_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CreatedByNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CreatedByNull()
             Me(Me.tableProjectUnit.ProjectUnit_CreatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_CreatedDateNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreatedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_CreatedDateNull()
             Me(Me.tableProjectUnit.ProjectUnit_CreatedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_ModifiedByNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ModifiedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_ModifiedByNull()
             Me(Me.tableProjectUnit.ProjectUnit_ModifiedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsProjectUnit_ModifiedDateNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ModifiedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetProjectUnit_ModifiedDateNull()
             Me(Me.tableProjectUnit.ProjectUnit_ModifiedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_ProjectUnit_MacroPlotRows() As MM_ProjectUnit_MacroPlotRow()
             If (Me.Table.ChildRelations("ProjectUnit_MM_ProjectUnit_MacroPlot_FK") Is Nothing) Then
                 Return New MM_ProjectUnit_MacroPlotRow(-1) {}
@@ -2590,8 +2000,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMonitoringStatusRows() As MonitoringStatusRow()
             If (Me.Table.ChildRelations("ProjectUnit_MonitoringStatus_FK") Is Nothing) Then
                 Return New MonitoringStatusRow(-1) {}
@@ -2600,8 +2008,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMetaDataRows() As MetaDataRow()
             If (Me.Table.ChildRelations("ProjectUnit_MetaData_FK") Is Nothing) Then
                 Return New MetaDataRow(-1) {}
@@ -2610,8 +2016,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetCandidatePlotRows() As CandidatePlotRow()
             If (Me.Table.ChildRelations("ProjectUnit_CandidatePlot_FK") Is Nothing) Then
                 Return New CandidatePlotRow(-1) {}
@@ -2624,8 +2028,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class ProjectUnitRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2633,24 +2035,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As ProjectUnitRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As ProjectUnitRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2666,15 +2062,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableRegistrationUnit As RegistrationUnitDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableRegistrationUnit = CType(Me.Table,RegistrationUnitDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableRegistrationUnit.RegistrationUnit_GUIDColumn),System.Guid)
@@ -2684,8 +2076,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_Name() As String
             Get
                 Return CType(Me(Me.tableRegistrationUnit.RegistrationUnit_NameColumn),String)
@@ -2695,8 +2085,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_Comment() As String
             Get
                 Try 
@@ -2710,8 +2098,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_UV1() As String
             Get
                 Try 
@@ -2725,8 +2111,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_UV2() As String
             Get
                 Try 
@@ -2740,8 +2124,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property RegistrationUnit_UV3() As String
             Get
                 Try 
@@ -2755,56 +2137,38 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_CommentNull() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_CommentNull()
             Me(Me.tableRegistrationUnit.RegistrationUnit_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_UV1Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_UV1Null()
             Me(Me.tableRegistrationUnit.RegistrationUnit_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_UV2Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_UV2Null()
             Me(Me.tableRegistrationUnit.RegistrationUnit_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsRegistrationUnit_UV3Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetRegistrationUnit_UV3Null()
             Me(Me.tableRegistrationUnit.RegistrationUnit_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetProjectUnitRows() As ProjectUnitRow()
             If (Me.Table.ChildRelations("RegistrationUnit_ProjectUnit_FK") Is Nothing) Then
                 Return New ProjectUnitRow(-1) {}
@@ -2813,8 +2177,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetCandidatePlotRows() As CandidatePlotRow()
             If (Me.Table.ChildRelations("RegistrationUnit_CandidatePlot_FK") Is Nothing) Then
                 Return New CandidatePlotRow(-1) {}
@@ -2823,8 +2185,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetLocalSpeciesRows() As LocalSpeciesRow()
             If (Me.Table.ChildRelations("RegistrationUnit_LocalSpecies_FK") Is Nothing) Then
                 Return New LocalSpeciesRow(-1) {}
@@ -2833,8 +2193,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetSpeciesPickListRows() As SpeciesPickListRow()
             If (Me.Table.ChildRelations("RegistrationUnit_SpeciesPickList_FK") Is Nothing) Then
                 Return New SpeciesPickListRow(-1) {}
@@ -2847,8 +2205,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class RegistrationUnitRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -2856,24 +2212,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As RegistrationUnitRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As RegistrationUnitRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -2889,15 +2239,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableSampleEvent As SampleEventDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSampleEvent = CType(Me.Table,SampleEventDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSampleEvent.SampleEvent_GUIDColumn),System.Guid)
@@ -2907,8 +2253,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Plot_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSampleEvent.SampleEvent_Plot_GUIDColumn),System.Guid)
@@ -2918,8 +2262,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Date() As Date
             Get
                 Return CType(Me(Me.tableSampleEvent.SampleEvent_DateColumn),Date)
@@ -2929,8 +2271,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_DefaultMonitoringStatus() As String
             Get
                 Try 
@@ -2944,8 +2284,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Who() As String
             Get
                 Try 
@@ -2959,8 +2297,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Comment() As String
             Get
                 Try 
@@ -2974,8 +2310,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_UV1() As String
             Get
                 Try 
@@ -2989,8 +2323,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_UV2() As String
             Get
                 Try 
@@ -3004,8 +2336,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_UV3() As String
             Get
                 Try 
@@ -3019,8 +2349,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_Original_GUID() As System.Guid
             Get
                 Try 
@@ -3034,8 +2362,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_TreatmentUnit() As String
             Get
                 Try 
@@ -3049,8 +2375,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_CreatedBy() As String
             Get
                 Try 
@@ -3064,8 +2388,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_CreatedDate() As Date
             Get
                 Try 
@@ -3079,8 +2401,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_ModifiedBy() As String
             Get
                 Try 
@@ -3094,8 +2414,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEvent_ModifiedDate() As Date
             Get
                 Try 
@@ -3109,8 +2427,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MacroPlotRow() As MacroPlotRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("MacroPlot_SampleEvent_FK")),MacroPlotRow)
@@ -3120,152 +2436,102 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_DefaultMonitoringStatusNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_DefaultMonitoringStatusColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_DefaultMonitoringStatusNull()
             Me(Me.tableSampleEvent.SampleEvent_DefaultMonitoringStatusColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_WhoNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_WhoColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_WhoNull()
             Me(Me.tableSampleEvent.SampleEvent_WhoColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_CommentNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CommentColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_CommentNull()
             Me(Me.tableSampleEvent.SampleEvent_CommentColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_UV1Null() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_UV1Null()
             Me(Me.tableSampleEvent.SampleEvent_UV1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_UV2Null() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_UV2Null()
             Me(Me.tableSampleEvent.SampleEvent_UV2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_UV3Null() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_UV3Null()
             Me(Me.tableSampleEvent.SampleEvent_UV3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_Original_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_Original_GUIDColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_Original_GUIDNull()
             Me(Me.tableSampleEvent.SampleEvent_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_TreatmentUnitNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_TreatmentUnitColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_TreatmentUnitNull()
             Me(Me.tableSampleEvent.SampleEvent_TreatmentUnitColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_CreatedByNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CreatedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_CreatedByNull()
             Me(Me.tableSampleEvent.SampleEvent_CreatedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_CreatedDateNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CreatedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_CreatedDateNull()
             Me(Me.tableSampleEvent.SampleEvent_CreatedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_ModifiedByNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_ModifiedByColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_ModifiedByNull()
             Me(Me.tableSampleEvent.SampleEvent_ModifiedByColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSampleEvent_ModifiedDateNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_ModifiedDateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSampleEvent_ModifiedDateNull()
             Me(Me.tableSampleEvent.SampleEvent_ModifiedDateColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_MonitoringStatus_SampleEventRows() As MM_MonitoringStatus_SampleEventRow()
             If (Me.Table.ChildRelations("SampleEvent_MM_MonitoringStatus_SampleEvent_FK") Is Nothing) Then
                 Return New MM_MonitoringStatus_SampleEventRow(-1) {}
@@ -3274,8 +2540,6 @@ Partial Public Class PELTALINDataSet
             End If
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function GetMM_SampleEvent_ProtocolRows() As MM_SampleEvent_ProtocolRow()
             If (Me.Table.ChildRelations("SampleEvent_MM_SampleEvent_Protocol_FK") Is Nothing) Then
                 Return New MM_SampleEvent_ProtocolRow(-1) {}
@@ -3288,8 +2552,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SampleEventRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3297,24 +2559,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SampleEventRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SampleEventRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3330,15 +2586,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableSchema_Version As Schema_VersionDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSchema_Version = CType(Me.Table,Schema_VersionDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Schema_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableSchema_Version.Schema_GUIDColumn),System.Guid)
@@ -3348,8 +2600,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Schema_Name() As String
             Get
                 Try 
@@ -3363,8 +2613,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property Schema_Version() As String
             Get
                 Try 
@@ -3378,26 +2626,18 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSchema_NameNull() As Boolean
             Return Me.IsNull(Me.tableSchema_Version.Schema_NameColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSchema_NameNull()
             Me(Me.tableSchema_Version.Schema_NameColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function IsSchema_VersionNull() As Boolean
             Return Me.IsNull(Me.tableSchema_Version.Schema_VersionColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub SetSchema_VersionNull()
             Me(Me.tableSchema_Version.Schema_VersionColumn) = Global.System.Convert.DBNull
         End Sub
@@ -3406,8 +2646,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class Schema_VersionRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3415,24 +2653,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As Schema_VersionRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As Schema_VersionRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3448,15 +2680,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableMM_SampleEvent_Protocol As MM_SampleEvent_ProtocolDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMM_SampleEvent_Protocol = CType(Me.Table,MM_SampleEvent_ProtocolDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_SampleEvent_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_SampleEvent_Protocol.MM_SampleEvent_GUIDColumn),System.Guid)
@@ -3466,8 +2694,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property MM_Protocol_GUID() As System.Guid
             Get
                 Return CType(Me(Me.tableMM_SampleEvent_Protocol.MM_Protocol_GUIDColumn),System.Guid)
@@ -3477,8 +2703,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SampleEventRow() As SampleEventRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("SampleEvent_MM_SampleEvent_Protocol_FK")),SampleEventRow)
@@ -3492,8 +2716,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MM_SampleEvent_ProtocolRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3501,24 +2723,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MM_SampleEvent_ProtocolRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MM_SampleEvent_ProtocolRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3534,15 +2750,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableFuelConstants_CWD As FuelConstants_CWDDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_CWD = CType(Me.Table,FuelConstants_CWDDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property CWDFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.CWDFuConStColumn),String)
@@ -3552,8 +2764,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh1Column),Double)
@@ -3563,8 +2773,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh2() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh2Column),Double)
@@ -3574,8 +2782,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh3() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh3Column),Double)
@@ -3585,8 +2791,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh4() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh4Column),Double)
@@ -3596,8 +2800,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SGTh5() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_CWD.SGTh5Column),Double)
@@ -3611,8 +2813,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_CWDRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3620,24 +2820,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_CWDRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_CWDRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3653,15 +2847,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableFuelConstants_DL As FuelConstants_DLDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_DL = CType(Me.Table,FuelConstants_DLDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DLFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_DL.DLFuConStColumn),String)
@@ -3671,8 +2861,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LittBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_DL.LittBDColumn),Double)
@@ -3682,8 +2870,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DuffBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_DL.DuffBDColumn),Double)
@@ -3697,8 +2883,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_DLRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3706,24 +2890,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_DLRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_DLRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3739,15 +2917,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableFuelConstants_ExpDL As FuelConstants_ExpDLDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_ExpDL = CType(Me.Table,FuelConstants_ExpDLDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property ExpDLFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.ExpDLFuConStColumn),String)
@@ -3757,8 +2931,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LittBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LittBDColumn),Double)
@@ -3768,8 +2940,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LiveMossBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LiveMossBDColumn),Double)
@@ -3779,8 +2949,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property DeadMossBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.DeadMossBDColumn),Double)
@@ -3790,8 +2958,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property UpperDuffBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.UpperDuffBDColumn),Double)
@@ -3801,8 +2967,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LowerDuffBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LowerDuffBDColumn),Double)
@@ -3812,8 +2976,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property LichenBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_ExpDL.LichenBDColumn),Double)
@@ -3827,8 +2989,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_ExpDLRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3836,24 +2996,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_ExpDLRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_ExpDLRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -3869,15 +3023,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableFuelConstants_FWD As FuelConstants_FWDDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_FWD = CType(Me.Table,FuelConstants_FWDDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property FWDFuConSt() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.FWDFuConStColumn),String)
@@ -3887,8 +3037,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property QMD1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.QMD1Column),Double)
@@ -3898,8 +3046,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property QMD10() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.QMD10Column),Double)
@@ -3909,8 +3055,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property QMD100() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.QMD100Column),Double)
@@ -3920,8 +3064,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NHC1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.NHC1Column),Double)
@@ -3931,8 +3073,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NHC10() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.NHC10Column),Double)
@@ -3942,8 +3082,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property NHC100() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.NHC100Column),Double)
@@ -3953,8 +3091,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SG1() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.SG1Column),Double)
@@ -3964,8 +3100,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SG10() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.SG10Column),Double)
@@ -3975,8 +3109,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property SG100() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_FWD.SG100Column),Double)
@@ -3990,8 +3122,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_FWDRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -3999,24 +3129,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_FWDRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_FWDRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4032,15 +3156,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableFuelConstants_Veg As FuelConstants_VegDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableFuelConstants_Veg = CType(Me.Table,FuelConstants_VegDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property VegFuCon() As String
             Get
                 Return CType(Me(Me.tableFuelConstants_Veg.VegFuConColumn),String)
@@ -4050,8 +3170,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property VegBD() As Double
             Get
                 Return CType(Me(Me.tableFuelConstants_Veg.VegBDColumn),Double)
@@ -4065,8 +3183,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class FuelConstants_VegRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4074,24 +3190,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As FuelConstants_VegRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As FuelConstants_VegRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4107,15 +3217,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableDataGridViewSettings As DataGridViewSettingsDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableDataGridViewSettings = CType(Me.Table,DataGridViewSettingsDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property table_name() As String
             Get
                 Return CType(Me(Me.tableDataGridViewSettings.table_nameColumn),String)
@@ -4125,8 +3231,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property column_name() As String
             Get
                 Return CType(Me(Me.tableDataGridViewSettings.column_nameColumn),String)
@@ -4136,8 +3240,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property display_index() As Integer
             Get
                 Try 
@@ -4151,8 +3253,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property frozen_yn() As String
             Get
                 Try 
@@ -4166,8 +3266,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property visible_yn() As String
             Get
                 Try 
@@ -4181,8 +3279,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property column_width() As Integer
             Get
                 Try 
@@ -4196,50 +3292,34 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isdisplay_indexNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.display_indexColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setdisplay_indexNull()
             Me(Me.tableDataGridViewSettings.display_indexColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isfrozen_ynNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.frozen_ynColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setfrozen_ynNull()
             Me(Me.tableDataGridViewSettings.frozen_ynColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isvisible_ynNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.visible_ynColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setvisible_ynNull()
             Me(Me.tableDataGridViewSettings.visible_ynColumn) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Iscolumn_widthNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.column_widthColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setcolumn_widthNull()
             Me(Me.tableDataGridViewSettings.column_widthColumn) = Global.System.Convert.DBNull
         End Sub
@@ -4248,8 +3328,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class DataGridViewSettingsRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4257,24 +3335,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As DataGridViewSettingsRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As DataGridViewSettingsRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4290,15 +3362,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableSettings As SettingsDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableSettings = CType(Me.Table,SettingsDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property key1() As String
             Get
                 Try 
@@ -4312,8 +3380,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property key2() As String
             Get
                 Try 
@@ -4327,8 +3393,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property key3() As String
             Get
                 Try 
@@ -4342,8 +3406,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property val1() As String
             Get
                 Try 
@@ -4357,8 +3419,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property val2() As String
             Get
                 Try 
@@ -4372,8 +3432,6 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property val3() As String
             Get
                 Try 
@@ -4387,74 +3445,50 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Iskey1Null() As Boolean
             Return Me.IsNull(Me.tableSettings.key1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setkey1Null()
             Me(Me.tableSettings.key1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Iskey2Null() As Boolean
             Return Me.IsNull(Me.tableSettings.key2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setkey2Null()
             Me(Me.tableSettings.key2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Iskey3Null() As Boolean
             Return Me.IsNull(Me.tableSettings.key3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setkey3Null()
             Me(Me.tableSettings.key3Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isval1Null() As Boolean
             Return Me.IsNull(Me.tableSettings.val1Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setval1Null()
             Me(Me.tableSettings.val1Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isval2Null() As Boolean
             Return Me.IsNull(Me.tableSettings.val2Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setval2Null()
             Me(Me.tableSettings.val2Column) = Global.System.Convert.DBNull
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Isval3Null() As Boolean
             Return Me.IsNull(Me.tableSettings.val3Column)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setval3Null()
             Me(Me.tableSettings.val3Column) = Global.System.Convert.DBNull
         End Sub
@@ -4463,8 +3497,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class SettingsRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4472,24 +3504,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As SettingsRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As SettingsRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction
@@ -4505,15 +3531,11 @@ Partial Public Class PELTALINDataSet
         
         Private tableMasterSpecies_LastModified As MasterSpecies_LastModifiedDataTable
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
             Me.tableMasterSpecies_LastModified = CType(Me.Table,MasterSpecies_LastModifiedDataTable)
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property modify_date() As Date
             Get
                 Try 
@@ -4527,14 +3549,10 @@ Partial Public Class PELTALINDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Function Ismodify_dateNull() As Boolean
             Return Me.IsNull(Me.tableMasterSpecies_LastModified.modify_dateColumn)
         End Function
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub Setmodify_dateNull()
             Me(Me.tableMasterSpecies_LastModified.modify_dateColumn) = Global.System.Convert.DBNull
         End Sub
@@ -4543,8 +3561,6 @@ Partial Public Class PELTALINDataSet
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Public Class MasterSpecies_LastModifiedRowChangeEvent
         Inherits Global.System.EventArgs
         
@@ -4552,24 +3568,18 @@ Partial Public Class PELTALINDataSet
         
         Private eventAction As Global.System.Data.DataRowAction
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Sub New(ByVal row As MasterSpecies_LastModifiedRow, ByVal action As Global.System.Data.DataRowAction)
             MyBase.New
             Me.eventRow = row
             Me.eventAction = action
         End Sub
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Row() As MasterSpecies_LastModifiedRow
             Get
                 Return Me.eventRow
             End Get
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public ReadOnly Property Action() As Global.System.Data.DataRowAction
             Get
                 Return Me.eventAction

@@ -6,12 +6,12 @@ Namespace PELTALINDataAccess
     ''' <summary>
     ''' Checks on a SQL Server connection.
     ''' </summary>
-    Public Module SQLServerTools
+    Public NotInheritable Class SQLServerTools
 
         ''' <summary>
         ''' True if a connection with the connection string opens.
         ''' </summary>
-        Public Function ValidateConnection(ByVal connectionString As String) As Boolean
+        Public Shared Function ValidateConnection(ByVal connectionString As String) As Boolean
             Try
                 Using connection As New SqlConnection(connectionString)
                     connection.Open()
@@ -23,7 +23,7 @@ Namespace PELTALINDataAccess
             End Try
         End Function
 
-    End Module
+    End Class
 
     ''' <summary>
     ''' A SQL Server instance (server, named instance and login) as DatabaseTools creates databases

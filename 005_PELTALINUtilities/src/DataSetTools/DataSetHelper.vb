@@ -70,7 +70,7 @@ Namespace DataSetTools
                 result.Clear()
                 result.Merge(copy)
             End If
-            AddRelations(result, SourceTable, fields)
+            AddRelations(result, fields)
             Return result
         End Function
 
@@ -131,7 +131,7 @@ Namespace DataSetTools
                     result.Merge(copy)
                 End If
             End If
-            AddRelations(result, SourceTable, fields)
+            AddRelations(result, fields)
             Return result
         End Function
 
@@ -240,7 +240,7 @@ Namespace DataSetTools
         ''' <summary>
         ''' Gives the new table the parent relations of the tables its columns came from.
         ''' </summary>
-        Private Sub AddRelations(ByVal result As DataTable, ByVal SourceTable As DataTable, ByVal fields As List(Of Field))
+        Private Sub AddRelations(ByVal result As DataTable, ByVal fields As List(Of Field))
             For Each f As Field In fields
                 If f.Aggregate IsNot Nothing Then Continue For
                 For Each relation As DataRelation In f.SourceColumn.Table.ParentRelations

@@ -250,7 +250,7 @@ Public Class DataGridViewExtender
   Private Sub SortIndexAscending(ByVal sender As Object, ByVal e As EventArgs)
     If mSettingsTable Is Nothing Then Return
     Try
-      DataGridView.Sort(DataGridView.Columns("Index"), ComponentModel.ListSortDirection.Ascending)
+      DataGridView.Sort(DataGridView.Columns("Index"), System.ComponentModel.ListSortDirection.Ascending)
     Catch ex As Exception
       LogExceptionInHandler(ex)
     End Try
@@ -259,7 +259,7 @@ Public Class DataGridViewExtender
   Private Sub SortIndexDescending(ByVal sender As Object, ByVal e As EventArgs)
     If mSettingsTable Is Nothing Then Return
     Try
-      DataGridView.Sort(DataGridView.Columns("Index"), ComponentModel.ListSortDirection.Descending)
+      DataGridView.Sort(DataGridView.Columns("Index"), System.ComponentModel.ListSortDirection.Descending)
     Catch ex As Exception
       LogExceptionInHandler(ex)
     End Try

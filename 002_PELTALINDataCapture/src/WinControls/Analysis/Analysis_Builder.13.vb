@@ -13,7 +13,8 @@ Partial Public Class Analysis_Builder
     ''' <summary>
     ''' Column names shared by both protocol passes for the two diameter measurements.
     ''' </summary>
-    Const e_DBH = "DBH"
+    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
+    ' Const e_DBH = "DBH"
 
     ''' <summary>
     ''' Appends rows to the caller's TDTree_Data table: one row per tree or snag attribute record,

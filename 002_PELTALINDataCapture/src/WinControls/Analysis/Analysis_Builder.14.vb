@@ -11,7 +11,8 @@ Namespace WinControls.Analysis
 
 #Region "Constants"
 
-		Private Const e_DBH As String = "DBH"
+		' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
+		' Private Const e_DBH As String = "DBH"
 
 #End Region
 

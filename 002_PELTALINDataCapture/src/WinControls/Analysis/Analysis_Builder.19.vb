@@ -9,7 +9,8 @@ Namespace WinControls.Analysis
         ''' <summary>
         ''' Attribute column name for diameter, read from the rows of both tree methods.
         ''' </summary>
-        Private Const e_DBH As String = "DBH"
+        ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
+        ' Private Const e_DBH As String = "DBH"
 
 
         ''' <summary>

@@ -23,7 +23,8 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl
 
-    Private Const e_DBH As String = "DBH"
+    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
+    ' Private Const e_DBH As String = "DBH"
 
 
 #Region "Private Methods"

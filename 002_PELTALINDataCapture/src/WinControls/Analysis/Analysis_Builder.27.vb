@@ -19,7 +19,7 @@ Namespace WinControls.Analysis
         ''' found in DataSumFL_Temp. Each row holds per-plot averages of every fuel measure and the
         ''' plot count. Existing rows in DataSumFL_Strata are not cleared here.
         ''' </summary>
-        Private Sub FillFL_DataSumStrata(ByRef WorkingDataset As PELTALINSummaryDataSet, ByVal groupColumns As Generic.List(Of String))
+        Private Sub FillFL_DataSumStrata(ByRef WorkingDataset As PELTALINSummaryDataSet, ByVal groupColumns As List(Of String))
 
             Dim orderByClause As New StringBuilder
 

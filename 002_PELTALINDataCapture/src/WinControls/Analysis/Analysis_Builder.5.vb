@@ -1,6 +1,6 @@
 Imports System
 
-Imports PELTALIN.DataCapture.StatisticsReports.ReportOptions
+Imports PELTALIN.DataCapture.ReportOptions
 Imports PELTALIN.DataCapture.StatisticsReports.Fixed_Area
 Imports PELTALIN.DataCapture.StatisticsReports.Variable_Radius
 Imports PELTALIN.DataCapture.StatisticsReports.Photo_Points
@@ -188,9 +188,9 @@ Partial Public Class Analysis_Builder
 
             'determine Report Print/CSV
             If OutputType = "Report" Then
-                strOutputType = StatisticsReports.ReportOptions.OutputType.Report
+                strOutputType = ReportOptions.OutputType.Report
             Else
-                strOutputType = StatisticsReports.ReportOptions.OutputType.CSV
+                strOutputType = ReportOptions.OutputType.CSV
             End If
             'determine report type
             If radAnalysisDescriptive.Checked = True Then
@@ -214,7 +214,7 @@ Partial Public Class Analysis_Builder
             End If
 
             ' On the report path pFileNameCSV is still Nothing, because no file is chosen.
-            If strOutputType = StatisticsReports.ReportOptions.OutputType.Report Then
+            If strOutputType = ReportOptions.OutputType.Report Then
                 ' The lists are passed as array copies, but the dictionaries are the same
                 ' instances that the next run clears.
                 Dim frmAnalysisDisplay As New StatisticsReports.AnalysisReports.AnalysisReportDisplay( _

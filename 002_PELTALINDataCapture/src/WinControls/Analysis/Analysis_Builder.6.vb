@@ -15,10 +15,10 @@ Namespace WinControls.Analysis
         ''' median chart by stratum.
         ''' </summary>
         Public Sub GenerateAnalysisGraph()
-            Dim rptType As StatisticsReports.ReportOptions.ReportType = Nothing
-            Dim anType As StatisticsReports.ReportOptions.AnalysisType = Nothing
+            Dim rptType As ReportOptions.ReportType = Nothing
+            Dim anType As ReportOptions.AnalysisType = Nothing
 
-            Dim decimalPrecision As StatisticsReports.ReportOptions.ReportDecimalPrecision = Nothing
+            Dim decimalPrecision As ReportOptions.ReportDecimalPrecision = Nothing
 
             Try
                 Cursor = Cursors.WaitCursor

@@ -290,6 +290,75 @@ Namespace WinControls.Analysis
 
         End Sub
 
+        ''' <summary>
+        ''' Lets the user name the SQLite database the FVS export writes; the full path goes to
+        ''' txtFileDirectory, which BuildFVSSQLiteDB reads.
+        ''' </summary>
+        Private Sub btnFVSFileDirectory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFVSFileDirectory.Click
+            Try
+                SaveFileDialogAccessDB.Filter = "SQLite Database (*.db)|*.db|All Files(*.*)|*.*"
+                SaveFileDialogAccessDB.DefaultExt = ".db"
+                SaveFileDialogAccessDB.FileName = _ProjectUnitRow.ProjectUnit_Name & "_FVS.db"
+                If SaveFileDialogAccessDB.ShowDialog() = DialogResult.OK Then txtFileDirectory.Text = SaveFileDialogAccessDB.FileName
+            Catch ex As Exception
+                ExceptionHandling.LogExceptionInHandler(ex, False)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Runs the FVS export into the chosen file. FillFVSTables clears chkBoxTrees only when the
+        ''' database was built, so the box tells whether the export finished.
+        ''' </summary>
+        Private Sub btnFVSExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFVSExport.Click
+            Try
+                If txtFileDirectory.Text = "" Then
+                    MsgBox("Select the SQLite database name and directory for the FVS files.     ", 48, "FVS Input Error")
+                    Exit Sub
+                End If
+                If cboVariant.SelectedItem Is Nothing OrElse (radFVS.Checked AndAlso cboForest.Text.IndexOf("-") < 1) Then
+                    MsgBox("Select a variant and a forest / district.     ", 48, "FVS Input Error")
+                    Exit Sub
+                End If
+                Cursor = Cursors.WaitCursor
+                chkBoxTrees.Checked = True
+                FillFVSTables(New PELTALINSummaryDataSet)
+                Cursor = Cursors.Default
+                If Not chkBoxTrees.Checked Then MsgBox("FVS export complete.     ", MsgBoxStyle.Information, "FVS Export")
+            Catch ex As Exception
+                ExceptionHandling.LogExceptionInHandler(ex, False)
+            Finally
+                Cursor = Cursors.Default
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Fills the forest and habitat type lists with the entries of the chosen variant.
+        ''' </summary>
+        Private Sub cboVariant_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboVariant.SelectedIndexChanged
+            Try
+                Dim variantName As String = cboVariant.SelectedItem.ToString
+                cboForest.Items.Clear()
+                cboForest.Text = ""
+                cboHabitatType.Items.Clear()
+                cboHabitatType.Text = ""
+                If _VariantLocation.ContainsKey(variantName) Then cboForest.Items.AddRange(_VariantLocation(variantName).ToArray)
+                If _VariantHT.ContainsKey(variantName) Then cboHabitatType.Items.AddRange(_VariantHT(variantName).ToArray)
+                cboForest.Enabled = cboForest.Items.Count > 0
+                cboHabitatType.Enabled = cboHabitatType.Items.Count > 0
+                cboForest_SelectedIndexChanged(sender, e)
+            Catch ex As Exception
+                ExceptionHandling.LogExceptionInHandler(ex, False)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' A compartment number is asked for only for the forest districts that use one.
+        ''' </summary>
+        Private Sub cboForest_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboForest.SelectedIndexChanged
+            txtCompartment.Enabled = _CompartmentForests.Contains(cboForest.Text)
+            lblCompartment.Enabled = txtCompartment.Enabled
+        End Sub
+
 
 #End Region
 

@@ -103,7 +103,7 @@ Partial Public Class Analysis_Builder
 
                     ' Only the first two characters of the selected variant are kept. With no
                     ' selection, SelectedItem is Nothing and the call throws.
-                    ._Variant = Left(cboVariant.SelectedItem.ToString, 2)
+                    ._Variant = Strings.Left(cboVariant.SelectedItem.ToString, 2)
                     .Groups = "All_Plots"
                     .Inv_Year = rowDataDef.SampleEventYear
                     ' The code before the dash, minus the character just before it, is split by

@@ -144,6 +144,20 @@ Partial Public Class Analysis_Builder
 
     End Sub
 
+    ''' <summary>
+    ''' Lets the user name the FuelCalc/FOFEM export; ExportFuelCalcCSV derives its three files
+    ''' from this ".peltalin" name.
+    ''' </summary>
+    Private Sub btnFuelCalcFilename_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFuelCalcFilename.Click
+        Try
+            SaveFileDialogFuelcalc.Filter = "FuelCalc/FOFEM Export (*.peltalin)|*.peltalin"
+            SaveFileDialogFuelcalc.DefaultExt = ".peltalin"
+            If SaveFileDialogFuelcalc.ShowDialog() = DialogResult.OK Then txtFuelCalcFilename.Text = SaveFileDialogFuelcalc.FileName
+        Catch ex As Exception
+            ExceptionHandling.LogExceptionInHandler(ex, False)
+        End Try
+    End Sub
+
 #End Region
 
     ''' <summary>

@@ -176,7 +176,7 @@ Namespace WinControls.Analysis
          Dim r As ReportDisplay
 
          Dim sfd As New SaveFileDialog
-         Dim csv2Path As String = Nothing
+         Dim csv2Path As String = If(radMetric.Checked, "Metric", "English") ' the unit system the CSV header names
 
          Try
             LHdr = Report

@@ -12,14 +12,16 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl
 
-    Const e_DBH As String = "DBH"
+    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
+    ' Const e_DBH As String = "DBH"
 
     ''' <summary>
     ''' Status checks compare these full labels as exact strings, so grid values must match them
     ''' character for character.
     ''' </summary>
-    Const e_All_Live As String = "V - All Live"
-    Const e_Healthy As String = "H - Healthy"
+    ' Repeats of the constants of Analysis_Builder.vb (same values), kept out of the build.
+    ' Const e_All_Live As String = "V - All Live"
+    ' Const e_Healthy As String = "H - Healthy"
 
 #Region "Navigation Controls"
     ''' <summary>

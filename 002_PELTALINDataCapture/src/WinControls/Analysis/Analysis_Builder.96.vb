@@ -14,7 +14,8 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl
 
-    Const e_Dominant As String = "D - Dominant"
+    ' Repeat of e_Dominant of Analysis_Builder.vb, kept out of the build.
+    ' Const e_Dominant As String = "D - Dominant"
 
     Private Function Assign_CrownClass_(ByRef WorkingDataset As PELTALINSummaryDataSet, ByVal s_PlotIn As String, ByVal s_MonStatusIn As String, ByVal s_StatusLD_In As String, ByVal d_Hgt_In As Double) As String
 

@@ -18,7 +18,8 @@ Partial Public Class Analysis_Builder
 
 #Region "Module-level variables"
 
-    Const e_DBH As String = "DBH"
+    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
+    ' Const e_DBH As String = "DBH"
 
 #End Region
 

@@ -222,7 +222,7 @@ Partial Class ProjectManagementMaster
         'mndUtilities
         '
         Me.mndUtilities.BeginGroup = True
-        Me.mndUtilities.Items.AddRange(New TD.SandBar.ToolbarItemBase() {Me.mnbImportProtocols, Me.mnbImportProjectUnits, Me.mnbExportProjectUnits, Me.mnbMacroplotReport, Me.mnbPlotReport, Me.mnbProjectUnitAssignmentReport, Me.mnbChangeMonitoringStatus, Me.mnbExportSampleEventsCSV})
+        Me.mndUtilities.Items.AddRange(New TD.SandBar.ToolbarItemBase() {Me.mnbImportProtocols, Me.mnbImportProjectUnits, Me.mnbExportProjectUnits, Me.mnbImportMacroPlots, Me.mnbMacroplotReport, Me.mnbPlotReport, Me.mnbProjectUnitAssignmentReport, Me.mnbChangeMonitoringStatus, Me.mnbExportSampleEventsCSV, Me.mnbSavedQueriesFolder})
         Me.mndUtilities.Text = "Utilities"
         '
         'mnbImportProtocols

@@ -110,7 +110,7 @@ Namespace WinControls.DataEntry
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("CABE8884-DDFA-40E2-B2BC-70C92540314A") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim TreeData_OnSuccessionPAgeHTEntryControlProt As New DataEntry_TreeDataProtocolMethodEntryControl1(_SampleEventRow, tempConn)
+                        Dim TreeData_OnSuccessionPAgeHTEntryControlProt As New DataEntry_TreeDataProtocolMethodEntryControl(_SampleEventRow, tempConn)
                         TreeData_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
                         tabAssociate.Controls.Add(TreeData_OnSuccessionPAgeHTEntryControlProt)
                         Try
@@ -122,7 +122,7 @@ Namespace WinControls.DataEntry
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("387705C2-A62A-44BD-AEB7-FC1EB634A718") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim TreeData_OnSuccessionPAgeHTEntryControlProt As New DataEntry_TreeDataMetricProtocolEntryControl1(_SampleEventRow, tempConn)
+                        Dim TreeData_OnSuccessionPAgeHTEntryControlProt As New DataEntry_TreeDataMetricProtocolEntryControl(_SampleEventRow, tempConn)
                         TreeData_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
                         tabAssociate.Controls.Add(TreeData_OnSuccessionPAgeHTEntryControlProt)
                         Try

@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
+Imports PELTALIN.DataAccessModule
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
 Imports PELTALIN.ClassLibrary.Utils

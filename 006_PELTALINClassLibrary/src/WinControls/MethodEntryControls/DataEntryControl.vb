@@ -826,6 +826,7 @@ Public Class DataEntryControl
             Dim myTooltipText As String
             Dim LimitToList As Boolean
 
+            If AttributeType = MethodDataEntryLauncher.AttributeType.Automatic Then AttributeType = If(TypeOf AttributeRow Is PMDataSet.MethodAttributeRow, MethodDataEntryLauncher.AttributeType.MethodAttribute, MethodDataEntryLauncher.AttributeType.SampleAttribute)
             If AttributeType = MethodDataEntryLauncher.AttributeType.MethodAttribute Then
                 AttributeDataTable = PMDatainstance.DataSet.MethodAttribute
                 AttributeFieldName = DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).MethodAtt_FieldName.ToString
@@ -1156,7 +1157,7 @@ Public Class DataEntryControl
         End Property
     End Class
 
-    <ComponentModel.Category("DataSpecific")> _
+    <System.ComponentModel.Category("DataSpecific")> _
     Public Property AttributeType() As MethodDataEntryLauncher.AttributeType
         Get
             Try
@@ -1174,7 +1175,7 @@ Public Class DataEntryControl
             End Try
         End Set
     End Property
-    <ComponentModel.Category("DataSpecific")> _
+    <System.ComponentModel.Category("DataSpecific")> _
     Public Property MethodRow() As PMDataSet.MethodRow
         Get
             Try

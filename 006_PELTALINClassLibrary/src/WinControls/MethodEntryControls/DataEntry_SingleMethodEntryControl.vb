@@ -17,7 +17,7 @@ Partial Public Class DataEntry_SingleMethodEntryControl
 #Region " Properties "
     Private _SampleEventRow As SampleEventRow
     Private _CurrentMethodRow As PMDataSet.MethodRow
-    Private _DataTableTableAdapter As PELTALINDataAccess.DataTableTableAdapter
+    Private _DataTableTableAdapter As DataTableTableAdapter
     Private _Connection As IDbConnection
     Private _CurrentPELTALINDataInstance As IDataInstance
     Private _CurrentPMDataInstance As IPMDataInstance

@@ -16,6 +16,17 @@ Namespace WinControls.MethodEntryControls
         Public Enum AttributeType
             SampleAttribute
             MethodAttribute
+            ' The level is taken from the attribute row (a method or a sample attribute row).
+            Automatic
+            ' Other names the data-entry controls use for the same levels.
+            Sample = SampleAttribute
+            SampleAttributes = SampleAttribute
+            SampleAttributeType = SampleAttribute
+            SampleLevel = SampleAttribute
+            Method = MethodAttribute
+            ProtocolMethodAttributeType = MethodAttribute
+            BooleanType = Automatic
+            StringType = Automatic
         End Enum
 
 

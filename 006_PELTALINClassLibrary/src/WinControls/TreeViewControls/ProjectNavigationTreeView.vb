@@ -23,6 +23,10 @@ Public Class ProjectNavigationTreeView
         Protocol = 6
         Method = 7
         SpeciesPickList = 8
+        ' Levels the navigation masters name that no tree builds nodes for.
+        Project = 9
+        Customer = 10
+        Grid = 11
     End Enum
 #End Region
 

@@ -1,0 +1,142 @@
+Imports System.Data.SQLite
+Imports System.Data.SqlServerCe
+Imports System.IO
+Imports PELTALIN.DataAccessModule.PELTALINDataAccess
+Imports PELTALIN.DataCapture.SummaryReports
+Imports PELTALIN.DataCapture.WinControls.Analysis
+Imports Xunit
+Imports App = PELTALIN.DataCapture.My.MyApplication
+
+''' <summary>
+''' The analysis jobs on a small local project: one project unit whose macro plot "Plot 1" was
+''' visited once in 2020 under one monitoring status.
+''' </summary>
+Public Class AnalysisTests
+
+    Private Shared Function NewProject(ByRef visit As PELTALINDataSet.SampleEventRow) As PELTALINDataSet.ProjectUnitRow
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Analysis_" & Guid.NewGuid().ToString("N") & ".sdf")
+        Assert.True(SqlCeTools.CreateDatabase(file))
+        Dim info As New SqlCEDatabaseInfoObject(file)
+        Dim units As New PELTALINDataSet.RegistrationUnitDataTable
+        Dim unit = units.AddRegistrationUnitRow(Guid.NewGuid(), "Unit", Nothing, Nothing, Nothing, Nothing)
+        Dim factory = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE)
+        Assert.True(factory.CreateNew(info, Nothing, False).UpdateRegistrationUnit(units, info.ConnectionString))
+        App.CurrentPELTALINDataInstance = factory.CreateNew(info, unit, True)
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        Dim projectUnit = data.ProjectUnit.NewProjectUnitRow()
+        projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = unit.RegistrationUnit_GUID : projectUnit.ProjectUnit_Name = "Burn 7"
+        data.ProjectUnit.AddProjectUnitRow(projectUnit)
+        Dim status = data.MonitoringStatus.NewMonitoringStatusRow()
+        status.MonitoringStatus_GUID = Guid.NewGuid() : status.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID
+        status.MonitoringStatus_Base = "PreBurn" : status.MonitoringStatus_Order = 1
+        data.MonitoringStatus.AddMonitoringStatusRow(status)
+        Dim plot = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 1" : plot.MacroPlot_RegistrationUnit_GUID = unit.RegistrationUnit_GUID
+        data.MacroPlot.AddMacroPlotRow(plot)
+        data.MM_ProjectUnit_MacroPlot.AddMM_ProjectUnit_MacroPlotRow(projectUnit, plot)
+        visit = data.SampleEvent.NewSampleEventRow()
+        visit.SampleEvent_GUID = Guid.NewGuid() : visit.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : visit.SampleEvent_Date = New Date(2020, 7, 1)
+        data.SampleEvent.AddSampleEventRow(visit)
+        data.MM_MonitoringStatus_SampleEvent.AddMM_MonitoringStatus_SampleEventRow(status, visit, projectUnit.ProjectUnit_GUID, plot.MacroPlot_GUID.ToString)
+        Return projectUnit
+    End Function
+
+    ''' <summary>The builder shown on a form, as the analysis pane shows it (its Load sets up the lists).</summary>
+    Private Shared Function ShowBuilder(ByVal projectUnit As PELTALINDataSet.ProjectUnitRow) As Analysis_Builder
+        Dim builder As New Analysis_Builder(projectUnit)
+        Dim host As New Form
+        host.Controls.Add(builder)
+        host.Show()
+        Return builder
+    End Function
+
+    ''' <summary>Closes the message boxes the job shows, as the user's OK does.</summary>
+    Private Shared Sub AnsweringMessages(ByVal builder As Analysis_Builder, ByVal job As Action)
+        Using user As New Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub()
+                                      Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                      If top IsNot builder.ParentForm Then top.Close()
+                                  End Sub
+            user.Start()
+            job()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FVSExport_WritesTheStandOfTheVisitIntoANewSQLiteFile()
+        Dim builder = ShowBuilder(NewProject(Nothing))
+        Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
+        builder.txtFileDirectory.Text = dbFile
+        builder.cboVariant.SelectedItem = "KT"
+        builder.cboForest.SelectedItem = "103 - Bitterroot"
+        builder.cboHabitatType.Text = "260 - PSME/PHMA"
+        builder.radFVSOnePlotperStand.Checked = True
+        Assert.False(builder.txtCompartment.Enabled)
+
+        AnsweringMessages(builder, AddressOf builder.btnFVSExport.PerformClick)
+
+        Using connection As New SQLiteConnection("Data Source=" & dbFile & ";Version=3;")
+            connection.Open()
+            Using command As New SQLiteCommand("SELECT STAND_ID, Variant, Inv_Year, Region, Forest FROM FVS_StandInit", connection)
+                Using reader = command.ExecuteReader()
+                    Assert.True(reader.Read())
+                    Assert.Equal("Plot_1", reader.GetString(0))
+                    Assert.Equal("KT", reader.GetString(1))
+                    Assert.Equal(2020L, reader.GetInt64(2))
+                    Assert.Equal({1L, 3L}, {reader.GetInt64(3), reader.GetInt64(4)})
+                    Assert.False(reader.Read())
+                End Using
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GenerateReport_OnAVisitWithTwoLiveTrees_ShowsTheirDensityPerAcre()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        ' The tree method of the protocol (its GUID is the one the tree summary reads), with the
+        ' fields that summary reads, and its tables in the project file.
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet
+        pm.EnforceConstraints = False
+        Dim method = pm.Method.AddMethodRow(New Guid("9e9edf7b-c2cf-4a61-9b81-caf8226a68ea"), Nothing, "Trees", "", 0, False, "English", True, False, 1)
+        Dim float As New Guid("8afa371f-6e79-44e2-aa53-a07d8c4e4bc9"), text As New Guid("575c7c4c-a734-4fb7-bc5b-84344741b9f2")
+        Dim order As Integer = 0
+        For Each field In {"MacroPlotSize", "SnagPlotSize"}
+            Dim sampleField = pm.SampleAttribute.NewSampleAttributeRow()
+            sampleField.SampleAtt_GUID = Guid.NewGuid() : sampleField.SampleAtt_Method_GUID = method.Method_GUID : sampleField.SampleAtt_FieldName = field
+            sampleField.SampleAtt_DataType_GUID = float : order += 1 : sampleField.SampleAtt_Order = order
+            pm.SampleAttribute.AddSampleAttributeRow(sampleField)
+        Next
+        For Each field In {"TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto"}
+            Dim treeField = pm.MethodAttribute.NewMethodAttributeRow()
+            treeField.MethodAtt_GUID = Guid.NewGuid() : treeField.MethodAtt_Method_GUID = method.Method_GUID : treeField.MethodAtt_FieldName = field
+            treeField.MethodAtt_DataType_GUID = If(field = "Status" OrElse field = "CrwnCl", text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), float))
+            order += 1 : treeField.MethodAtt_Order = order
+            pm.MethodAttribute.AddMethodAttributeRow(treeField)
+        Next
+        Assert.Equal(0, App.CurrentPELTALINDataInstance.InitializeDatabaseProtocolStructure())
+
+        ' A 0.1 acre plot with two live trees.
+        Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
+            connection.Open()
+            Dim sampleGuid As Guid = Guid.NewGuid()
+            Dim command As New SqlCeCommand("INSERT INTO [Trees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, MacroPlotSize, SnagPlotSize) VALUES (@s, @e, 0.1, 0.1)", connection)
+            command.Parameters.AddWithValue("@s", sampleGuid) : command.Parameters.AddWithValue("@e", visit.SampleEvent_GUID)
+            command.ExecuteNonQuery()
+            For tag As Integer = 1 To 2
+                command = New SqlCeCommand("INSERT INTO [Trees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, SubFrac, DBH) VALUES (@a, @s, @t, 'L', 1, 10)", connection)
+                command.Parameters.AddWithValue("@a", Guid.NewGuid()) : command.Parameters.AddWithValue("@s", sampleGuid) : command.Parameters.AddWithValue("@t", tag)
+                command.ExecuteNonQuery()
+            Next
+        End Using
+
+        builder.chkBoxTrees.Checked = True
+        builder.mndReportsReport_Activate(Nothing, EventArgs.Empty)
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim trees = CType(shown.rView.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumTDDataTable)
+        Assert.Equal(20.0, trees.Single().Mature, 6)
+        shown.Close()
+    End Sub
+
+End Class
