@@ -24,7 +24,8 @@ Public Class FileSystemTools
                     System.IO.File.Copy(myFilePath, strFilePath)
                     Dim myFile As System.Security.AccessControl.FileSecurity = New System.Security.AccessControl.FileSecurity
                     myFile.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(sid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                    System.IO.File.SetAccessControl(strFilePath, myFile)
+                    ' Access rules exist only on Windows; elsewhere the copied file keeps the folder's permissions.
+                    If Environment.OSVersion.Platform = PlatformID.Win32NT Then System.IO.File.SetAccessControl(strFilePath, myFile)
                 End If
             End If
 

@@ -4,7 +4,7 @@ Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
 Imports Xunit
 
-' A method with a text and a number attribute in a new local project; its tables are made by the
+' A method (its row index, a text and a number attribute; Visited per sample) in a new local project; its tables are made by the
 ' data instance from the protocol, and its adapter comes from the instance's factory.
 Public Class CsvImportExportTests
 
@@ -21,8 +21,14 @@ Public Class CsvImportExportTests
         Method = pm.Method.NewMethodRow()
         Method.Method_GUID = Guid.NewGuid() : Method.Method_Name = "Csv Test" : Method.Method_SingleRecord = False
         pm.Method.AddMethodRow(Method)
+        AddAttribute(pm, "Index", 0, "6d218207-f099-4061-b051-6e30108f0e70")
         AddAttribute(pm, "Species", 1, "c9bfcc8a-a245-433d-9476-dc1a67843197")
         AddAttribute(pm, "Height", 2, "8afa371f-6e79-44e2-aa53-a07d8c4e4bc9")
+        Dim visited As PMDataSet.SampleAttributeRow = pm.SampleAttribute.NewSampleAttributeRow()
+        visited.SampleAtt_GUID = Guid.NewGuid() : visited.SampleAtt_Method_GUID = Method.Method_GUID
+        visited.SampleAtt_FieldName = "Visited" : visited.SampleAtt_Order = 0
+        visited.SampleAtt_DataType_GUID = New Guid("429a3dd5-ffc9-48a9-9598-0a6abbc37e1c")
+        pm.SampleAttribute.AddSampleAttributeRow(visited)
         Assert.Equal(0, Instance.InitializeDatabaseProtocolStructure())
     End Sub
 

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
+Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
 Imports Xunit
 
 ''' <summary>
@@ -63,6 +64,60 @@ Public Class LocalDatabaseTests
         Assert.Equal("Burn unit 7", stored.ProjectUnit_Name)
         Assert.Equal(12.5, CDbl(stored.ProjectUnit_Area))
         Assert.Equal(unit.RegistrationUnit_GUID, stored.ProjectUnit_RegistrationUnitGUID)
+    End Sub
+
+    Private Shared Sub AddAttribute(ByVal table As DataTable, ByVal prefix As String, ByVal methodGuid As Guid, ByVal fieldName As String, ByVal dataType As String, ByVal order As Integer)
+        Dim row As DataRow = table.NewRow()
+        row(prefix & "GUID") = Guid.NewGuid()
+        row(prefix & "Method_GUID") = methodGuid
+        row(prefix & "FieldName") = fieldName
+        row(prefix & "Caption") = fieldName
+        row(prefix & "DataType_GUID") = New Guid(dataType)
+        row(prefix & "Order") = order
+        For Each flag As String In {"AllowNull", "LimitToList", "Visible", "Rolldown", "ReadOnly"}
+            If table.Columns.Contains(prefix & flag) Then row(prefix & flag) = (flag = "AllowNull" OrElse flag = "Visible")
+        Next
+        row(prefix & "DataLevel_GUID") = Guid.NewGuid()
+        row(prefix & "Unit_GUID") = Guid.NewGuid()
+        table.Rows.Add(row)
+    End Sub
+
+    <Fact>
+    Public Sub MethodData_IsSavedAndReadBackThroughTheTableAdapter()
+        Dim instance As IDataInstance = OpenWithUnit(NewProjectFile(), "Unit C")
+        Dim protocol As PMDataSet = instance.ProtocolDataInstance.DataSet
+        protocol.EnforceConstraints = False
+        Dim method As PMDataSet.MethodRow = protocol.Method.NewMethodRow()
+        method.Method_GUID = Guid.NewGuid()
+        method.Method_Name = "Tree Count"
+        method("Method_Production") = True
+        method("Method_Retired") = False
+        method("Method_Shape_GUID") = Guid.NewGuid()
+        method("Method_SingleRecord") = False
+        protocol.Method.AddMethodRow(method)
+        AddAttribute(protocol.SampleAttribute, "SampleAtt_", method.Method_GUID, "Visited", "429a3dd5-ffc9-48a9-9598-0a6abbc37e1c", 1)
+        AddAttribute(protocol.MethodAttribute, "MethodAtt_", method.Method_GUID, "Index", "6d218207-f099-4061-b051-6e30108f0e70", 1)
+        AddAttribute(protocol.MethodAttribute, "MethodAtt_", method.Method_GUID, "Height", "8afa371f-6e79-44e2-aa53-a07d8c4e4bc9", 2)
+        Assert.Equal(0, instance.InitializeDatabaseProtocolStructure())
+        Dim sampleEvent As PELTALINDataSet.SampleEventRow = New PELTALINDataSet().SampleEvent.NewSampleEventRow()
+        sampleEvent.SampleEvent_GUID = Guid.NewGuid()
+
+        ' A new sample row is tagged with its event and visited; a new tree row is linked to it.
+        Dim adapter As DataTableTableAdapter = instance.DataTableFactory.GetDataTableTableAdapter(instance.ProtocolDataInstance, method, sampleEvent, instance)
+        Dim sample As DataRow = adapter.SampleAttributeDataTable.NewRow()
+        adapter.SampleAttributeDataTable.Rows.Add(sample)
+        Dim tree As DataRow = adapter.MethodAttributeDataTable.NewRow()
+        tree("Height") = 12.5
+        adapter.MethodAttributeDataTable.Rows.Add(tree)
+        Assert.True(adapter.updateDataTables())
+
+        Dim reread As DataTableTableAdapter = instance.DataTableFactory.GetDataTableTableAdapter(instance.ProtocolDataInstance, method, sampleEvent, instance)
+        Dim storedSample As DataRow = reread.SampleAttributeDataTable.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(sampleEvent.SampleEvent_GUID, storedSample("SampleData_SampleEvent_GUID"))
+        Assert.True(CBool(storedSample("Visited")))
+        Dim storedTree As DataRow = reread.MethodAttributeDataTable.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(12.5, CDbl(storedTree("Height")))
+        Assert.Equal(storedSample(instance.SampleDataPrimaryKeyName), storedTree(instance.AttributeSampleForeignKeyName))
     End Sub
 
 End Class

@@ -80,7 +80,7 @@ Public Class MacroplotAssignmentTool
                     .BringToFront()
                     .Dock = DockStyle.Left
                     .TextAlign = ContentAlignment.MiddleRight
-                    .Text = Format(drwSampleEvent.SampleEvent_Date, "yyyy/MM/dd:")
+                    .Text = Strings.Format(drwSampleEvent.SampleEvent_Date, "yyyy/MM/dd:")
                     .Tag = drwSampleEvent.SampleEvent_GUID
                     .Width = 75
                 End With

@@ -33,7 +33,7 @@ Partial Public Class ProjectManagementMaster
         Try
             ' Users at or above DataEntryWorker lose the New menu, project unit and protocol
             ' imports, and bulk status changes.
-            If My.Application.gbl_UserAccessLevel >= PELTALINUserAccessLevel.DataEntryWorker Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.dbWriter Then
                 mndNew.Visible = False
                 mnbImportProjectUnits.Visible = False
                 mnbImportProtocols.Visible = False

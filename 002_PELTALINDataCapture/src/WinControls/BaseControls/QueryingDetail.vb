@@ -603,7 +603,7 @@ Public Class QueryingDetail
         Try
             ' Access levels at FieldTech or above are the lower-privilege ones; for them the
             ' delete button is only hidden.
-            If My.Application.gbl_UserAccessLevel >= PELTALINDataAccess.UserAccessLevel.FieldTech Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.dbWriter Then
                 Me.btnDeleteQuery.Visible = False
             End If
         Catch ex As Exception

@@ -94,7 +94,7 @@ Public Class SpeciesManagementDetail
         Try
             ' Reader-level users are stopped before the row is touched. The helper only marks the
             ' row, and Save_Changes then writes it.
-            If My.Application.gbl_UserAccessLevel >= PELTALINUserAccessLevel.Reader_Access Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 System.Windows.Forms.MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", _
                                                      Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
                 Return
@@ -115,7 +115,7 @@ Public Class SpeciesManagementDetail
             _CurrentEditRow = Nothing
             ' Reader-level users, meaning this level or higher, keep only the report and export
             ' items. Delete and every item that changes species data are hidden.
-            If My.Application.gbl_UserAccessLevel >= PELTALINUserAccessLevel.Reader_Access Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 mndSpecies.Visible = True
                 MyBase.ShowDeleteMenuButton = False
                 mnbAddAuxSpecies.Visible = False

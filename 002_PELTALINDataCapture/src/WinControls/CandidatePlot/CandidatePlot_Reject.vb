@@ -10,8 +10,8 @@ Namespace WinControls.CandidatePlotReject
         Inherits System.Windows.Forms.Form
 
         Private _CandidatePlotRow As PELTALINDataSet.CandidatePlotRow
-        Private WithEvents btnOK As New Button With {.Text = "OK", .DialogResult = DialogResult.OK}
-        Private txtRejectWhy As New TextBox With {.Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Vertical}
+        Private WithEvents btnOK As New Button With {.Name = "btnOK", .Text = "OK", .DialogResult = DialogResult.OK}
+        Private txtRejectWhy As New TextBox With {.Name = "txtRejectWhy", .Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Vertical}
 
         Public Sub New(ByVal CandidatePlotRow As PELTALINDataSet.CandidatePlotRow)
             _CandidatePlotRow = CandidatePlotRow

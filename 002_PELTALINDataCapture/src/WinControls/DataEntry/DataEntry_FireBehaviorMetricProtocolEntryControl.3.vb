@@ -337,7 +337,7 @@ Partial Public Class DataEntry_FireBehaviorMetricProtocolEntryControl
     Public Overrides Function Save_Changes() As Boolean
         Try
             ' Access levels at or past Reader are refused before anything is ended or written.
-            If My.Application.gbl_UserAccessLevel >= UserAccessLevelEnum.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", _
                                 "User Assigned Reader Role", _
                                  MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -483,7 +483,7 @@ Partial Public Class DataEntry_FireBehaviorMetricProtocolEntryControl
                                        Handles btnClearMethod.Activate
         ' Readers are stopped before the confirmation prompt, so they are never offered the
         ' delete.
-        If My.Application.gbl_UserAccessLevel >= UserAccessLevelEnum.Reader Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", _
                             "User Assigned Reader Role", _
                              MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -2,6 +2,7 @@ Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess.DataTableTableAdapter
 Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls
 Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls.MethodDataEntryLauncher
+Imports AttributeType = PELTALIN.ClassLibrary.WinControls.MethodEntryControls.MethodDataEntryLauncher.AttributeType
 Imports PELTALIN.ErrorModule.ExceptionHandling
 Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
 Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess.PMDataSet

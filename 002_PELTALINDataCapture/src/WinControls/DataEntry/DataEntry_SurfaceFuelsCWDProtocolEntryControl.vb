@@ -1,5 +1,6 @@
 Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl
 Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls.MethodDataEntryLauncher
+Imports AttributeType = PELTALIN.ClassLibrary.WinControls.MethodEntryControls.MethodDataEntryLauncher.AttributeType
 Imports PELTALIN.ErrorModule
 
 Namespace WinControls.DataEntry
@@ -734,7 +735,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
         Try
             ' Access levels are compared numerically: Reader and any level above it are refused,
             ' and nothing is saved.
-            If My.Application.gbl_UserAccessLevel >= UserAccess.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 'Users with reader role can not save changes
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Save_Changes = False
@@ -896,7 +897,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         ' Same access rule as Save_Changes, checked before the confirmation so readers never see
         ' it.
-        If My.Application.gbl_UserAccessLevel >= UserAccess.Reader Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             'Users with reader role can not save changes
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub

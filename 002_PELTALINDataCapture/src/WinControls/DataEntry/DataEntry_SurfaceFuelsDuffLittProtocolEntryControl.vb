@@ -600,7 +600,7 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
         Try
             ' Access levels below Reader may save. Reader and anything numerically higher are
             ' refused.
-            If My.Application.gbl_UserAccessLevel < PELTALINCriteriaValidation.UserCriteriaValidation.AccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
                 If HasErrors() Then
                     MessageBox.Show("The form has errors." & System.Environment.NewLine & "Save cannot be committed until all the errors on the form have been resolved.", _ProtocolRow.Protocol_Name & " has Errors", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
@@ -729,7 +729,7 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
 
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         'cancel destroy procedure if read only role is encountered
-        If My.Application.gbl_UserAccessLevel >= PELTALINCriteriaValidation.UserCriteriaValidation.AccessLevel.Reader Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             Try

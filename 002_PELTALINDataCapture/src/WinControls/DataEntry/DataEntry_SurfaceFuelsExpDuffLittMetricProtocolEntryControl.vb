@@ -558,7 +558,7 @@ Namespace WinControls.DataEntry
 
                 ' Access-level check comes first, so a Reader gets this message even when the form
                 ' has errors.
-                If My.Application.gbl_UserAccessLevel >= PELTALINDataAccess.DataAccessLevel.Reader Then
+                If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                     MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
                 End If
@@ -695,7 +695,7 @@ Namespace WinControls.DataEntry
 
         Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As EventArgs) Handles btnClearMethod.Activate
             ' Readers are stopped before the confirmation dialog appears.
-            If My.Application.gbl_UserAccessLevel >= PELTALINDataAccess.DataAccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             End If

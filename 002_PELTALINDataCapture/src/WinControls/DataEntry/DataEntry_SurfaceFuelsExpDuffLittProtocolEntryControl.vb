@@ -654,7 +654,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
         Try
 
             'verify the user has permsiion to access the database. 
-            If My.Application.gbl_UserAccessLevel >= AccessLevelManager.AccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
@@ -792,7 +792,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
 
 
         'verify the user has permsiion to access the database. 
-        If My.Application.gbl_UserAccessLevel >= AccessLevelManager.AccessLevel.Reader Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If

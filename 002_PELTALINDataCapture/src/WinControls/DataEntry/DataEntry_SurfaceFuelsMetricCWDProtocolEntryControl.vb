@@ -725,7 +725,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
         Try
             ' Access levels compare numerically. Reader and any higher value are refused, so lower
             ' values carry more rights. btnClearMethod uses the same boundary from the other side.
-            If My.Application.gbl_UserAccessLevel >= AccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
@@ -863,7 +863,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
 
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         ' Make sure the user has the correct permissions to delete the data.
-        If My.Application.gbl_UserAccessLevel < AccessLevel.Reader Then
+        If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
             Try
                 Dim preCursor As Cursor = Cursor.Current
                 Try
@@ -903,7 +903,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             ' Import and export run only after a successful save. A Reader user or a form with
             ' errors stops here.
             If Not Save_Changes() Then Exit Sub
-            If Utils.CsvImportExport.ImportCsv(_1000HrMethodRow.Method_GUID, _
+            If ClassLibrary.Utils.CsvImportExport.ImportCsv(_1000HrMethodRow.Method_GUID, _
                                                My.Application.CurrentPELTALINDataInstance, _
                                                _1000HrTableAdapter, Nothing, 0, 0) Then
                 ' After an import the toggle is forced on and BeginCollection runs, so an empty
@@ -921,7 +921,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
     Private Sub mnbCsvExport_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbCsvExport.Activate
         Try
             If Not Save_Changes() Then Exit Sub
-            Utils.CsvImportExport.ExportCsv(My.Application.gbl_RegistrationUnitGUID, _
+            ClassLibrary.Utils.CsvImportExport.ExportCsv(My.Application.gbl_RegistrationUnitGUID, _
                                             _1000HrMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, _
                                                _1000HrTableAdapter, My.Application.gbl_UserAccessLevel, Nothing, Nothing, False, 0)
         Catch ex As Exception

@@ -673,7 +673,7 @@ Namespace WinControls.DataEntry
         Public Overrides Function Save_Changes() As Boolean
             Try
                 '*** permissions check
-                If My.Application.gbl_UserAccessLevel >= PELTALIN.DataAccessModule.PELTALINDataAccess.UserRole.PELTALINRole.DataEntry Then
+                If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
 
                     'User Role: Reader
                     MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -802,7 +802,7 @@ Namespace WinControls.DataEntry
 
         Private Sub btnClearMethod_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
             '*** permissions check
-            If My.Application.gbl_UserAccessLevel >= PELTALIN.DataAccessModule.PELTALINDataAccess.UserRole.PELTALINRole.DataEntry Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
 
                 'User Role: Reader
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)

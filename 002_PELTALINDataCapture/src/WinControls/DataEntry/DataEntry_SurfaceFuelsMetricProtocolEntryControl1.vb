@@ -5,7 +5,7 @@ Imports ExceptionHandling = PELTALIN.ErrorModule.ExceptionHandling
 Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls
 Imports PELTALIN.ClassLibrary.WinControls
 Imports PELTALIN.ClassLibrary.Utils
-Imports PELTALIN.DataCapture.Utils
+' DataGridView_Helpers is taken from PELTALIN.ClassLibrary.Utils (the same search as the copy in PELTALIN.DataCapture.Utils).
 
 Namespace WinControls.DataEntry
 Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1

@@ -611,7 +611,7 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
     Public Overrides Function Save_Changes() As Boolean
         Try
             ' Any access level at or above Reader is refused before validation runs.
-            If My.Application.gbl_UserAccessLevel >= PELTALIN.DataAccessModule.ProtocolManagerDataAccess.AppUserAuthorizationScheme.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show( _
                     "Users assigned the Reader role cannot save changes to the database.", _
                     "User Assigned Reader Role", _
@@ -741,7 +741,7 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
     End Sub
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         ' The Reader check runs before the confirmation, so read-only users are never asked.
-        If My.Application.gbl_UserAccessLevel >= PELTALIN.DataAccessModule.ProtocolManagerDataAccess.AppUserAuthorizationScheme.Reader Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show( _
                         "Users assigned the Reader role cannot save changes to the database.", _
                         "User Assigned Reader Role", _

@@ -562,7 +562,7 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
 
             ' Only access levels numerically below Reader may save; Reader and any higher value
             ' are turned away with a message.
-            If Not (My.Application.gbl_UserAccessLevel < DataAccessModule.PELTALINDataAccess.eLevel.Reader) Then
+            If Not (My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader) Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
@@ -697,7 +697,7 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
 
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         ' The role check runs before the confirmation, so a Reader is never asked.
-        If Not (My.Application.gbl_UserAccessLevel < DataAccessModule.PELTALINDataAccess.eLevel.Reader) Then
+        If Not (My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader) Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

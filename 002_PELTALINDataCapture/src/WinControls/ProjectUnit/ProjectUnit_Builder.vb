@@ -459,7 +459,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
             Dim str_ConfirmDeletion As String
             ' Only access levels numerically below Reader may change data; Reader and any higher
             ' value get the message instead.
-            If My.Application.gbl_UserAccessLevel < Utils.Enumerators.UserAccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
 
 
                 If Me.lstvMonitoringStatus.SelectedItems.Count = 1 Then
@@ -732,7 +732,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
         Try
             Dim str_ConfirmDeletion As String
 
-            If My.Application.gbl_UserAccessLevel < Utils.Enumerators.UserAccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
 
                 If Me.lstvCandidatePlots.SelectedItems.Count = 1 Then
                     Dim row_CurrentItem As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.CandidatePlotRow = CType(Me.lstvCandidatePlots.SelectedItems(0).Tag, DataAccessModule.PELTALINDataAccess.PELTALINDataSet.CandidatePlotRow)
@@ -1300,7 +1300,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
     Public Overrides Function Save_Changes() As Boolean
         Try
             ' Same access rule as the delete handlers: values below Reader may save.
-            If My.Application.gbl_UserAccessLevel < Utils.Enumerators.UserAccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
 
                 ' A row that is already deleted or detached has nothing left to save, so this
                 ' reports success without touching the database.
@@ -1363,7 +1363,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
         Dim str_ProjectUnitDeletionConfirmation As New System.Text.StringBuilder
 
         Try
-            If My.Application.gbl_UserAccessLevel < Utils.Enumerators.UserAccessLevel.Reader Then
+            If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
 
                 If Me._ProjectUnitRow.RowState = DataRowState.Deleted Or Me._ProjectUnitRow.RowState = DataRowState.Detached Then
                     Return True

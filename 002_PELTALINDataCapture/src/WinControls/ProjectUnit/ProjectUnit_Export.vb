@@ -43,20 +43,24 @@ Public Class ProjectUnit_Export
     End Sub
 
     ''' <summary>
-    ''' The GUID lists GetExport takes: the checked project units, and the checked macro plots
-    ''' together with every plot of a checked project unit (GetExport exports only the plots named).
+    ''' Writes the export file: the chosen project units, and the chosen macro plots together with
+    ''' every plot of a chosen project unit (GetExport exports only the plots it is given). Returns
+    ''' False, writing nothing, when that leaves no macro plot.
     ''' </summary>
-    Friend Shared Sub GetSelection(ByVal dataSet As PELTALINDataSet, ByVal projectUnitGuids As List(Of Guid), ByVal macroPlotGuids As List(Of Guid),
-                                   ByRef projectUnitString As String, ByRef macroPlotString As String)
+    Friend Shared Function WriteExport(ByVal fileName As String, ByVal projectUnitGuids As List(Of Guid), ByVal macroPlotGuids As List(Of Guid)) As Boolean
+        Dim dataInstance As IDataInstance = My.Application.CurrentPELTALINDataInstance
         Dim plots As New List(Of Guid)(macroPlotGuids)
         For Each projectUnitGuid As Guid In projectUnitGuids
-            For Each link As PELTALINDataSet.MM_ProjectUnit_MacroPlotRow In dataSet.ProjectUnit.FindByProjectUnit_GUID(projectUnitGuid).GetMM_ProjectUnit_MacroPlotRows
+            For Each link As PELTALINDataSet.MM_ProjectUnit_MacroPlotRow In dataInstance.DataSet.ProjectUnit.FindByProjectUnit_GUID(projectUnitGuid).GetMM_ProjectUnit_MacroPlotRows
                 If link.RowState <> DataRowState.Deleted AndAlso Not plots.Contains(link.MM_MacroPlot_GUID) Then plots.Add(link.MM_MacroPlot_GUID)
             Next
         Next
-        projectUnitString = String.Join(",", projectUnitGuids.ConvertAll(Function(g) g.ToString).ToArray)
-        macroPlotString = String.Join(",", plots.ConvertAll(Function(g) g.ToString).ToArray)
-    End Sub
+        If plots.Count = 0 Then Return False
+        Dim export As DataAccessModule.PELTALINExportImport = dataInstance.GetExport(dataInstance.ConnectionString, Nothing,
+            String.Join(",", projectUnitGuids.ConvertAll(Function(g) g.ToString).ToArray), String.Join(",", plots.ConvertAll(Function(g) g.ToString).ToArray), Nothing)
+        XMLTools.WriteDatasetXMLFile(export, fileName)
+        Return True
+    End Function
 
     Private Sub btnExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExport.Click
         Try
@@ -72,22 +76,16 @@ Public Class ProjectUnit_Export
                 MsgBox("Choose at least one project unit or macro plot to export.", MsgBoxStyle.Exclamation, Me.Text)
                 Return
             End If
-            Dim projectUnitString As String = Nothing
-            Dim macroPlotString As String = Nothing
-            Dim dataInstance As IDataInstance = My.Application.CurrentPELTALINDataInstance
-            GetSelection(dataInstance.DataSet, projectUnitGuids, macroPlotGuids, projectUnitString, macroPlotString)
-            If macroPlotString = String.Empty Then
-                MsgBox("The chosen project units hold no macro plots.", MsgBoxStyle.Exclamation, Me.Text)
-                Return
-            End If
-
             Using dlgSave As New SaveFileDialog With {.Filter = "PELTALIN XML Data Export(*.xml)|*.xml|All Files(*.*)|*.*", .DefaultExt = ".xml",
                                                      .FileName = "PELTALIN_" & My.Application.gbl_RegistrationUnitRow.RegistrationUnit_Name & "_Export.xml"}
                 If dlgSave.ShowDialog() <> DialogResult.OK Then Return
                 Cursor.Current = Cursors.WaitCursor
-                Dim export As DataAccessModule.PELTALINExportImport = dataInstance.GetExport(dataInstance.ConnectionString, Nothing, projectUnitString, macroPlotString, Nothing)
-                XMLTools.WriteDatasetXMLFile(export, dlgSave.FileName)
+                Dim written As Boolean = WriteExport(dlgSave.FileName, projectUnitGuids, macroPlotGuids)
                 Cursor.Current = Cursors.Default
+                If Not written Then
+                    MsgBox("The chosen project units hold no macro plots.", MsgBoxStyle.Exclamation, Me.Text)
+                    Return
+                End If
             End Using
             MsgBox("Export complete.", MsgBoxStyle.Information, Me.Text)
             Me.Close()

@@ -15,9 +15,9 @@ Public Class ProjectUnit_Import
 
     Private _FilePath As String
     Private _ImportDataSet As PELTALINExportImport
-    Private trvImport As New ProjectNavigationImportTreeView With {.Dock = DockStyle.Fill}
+    Private trvImport As New ProjectNavigationImportTreeView With {.Name = "trvImport", .Dock = DockStyle.Fill}
     Private chkImportSettings As New CheckBox With {.Text = "Import view settings?", .AutoSize = True}
-    Private WithEvents btnImport As New Button With {.Text = "Import", .AutoSize = True}
+    Private WithEvents btnImport As New Button With {.Name = "btnImport", .Text = "Import", .AutoSize = True}
 
     Public Sub New(ByVal dataFile As String)
         _FilePath = dataFile

@@ -349,7 +349,7 @@ Partial Public Class QueryBuilder
         Catch ex As Exception
             ' The exception is logged and not rethrown, so the caller receives Nothing. A failure
             ' before binding leaves the grid on its previous source.
-            ex.LogExceptionInFunction(False)
+            ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
     End Function
 

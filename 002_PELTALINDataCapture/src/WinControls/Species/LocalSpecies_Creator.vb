@@ -134,7 +134,7 @@ Public Class LocalSpecies_Creator
         Try
             ' Every level at or above Reader is refused, so more privileged roles must have lower
             ' values in AccessRole. Exit Try skips the save without closing the form.
-            If My.Application.gbl_UserAccessLevel >= PELTALINDataAccess.AccessRole.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Try
             End If

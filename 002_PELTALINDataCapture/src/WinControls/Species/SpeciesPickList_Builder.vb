@@ -116,7 +116,7 @@ Public Class SpeciesPickList_Builder
     Private Sub btnRemoveSelectedSpecies_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRemoveSelectedSpecies.Click
         Try
             ' Any access level at or above Reader is treated as read-only for this action.
-            If My.Application.gbl_UserAccessLevel >= PELTALIN.DataCapture.UserAccounts.AccountOperations.AccessLevels.Reader Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If

@@ -9,6 +9,9 @@ Namespace WinControls.TreeNodes
 Public Class ProjectUnitImportNode
     Inherits DataRowImportTreeNode
 
+    Private _DataRow As PELTALINExportImport.ProjectUnitRow
+    Private _PELTALINDataSet As PELTALINExportImport
+
 
 #Region "Constructor"
     Public Sub New(ByVal ProjectUnitDataRow As PELTALINExportImport.ProjectUnitRow, ByRef ProjNavTreeView As ProjectNavigationImportTreeView)

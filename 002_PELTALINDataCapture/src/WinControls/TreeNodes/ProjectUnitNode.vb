@@ -7,6 +7,8 @@ Namespace WinControls.TreeNodes
     Public Class ProjectUnitNode
         Inherits DataRowTreeNode
 
+        Private _DataRow As PELTALINDataAccess.PELTALINDataSet.ProjectUnitRow
+        Private _PELTALINDataSet As PELTALINDataAccess.PELTALINDataSet
 
 #Region "Constructors"
         ''' <summary>
@@ -56,7 +58,7 @@ Namespace WinControls.TreeNodes
                     ' Only M_MacroPlot children are supported. Any other child type leaves the
                     ' node with no children and no expander.
                     Select Case MyBase.ChildType
-                        Case PELTALINElement.M_MacroPlot
+                        Case PELTALINElement.MacroPlot
                             RefreshMacroPlotChildren(refreshIfNotExpanded)
                         Case Else
                             Me.Nodes.Clear()
@@ -87,7 +89,7 @@ Namespace WinControls.TreeNodes
                     End If
                 Else
                     Select Case MyBase.ChildType
-                        Case PELTALINElement.M_MacroPlot
+                        Case PELTALINElement.MacroPlot
                             ExpandMacroPlotChildren()
                         Case Else
                             Me.Nodes.Clear()
@@ -106,7 +108,7 @@ Namespace WinControls.TreeNodes
                 ' Unlike ExpandNode, this does not depend on IsExpanded, so it always builds the
                 ' MacroPlot children.
                 Select Case MyBase.ChildType
-                    Case PELTALINElement.M_MacroPlot
+                    Case PELTALINElement.MacroPlot
                         CheckMacroPlotChildren()
                     Case Else
                         Me.Nodes.Clear()

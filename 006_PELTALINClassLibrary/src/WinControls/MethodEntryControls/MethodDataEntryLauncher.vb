@@ -23,8 +23,12 @@ Namespace WinControls.MethodEntryControls
             SampleAttributes = SampleAttribute
             SampleAttributeType = SampleAttribute
             SampleLevel = SampleAttribute
+            SAMPLE_ATTRIBUTE = SampleAttribute
             Method = MethodAttribute
+            METHOD_ATTRIBUTE = MethodAttribute
             ProtocolMethodAttributeType = MethodAttribute
+            Protocol = Automatic
+            Custom = Automatic
             BooleanType = Automatic
             StringType = Automatic
         End Enum
