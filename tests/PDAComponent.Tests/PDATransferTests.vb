@@ -9,8 +9,10 @@ Imports Xunit
 ' PELTALIN tables, Schema_Def with the two columns NewPDA reads) and carried to the stand-in device
 ' and back.
 Public Class PDATransferTests
+    Implements IDisposable
     Private ReadOnly Device As String = Path.Combine(Path.GetTempPath(), "pda-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly Instance As New OfflineInstance
+    Private ReadOnly ProjectFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sdf")
+    Private ReadOnly Instance As New OfflineInstance(ProjectFile)
     Private ReadOnly SampleEvent As PELTALINDataSet.SampleEventRow
 
     ' The device program PDA_IO.exe as the test plays it: an _IN file becomes the device database,
@@ -25,8 +27,7 @@ Public Class PDATransferTests
     ' project file, so nothing asks for a server.
     Private Class OfflineInstance
         Inherits PELTALINDataInstance
-        Public Sub New()
-            Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sdf")
+        Public Sub New(file As String)
             SqlCeTools.CreateDatabase(file)
             DataSet = New PELTALINDataSet
             ProtocolDataInstance = New PELTALIN.DataAccessModule.ProtocolManagerDataAccess.PMLiteDataInstance(New SqlCEDatabaseInfoObject(file))
@@ -61,6 +62,11 @@ Public Class PDATransferTests
         Dim link = pm.MM_Protocol_Method.NewMM_Protocol_MethodRow()
         link.MM_Protocol_GUID = Guid.NewGuid() : link.MM_Method_GUID = New Guid("393A5918-21AB-4380-8150-3259F777409C")
         pm.MM_Protocol_Method.AddMM_Protocol_MethodRow(link)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Device, True)
+        File.Delete(ProjectFile)
     End Sub
 
     Private Function DeviceFile(name As String) As String

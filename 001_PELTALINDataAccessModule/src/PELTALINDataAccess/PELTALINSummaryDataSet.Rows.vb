@@ -9432,10 +9432,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property Quadrat() As String
+        Public Property Quadrat() As Integer
             Get
                 Try 
-                    Return CType(Me(Me.tableCF_Data.QuadratColumn),String)
+                    Return CType(Me(Me.tableCF_Data.QuadratColumn),Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'Quadrat' in table 'CF_Data' is DBNull.", e)
                 End Try
@@ -23443,6 +23443,90 @@ Partial Public Class PELTALINSummaryDataSet
         
         Public Sub SetDescriptionNull()
             Me(Me.tablePilotSamp_Data.DescriptionColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property Quad1Sum() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tablePilotSamp_Data.Quad1SumColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Quad1Sum' in table 'PilotSamp_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePilotSamp_Data.Quad1SumColumn) = value
+            End Set
+        End Property
+        
+        Public Function IsQuad1SumNull() As Boolean
+            Return Me.IsNull(Me.tablePilotSamp_Data.Quad1SumColumn)
+        End Function
+        
+        Public Sub SetQuad1SumNull()
+            Me(Me.tablePilotSamp_Data.Quad1SumColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property Quad2Sum() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tablePilotSamp_Data.Quad2SumColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Quad2Sum' in table 'PilotSamp_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePilotSamp_Data.Quad2SumColumn) = value
+            End Set
+        End Property
+        
+        Public Function IsQuad2SumNull() As Boolean
+            Return Me.IsNull(Me.tablePilotSamp_Data.Quad2SumColumn)
+        End Function
+        
+        Public Sub SetQuad2SumNull()
+            Me(Me.tablePilotSamp_Data.Quad2SumColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property Quad3Sum() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tablePilotSamp_Data.Quad3SumColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Quad3Sum' in table 'PilotSamp_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePilotSamp_Data.Quad3SumColumn) = value
+            End Set
+        End Property
+        
+        Public Function IsQuad3SumNull() As Boolean
+            Return Me.IsNull(Me.tablePilotSamp_Data.Quad3SumColumn)
+        End Function
+        
+        Public Sub SetQuad3SumNull()
+            Me(Me.tablePilotSamp_Data.Quad3SumColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property Quad4Sum() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tablePilotSamp_Data.Quad4SumColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Quad4Sum' in table 'PilotSamp_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePilotSamp_Data.Quad4SumColumn) = value
+            End Set
+        End Property
+        
+        Public Function IsQuad4SumNull() As Boolean
+            Return Me.IsNull(Me.tablePilotSamp_Data.Quad4SumColumn)
+        End Function
+        
+        Public Sub SetQuad4SumNull()
+            Me(Me.tablePilotSamp_Data.Quad4SumColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -47079,6 +47163,153 @@ Partial Public Class PELTALINSummaryDataSet
         
         Public Sub SetPointNull()
             Me(Me.tableCoverPointsLayer_Data.PointColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property TopCan() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.TopCanColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TopCan' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.TopCanColumn) = value
+            End Set
+        End Property
+        
+        Public Function IsTopCanNull() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.TopCanColumn)
+        End Function
+        
+        Public Sub SetTopCanNull()
+            Me(Me.tableCoverPointsLayer_Data.TopCanColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property LowCan1() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.LowCan1Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LowCan1' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.LowCan1Column) = value
+            End Set
+        End Property
+        
+        Public Function IsLowCan1Null() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan1Column)
+        End Function
+        
+        Public Sub SetLowCan1Null()
+            Me(Me.tableCoverPointsLayer_Data.LowCan1Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property LowCan2() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.LowCan2Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LowCan2' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.LowCan2Column) = value
+            End Set
+        End Property
+        
+        Public Function IsLowCan2Null() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan2Column)
+        End Function
+        
+        Public Sub SetLowCan2Null()
+            Me(Me.tableCoverPointsLayer_Data.LowCan2Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property LowCan3() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.LowCan3Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LowCan3' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.LowCan3Column) = value
+            End Set
+        End Property
+        
+        Public Function IsLowCan3Null() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan3Column)
+        End Function
+        
+        Public Sub SetLowCan3Null()
+            Me(Me.tableCoverPointsLayer_Data.LowCan3Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property LowCan4() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.LowCan4Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LowCan4' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.LowCan4Column) = value
+            End Set
+        End Property
+        
+        Public Function IsLowCan4Null() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan4Column)
+        End Function
+        
+        Public Sub SetLowCan4Null()
+            Me(Me.tableCoverPointsLayer_Data.LowCan4Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property LowCan5() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.LowCan5Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LowCan5' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.LowCan5Column) = value
+            End Set
+        End Property
+        
+        Public Function IsLowCan5Null() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan5Column)
+        End Function
+        
+        Public Sub SetLowCan5Null()
+            Me(Me.tableCoverPointsLayer_Data.LowCan5Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        Public Property SoilSurf() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCoverPointsLayer_Data.SoilSurfColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'SoilSurf' in table 'CoverPointsLayer_Data' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCoverPointsLayer_Data.SoilSurfColumn) = value
+            End Set
+        End Property
+        
+        Public Function IsSoilSurfNull() As Boolean
+            Return Me.IsNull(Me.tableCoverPointsLayer_Data.SoilSurfColumn)
+        End Function
+        
+        Public Sub SetSoilSurfNull()
+            Me(Me.tableCoverPointsLayer_Data.SoilSurfColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     

@@ -8418,7 +8418,7 @@ Partial Public Class PELTALINSummaryDataSet
             Me.Rows.Add(row)
         End Sub
         
-        Public Overloads Function AddCF_DataRow(ByVal Strata As String, ByVal PlotCount As Integer, ByVal RegUnit As String, ByVal ProjUnit As String, ByVal Macroplot_GUID As System.Guid, ByVal Macroplot As String, ByVal MonStatusOrd As Integer, ByVal MonStatus As String, ByVal NumTran As Integer, ByVal NumQuadTran As Double, ByVal Transect As Integer, ByVal Quadrat As String, ByVal Item As String, ByVal Status As String, ByVal TypeCov As String, ByVal Spp_GUID As System.Guid, ByVal Cover As Double, ByVal NRF As Double, ByVal Height As Double) As CF_DataRow
+        Public Overloads Function AddCF_DataRow(ByVal Strata As String, ByVal PlotCount As Integer, ByVal RegUnit As String, ByVal ProjUnit As String, ByVal Macroplot_GUID As System.Guid, ByVal Macroplot As String, ByVal MonStatusOrd As Integer, ByVal MonStatus As String, ByVal NumTran As Integer, ByVal NumQuadTran As Double, ByVal Transect As Integer, ByVal Quadrat As Integer, ByVal Item As String, ByVal Status As String, ByVal TypeCov As String, ByVal Spp_GUID As System.Guid, ByVal Cover As Double, ByVal NRF As Double, ByVal Height As Double) As CF_DataRow
             Dim rowCF_DataRow As CF_DataRow = CType(Me.NewRow,CF_DataRow)
             Dim columnValuesArray() As Object = New Object() {Strata, PlotCount, RegUnit, ProjUnit, Macroplot_GUID, Macroplot, MonStatusOrd, MonStatus, NumTran, NumQuadTran, Transect, Quadrat, Item, Status, TypeCov, Spp_GUID, Cover, NRF, Height}
             rowCF_DataRow.ItemArray = columnValuesArray
@@ -8481,7 +8481,7 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnNumQuadTran)
             Me.columnTransect = New Global.System.Data.DataColumn("Transect", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTransect)
-            Me.columnQuadrat = New Global.System.Data.DataColumn("Quadrat", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnQuadrat = New Global.System.Data.DataColumn("Quadrat", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnQuadrat)
             Me.columnItem = New Global.System.Data.DataColumn("Item", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnItem)
@@ -15870,6 +15870,14 @@ Partial Public Class PELTALINSummaryDataSet
         
         Private columnDescription As Global.System.Data.DataColumn
         
+        Private columnQuad1Sum As Global.System.Data.DataColumn
+        
+        Private columnQuad2Sum As Global.System.Data.DataColumn
+        
+        Private columnQuad3Sum As Global.System.Data.DataColumn
+        
+        Private columnQuad4Sum As Global.System.Data.DataColumn
+        
         Public Event PilotSamp_DataRowChanging As PilotSamp_DataRowChangeEventHandler
         
         Public Event PilotSamp_DataRowChanged As PilotSamp_DataRowChangeEventHandler
@@ -16045,6 +16053,30 @@ Partial Public Class PELTALINSummaryDataSet
             End Get
         End Property
         
+        Public ReadOnly Property Quad1SumColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuad1Sum
+            End Get
+        End Property
+        
+        Public ReadOnly Property Quad2SumColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuad2Sum
+            End Get
+        End Property
+        
+        Public ReadOnly Property Quad3SumColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuad3Sum
+            End Get
+        End Property
+        
+        Public ReadOnly Property Quad4SumColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuad4Sum
+            End Get
+        End Property
+        
         Public ReadOnly Property Count() As Integer
             Get
                 Return Me.Rows.Count
@@ -16103,6 +16135,10 @@ Partial Public Class PELTALINSummaryDataSet
             Me.columnEndDy = MyBase.Columns("EndDy")
             Me.columnDatePrec = MyBase.Columns("DatePrec")
             Me.columnDescription = MyBase.Columns("Description")
+            Me.columnQuad1Sum = MyBase.Columns("Quad1Sum")
+            Me.columnQuad2Sum = MyBase.Columns("Quad2Sum")
+            Me.columnQuad3Sum = MyBase.Columns("Quad3Sum")
+            Me.columnQuad4Sum = MyBase.Columns("Quad4Sum")
         End Sub
         
         Private Sub InitClass()
@@ -16152,6 +16188,14 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnDatePrec)
             Me.columnDescription = New Global.System.Data.DataColumn("Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDescription)
+            Me.columnQuad1Sum = New Global.System.Data.DataColumn("Quad1Sum", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuad1Sum)
+            Me.columnQuad2Sum = New Global.System.Data.DataColumn("Quad2Sum", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuad2Sum)
+            Me.columnQuad3Sum = New Global.System.Data.DataColumn("Quad3Sum", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuad3Sum)
+            Me.columnQuad4Sum = New Global.System.Data.DataColumn("Quad4Sum", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuad4Sum)
         End Sub
         
         Public Function NewPilotSamp_DataRow() As PilotSamp_DataRow
@@ -31135,6 +31179,20 @@ Partial Public Class PELTALINSummaryDataSet
         
         Private columnPoint As Global.System.Data.DataColumn
         
+        Private columnTopCan As Global.System.Data.DataColumn
+        
+        Private columnLowCan1 As Global.System.Data.DataColumn
+        
+        Private columnLowCan2 As Global.System.Data.DataColumn
+        
+        Private columnLowCan3 As Global.System.Data.DataColumn
+        
+        Private columnLowCan4 As Global.System.Data.DataColumn
+        
+        Private columnLowCan5 As Global.System.Data.DataColumn
+        
+        Private columnSoilSurf As Global.System.Data.DataColumn
+        
         Public Event CoverPointsLayer_DataRowChanging As CoverPointsLayer_DataRowChangeEventHandler
         
         Public Event CoverPointsLayer_DataRowChanged As CoverPointsLayer_DataRowChangeEventHandler
@@ -31244,6 +31302,48 @@ Partial Public Class PELTALINSummaryDataSet
             End Get
         End Property
         
+        Public ReadOnly Property TopCanColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTopCan
+            End Get
+        End Property
+        
+        Public ReadOnly Property LowCan1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowCan1
+            End Get
+        End Property
+        
+        Public ReadOnly Property LowCan2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowCan2
+            End Get
+        End Property
+        
+        Public ReadOnly Property LowCan3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowCan3
+            End Get
+        End Property
+        
+        Public ReadOnly Property LowCan4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowCan4
+            End Get
+        End Property
+        
+        Public ReadOnly Property LowCan5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLowCan5
+            End Get
+        End Property
+        
+        Public ReadOnly Property SoilSurfColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSoilSurf
+            End Get
+        End Property
+        
         Public ReadOnly Property Count() As Integer
             Get
                 Return Me.Rows.Count
@@ -31291,6 +31391,13 @@ Partial Public Class PELTALINSummaryDataSet
             Me.columnNumPtsTran = MyBase.Columns("NumPtsTran")
             Me.columnTransect = MyBase.Columns("Transect")
             Me.columnPoint = MyBase.Columns("Point")
+            Me.columnTopCan = MyBase.Columns("TopCan")
+            Me.columnLowCan1 = MyBase.Columns("LowCan1")
+            Me.columnLowCan2 = MyBase.Columns("LowCan2")
+            Me.columnLowCan3 = MyBase.Columns("LowCan3")
+            Me.columnLowCan4 = MyBase.Columns("LowCan4")
+            Me.columnLowCan5 = MyBase.Columns("LowCan5")
+            Me.columnSoilSurf = MyBase.Columns("SoilSurf")
         End Sub
         
         Private Sub InitClass()
@@ -31318,6 +31425,20 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnTransect)
             Me.columnPoint = New Global.System.Data.DataColumn("Point", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPoint)
+            Me.columnTopCan = New Global.System.Data.DataColumn("TopCan", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTopCan)
+            Me.columnLowCan1 = New Global.System.Data.DataColumn("LowCan1", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLowCan1)
+            Me.columnLowCan2 = New Global.System.Data.DataColumn("LowCan2", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLowCan2)
+            Me.columnLowCan3 = New Global.System.Data.DataColumn("LowCan3", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLowCan3)
+            Me.columnLowCan4 = New Global.System.Data.DataColumn("LowCan4", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLowCan4)
+            Me.columnLowCan5 = New Global.System.Data.DataColumn("LowCan5", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLowCan5)
+            Me.columnSoilSurf = New Global.System.Data.DataColumn("SoilSurf", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSoilSurf)
         End Sub
         
         Public Function NewCoverPointsLayer_DataRow() As CoverPointsLayer_DataRow
