@@ -28,7 +28,7 @@ Public Class AnalysisTests
         data.ProjectUnit.AddProjectUnitRow(projectUnit)
         Dim status = data.MonitoringStatus.NewMonitoringStatusRow()
         status.MonitoringStatus_GUID = Guid.NewGuid() : status.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID
-        status.MonitoringStatus_Base = "PreBurn" : status.MonitoringStatus_Order = 1
+        status.MonitoringStatus_Name = "PreBurn" : status.MonitoringStatus_Order = 1
         data.MonitoringStatus.AddMonitoringStatusRow(status)
         Dim plot = data.MacroPlot.NewMacroPlotRow()
         plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 1" : plot.MacroPlot_RegistrationUnit_GUID = unit.RegistrationUnit_GUID
@@ -134,7 +134,8 @@ Public Class AnalysisTests
         builder.mndReportsReport_Activate(Nothing, EventArgs.Empty)
 
         Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
-        Dim trees = CType(shown.rView.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumTDDataTable)
+        Dim viewer = shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single()
+        Dim trees = CType(viewer.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumTDDataTable)
         Assert.Equal(20.0, trees.Single().Mature, 6)
         shown.Close()
     End Sub
