@@ -621,8 +621,13 @@ namespace System.Data.SqlServerCe
         protected override DataTable GetSchemaTable(DbCommand sourceCommand)
         {
             // Catalog and schema names would give "main".[table], which Compact never sends.
+            // Compact describes a SELECT whose parameters have no values yet; SQLite binds every one,
+            // so a copy of the command gets NULL for each parameter its text names and it lacks.
+            var command = (SqlCeCommand)((SqlCeCommand)sourceCommand).Clone();
+            foreach (Match m in Regex.Matches(Regex.Replace(command.CommandText, @"'(?:[^']|'')*'", ""), @"@\w+"))
+                if (!command.Parameters.Contains(m.Value)) command.Parameters.Add(new SqlCeParameter(m.Value, DBNull.Value));
             DataTable schema;
-            using (var r = ((SqlCeCommand)sourceCommand).ExecuteReader(CommandBehavior.SchemaOnly | CommandBehavior.KeyInfo))
+            using (var r = command.ExecuteReader(CommandBehavior.SchemaOnly | CommandBehavior.KeyInfo))
                 schema = r.GetSchemaTable();
             foreach (string c in new[] { "BaseCatalogName", "BaseSchemaName", "BaseServerName" })
                 if (schema.Columns.Contains(c)) { schema.Columns[c].ReadOnly = false; foreach (DataRow row in schema.Rows) row[c] = DBNull.Value; }

@@ -65,6 +65,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub FVSExport_WritesTheStandOfTheVisitIntoANewSQLiteFile()
         Dim builder = ShowBuilder(NewProject(Nothing))
+        builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.tabFVS
         Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
         builder.txtFileDirectory.Text = dbFile
         builder.cboVariant.SelectedItem = "KT"
@@ -88,6 +89,7 @@ Public Class AnalysisTests
                 End Using
             End Using
         End Using
+        builder.ParentForm.Close()
     End Sub
 
     <Fact>
@@ -107,10 +109,10 @@ Public Class AnalysisTests
             sampleField.SampleAtt_DataType_GUID = float : order += 1 : sampleField.SampleAtt_Order = order
             pm.SampleAttribute.AddSampleAttributeRow(sampleField)
         Next
-        For Each field In {"TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto"}
+        For Each field In {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto"}
             Dim treeField = pm.MethodAttribute.NewMethodAttributeRow()
             treeField.MethodAtt_GUID = Guid.NewGuid() : treeField.MethodAtt_Method_GUID = method.Method_GUID : treeField.MethodAtt_FieldName = field
-            treeField.MethodAtt_DataType_GUID = If(field = "Status" OrElse field = "CrwnCl", text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), float))
+            treeField.MethodAtt_DataType_GUID = If(field = "Status" OrElse field = "CrwnCl", text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), If(field = "Index", New Guid("6D218207-F099-4061-B051-6E30108F0E70"), float)))
             order += 1 : treeField.MethodAtt_Order = order
             pm.MethodAttribute.AddMethodAttributeRow(treeField)
         Next
@@ -138,6 +140,7 @@ Public Class AnalysisTests
         Dim trees = CType(viewer.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumTDDataTable)
         Assert.Equal(20.0, trees.Single().Mature, 6)
         shown.Close()
+        builder.ParentForm.Close()
     End Sub
 
 End Class

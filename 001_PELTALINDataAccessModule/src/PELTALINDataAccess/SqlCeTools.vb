@@ -33,20 +33,39 @@ Namespace PELTALINDataAccess
             lastModified.Columns.Add("Machine_Name", GetType(String)).MaxLength = 255
             lastModified.Columns.Add("User_Name", GetType(String)).MaxLength = 255
             tables.Add(lastModified)
-            Return CreateSchema(file, tables, Nothing)
+            ' The value tables that an export of the file reads (GetExport), in the export schema.
+            Dim export As New PELTALINExportImport()
+            tables.AddRange(From name In ValueTableKeys.Keys.Concat({"SampleRow", "AttributeRow"}) Select export.Tables(name))
+            Return CreateSchema(file, tables, ValueTableKeys)
         End Function
+
+        ''' <summary>
+        ''' The export DataSet carries no keys for the value tables; these are what the rows are
+        ''' saved by: one value per attribute of a sample or attribute row.
+        ''' </summary>
+        Private ReadOnly Property ValueTableKeys As Dictionary(Of String, String())
+            Get
+                Return New Dictionary(Of String, String()) From {
+                    {"SampleData", {"SampleData_SampleRow_ID", "SampleData_SampleAtt_ID"}},
+                    {"AttributeData", {"AttributeData_DataRow_ID", "AttributeData_MethodAtt_ID"}}}
+            End Get
+        End Property
 
         ''' <summary>
         ''' Creates a temporary database with the tables of PELTALINExportImport, through which data
         ''' is exported and imported. Sample and attribute rows are numbered by the database.
         ''' </summary>
         Public Function CreateExportDatabase(ByVal file As String) As Boolean
-            ' The export DataSet carries no keys for the value tables; these are what the rows are
-            ' saved by: one value per attribute of a sample or attribute row.
-            Dim keys As New Dictionary(Of String, String()) From {
-                {"SampleData", {"SampleData_SampleRow_ID", "SampleData_SampleAtt_ID"}},
-                {"AttributeData", {"AttributeData_DataRow_ID", "AttributeData_MethodAtt_ID"}}}
-            Return CreateSchema(file, New PELTALINExportImport().Tables.Cast(Of DataTable), keys)
+            ' A table keeps the key it has in the project database (PELTALINDataSet, PMDataSet): the
+            ' adapters that write the export file select by those columns (Method, SampleAttribute,
+            ' MethodAttribute, MM_Method_Reference have no key of their own that the selects read).
+            Dim export As New PELTALINExportImport()
+            Dim keys As Dictionary(Of String, String()) = ValueTableKeys
+            For Each table As DataTable In New PELTALINDataSet().Tables.Cast(Of DataTable).Concat(New PMDataSet().Tables.Cast(Of DataTable))
+                Dim key As String() = (From c As DataColumn In table.PrimaryKey Select c.ColumnName).ToArray()
+                If key.Length > 0 AndAlso export.Tables.Contains(table.TableName) AndAlso key.All(Function(k) export.Tables(table.TableName).Columns.Contains(k)) Then keys(table.TableName) = key
+            Next
+            Return CreateSchema(file, export.Tables.Cast(Of DataTable), keys)
         End Function
 
         ''' <summary>

@@ -219,7 +219,7 @@ Namespace WinControls.Analysis
                             End If
                             If (Not s.IsPV_CodeNull()) Then
                                 sqlInsert &= ", PV_Code"
-                                SqlInsertValues &= ", @PV_code"
+                                SqlInsertValues &= ", @PV_Code"
                                 myCommand.Parameters.AddWithValue("@PV_Code", s.PV_Code)
                             End If
                             If (Not s.IsAspectNull()) Then
@@ -448,7 +448,7 @@ Namespace WinControls.Analysis
                             End If
                             If (Not p.IsPV_CodeNull()) Then
                                 sqlInsert &= ", PV_Code"
-                                SqlInsertValues &= ", @PV_code"
+                                SqlInsertValues &= ", @PV_Code"
                                 myCommand.Parameters.AddWithValue("@PV_Code", p.PV_Code)
                             End If
                             If (Not p.IsAspectNull()) Then
@@ -655,7 +655,7 @@ Namespace WinControls.Analysis
                             End If
                             If (Not s.IsPV_CodeNull()) Then
                                 sqlInsert &= ", PV_Code"
-                                SqlInsertValues &= ", @PV_code"
+                                SqlInsertValues &= ", @PV_Code"
                                 myCommand.Parameters.AddWithValue("@PV_Code", s.PV_Code)
                             End If
                             If (Not s.IsAspectNull()) Then
@@ -863,7 +863,7 @@ Namespace WinControls.Analysis
                             End If
                             If (Not p.IsPV_CodeNull()) Then
                                 sqlInsert &= ", PV_Code"
-                                SqlInsertValues &= ", @PV_code"
+                                SqlInsertValues &= ", @PV_Code"
                                 myCommand.Parameters.AddWithValue("@PV_Code", p.PV_Code)
                             End If
                             If (Not p.IsAspectNull()) Then
