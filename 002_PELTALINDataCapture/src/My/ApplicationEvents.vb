@@ -18,11 +18,6 @@ Namespace My
     ''' </remarks>
     Partial Friend Class MyApplication
 
-        ''' <summary>
-        ''' The schema version of the project databases this program opens.
-        ''' </summary>
-        Private Const ProgramSchemaVersion As String = "1.05.14.00"
-
         Public Shared Property CurrentPELTALINDataInstance As IDataInstance
         Public Shared Property InstanceType As DatabaseInstanceType = DatabaseInstanceType.SQLCE
         Public Shared Property gbl_SqlDatabaseInfoObject As IDatabaseInfoObject
@@ -49,9 +44,12 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' The schema version of the project databases this program opens (the one new local files get).
+        ''' </summary>
         Public ReadOnly Property gbl_SchemaVersion As String
             Get
-                Return ProgramSchemaVersion
+                Return SqlCeTools.SchemaVersion
             End Get
         End Property
 
@@ -137,7 +135,7 @@ Namespace My
             Dim recentFiles As String = Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "PELTALIN"), "mru.txt")
             Dim projectType As CEDatabaseSelect.OpenProjectType = CEDatabaseSelect.OpenProjectType.CreateNew
             If File.Exists(recentFiles) AndAlso File.ReadAllText(recentFiles).Trim <> "" Then projectType = CEDatabaseSelect.OpenProjectType.Existing
-            Using databaseSelect As New CEDatabaseSelect("Data Capture", ProgramSchemaVersion, projectType)
+            Using databaseSelect As New CEDatabaseSelect(SqlCeTools.SchemaModuleName, SqlCeTools.SchemaVersion, projectType)
                 If databaseSelect.ShowDialog() = DialogResult.OK Then Return databaseSelect.SelectedDatabaseInformation
             End Using
             Return Nothing
