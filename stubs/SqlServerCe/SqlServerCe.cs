@@ -412,7 +412,7 @@ namespace System.Data.SqlServerCe
             {
                 var c = Build(Sql());
                 return new SqlCeDataReader(c.ExecuteReader(behavior & ~CommandBehavior.CloseConnection), c,
-                    (behavior & CommandBehavior.CloseConnection) != 0 ? _connection : null);
+                    (behavior & CommandBehavior.CloseConnection) != 0 ? _connection : null) { _keyInfo = (behavior & CommandBehavior.KeyInfo) != 0 };
             }
             catch (Exception e) { throw SqlCeException.Wrap(e); }
         }
@@ -447,6 +447,7 @@ namespace System.Data.SqlServerCe
         private readonly SqliteCommand _command;
         private readonly SqlCeConnection _closeConnection;
         private Type[] _types;
+        internal bool _keyInfo;
 
         internal SqlCeDataReader(SqliteDataReader inner, SqliteCommand command, SqlCeConnection closeConnection)
         { _inner = inner; _command = command; _closeConnection = closeConnection; }
@@ -543,6 +544,12 @@ namespace System.Data.SqlServerCe
             schema.Columns["DataType"].ReadOnly = false;
             for (int i = 0; i < schema.Rows.Count && i < FieldCount; i++) schema.Rows[i]["DataType"] = ColumnType(i);
             schema.Columns["DataType"].ReadOnly = ro;
+            // Keys and nullability are described only when asked for (KeyInfo): SQLite takes them
+            // from the first SELECT's tables, which is wrong for a UNION or an outer join, so a
+            // table loaded from a plain query gets no key or NOT NULL rule, as from Compact.
+            if (!_keyInfo)
+                foreach (var c in new[] { "IsKey", "IsUnique", "AllowDBNull" })
+                    if (schema.Columns.Contains(c)) { schema.Columns[c].ReadOnly = false; foreach (DataRow row in schema.Rows) row[c] = c == "AllowDBNull"; }
             return schema;
         }
 

@@ -9,10 +9,10 @@ Imports Xunit
 Public Class LocalDatabaseTests
 
     Shared Sub New()
-        ' The program reads the master species list from its own file; a fresh machine gets an
-        ' empty one made with the same schema.
+        ' The program reads the master species list from its own file; a fresh machine gets the
+        ' one shipped beside the program (here beside the tests).
         Dim speciesFile As String = PELTALIN.Utilities.FileSystemTools.GetSpeciesFilePath
-        If Not File.Exists(speciesFile) Then Assert.True(SqlCeTools.CreateDatabase(speciesFile))
+        If Not File.Exists(speciesFile) Then File.Copy(Path.Combine(Path.GetDirectoryName(GetType(LocalDatabaseTests).Assembly.Location), "MasterSpecies.SDF"), speciesFile)
     End Sub
 
     Private Shared Function NewProjectFile() As SqlCEDatabaseInfoObject

@@ -109,6 +109,7 @@ Partial Public Class PELTALINDataSet
         AddHandler MyBase.Tables.CollectionChanged, schemaChangedHandler
         AddHandler MyBase.Relations.CollectionChanged, schemaChangedHandler
         Me.EndInit
+        Me.InitExpressions
     End Sub
     
     Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
@@ -408,7 +409,17 @@ Partial Public Class PELTALINDataSet
     Protected Overrides Sub InitializeDerivedDataSet()
         Me.BeginInit
         Me.InitClass
+        Me.InitExpressions
         Me.EndInit
+    End Sub
+
+    ''' <summary>
+    ''' InitClass creates MM_MonitoringStatus_SampleEvent without its expressions, which read the
+    ''' relations: they are set once the relations exist.
+    ''' </summary>
+    Private Sub InitExpressions()
+        Me.MM_MonitoringStatus_SampleEvent.MM_ProjectUnit_GUIDColumn.Expression = "Parent(MonitoringStatus_MM_MonitoringStatus_SampleEvent_FK).MonitoringStatus_ProjectUnit_GUID"
+        Me.MM_MonitoringStatus_SampleEvent.MM_Macroplot_GUIDColumn.Expression = "Parent(SampleEvent_MM_MonitoringStatus_SampleEvent_FK).SampleEvent_Plot_GUID"
     End Sub
     
     Public Overrides Function Clone() As Global.System.Data.DataSet

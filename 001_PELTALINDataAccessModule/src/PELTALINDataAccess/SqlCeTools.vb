@@ -36,8 +36,33 @@ Namespace PELTALINDataAccess
             ' The value tables that an export of the file reads (GetExport), in the export schema.
             Dim export As New PELTALINExportImport()
             tables.AddRange(From name In ValueTableKeys.Keys.Concat({"SampleRow", "AttributeRow"}) Select export.Tables(name))
-            Return CreateSchema(file, tables, ValueTableKeys)
+            If Not CreateSchema(file, tables, ValueTableKeys) Then Return False
+            ' A new project holds the species lookups the species forms list: the life forms that
+            ' the master species list (MasterSpecies.SDF) names as default, and the life cycles.
+            Using connection As New SqlCeConnection(New SqlCEDatabaseInfoObject(file).ConnectionString)
+                connection.Open()
+                For Each row As String() In SpeciesLookupRows
+                    Using command As New SqlCeCommand("INSERT INTO [" & row(0) & "] VALUES (@guid, @name, @description)", connection)
+                        command.Parameters.AddWithValue("@guid", New Guid(row(1)))
+                        command.Parameters.AddWithValue("@name", row(2))
+                        command.Parameters.AddWithValue("@description", row(3))
+                        command.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Return True
         End Function
+
+        Private ReadOnly SpeciesLookupRows As String()() = {
+            New String() {"LU_LifeForm", "a5991827-7a6c-48e4-a59d-204ab763a9e6", "Tree", "Woody plant with a single main stem"},
+            New String() {"LU_LifeForm", "d996cce7-c3ed-4b08-b9ca-ecbee0484f10", "Shrub", "Woody plant with several stems"},
+            New String() {"LU_LifeForm", "a251d871-3570-49a7-9915-6c4520b31afe", "Forb", "Herbaceous plant that is not grass-like"},
+            New String() {"LU_LifeForm", "097c5759-8f16-4b2a-867b-039e25fb3053", "Graminoid", "Grass or grass-like plant"},
+            New String() {"LU_LifeForm", "00007f5a-fdf3-4e65-84a7-ee6bc2557ba2", "Nonvascular", "Moss, lichen or non-living cover"},
+            New String() {"LU_LifeForm", "d69e4c42-1069-4b32-a9b7-52fbf27a1b0f", "Undefined", "Life form not known"},
+            New String() {"LU_LifeCycle", "5b0d2f0e-6a43-4f0a-9a53-0f6d1c1e2a01", "Annual", "Lives one year"},
+            New String() {"LU_LifeCycle", "5b0d2f0e-6a43-4f0a-9a53-0f6d1c1e2a02", "Biennial", "Lives two years"},
+            New String() {"LU_LifeCycle", "5b0d2f0e-6a43-4f0a-9a53-0f6d1c1e2a03", "Perennial", "Lives more than two years"}}
 
         ''' <summary>
         ''' The export DataSet carries no keys for the value tables; these are what the rows are

@@ -65,7 +65,11 @@ Public Class SaveStates
         End If
     End Sub
 
+    ''' <summary>
+    ''' A removed save point (the form has saved and closes) has nothing left to compare against.
+    ''' </summary>
     Public Function HasChanges(ByVal key As StateKey) As Boolean
+        If key Is Nothing OrElse Not _SavePoints.ContainsKey(key) Then Return False
         Return _undoTape.Count > Position(key)
     End Function
 

@@ -35,7 +35,7 @@ Public Class CandidatePlot_Builder
             Me._ProjectUnitRow = ProjectUnitRow
 
             'Add a new row.
-            Me.CandidatePlotBindingSource.AddNew()
+            CandidatePlotBindingSource_AddingNew(CandidatePlotBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
 
             ' _CandidatePlotRow is only assigned inside the AddingNew handler during the AddNew
             ' call above. The filter on the next line depends on that assignment.

@@ -41,7 +41,7 @@ Partial Public Class Macroplot_Builder
 
             'Add new macro plot binding 
             _MacroPlotRow = My.Application.CurrentPELTALINDataInstance.DataSet.MacroPlot.NewMacroPlotRow
-            MacroPlotBindingSource.AddNew()
+            MacroPlotBindingSource_AddingNew(MacroPlotBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
 
             ' The filter is keyed on the GUID of _MacroPlotRow, so the binding source shows only
             ' this one plot.
@@ -101,7 +101,7 @@ Partial Public Class Macroplot_Builder
             ' the candidate plot.
             _CandidatePlotRow = CandidatePlotRow
 
-            MacroPlotBindingSource.AddNew()
+            MacroPlotBindingSource_AddingNew(MacroPlotBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
             ' The candidate values are copied into the new row before the binding sources are set,
             ' so the bound controls show them once the filter forces a redraw.
             SetMacroPlotRowValuesFromCandidatePlot()

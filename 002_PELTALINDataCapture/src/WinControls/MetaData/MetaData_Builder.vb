@@ -66,7 +66,7 @@ Public Class MetaData_Builder
             ' AddNew raises AddingNew, which creates and stores _MetaDataRow from _ProjectUnitRow,
             ' so the project unit must be assigned and the bindings set before this call, and the
             ' filter below must come after it.
-            Me.MetaDataBindingSource.AddNew()
+            MetaDataBindingSource_AddingNew(MetaDataBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
 
             ' Filters the bound table view down to this one row by GUID, so every bound control
             ' edits only this metadata entry.

@@ -35,7 +35,7 @@ Namespace WinControls.MonitoringStatus
                 txtProjectUnit.Text = _ProjectUnitRow.ProjectUnit_Name
                 ' Bindings are created before AddNew so the new row appears in the bound controls.
                 SetMonitoringStatusBindingSources()
-                MonitoringStatusBindingSource.AddNew()
+                MonitoringStatusBindingSource_AddingNew(MonitoringStatusBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
                 ' The filter can only be built after AddNew, because AddingNew is what creates
                 ' _MonitoringStatusRow and its GUID. Filtering on that GUID narrows the binding
                 ' source to this single row.

@@ -33,7 +33,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
             Me._ElementTypeName = "Project Unit"
 
             ' Add any initialization after the InitializeComponent() call.
-            ProjectUnitBindingSource.AddNew()
+            ProjectUnitBindingSource_AddingNew(ProjectUnitBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
 
             SetProjectUnitBindingSources()
 

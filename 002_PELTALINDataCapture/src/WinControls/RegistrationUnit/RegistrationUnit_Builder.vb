@@ -46,7 +46,7 @@ Public Class RegistrationUnit_Builder
             SetRegistrationUnitBindingSources()
 
             'Add the first row
-            Me.RegistrationUnitBindingSource.AddNew()
+            RegistrationUnitBindingSource_AddingNew(RegistrationUnitBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
 
             'Set the filter string so that only the current record will be edited
             Me.RegistrationUnitBindingSource.Filter = _

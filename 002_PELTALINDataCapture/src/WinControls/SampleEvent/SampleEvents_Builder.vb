@@ -91,7 +91,7 @@ Public Class SampleEvents_Builder
             ' AddNew raises SampleEventBindingSource_AddingNew, which creates and sets
             ' _SampleEventRow. The filter below reads that row, so this must run after
             ' SetSampleEventBindingSources and before the filter.
-            Me.SampleEventBindingSource.AddNew()
+            SampleEventBindingSource_AddingNew(SampleEventBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
 
             ' Filtering on the row's GUID leaves the binding source holding only this sample
             ' event, so the bound controls show this row and no other.

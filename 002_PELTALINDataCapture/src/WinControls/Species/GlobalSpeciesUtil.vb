@@ -13,7 +13,7 @@ Namespace WinControls.Species
         Private WithEvents btnReplace As New Button With {.Text = "Replace in all method data", .AutoSize = True}
 
         Public Sub New()
-            Dim layout As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
+            Dim layout As New TableLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .ColumnCount = 2, .Padding = New Padding(8)}
             layout.Controls.Add(New Label With {.Text = "Species to replace:", .AutoSize = True}, 0, 0)
             layout.Controls.Add(cboOldSpecies, 1, 0)
             layout.Controls.Add(New Label With {.Text = "Replace with:", .AutoSize = True}, 0, 1)

@@ -43,6 +43,11 @@ Namespace WinControls.BaseControls
         ''' </summary>
         Private Shared Sub ShowTable(ByVal grid As DataGridView, ByVal table As DataTable, ByVal ParamArray columnNames() As String)
             grid.DataSource = New DataView(table, "", columnNames(0), DataViewRowState.CurrentRows)
+            ' The grid makes its columns once it is shown, so they are set up then.
+            AddHandler grid.DataBindingComplete, Sub() ShowColumns(grid, columnNames)
+        End Sub
+
+        Private Shared Sub ShowColumns(ByVal grid As DataGridView, ByVal columnNames() As String)
             For Each column As DataGridViewColumn In grid.Columns
                 column.Visible = Array.IndexOf(columnNames, column.DataPropertyName) >= 0
                 If column.Visible Then column.DisplayIndex = Array.IndexOf(columnNames, column.DataPropertyName)

@@ -634,7 +634,8 @@ Public Class DataEntryControl
                         ' forward to new rows.
                         z.ReadOnly = True
                         z.Visible = False
-                        z.Width = 0
+                        ' The narrowest width allowed (Mono refuses a width below MinimumWidth).
+                        z.Width = z.MinimumWidth
 
                         Continue For
                     Case New System.Guid("d3bfeb32-f487-4912-a02c-700afe579f45") 'date\time guid 
