@@ -92,8 +92,10 @@ namespace Microsoft.Reporting.WinForms
 
         private void Render(XDocument report)
         {
-            XElement table = Named(report.Root, "Table").Concat(Named(report.Root, "Tablix")).FirstOrDefault()
-                             ?? throw new InvalidOperationException("The report has no table.");
+            // A report that lists one table per data set shows the one whose data it was handed.
+            var tables = Named(report.Root, "Table").Concat(Named(report.Root, "Tablix")).ToList();
+            XElement table = tables.FirstOrDefault(t => Named(t, "DataSetName").Any(n => LocalReport.DataSources.Any(d => d.Name == n.Value)))
+                             ?? tables.FirstOrDefault() ?? throw new InvalidOperationException("The report has no table.");
             string dataSetName = Named(table, "DataSetName").Select(e => e.Value).FirstOrDefault()
                                  ?? Named(report.Root, "DataSet").Select(e => (string)e.Attribute("Name")).First();
             XElement dataSet = Named(report.Root, "DataSet").First(e => (string)e.Attribute("Name") == dataSetName);
@@ -104,7 +106,7 @@ namespace Microsoft.Reporting.WinForms
 
             // The text of the boxes outside the table is the report's title.
             _title.Text = string.Join(Environment.NewLine, Named(report.Root, "Textbox")
-                .Where(box => !box.Ancestors().Contains(table)).SelectMany(box => Named(box, "Value"))
+                .Where(box => !box.Ancestors().Any(tables.Contains)).SelectMany(box => Named(box, "Value"))
                 .Select(v => v.Value).Where(v => !v.StartsWith("=")));
 
             // The table's header cells name its columns and its detail cells the fields they show.

@@ -13,7 +13,7 @@ Imports App = PELTALIN.DataCapture.My.MyApplication
 ''' </summary>
 Public Class AnalysisTests
 
-    Private Shared Function NewProject(ByRef visit As PELTALINDataSet.SampleEventRow) As PELTALINDataSet.ProjectUnitRow
+    Friend Shared Function NewProject(ByRef visit As PELTALINDataSet.SampleEventRow) As PELTALINDataSet.ProjectUnitRow
         Dim file As String = Path.Combine(Path.GetTempPath(), "Analysis_" & Guid.NewGuid().ToString("N") & ".sdf")
         Assert.True(SqlCeTools.CreateDatabase(file))
         Dim info As New SqlCEDatabaseInfoObject(file)
@@ -42,7 +42,7 @@ Public Class AnalysisTests
     End Function
 
     ''' <summary>The builder shown on a form, as the analysis pane shows it (its Load sets up the lists).</summary>
-    Private Shared Function ShowBuilder(ByVal projectUnit As PELTALINDataSet.ProjectUnitRow) As Analysis_Builder
+    Friend Shared Function ShowBuilder(ByVal projectUnit As PELTALINDataSet.ProjectUnitRow) As Analysis_Builder
         Dim builder As New Analysis_Builder(projectUnit)
         Dim host As New Form
         host.Controls.Add(builder)
@@ -51,7 +51,7 @@ Public Class AnalysisTests
     End Function
 
     ''' <summary>Closes the message boxes the job shows, as the user's OK does.</summary>
-    Private Shared Sub AnsweringMessages(ByVal builder As Analysis_Builder, ByVal job As Action)
+    Friend Shared Sub AnsweringMessages(ByVal builder As Analysis_Builder, ByVal job As Action)
         Using user As New Timer With {.Interval = 200}
             AddHandler user.Tick, Sub()
                                       Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
@@ -96,6 +96,21 @@ Public Class AnalysisTests
     Public Sub GenerateReport_OnAVisitWithTwoLiveTrees_ShowsTheirDensityPerAcre()
         Dim visit As PELTALINDataSet.SampleEventRow = Nothing
         Dim builder = ShowBuilder(NewProject(visit))
+        AddTwoLiveTrees(visit)
+
+        builder.chkBoxTrees.Checked = True
+        builder.mndReportsReport_Activate(Nothing, EventArgs.Empty)
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim viewer = shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single()
+        Dim trees = CType(viewer.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumTDDataTable)
+        Assert.Equal(20.0, trees.Single().Mature, 6)
+        shown.Close()
+        builder.ParentForm.Close()
+    End Sub
+
+    ''' <summary>The tree method of the protocol and, on a 0.1 acre plot of the visit, two live trees of 10 in.</summary>
+    Friend Shared Sub AddTwoLiveTrees(ByVal visit As PELTALINDataSet.SampleEventRow)
         ' The tree method of the protocol (its GUID is the one the tree summary reads), with the
         ' fields that summary reads, and its tables in the project file.
         Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet
@@ -109,10 +124,10 @@ Public Class AnalysisTests
             sampleField.SampleAtt_DataType_GUID = float : order += 1 : sampleField.SampleAtt_Order = order
             pm.SampleAttribute.AddSampleAttributeRow(sampleField)
         Next
-        For Each field In {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto"}
+        For Each field In {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto", "CKR", "AgeCl", "DamCd1", "DamCd2", "DamCd3"}
             Dim treeField = pm.MethodAttribute.NewMethodAttributeRow()
             treeField.MethodAtt_GUID = Guid.NewGuid() : treeField.MethodAtt_Method_GUID = method.Method_GUID : treeField.MethodAtt_FieldName = field
-            treeField.MethodAtt_DataType_GUID = If(field = "Status" OrElse field = "CrwnCl", text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), If(field = "Index", New Guid("6D218207-F099-4061-B051-6E30108F0E70"), float)))
+            treeField.MethodAtt_DataType_GUID = If(field = "Status" OrElse field = "CrwnCl" OrElse field.StartsWith("DamCd"), text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), If(field = "Index", New Guid("6D218207-F099-4061-B051-6E30108F0E70"), float)))
             order += 1 : treeField.MethodAtt_Order = order
             pm.MethodAttribute.AddMethodAttributeRow(treeField)
         Next
@@ -131,16 +146,6 @@ Public Class AnalysisTests
                 command.ExecuteNonQuery()
             Next
         End Using
-
-        builder.chkBoxTrees.Checked = True
-        builder.mndReportsReport_Activate(Nothing, EventArgs.Empty)
-
-        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
-        Dim viewer = shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single()
-        Dim trees = CType(viewer.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumTDDataTable)
-        Assert.Equal(20.0, trees.Single().Mature, 6)
-        shown.Close()
-        builder.ParentForm.Close()
     End Sub
 
 End Class

@@ -97,6 +97,8 @@ Public Class DataCaptureBase
     Private Sub mainNavigationbar_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mainNavigationbar.SelectedIndexChanged
         Try
             ShowDetail(mainNavigationbar.SelectedIndex)
+            ' The Data Entry tree shows the plots and visits added in the other areas meanwhile.
+            If mainNavigationbar.SelectedTab Is nvpDataCapture Then uctDataCaptureMaster.ReloadProjectNavigationTree()
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
         End Try

@@ -153,7 +153,7 @@ Public Class DataGridViewExtender
           ' hidden, not frozen and zero width.
           If Not mAllowIndexColumn Then
             C.Visible = False
-            C.Width = 0
+            C.Width = C.MinimumWidth ' the narrowest width Mono allows
             dr.visible_yn = "N"
             dr.frozen_yn = "N"
           Else
@@ -423,14 +423,14 @@ Public Class DataGridViewExtender
         Else
           If Not mAllowIndexColumn Then
             dgvColumn.Visible = False
-            dgvColumn.Width = 0
+            dgvColumn.Width = dgvColumn.MinimumWidth ' the narrowest width Mono allows
           Else
             If setting_row.visible_yn = "Y" Then
               dgvColumn.Visible = True
               CheckColumnWidth(dgvColumn)
             Else
               dgvColumn.Visible = False
-              dgvColumn.Width = 0
+              dgvColumn.Width = dgvColumn.MinimumWidth ' the narrowest width Mono allows
             End If
           End If
         End If

@@ -324,6 +324,10 @@ Namespace WinControls.Analysis
          Return 1
       End Function
       Public Function SCW_Load_Controls() As Int32
+         ' The grids edit on enter; Mono's open combo box fails to re-select its empty value when
+         ' its column's list grows, so the current cells are left before the lists are loaded.
+         dgv_SizeClass.CurrentCell = Nothing
+         dgv_Seedling.CurrentCell = Nothing
          'Crown Class Controls
          CrownClass_LoadComboBox()
 

@@ -148,9 +148,11 @@ Public Class LocalSpecies_Creator
                 MasterSpeciesBindingSource.Filter = GetFilterString()
             Else
                 'Can only identify a unknown (which is an aux species related to localspecies) once
+                ' Taken first: the update unlinks the row from its aux species.
+                Dim auxSpeciesRow As PELTALINDataAccess.PELTALINDataSet.AuxSpeciesRow = _LocalSpeciesRowToModify.AuxSpeciesRow
                 UpdateExistingSpecies()
                 'Mark physically deletes the auxspecies with no existing children
-                MarkDeleted_Helpers.AuxSpeciesMarkDeleted(_LocalSpeciesRowToModify.AuxSpeciesRow)
+                MarkDeleted_Helpers.AuxSpeciesMarkDeleted(auxSpeciesRow)
                 Me.Close()
             End If
             Cursor.Current = Cursors.Default

@@ -53,7 +53,7 @@ Namespace WinControls.BaseControls
         ''' values.
         ''' </summary>
         Friend Shared Function ReadCsv(ByVal fileName As String) As DataTable
-            Dim table As New DataTable
+            Dim table As New DataTable("ExternalData") ' a DataView binds only to a named table
             Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(fileName)
                 parser.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
                 parser.SetDelimiters(",")

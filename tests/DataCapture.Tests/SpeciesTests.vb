@@ -1,0 +1,216 @@
+Imports System.Data.SqlServerCe
+Imports System.IO
+Imports PELTALIN.DataAccessModule.PELTALINDataAccess
+Imports PELTALIN.DataCapture
+Imports PELTALIN.DataCapture.WinControls.Species
+Imports Xunit
+Imports App = PELTALIN.DataCapture.My.MyApplication
+
+''' <summary>
+''' The jobs of the Species Management pane on a new local project: local species from the master
+''' species list (shipped beside the program) and unknowns, a picklist, and the species report.
+''' </summary>
+Public Class SpeciesTests
+
+    Private Shared Function NewProject() As PELTALINDataSet
+        Dim speciesFile As String = PELTALIN.Utilities.FileSystemTools.GetSpeciesFilePath
+        If Not File.Exists(speciesFile) Then File.Copy(Path.Combine(Path.GetDirectoryName(GetType(SpeciesTests).Assembly.Location), "MasterSpecies.SDF"), speciesFile)
+        Dim projectFile As String = Path.Combine(Path.GetTempPath(), "Species_" & Guid.NewGuid().ToString("N") & ".sdf")
+        Assert.True(SqlCeTools.CreateDatabase(projectFile))
+        Dim info As New SqlCEDatabaseInfoObject(projectFile)
+        Dim units As New PELTALINDataSet.RegistrationUnitDataTable
+        Dim unit = units.AddRegistrationUnitRow(Guid.NewGuid(), "Unit", Nothing, Nothing, Nothing, Nothing)
+        Dim factory = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE)
+        Assert.True(factory.CreateNew(info, Nothing, False).UpdateRegistrationUnit(units, info.ConnectionString))
+        App.CurrentPELTALINDataInstance = factory.CreateNew(info, unit, True)
+        App.gbl_SqlDatabaseInfoObject = info
+        App.gbl_UserAccessLevel = Permissions.gbl_CheckPermissions(info)
+        App.gbl_RegistrationUnitGUID = unit.RegistrationUnit_GUID
+        App.gbl_RegistrationUnitRow = App.CurrentPELTALINDataInstance.DataSet.RegistrationUnit.Single()
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        App.gbl_UndefinedLifeFormGUID = data.LU_LifeForm.Single(Function(lifeForm) lifeForm.LU_LifeForm_Name = "Undefined").LU_LifeForm_GUID
+        Return data
+    End Function
+
+    ''' <summary>The data of the unit as saved in the project file, read back.</summary>
+    Private Shared Function Saved() As PELTALINDataSet
+        Return DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True).DataSet
+    End Function
+
+    ''' <summary>
+    ''' Chooses the species in the Local Species Creator and adds it; returns the number of master
+    ''' species the creator lists afterwards.
+    ''' </summary>
+    Private Shared Function AddFromMasterList(ByVal symbol As String) As Integer
+        Using creator As New LocalSpecies_Creator()
+            creator.Show()
+            Dim grid As DataGridView = CType(creator.Controls.Find("dtgMasterSpecies", True)(0), DataGridView)
+            grid.ClearSelection()
+            grid.Rows.Cast(Of DataGridViewRow).Single(Function(row) CType(CType(row.DataBoundItem, DataRowView).Row, PELTALINDataSet.MasterSpeciesRow).MasterSpecies_Symbol = symbol).Selected = True
+            Click(creator, "btnSave")
+            Return grid.Rows.Count
+        End Using
+    End Function
+
+    Private Shared Sub Click(ByVal form As Control, ByVal buttonName As String)
+        CType(form.Controls.Find(buttonName, True)(0), Button).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub MasterSpeciesChosenInTheCreator_BecomeLocalSpeciesWithTheirLifeForm()
+        Dim data As PELTALINDataSet = NewProject()
+        Assert.Equal(9, data.MasterSpecies.Count)
+        ' The species added leaves the list of master species still to choose.
+        Assert.Equal(8, AddFromMasterList("PIPO"))
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateLocalSpecies())
+
+        Dim pine = Saved().LocalSpecies.Single()
+        Assert.Equal("PIPO", pine.LocalSpecies_Symbol)
+        Assert.Equal("ponderosa pine", pine.LocalSpecies_CommonName)
+        Assert.Equal("Tree", pine.LU_LifeFormRow.LU_LifeForm_Name)
+    End Sub
+
+    <Fact>
+    Public Sub AddUnknowns_NumbersThemAfterTheHighestUnknown()
+        NewProject()
+        For Each count As String In {"2", "1"}
+            Using dialog As New SpeciesAddUnknowns()
+                dialog.Show()
+                dialog.Controls.Find("txtCount", True)(0).Text = count
+                Click(dialog, "btnOK")
+            End Using
+        Next
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateLocalSpecies())
+
+        Dim unknowns = Saved().LocalSpecies.OrderBy(Function(row) row.LocalSpecies_Symbol).ToList()
+        Assert.Equal({"UNK_002", "UNK_003", "UNK_004"}, unknowns.Select(Function(row) row.LocalSpecies_Symbol))
+        Assert.All(unknowns, Sub(row) Assert.Equal(App.gbl_UndefinedLifeFormGUID, row.LocalSpecies_PreferedLifeForm_GUID))
+    End Sub
+
+    <Fact>
+    Public Sub IdentifyingAnUnknown_LinksItToTheMasterSpeciesAndDropsItsAuxSpecies()
+        Dim data As PELTALINDataSet = NewProject()
+        Using dialog As New SpeciesAddUnknowns()
+            dialog.Show()
+            dialog.Controls.Find("txtCount", True)(0).Text = "2"
+            Click(dialog, "btnOK")
+        End Using
+        Using creator As New LocalSpecies_Creator(data.LocalSpecies.Single(Function(row) row.LocalSpecies_Symbol = "UNK_002"))
+            creator.Show()
+            Dim grid As DataGridView = CType(creator.Controls.Find("dtgMasterSpecies", True)(0), DataGridView)
+            grid.ClearSelection()
+            grid.Rows.Cast(Of DataGridViewRow).Single(Function(row) CType(CType(row.DataBoundItem, DataRowView).Row, PELTALINDataSet.MasterSpeciesRow).MasterSpecies_Symbol = "BRTE").Selected = True
+            Click(creator, "btnSave")
+        End Using
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateLocalSpecies())
+
+        Dim reopened As PELTALINDataSet = Saved()
+        Assert.Equal({"BRTE", "UNK_003"}, reopened.LocalSpecies.Select(Function(row) row.LocalSpecies_Symbol).OrderBy(Function(symbol) symbol))
+        Assert.Equal("UNK_003", reopened.AuxSpecies.Single().AuxSpecies_Symbol)
+    End Sub
+
+    <Fact>
+    Public Sub SpeciesAssignedInThePickListBuilder_AreSavedInThePickList()
+        Dim data As PELTALINDataSet = NewProject()
+        AddFromMasterList("ABCO")
+        Dim pickList = data.SpeciesPickList.NewSpeciesPickListRow()
+        pickList.SpeciesPickList_GUID = Guid.NewGuid() : pickList.SpeciesPickList_Name = "Trees"
+        pickList.SpeciesPickList_RegistrationUnitGUID = App.gbl_RegistrationUnitGUID
+        data.SpeciesPickList.AddSpeciesPickListRow(pickList)
+
+        Using host As New Form, builder As New SpeciesPickList_Builder(pickList, False)
+            host.Controls.Add(builder)
+            host.Show()
+            Click(builder, "btnAssignSelectedSpecies")
+            Assert.True(builder.Save_Changes())
+        End Using
+        Dim assigned = Saved().MM_LocalSpecies_SpeciesPickList.Single()
+        Assert.Equal(pickList.SpeciesPickList_GUID, assigned.MM_SpeciesPickList_GUID)
+    End Sub
+
+    <Fact>
+    Public Sub SpeciesReportDisplay_ShowsTheRowsOfASmallSpeciesTable()
+        Dim report As New FFIspeciesDataSet
+        For Each symbol As String In {"ABCO", "PIPO"}
+            Dim row = report.LocalSpeciesForReport.NewLocalSpeciesForReportRow()
+            row.LocalSpecies_Symbol = symbol : row.PickList = "Trees"
+            report.LocalSpeciesForReport.AddLocalSpeciesForReportRow(row)
+        Next
+        Using display As New SpeciesReportDisplay("PELTALIN.DataCapture.SpeciesReport.rdlc", report.LocalSpeciesForReport, "Trees")
+            display.Show()
+            Assert.Equal("Trees Picklist Species Report", display.Text)
+            Dim grid As DataGridView = FindGrid(display)
+            Dim symbolColumn As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Symbol")
+            Assert.Equal({"ABCO", "PIPO"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(symbolColumn.Index).Value)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceSpeciesInMethodData_OfAVisit_PutsTheNewSpeciesInItsRows()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        AnalysisTests.NewProject(visit)
+        App.gbl_RegistrationUnitGUID = App.CurrentPELTALINDataInstance.DataSet.RegistrationUnit.Single().RegistrationUnit_GUID
+        App.gbl_UserAccessLevel = Permissions.gbl_CheckPermissions(App.CurrentPELTALINDataInstance)
+        AddFromMasterList("PIPO") : AddFromMasterList("ABCO")
+        Dim species = App.CurrentPELTALINDataInstance.DataSet.LocalSpecies.ToDictionary(Function(row) row.LocalSpecies_Symbol, Function(row) row.LocalSpecies_GUID)
+        ' A cover method (its data type GUID is the local species one) whose rows name a species,
+        ' with a row of each species on the visit.
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet
+        pm.EnforceConstraints = False
+        Dim method = pm.Method.AddMethodRow(Guid.NewGuid(), Nothing, "Cover", "", 0, False, "English", True, False, 1)
+        Dim field = pm.MethodAttribute.NewMethodAttributeRow()
+        field.MethodAtt_GUID = Guid.NewGuid() : field.MethodAtt_Method_GUID = method.Method_GUID : field.MethodAtt_FieldName = "Spp_GUID"
+        field.MethodAtt_DataType_GUID = New Guid("80859F74-8B8D-4D47-9110-BF154E06F5F1") : field.MethodAtt_Order = 1
+        pm.MethodAttribute.AddMethodAttributeRow(field)
+        Assert.Equal(0, App.CurrentPELTALINDataInstance.InitializeDatabaseProtocolStructure())
+        Dim run = Function(sql As String, values As Object()) As Object
+                      Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString()), command As New SqlCeCommand(sql, connection)
+                          connection.Open()
+                          For index As Integer = 0 To values.Length - 1
+                              command.Parameters.AddWithValue("@p" & index, values(index))
+                          Next
+                          Return command.ExecuteScalar()
+                      End Using
+                  End Function
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        run("INSERT INTO [Cover_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID) VALUES (@p0, @p1)", {sampleGuid, visit.SampleEvent_GUID})
+        For Each symbol As String In {"PIPO", "ABCO"}
+            run("INSERT INTO [Cover_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, Spp_GUID) VALUES (@p0, @p1, @p2)", {Guid.NewGuid(), sampleGuid, species(symbol)})
+        Next
+
+        Using dialog As New SpeciesReplacement(), user As New Timer With {.Interval = 200}
+            dialog.Show()
+            Dim combos = FindAll(Of ComboBox)(dialog)
+            combos(0).SelectedIndex = 0 : combos(1).SelectedIndex = 2 : combos(2).SelectedIndex = 0
+            combos(3).SelectedItem = combos(3).Items.Cast(Of Object).Single(Function(item) item.ToString.StartsWith("PIPO"))
+            combos(4).SelectedItem = combos(4).Items.Cast(Of Object).Single(Function(item) item.ToString.StartsWith("ABCO"))
+            ' The user answers OK to the question and to the count of rows changed.
+            AddHandler user.Tick, Sub()
+                                      Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                      If top IsNot dialog Then FindAll(Of Button)(top).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                                  End Sub
+            user.Start()
+            FindAll(Of Button)(dialog).Single(Function(b) b.Text = "Replace").PerformClick()
+        End Using
+        Assert.Equal(2L, CLng(run("SELECT COUNT(*) FROM [Cover_Attribute] WHERE Spp_GUID = @p0", {species("ABCO")})))
+    End Sub
+
+    Private Shared Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each child As Control In parent.Controls
+            If TypeOf child Is T Then found.Add(CType(child, T))
+            found.AddRange(FindAll(Of T)(child))
+        Next
+        Return found
+    End Function
+
+    Private Shared Function FindGrid(ByVal parent As Control) As DataGridView
+        For Each child As Control In parent.Controls
+            If TypeOf child Is DataGridView Then Return CType(child, DataGridView)
+            Dim grid As DataGridView = FindGrid(child)
+            If grid IsNot Nothing Then Return grid
+        Next
+        Return Nothing
+    End Function
+
+End Class
