@@ -33746,10 +33746,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property StrataSettings() As Double
+        Public Property StrataSettings() As String
             Get
                 Try 
-                    Return CType(Me(Me.tableDataSum_CTR.StrataSettingsColumn),Double)
+                    Return CType(Me(Me.tableDataSum_CTR.StrataSettingsColumn),String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'StrataSettings' in table 'DataSum_CTR' is DBNull.", e)
                 End Try

@@ -22106,7 +22106,7 @@ Partial Public Class PELTALINSummaryDataSet
             Me.Rows.Add(row)
         End Sub
         
-        Public Overloads Function AddDataSum_CTRRow(ByVal Strata As String, ByVal PlotCount As Integer, ByVal RegUnit As String, ByVal ProjUnit As String, ByVal Macroplot_GUID As System.Guid, ByVal Macroplot As String, ByVal MonStatusOrd As Integer, ByVal MonStatus As String, ByVal StrataSettings As Double, ByVal Species As String, ByVal Mature As Double, ByVal BA As Double, ByVal DBH As Double, ByVal DBH2Sum As Double, ByVal QMD As Double, ByVal Height As Double, ByVal CrRto As Double, ByVal LiCrBHt As Double, ByVal CrFuBHt As Double, ByVal CrScPct As Double, ByVal CrScorchHt As Double, ByVal CharHt As Double, ByVal Seedling As Double, ByVal Sapling As Double) As DataSum_CTRRow
+        Public Overloads Function AddDataSum_CTRRow(ByVal Strata As String, ByVal PlotCount As Integer, ByVal RegUnit As String, ByVal ProjUnit As String, ByVal Macroplot_GUID As System.Guid, ByVal Macroplot As String, ByVal MonStatusOrd As Integer, ByVal MonStatus As String, ByVal StrataSettings As String, ByVal Species As String, ByVal Mature As Double, ByVal BA As Double, ByVal DBH As Double, ByVal DBH2Sum As Double, ByVal QMD As Double, ByVal Height As Double, ByVal CrRto As Double, ByVal LiCrBHt As Double, ByVal CrFuBHt As Double, ByVal CrScPct As Double, ByVal CrScorchHt As Double, ByVal CharHt As Double, ByVal Seedling As Double, ByVal Sapling As Double) As DataSum_CTRRow
             Dim rowDataSum_CTRRow As DataSum_CTRRow = CType(Me.NewRow,DataSum_CTRRow)
             Dim columnValuesArray() As Object = New Object() {Strata, PlotCount, RegUnit, ProjUnit, Macroplot_GUID, Macroplot, MonStatusOrd, MonStatus, StrataSettings, Species, Mature, BA, DBH, DBH2Sum, QMD, Height, CrRto, LiCrBHt, CrFuBHt, CrScPct, CrScorchHt, CharHt, Seedling, Sapling}
             rowDataSum_CTRRow.ItemArray = columnValuesArray
@@ -22168,7 +22168,7 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnMonStatusOrd)
             Me.columnMonStatus = New Global.System.Data.DataColumn("MonStatus", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnMonStatus)
-            Me.columnStrataSettings = New Global.System.Data.DataColumn("StrataSettings", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnStrataSettings = New Global.System.Data.DataColumn("StrataSettings", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnStrataSettings)
             Me.columnSpecies = New Global.System.Data.DataColumn("Species", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSpecies)
