@@ -155,13 +155,13 @@ Public Class SaveStates
     Private Sub Table_RowChanging(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
         Try
             ' A change is taped only when a value really differs; ending an edit that changed
-            ' nothing leaves no entry.
+            ' nothing leaves no entry, nor does an empty text box writing "" over a null.
             If Not Taping OrElse e.Action <> DataRowAction.Change Then Exit Sub
             If Not e.Row.HasVersion(DataRowVersion.Current) OrElse Not e.Row.HasVersion(DataRowVersion.Proposed) Then Exit Sub
             Dim before As Object() = Values(e.Row, DataRowVersion.Current)
             Dim after As Object() = Values(e.Row, DataRowVersion.Proposed)
             For i As Integer = 0 To before.Length - 1
-                If Not Object.Equals(before(i), after(i)) Then
+                If Not Object.Equals(If(IsDBNull(before(i)), "", before(i)), If(IsDBNull(after(i)), "", after(i))) Then
                     _undoTape.Add(New TapeEntry With {.Action = TapeAction.Change, .Row = e.Row, .StateBefore = e.Row.RowState, .Before = before, .After = after})
                     _redoTape.Clear()
                     Exit Sub

@@ -1,0 +1,294 @@
+Imports System.IO
+Imports PELTALIN.DataAccessModule.PELTALINDataAccess
+Imports PELTALIN.DataCapture
+Imports PELTALIN.DataCapture.WinControls.BaseControls
+Imports PELTALIN.DataCapture.WinControls.TreeNodes
+Imports Xunit
+Imports App = PELTALIN.DataCapture.My.MyApplication
+
+''' <summary>
+''' The jobs of the Project Management area, each started as the user starts it: the
+''' administrative-unit dialog, the New and Show menus of the master pane with the Save button of
+''' its detail pane, the batch macro plot dialog and the monitoring-status changer.
+''' </summary>
+Public Class ProjectManagementTests
+
+    ''' <summary>
+    ''' A new local project file with one administrative unit, opened as the program opens it;
+    ''' withUnit adds project unit "Burn 7" with the statuses "PreBurn" and "PostBurn", and
+    ''' withVisit its plot "Plot 1" visited on 2020-07-01 under "PreBurn", all saved.
+    ''' </summary>
+    Private Shared Function NewProject(Optional ByVal withUnit As Boolean = False, Optional ByVal withVisit As Boolean = False) As PELTALINDataSet
+        Dim file As String = Path.Combine(Path.GetTempPath(), "ProjectManagement_" & Guid.NewGuid().ToString("N") & ".sdf")
+        Assert.True(SqlCeTools.CreateDatabase(file))
+        Dim info As New SqlCEDatabaseInfoObject(file)
+        Dim units As New PELTALINDataSet.RegistrationUnitDataTable
+        Dim unit = units.AddRegistrationUnitRow(Guid.NewGuid(), "Unit", Nothing, Nothing, Nothing, Nothing)
+        Dim factory = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE)
+        Assert.True(factory.CreateNew(info, Nothing, False).UpdateRegistrationUnit(units, info.ConnectionString))
+        App.gbl_SqlDatabaseInfoObject = info
+        App.gbl_UserAccessLevel = Permissions.gbl_CheckPermissions(info)
+        App.CurrentPELTALINDataInstance = factory.CreateNew(info, unit, True)
+        App.gbl_RegistrationUnitGUID = unit.RegistrationUnit_GUID
+        App.gbl_RegistrationUnitRow = App.CurrentPELTALINDataInstance.DataSet.RegistrationUnit.Single()
+        App.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Date
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        If withUnit Then
+            Dim projectUnit = data.ProjectUnit.NewProjectUnitRow()
+            projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = unit.RegistrationUnit_GUID : projectUnit.ProjectUnit_Name = "Burn 7"
+            projectUnit.ProjectUnit_DateIn = New Date(2020, 1, 1)
+            data.ProjectUnit.AddProjectUnitRow(projectUnit)
+            For Each name As String In {"PreBurn", "PostBurn"}
+                Dim status = data.MonitoringStatus.NewMonitoringStatusRow()
+                status.MonitoringStatus_GUID = Guid.NewGuid() : status.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID
+                status.MonitoringStatus_Prefix = "" : status.MonitoringStatus_Suffix = "" : status.MonitoringStatus_Base = name : status.MonitoringStatus_Name = name : status.MonitoringStatus_Order = data.MonitoringStatus.Count
+                data.MonitoringStatus.AddMonitoringStatusRow(status)
+            Next
+            If withVisit Then
+                Dim plot = data.MacroPlot.NewMacroPlotRow()
+                plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 1" : plot.MacroPlot_RegistrationUnit_GUID = unit.RegistrationUnit_GUID : plot.MacroPlot_DateIn = New Date(2020, 1, 1)
+                data.MacroPlot.AddMacroPlotRow(plot)
+                data.MM_ProjectUnit_MacroPlot.AddMM_ProjectUnit_MacroPlotRow(projectUnit, plot)
+                Dim visit = data.SampleEvent.NewSampleEventRow()
+                visit.SampleEvent_GUID = Guid.NewGuid() : visit.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : visit.SampleEvent_Date = New Date(2020, 7, 1)
+                data.SampleEvent.AddSampleEventRow(visit)
+                data.MM_MonitoringStatus_SampleEvent.AddMM_MonitoringStatus_SampleEventRow(data.MonitoringStatus(0), visit)
+            End If
+            Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        End If
+        Return data
+    End Function
+
+    ''' <summary>The project as another start of the program reads it from the file.</summary>
+    Private Shared Function Reopened() As PELTALINDataSet
+        Return DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True).DataSet
+    End Function
+
+    ''' <summary>
+    ''' Runs body while a user answers the dialogs it opens: answer gets each form on top that is
+    ''' not the test's own window; the texts of forms answer leaves open are kept and closed.
+    ''' </summary>
+    Private Shared Function AsUser(ByVal own As Form, ByVal answer As Func(Of Form, Boolean), ByVal body As Action) As List(Of String)
+        Dim messages As New List(Of String)
+        Using user As New Timer With {.Interval = 300}
+            AddHandler user.Tick, Sub()
+                                      Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                      If top Is own OrElse answer(top) Then Return
+                                      ' A message box draws its text; Mono keeps it in a field.
+                                      Dim text = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                      messages.Add(If(text Is Nothing, top.Text, CStr(text.GetValue(top))))
+                                      top.Close()
+                                  End Sub
+            user.Start()
+            body()
+        End Using
+        Return messages
+    End Function
+
+    ''' <summary>Clicks the menu item reached through the given item texts on one of the owner's bars.</summary>
+    Private Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
+        Dim controls As New List(Of Control) From {owner}
+        For index As Integer = 0 To Integer.MaxValue
+            If index >= controls.Count Then Exit For
+            controls.AddRange(controls(index).Controls.Cast(Of Control))
+        Next
+        Dim items As IEnumerable(Of ToolStripItem) = controls.OfType(Of ToolStrip).SelectMany(Function(bar) bar.Items.Cast(Of ToolStripItem))
+        Dim item As ToolStripItem = Nothing
+        For Each text As String In texts
+            item = items.First(Function(i) i.Text = text)
+            If TypeOf item Is ToolStripDropDownItem Then items = CType(item, ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem)
+        Next
+        item.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The Project Management pane as the main window places it: master beside its detail.</summary>
+    Private Shared Function ShowPane(ByVal host As Form) As ProjectManagementMaster
+        Dim split As New SplitContainer With {.Dock = DockStyle.Fill}
+        Dim master As New ProjectManagementMaster With {.Dock = DockStyle.Fill}
+        Dim header As New TD.Eyefinder.HeaderControl With {.Dock = DockStyle.Fill}
+        Dim detail As New ProjectManagementDetail With {.Dock = DockStyle.Fill}
+        header.Controls.Add(detail)
+        master.BuddyDetailControl = detail
+        split.Panel1.Controls.Add(master)
+        split.Panel2.Controls.Add(header)
+        host.Controls.Add(split)
+        host.Show()
+        host.Activate()
+        Application.DoEvents()
+        Return master
+    End Function
+
+    ''' <summary>Types into a bound box and leaves it, so its value reaches the row.</summary>
+    Private Shared Sub Type(ByVal box As Control, ByVal text As String)
+        box.Text = text
+        For Each binding As Binding In box.DataBindings
+            binding.WriteValue()
+        Next
+    End Sub
+
+    Private Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
+        Return CType(master.BuddyDetailControl, ProjectManagementDetail)
+    End Function
+
+    <Fact>
+    Public Sub NewAdministrativeUnit_ShowsItsOwnRow_AndSaveAndCloseSavesWithoutAskingAgain()
+        NewProject()
+        Dim units As New PELTALINDataSet
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
+        Using builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+            ' The form edits the new row, not the unit already there.
+            builder.Show()
+            Assert.Equal("AdministrativeUnit2", builder.txtName.Text)
+            Type(builder.txtName, "North")
+            Dim messages = AsUser(builder, Function(f) False, Sub() CType(builder.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick())
+            Assert.Empty(messages)
+            Assert.Equal(DialogResult.OK, builder.DialogResult)
+        End Using
+        Dim saved As New PELTALINDataSet.RegistrationUnitDataTable
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(saved)
+        Assert.Equal({"North", "Unit"}, saved.Select(Function(u) u.RegistrationUnit_Name).OrderBy(Function(n) n))
+    End Sub
+
+    <Fact>
+    Public Sub NewProjectUnit_FromTheNewMenu_IsSavedAndShownInTheTree()
+        NewProject()
+        Using host As New Form
+            Dim master = ShowPane(host)
+            ClickMenu(master, "New", "Project Unit")
+            Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
+            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+            Assert.Equal("Burn 7", master.trvProjectNavigation.Nodes.Cast(Of TreeNode).Single().Text)
+        End Using
+        Assert.Equal("Burn 7", Reopened().ProjectUnit.Single().ProjectUnit_Name)
+    End Sub
+
+    <Fact>
+    Public Sub NewMacroPlotAndSampleEvent_FromTheNewMenu_AreSavedUnderTheSelectedUnit()
+        NewProject(withUnit:=True)
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim unitNode As TreeNode = master.trvProjectNavigation.Nodes(0)
+            master.trvProjectNavigation.SelectedNode = unitNode
+            ClickMenu(master, "New", "Macro Plot")
+            Type(Detail(master).BuilderControl.Controls.Find("txtName", True)(0), "Plot 9")
+            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+
+            CType(unitNode, ProjectUnitNode).CheckNode()
+            master.trvProjectNavigation.SelectedNode = unitNode.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Plot 9")
+            ClickMenu(master, "New", "Sample Event")
+            Dim visit = CType(Detail(master).BuilderControl, WinControls.SampleEvent.SampleEvents_Builder)
+            visit.cboAssignedMonitoringStatus.SelectedItem = visit.cboAssignedMonitoringStatus.Items.OfType(Of PELTALINDataSet.MonitoringStatusRow).First(Function(i) i.MonitoringStatus_Name = "PostBurn")
+            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+        End Using
+        Dim saved = Reopened()
+        Dim plot = saved.MacroPlot.Single()
+        Assert.Equal("Plot 9", plot.MacroPlot_Name)
+        Assert.Equal(saved.ProjectUnit.Single().ProjectUnit_GUID, saved.MM_ProjectUnit_MacroPlot.Single().MM_ProjectUnit_GUID)
+        Dim link = saved.MM_MonitoringStatus_SampleEvent.Single()
+        Assert.Equal(saved.SampleEvent.Single(Function(v) v.SampleEvent_Plot_GUID = plot.MacroPlot_GUID).SampleEvent_GUID, link.MM_SampleEvent_GUID)
+        Assert.Equal("PostBurn", saved.MonitoringStatus.FindByMonitoringStatus_GUID(link.MM_MonitoringStatus_GUID).MonitoringStatus_Name)
+    End Sub
+
+    <Fact>
+    Public Sub ShowMenu_Both_NamesEachVisitByDateAndStatus()
+        NewProject(withUnit:=True, withVisit:=True)
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim unitNode As TreeNode = master.trvProjectNavigation.Nodes(0)
+            CType(unitNode, ProjectUnitNode).CheckNode()
+            ClickMenu(master, "Show", "Both (Date and Monitoring Status)")
+            Assert.Equal("2020/07/01 - PreBurn", unitNode.Nodes(0).Nodes(0).Text)
+        End Using
+        Assert.Equal(DataCaptureManagerTools.ViewPreference.View_Both, App.gbl_ViewPreference)
+        App.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Date
+    End Sub
+
+    <Fact>
+    Public Sub BatchMacroPlot_CreatesTheNumberedPlotsInTheUnit()
+        NewProject(withUnit:=True)
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim messages = AsUser(host,
+                Function(f)
+                    Dim batch = TryCast(f, MacroPlot_BatchBuilder)
+                    If batch Is Nothing Then Return False
+                    batch.cbProjectUnits.SelectedIndex = 1
+                    batch.txtNumPlots.Text = "3"
+                    batch.txtName.Text = "BP"
+                    ' Clicked once this tick has returned, so the user can answer the message it shows.
+                    batch.BeginInvoke(New MethodInvoker(AddressOf batch.btnSave.PerformClick))
+                    Return True
+                End Function,
+                Sub() ClickMenu(master, "New", "Batch Macro Plot"))
+            Assert.Equal({"Macro plots created!"}, messages)
+            Dim unitNode = CType(master.trvProjectNavigation.Nodes(0), ProjectUnitNode)
+            unitNode.CheckNode()
+            Assert.Equal({"BP001", "BP002", "BP003"}, unitNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        End Using
+        Assert.Equal(3, Reopened().MM_ProjectUnit_MacroPlot.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeMonitoringStatuses_MovesAVisitToTheTickedStatus()
+        NewProject(withUnit:=True, withVisit:=True)
+        Using host As New Form
+            Dim master = ShowPane(host)
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim messages = AsUser(host,
+                Function(f)
+                    Dim changer = TryCast(f, MonitoringStatus_Changer)
+                    If changer Is Nothing Then Return False
+                    ' Ticking PostBurn clears PreBurn on the same visit.
+                    changer.dgvMonitoringStatus.Rows(0).Cells(3).Value = True
+                    ClickMenu(changer, "&Save && Close")
+                    Return True
+                End Function,
+                Sub() ClickMenu(master, "Utilities", "Change Monitoring Statuses"))
+            Assert.Empty(messages)
+        End Using
+        Dim saved = Reopened()
+        Assert.Equal("PostBurn", saved.MonitoringStatus.FindByMonitoringStatus_GUID(saved.MM_MonitoringStatus_SampleEvent.Single().MM_MonitoringStatus_GUID).MonitoringStatus_Name)
+    End Sub
+
+    <Fact>
+    Public Sub NewMetadata_OfAProjectUnit_IsSavedWithTheUnit()
+        NewProject(withUnit:=True)
+        Using host As New Form
+            Dim master = ShowPane(host)
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim messages = AsUser(host,
+                Function(f)
+                    Dim metadata = TryCast(f, WinControls.MetaData.MetaData_Builder)
+                    If metadata Is Nothing Then Return False
+                    Type(metadata.txtName, "Plan 2020")
+                    CType(metadata.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
+                    Return True
+                End Function,
+                Sub()
+                    ClickMenu(Detail(master).BuilderControl, "New")
+                    ClickMenu(Detail(master), "Save")
+                End Sub)
+            Assert.Empty(messages)
+        End Using
+        Assert.Equal("Plan 2020", Reopened().MetaData.Single().MetaData_Name)
+    End Sub
+
+    <Fact>
+    Public Sub CancelOnANewProjectUnit_DiscardsIt_OnceTheUserAgrees()
+        Dim data = NewProject()
+        Using host As New Form
+            Dim master = ShowPane(host)
+            ClickMenu(master, "New", "Project Unit")
+            Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 8")
+            Dim agree = Function(f As Form) As Boolean
+                            Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                            If yes IsNot Nothing Then yes.PerformClick()
+                            Return yes IsNot Nothing
+                        End Function
+            Assert.Empty(AsUser(host, agree, Sub() ClickMenu(Detail(master), "Cancel")))
+        End Using
+        Assert.Empty(data.ProjectUnit.Where(Function(u) u.RowState <> DataRowState.Detached))
+    End Sub
+
+End Class
