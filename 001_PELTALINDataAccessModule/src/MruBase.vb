@@ -33,12 +33,6 @@ Public MustInherit Class MruBase
         End Set
     End Property
 
-    Public ReadOnly Property NumEntries() As Integer
-        Get
-            Return m_numEntries
-        End Get
-    End Property
-
     Public MustOverride Property MaxEntries() As Integer
     Public MustOverride ReadOnly Property StartIndex() As Integer
     Public MustOverride ReadOnly Property EndIndex() As Integer

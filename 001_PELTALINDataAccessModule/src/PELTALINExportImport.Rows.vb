@@ -91,33 +91,17 @@ Partial Public Class PELTALINExportImport
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_CommentColumn)
         End Function
         
-        Public Sub SetRegistrationUnit_CommentNull()
-            Me(Me.tableRegistrationUnit.RegistrationUnit_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsRegistrationUnit_UV1Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV1Column)
         End Function
-        
-        Public Sub SetRegistrationUnit_UV1Null()
-            Me(Me.tableRegistrationUnit.RegistrationUnit_UV1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegistrationUnit_UV2Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV2Column)
         End Function
         
-        Public Sub SetRegistrationUnit_UV2Null()
-            Me(Me.tableRegistrationUnit.RegistrationUnit_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsRegistrationUnit_UV3Null() As Boolean
             Return Me.IsNull(Me.tableRegistrationUnit.RegistrationUnit_UV3Column)
         End Function
-        
-        Public Sub SetRegistrationUnit_UV3Null()
-            Me(Me.tableRegistrationUnit.RegistrationUnit_UV3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetProjectUnitRows() As ProjectUnitRow()
             If (Me.Table.ChildRelations("RegistrationUnit_ProjectUnit_FK") Is Nothing) Then
@@ -456,22 +440,6 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        Public Function IsProjectUnit_AgencyNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AgencyColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_AgencyNull()
-            Me(Me.tableProjectUnit.ProjectUnit_AgencyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_AreaNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AreaColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_AreaNull()
-            Me(Me.tableProjectUnit.ProjectUnit_AreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjectUnit_DateInNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DateInColumn)
         End Function
@@ -480,125 +448,21 @@ Partial Public Class PELTALINExportImport
             Me(Me.tableProjectUnit.ProjectUnit_DateInColumn) = Global.System.Convert.DBNull
         End Sub
         
-        Public Function IsProjectUnit_DateOutNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DateOutColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_DateOutNull()
-            Me(Me.tableProjectUnit.ProjectUnit_DateOutColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_GridNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_GridColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_GridNull()
-            Me(Me.tableProjectUnit.ProjectUnit_GridColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjectUnit_ObjectiveNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ObjectiveColumn)
         End Function
-        
-        Public Sub SetProjectUnit_ObjectiveNull()
-            Me(Me.tableProjectUnit.ProjectUnit_ObjectiveColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsProjectUnit_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_DescriptionColumn)
         End Function
         
-        Public Sub SetProjectUnit_DescriptionNull()
-            Me(Me.tableProjectUnit.ProjectUnit_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjectUnit_CreateCodeNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreateCodeColumn)
         End Function
         
-        Public Sub SetProjectUnit_CreateCodeNull()
-            Me(Me.tableProjectUnit.ProjectUnit_CreateCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjectUnit_CommentNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CommentColumn)
         End Function
-        
-        Public Sub SetProjectUnit_CommentNull()
-            Me(Me.tableProjectUnit.ProjectUnit_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV1Column)
-        End Function
-        
-        Public Sub SetProjectUnit_UV1Null()
-            Me(Me.tableProjectUnit.ProjectUnit_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV2Column)
-        End Function
-        
-        Public Sub SetProjectUnit_UV2Null()
-            Me(Me.tableProjectUnit.ProjectUnit_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_UV3Column)
-        End Function
-        
-        Public Sub SetProjectUnit_UV3Null()
-            Me(Me.tableProjectUnit.ProjectUnit_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_Original_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_Original_GUIDColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_Original_GUIDNull()
-            Me(Me.tableProjectUnit.ProjectUnit_Original_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_AreaUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_AreaUnitsColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_AreaUnitsNull()
-            Me(Me.tableProjectUnit.ProjectUnit_AreaUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_CreatedByNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreatedByColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_CreatedByNull()
-            Me(Me.tableProjectUnit.ProjectUnit_CreatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_CreatedDateNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_CreatedDateColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_CreatedDateNull()
-            Me(Me.tableProjectUnit.ProjectUnit_CreatedDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_ModifiedByNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ModifiedByColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_ModifiedByNull()
-            Me(Me.tableProjectUnit.ProjectUnit_ModifiedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_ModifiedDateNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnit.ProjectUnit_ModifiedDateColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_ModifiedDateNull()
-            Me(Me.tableProjectUnit.ProjectUnit_ModifiedDateColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetCandidatePlotRows() As CandidatePlotRow()
             If (Me.Table.ChildRelations("ProjectUnit_CandidatePlot_FK") Is Nothing) Then
@@ -940,49 +804,25 @@ Partial Public Class PELTALINExportImport
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_SymbolColumn)
         End Function
         
-        Public Sub SetLocalSpecies_SymbolNull()
-            Me(Me.tableLocalSpecies.LocalSpecies_SymbolColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLocalSpecies_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_DescriptionColumn)
         End Function
-        
-        Public Sub SetLocalSpecies_DescriptionNull()
-            Me(Me.tableLocalSpecies.LocalSpecies_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLocalSpecies_PreferedLifeForm_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn)
         End Function
         
-        Public Sub SetLocalSpecies_PreferedLifeForm_GUIDNull()
-            Me(Me.tableLocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLocalSpecies_CommonNameNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_CommonNameColumn)
         End Function
-        
-        Public Sub SetLocalSpecies_CommonNameNull()
-            Me(Me.tableLocalSpecies.LocalSpecies_CommonNameColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLocalSpecies_LifeCycleNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_LifeCycleColumn)
         End Function
         
-        Public Sub SetLocalSpecies_LifeCycleNull()
-            Me(Me.tableLocalSpecies.LocalSpecies_LifeCycleColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLocalSpecies_CommentNull() As Boolean
             Return Me.IsNull(Me.tableLocalSpecies.LocalSpecies_CommentColumn)
         End Function
-        
-        Public Sub SetLocalSpecies_CommentNull()
-            Me(Me.tableLocalSpecies.LocalSpecies_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -1161,14 +1001,6 @@ Partial Public Class PELTALINExportImport
         
         Public Sub SetMasterSpecies_LifeForm3GUIDNull()
             Me(Me.tableMasterSpecies.MasterSpecies_LifeForm3GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMasterSpecies_LifeCycleNull() As Boolean
-            Return Me.IsNull(Me.tableMasterSpecies.MasterSpecies_LifeCycleColumn)
-        End Function
-        
-        Public Sub SetMasterSpecies_LifeCycleNull()
-            Me(Me.tableMasterSpecies.MasterSpecies_LifeCycleColumn) = Global.System.Convert.DBNull
         End Sub
         
         Public Function GetLocalSpeciesRows() As LocalSpeciesRow()
@@ -1635,273 +1467,125 @@ Partial Public Class PELTALINExportImport
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_LocatedByColumn)
         End Function
         
-        Public Sub SetMacroPlot_LocatedByNull()
-            Me(Me.tableMacroPlot.MacroPlot_LocatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_TypeNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_TypeColumn)
         End Function
-        
-        Public Sub SetMacroPlot_TypeNull()
-            Me(Me.tableMacroPlot.MacroPlot_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_DD_LatNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DD_LatColumn)
         End Function
         
-        Public Sub SetMacroPlot_DD_LatNull()
-            Me(Me.tableMacroPlot.MacroPlot_DD_LatColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_DD_LongNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DD_LongColumn)
         End Function
-        
-        Public Sub SetMacroPlot_DD_LongNull()
-            Me(Me.tableMacroPlot.MacroPlot_DD_LongColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_UTM_XNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTM_XColumn)
         End Function
         
-        Public Sub SetMacroPlot_UTM_XNull()
-            Me(Me.tableMacroPlot.MacroPlot_UTM_XColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_UTM_YNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTM_YColumn)
         End Function
-        
-        Public Sub SetMacroPlot_UTM_YNull()
-            Me(Me.tableMacroPlot.MacroPlot_UTM_YColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_UTMzoneNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UTMzoneColumn)
         End Function
         
-        Public Sub SetMacroPlot_UTMzoneNull()
-            Me(Me.tableMacroPlot.MacroPlot_UTMzoneColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_PDOPNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PDOPColumn)
         End Function
-        
-        Public Sub SetMacroPlot_PDOPNull()
-            Me(Me.tableMacroPlot.MacroPlot_PDOPColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_PrecisionNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_PrecisionColumn)
         End Function
         
-        Public Sub SetMacroPlot_PrecisionNull()
-            Me(Me.tableMacroPlot.MacroPlot_PrecisionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_DateInNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DateInColumn)
         End Function
-        
-        Public Sub SetMacroPlot_DateInNull()
-            Me(Me.tableMacroPlot.MacroPlot_DateInColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_DateOutNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DateOutColumn)
         End Function
         
-        Public Sub SetMacroPlot_DateOutNull()
-            Me(Me.tableMacroPlot.MacroPlot_DateOutColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_FutureVisitNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_FutureVisitColumn)
         End Function
-        
-        Public Sub SetMacroPlot_FutureVisitNull()
-            Me(Me.tableMacroPlot.MacroPlot_FutureVisitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_ElevationNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ElevationColumn)
         End Function
         
-        Public Sub SetMacroPlot_ElevationNull()
-            Me(Me.tableMacroPlot.MacroPlot_ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_ElevationUnitsNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ElevationUnitsColumn)
         End Function
-        
-        Public Sub SetMacroPlot_ElevationUnitsNull()
-            Me(Me.tableMacroPlot.MacroPlot_ElevationUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_AzimuthNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_AzimuthColumn)
         End Function
         
-        Public Sub SetMacroPlot_AzimuthNull()
-            Me(Me.tableMacroPlot.MacroPlot_AzimuthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_AspectNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_AspectColumn)
         End Function
-        
-        Public Sub SetMacroPlot_AspectNull()
-            Me(Me.tableMacroPlot.MacroPlot_AspectColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_SlopeHillNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_SlopeHillColumn)
         End Function
         
-        Public Sub SetMacroPlot_SlopeHillNull()
-            Me(Me.tableMacroPlot.MacroPlot_SlopeHillColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_SlopeTransectNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_SlopeTransectColumn)
         End Function
-        
-        Public Sub SetMacroPlot_SlopeTransectNull()
-            Me(Me.tableMacroPlot.MacroPlot_SlopeTransectColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_StartPointNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_StartPointColumn)
         End Function
         
-        Public Sub SetMacroPlot_StartPointNull()
-            Me(Me.tableMacroPlot.MacroPlot_StartPointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_DirectionsNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DirectionsColumn)
         End Function
-        
-        Public Sub SetMacroPlot_DirectionsNull()
-            Me(Me.tableMacroPlot.MacroPlot_DirectionsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_CommentNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CommentColumn)
         End Function
         
-        Public Sub SetMacroPlot_CommentNull()
-            Me(Me.tableMacroPlot.MacroPlot_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_UV1Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV1Column)
         End Function
-        
-        Public Sub SetMacroPlot_UV1Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_UV2Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV2Column)
         End Function
         
-        Public Sub SetMacroPlot_UV2Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_UV3Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV3Column)
         End Function
-        
-        Public Sub SetMacroPlot_UV3Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_UV4Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV4Column)
         End Function
         
-        Public Sub SetMacroPlot_UV4Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_UV5Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV5Column)
         End Function
-        
-        Public Sub SetMacroPlot_UV5Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_UV6Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV6Column)
         End Function
         
-        Public Sub SetMacroPlot_UV6Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV6Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_UV7Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV7Column)
         End Function
-        
-        Public Sub SetMacroPlot_UV7Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV7Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_UV8Null() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_UV8Column)
         End Function
         
-        Public Sub SetMacroPlot_UV8Null()
-            Me(Me.tableMacroPlot.MacroPlot_UV8Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_DatumNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_DatumColumn)
         End Function
         
-        Public Sub SetMacroPlot_DatumNull()
-            Me(Me.tableMacroPlot.MacroPlot_DatumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroPlot_MetadataNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_MetadataColumn)
         End Function
-        
-        Public Sub SetMacroPlot_MetadataNull()
-            Me(Me.tableMacroPlot.MacroPlot_MetadataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMacroPlot_Original_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableMacroPlot.MacroPlot_Original_GUIDColumn)
-        End Function
-        
-        Public Sub SetMacroPlot_Original_GUIDNull()
-            Me(Me.tableMacroPlot.MacroPlot_Original_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMacroPlot_CreatedByNull() As Boolean
-            Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CreatedByColumn)
-        End Function
-        
-        Public Sub SetMacroPlot_CreatedByNull()
-            Me(Me.tableMacroPlot.MacroPlot_CreatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMacroPlot_CreatedDateNull() As Boolean
-            Return Me.IsNull(Me.tableMacroPlot.MacroPlot_CreatedDateColumn)
-        End Function
-        
-        Public Sub SetMacroPlot_CreatedDateNull()
-            Me(Me.tableMacroPlot.MacroPlot_CreatedDateColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroPlot_ModifiedByNull() As Boolean
             Return Me.IsNull(Me.tableMacroPlot.MacroPlot_ModifiedByColumn)
@@ -2087,65 +1771,21 @@ Partial Public Class PELTALINExportImport
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_PrefixColumn)
         End Function
         
-        Public Sub SetMonitoringStatus_PrefixNull()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_PrefixColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonitoringStatus_BaseNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_BaseColumn)
         End Function
-        
-        Public Sub SetMonitoringStatus_BaseNull()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_BaseColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonitoringStatus_SuffixNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_SuffixColumn)
         End Function
         
-        Public Sub SetMonitoringStatus_SuffixNull()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_SuffixColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonitoringStatus_OrderNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_OrderColumn)
         End Function
         
-        Public Sub SetMonitoringStatus_OrderNull()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_OrderColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonitoringStatus_CommentNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_CommentColumn)
         End Function
-        
-        Public Sub SetMonitoringStatus_CommentNull()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMonitoringStatus_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV1Column)
-        End Function
-        
-        Public Sub SetMonitoringStatus_UV1Null()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMonitoringStatus_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV2Column)
-        End Function
-        
-        Public Sub SetMonitoringStatus_UV2Null()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMonitoringStatus_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_UV3Column)
-        End Function
-        
-        Public Sub SetMonitoringStatus_UV3Null()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_UV3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonitoringStatus_NameNull() As Boolean
             Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_NameColumn)
@@ -2153,14 +1793,6 @@ Partial Public Class PELTALINExportImport
         
         Public Sub SetMonitoringStatus_NameNull()
             Me(Me.tableMonitoringStatus.MonitoringStatus_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMonitoringStatus_Original_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableMonitoringStatus.MonitoringStatus_Original_GUIDColumn)
-        End Function
-        
-        Public Sub SetMonitoringStatus_Original_GUIDNull()
-            Me(Me.tableMonitoringStatus.MonitoringStatus_Original_GUIDColumn) = Global.System.Convert.DBNull
         End Sub
         
         Public Function GetMM_MonitoringStatus_SampleEventRows() As MM_MonitoringStatus_SampleEventRow()
@@ -2489,97 +2121,13 @@ Partial Public Class PELTALINExportImport
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_DefaultMonitoringStatusColumn)
         End Function
         
-        Public Sub SetSampleEvent_DefaultMonitoringStatusNull()
-            Me(Me.tableSampleEvent.SampleEvent_DefaultMonitoringStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEvent_WhoNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_WhoColumn)
         End Function
         
-        Public Sub SetSampleEvent_WhoNull()
-            Me(Me.tableSampleEvent.SampleEvent_WhoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEvent_CommentNull() As Boolean
             Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CommentColumn)
         End Function
-        
-        Public Sub SetSampleEvent_CommentNull()
-            Me(Me.tableSampleEvent.SampleEvent_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV1Column)
-        End Function
-        
-        Public Sub SetSampleEvent_UV1Null()
-            Me(Me.tableSampleEvent.SampleEvent_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV2Column)
-        End Function
-        
-        Public Sub SetSampleEvent_UV2Null()
-            Me(Me.tableSampleEvent.SampleEvent_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_UV3Column)
-        End Function
-        
-        Public Sub SetSampleEvent_UV3Null()
-            Me(Me.tableSampleEvent.SampleEvent_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_Original_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_Original_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_Original_GUIDNull()
-            Me(Me.tableSampleEvent.SampleEvent_Original_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_TreatmentUnitNull() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_TreatmentUnitColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_TreatmentUnitNull()
-            Me(Me.tableSampleEvent.SampleEvent_TreatmentUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_CreatedByNull() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CreatedByColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_CreatedByNull()
-            Me(Me.tableSampleEvent.SampleEvent_CreatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_CreatedDateNull() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_CreatedDateColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_CreatedDateNull()
-            Me(Me.tableSampleEvent.SampleEvent_CreatedDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_ModifiedByNull() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_ModifiedByColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_ModifiedByNull()
-            Me(Me.tableSampleEvent.SampleEvent_ModifiedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_ModifiedDateNull() As Boolean
-            Return Me.IsNull(Me.tableSampleEvent.SampleEvent_ModifiedDateColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_ModifiedDateNull()
-            Me(Me.tableSampleEvent.SampleEvent_ModifiedDateColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetMM_SampleEvent_ProtocolRows() As MM_SampleEvent_ProtocolRow()
             If (Me.Table.ChildRelations("SampleEvent_MM_SampleEvent_Protocol_FK") Is Nothing) Then
@@ -2682,22 +2230,6 @@ Partial Public Class PELTALINExportImport
                 Me(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn) = value
             End Set
         End Property
-        
-        Public Function IsLU_DataLevel_NameNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataLevel.LU_DataLevel_NameColumn)
-        End Function
-        
-        Public Sub SetLU_DataLevel_NameNull()
-            Me(Me.tableLU_DataLevel.LU_DataLevel_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLU_DataLevel_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn)
-        End Function
-        
-        Public Sub SetLU_DataLevel_DescriptionNull()
-            Me(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -2999,22 +2531,6 @@ Partial Public Class PELTALINExportImport
                 Me(Me.tableLU_DataType.LU_DataType_ValueLengthColumn) = value
             End Set
         End Property
-        
-        Public Function IsLU_DataType_NameNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataType.LU_DataType_NameColumn)
-        End Function
-        
-        Public Sub SetLU_DataType_NameNull()
-            Me(Me.tableLU_DataType.LU_DataType_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLU_DataType_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataType.LU_DataType_DescriptionColumn)
-        End Function
-        
-        Public Sub SetLU_DataType_DescriptionNull()
-            Me(Me.tableLU_DataType.LU_DataType_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -3146,10 +2662,6 @@ Partial Public Class PELTALINExportImport
                 Me(Me.tableMethodAttributeCode.MethodAttributeCode_MethodAttribute_IDColumn) = value
             End Set
         End Property
-        
-        Public Function IsMethodAttributeCode_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttributeCode.MethodAttributeCode_CodeColumn)
-        End Function
         
         Public Sub SetMethodAttributeCode_CodeNull()
             Me(Me.tableMethodAttributeCode.MethodAttributeCode_CodeColumn) = Global.System.Convert.DBNull
@@ -3316,30 +2828,6 @@ Partial Public Class PELTALINExportImport
         
         Public Sub SetSampleAttributeCode_CodeNull()
             Me(Me.tableSampleAttributeCode.SampleAttributeCode_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleAttributeCode_TextNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_TextColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_TextNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_TextColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleAttributeCode_OrderNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_OrderColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_OrderNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_OrderColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleAttributeCode_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_DescriptionColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_DescriptionNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_DescriptionColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -4351,22 +3839,6 @@ Partial Public Class PELTALINExportImport
                 Me(Me.tableSchema_Version.Schema_VersionColumn) = value
             End Set
         End Property
-        
-        Public Function IsSchema_NameNull() As Boolean
-            Return Me.IsNull(Me.tableSchema_Version.Schema_NameColumn)
-        End Function
-        
-        Public Sub SetSchema_NameNull()
-            Me(Me.tableSchema_Version.Schema_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSchema_VersionNull() As Boolean
-            Return Me.IsNull(Me.tableSchema_Version.Schema_VersionColumn)
-        End Function
-        
-        Public Sub SetSchema_VersionNull()
-            Me(Me.tableSchema_Version.Schema_VersionColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -4485,33 +3957,17 @@ Partial Public Class PELTALINExportImport
             Return Me.IsNull(Me.tableDataGridViewSettings.display_indexColumn)
         End Function
         
-        Public Sub Setdisplay_indexNull()
-            Me(Me.tableDataGridViewSettings.display_indexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function Isfrozen_ynNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.frozen_ynColumn)
         End Function
-        
-        Public Sub Setfrozen_ynNull()
-            Me(Me.tableDataGridViewSettings.frozen_ynColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function Isvisible_ynNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.visible_ynColumn)
         End Function
         
-        Public Sub Setvisible_ynNull()
-            Me(Me.tableDataGridViewSettings.visible_ynColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function Iscolumn_widthNull() As Boolean
             Return Me.IsNull(Me.tableDataGridViewSettings.column_widthColumn)
         End Function
-        
-        Public Sub Setcolumn_widthNull()
-            Me(Me.tableDataGridViewSettings.column_widthColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -5123,14 +4579,6 @@ Partial Public Class PELTALINExportImport
                 Me(Me.tableLU_MacroPlot_Type.LU_MacroPLotType_DescriptionColumn) = value
             End Set
         End Property
-        
-        Public Function IsLU_MacroPLotType_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableLU_MacroPlot_Type.LU_MacroPLotType_DescriptionColumn)
-        End Function
-        
-        Public Sub SetLU_MacroPLotType_DescriptionNull()
-            Me(Me.tableLU_MacroPlot_Type.LU_MacroPLotType_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -5747,96 +5195,32 @@ Partial Public Class PELTALINExportImport
             End Set
         End Property
         
-        Public Function IsMethodAtt_FieldNameNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_FieldNameColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_FieldNameNull()
-            Me(Me.tableMethodAttribute.MethodAtt_FieldNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_CaptionNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_CaptionColumn)
         End Function
-        
-        Public Sub SetMethodAtt_CaptionNull()
-            Me(Me.tableMethodAttribute.MethodAtt_CaptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_OrderNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_OrderColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_OrderNull()
-            Me(Me.tableMethodAttribute.MethodAtt_OrderColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_DecimalPlacesNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DecimalPlacesColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_DecimalPlacesNull()
-            Me(Me.tableMethodAttribute.MethodAtt_DecimalPlacesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMethodAtt_CalculationNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_CalculationColumn)
         End Function
         
-        Public Sub SetMethodAtt_CalculationNull()
-            Me(Me.tableMethodAttribute.MethodAtt_CalculationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_Value_DefaultNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_DefaultColumn)
         End Function
-        
-        Public Sub SetMethodAtt_Value_DefaultNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_DefaultColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMethodAtt_Value_MinimumNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_MinimumColumn)
         End Function
         
-        Public Sub SetMethodAtt_Value_MinimumNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_MinimumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_Value_MaximumNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_MaximumColumn)
         End Function
-        
-        Public Sub SetMethodAtt_Value_MaximumNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_MaximumColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMethodAtt_Value_LengthNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_LengthColumn)
         End Function
         
-        Public Sub SetMethodAtt_Value_LengthNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_LengthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_DisplayLengthNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DisplayLengthColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_DisplayLengthNull()
-            Me(Me.tableMethodAttribute.MethodAtt_DisplayLengthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DescriptionColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_DescriptionNull()
-            Me(Me.tableMethodAttribute.MethodAtt_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_IDNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_IDColumn)
         End Function
     End Class
     
@@ -5988,22 +5372,6 @@ Partial Public Class PELTALINExportImport
                 Me.SetParentRow(value, Me.Table.ParentRelations("AttributeRow_AttributeData"))
             End Set
         End Property
-        
-        Public Function IsAttributeData_SampleRow_IDNull() As Boolean
-            Return Me.IsNull(Me.tableAttributeData.AttributeData_SampleRow_IDColumn)
-        End Function
-        
-        Public Sub SetAttributeData_SampleRow_IDNull()
-            Me(Me.tableAttributeData.AttributeData_SampleRow_IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAttributeData_ValueNull() As Boolean
-            Return Me.IsNull(Me.tableAttributeData.AttributeData_ValueColumn)
-        End Function
-        
-        Public Sub SetAttributeData_ValueNull()
-            Me(Me.tableAttributeData.AttributeData_ValueColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>

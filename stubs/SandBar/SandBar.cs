@@ -296,8 +296,6 @@ namespace TD.SandBar
     /// <summary>Ties the bars and dock areas to their form.</summary>
     public class SandBarManager : Component
     {
-        public SandBarManager() { }
-
         public SandBarManager(IContainer container) => container.Add(this);
 
         public Form OwnerForm { get; set; }

@@ -33,7 +33,6 @@ namespace System.Data.SqlServerCe
     {
         public SqlCeException(string message) : base(message) { }
         public SqlCeException(string message, Exception inner) : base(message, inner) { }
-        public int NativeError { get { return (InnerException as SqliteException) != null ? (int)((SqliteException)InnerException).ErrorCode : 0; } }
 
         internal static Exception Wrap(Exception e)
         {
@@ -79,7 +78,6 @@ namespace System.Data.SqlServerCe
 
         static SqlCeConnection() { SqliteFunction.RegisterFunction(typeof(NewIdFunction)); }
 
-        public SqlCeConnection() { }
         public SqlCeConnection(string connectionString) { _connectionString = connectionString ?? ""; }
 
         internal SqliteConnection Inner { get { return _inner; } }
@@ -140,8 +138,7 @@ namespace System.Data.SqlServerCe
             if (_inner != null) { _inner.Dispose(); _inner = null; }
         }
 
-        public new SqlCeTransaction BeginTransaction() { return BeginTransaction(IsolationLevel.ReadCommitted); }
-        public new SqlCeTransaction BeginTransaction(IsolationLevel isolationLevel) { return (SqlCeTransaction)BeginDbTransaction(isolationLevel); }
+        public new SqlCeTransaction BeginTransaction() { return (SqlCeTransaction)BeginDbTransaction(IsolationLevel.ReadCommitted); }
 
         protected override DbTransaction BeginDbTransaction(IsolationLevel isolationLevel)
         {
@@ -218,8 +215,6 @@ namespace System.Data.SqlServerCe
         public SqlCeParameter() { }
         public SqlCeParameter(string name, object value) { ParameterName = name; Value = value; }
         public SqlCeParameter(string name, SqlDbType dataType) { ParameterName = name; SqlDbType = dataType; }
-        public SqlCeParameter(string name, SqlDbType dataType, int size) : this(name, dataType) { Size = size; }
-        public SqlCeParameter(string name, SqlDbType dataType, int size, string sourceColumn) : this(name, dataType, size) { SourceColumn = sourceColumn; }
 
         public SqlDbType SqlDbType { get { return _sqlDbType; } set { _sqlDbType = value; _typeSet = true; } }
         internal bool TypeSet { get { return _typeSet; } }
@@ -296,8 +291,6 @@ namespace System.Data.SqlServerCe
         public SqlCeParameter Add(SqlCeParameter value) { _items.Add(value); return value; }
         public override int Add(object value) { _items.Add((SqlCeParameter)value); return _items.Count - 1; }
         public SqlCeParameter Add(string parameterName, SqlDbType type) { return Add(new SqlCeParameter(parameterName, type)); }
-        public SqlCeParameter Add(string parameterName, SqlDbType type, int size) { return Add(new SqlCeParameter(parameterName, type, size)); }
-        public SqlCeParameter Add(string parameterName, SqlDbType type, int size, string sourceColumn) { return Add(new SqlCeParameter(parameterName, type, size, sourceColumn)); }
         public SqlCeParameter AddWithValue(string parameterName, object value) { return Add(new SqlCeParameter(parameterName, value)); }
         public override void AddRange(Array values) { foreach (object v in values) Add(v); }
 
@@ -358,7 +351,6 @@ namespace System.Data.SqlServerCe
         public override void Cancel() { }
         public override void Prepare() { }
         protected override DbParameter CreateDbParameter() { return new SqlCeParameter(); }
-        public new SqlCeParameter CreateParameter() { return new SqlCeParameter(); }
         public object Clone()
         {
             var c = new SqlCeCommand(_text, _connection, _transaction) { CommandType = CommandType, CommandTimeout = CommandTimeout, UpdatedRowSource = UpdatedRowSource };
@@ -384,7 +376,6 @@ namespace System.Data.SqlServerCe
 
         private string Sql()
         {
-            if (CommandType == CommandType.TableDirect) return "SELECT * FROM [" + _text + "]";
             if (CommandType == CommandType.StoredProcedure) throw new SqlCeException("SQL Server Compact does not support calls to server stored procedures.");
             return SqlCeTranslator.Translate(_text);
         }
@@ -594,9 +585,7 @@ namespace System.Data.SqlServerCe
     public sealed class SqlCeDataAdapter : DbDataAdapter
     {
         public SqlCeDataAdapter() { }
-        public SqlCeDataAdapter(SqlCeCommand selectCommand) { SelectCommand = selectCommand; }
         public SqlCeDataAdapter(string selectCommandText, SqlCeConnection selectConnection) { SelectCommand = new SqlCeCommand(selectCommandText, selectConnection); }
-        public SqlCeDataAdapter(string selectCommandText, string selectConnectionString) : this(selectCommandText, new SqlCeConnection(selectConnectionString)) { }
 
         public new SqlCeCommand SelectCommand { get { return (SqlCeCommand)base.SelectCommand; } set { base.SelectCommand = value; } }
         public new SqlCeCommand InsertCommand { get { return (SqlCeCommand)base.InsertCommand; } set { base.InsertCommand = value; } }
@@ -651,7 +640,6 @@ namespace System.Data.SqlServerCe
 
     public sealed class SqlCeEngine : IDisposable
     {
-        public SqlCeEngine() { }
         public SqlCeEngine(string connectionString) { LocalConnectionString = connectionString; }
 
         public string LocalConnectionString { get; set; }
@@ -702,11 +690,9 @@ namespace System.Data.SqlServerCe
         private const string Name = @"(?:\[[^\]]+\]|""[^""]+""|[\w$#@]+)";
 
         private const string TablesView =
-            "(SELECT name COLLATE NOCASE AS TABLE_NAME, 'TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%')";
+            "(SELECT name COLLATE NOCASE AS TABLE_NAME FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%')";
         private const string ColumnsView =
-            "(SELECT m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, " +
-            "CASE WHEN p.\"notnull\" THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, p.dflt_value AS COLUMN_DEFAULT, " +
-            "lower(trim(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END)) AS DATA_TYPE, " +
+            "(SELECT m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, " +
             "CASE WHEN instr(p.type, '(') > 0 AND p.type LIKE '%char%' THEN CAST(substr(p.type, instr(p.type, '(') + 1) AS INTEGER) END AS CHARACTER_MAXIMUM_LENGTH " +
             "FROM sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type = 'table')";
 
@@ -811,14 +797,14 @@ namespace System.Data.SqlServerCe
         /// </summary>
         public static bool TryAlterTable(SqlCeCommand command, string sql)
         {
-            var add = Regex.Match(sql ?? "", @"^\s*ALTER\s+TABLE\s+(" + Name + @")\s+ADD\s+((?:CONSTRAINT\s+" + Name + @"\s+)?(?:PRIMARY\s+KEY|FOREIGN\s+KEY|UNIQUE)\b.*?)\s*;?\s*$", I | RegexOptions.Singleline);
+            var add = Regex.Match(sql ?? "", @"^\s*ALTER\s+TABLE\s+(" + Name + @")\s+ADD\s+((?:CONSTRAINT\s+" + Name + @"\s+)?(?:PRIMARY\s+KEY|FOREIGN\s+KEY)\b.*?)\s*;?\s*$", I | RegexOptions.Singleline);
             var alter = Regex.Match(sql ?? "", @"^\s*ALTER\s+TABLE\s+(" + Name + @")\s+ALTER\s+COLUMN\s+(" + Name + @")\s+(.*?)\s*;?\s*$", I | RegexOptions.Singleline);
             if (!add.Success && !alter.Success) return false;
             string table = (add.Success ? add : alter).Groups[1].Value.Trim('[', ']', '"');
             List<string> defs = TableDefinitions(command, table);
             if (add.Success)
             {
-                string constraint = Regex.Replace(add.Groups[2].Value, @"\b(?:NON)?CLUSTERED\b", "", I);
+                string constraint = add.Groups[2].Value;
                 if (Regex.IsMatch(constraint, @"PRIMARY\s+KEY", I) && defs.Any(d => Regex.IsMatch(d, @"PRIMARY\s+KEY", I)))
                     throw new SqlCeException("The table already has a primary key. [ Table name = " + table + " ]");
                 defs.Add(constraint);

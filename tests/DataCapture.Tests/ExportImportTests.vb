@@ -117,7 +117,7 @@ Public Class ExportImportTests
         Assert.Equal(1, count)
         Dim lines As String() = IO.File.ReadAllLines(file)
         Assert.Equal("ProjectUnit,MacroPlot,SampleEventDate,MonitoringStatus,Protocols,Who,TreatmentUnit,Comment", lines(0))
-        Assert.StartsWith("""Burn 7"",""Plot 1"",""2020/07/01"",""" & data.MonitoringStatus(0).MonitoringStatus_Name & """", lines(1))
+        Assert.StartsWith("Burn 7,Plot 1,2020/07/01," & data.MonitoringStatus(0).MonitoringStatus_Name & ",", lines(1))
     End Sub
 
     <Fact>

@@ -5,6 +5,8 @@ Imports System.Data.SqlServerCe
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.ErrorModule
 Imports PELTALIN.Utilities
+' The many-tables database uses the local database's queries (SqlCEQuery).
+Imports SqlMTQuery = PELTALIN.DataAccessModule.SqlCEQuery
 
 
 #End Region
@@ -42,65 +44,65 @@ Namespace PELTALINDataAccess
 
                     ' All adapters are built on the one project connection. Each is reused in the
                     ' loops below with a new parameter value per fill.
-                    Dim sa_schemaVersion As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_SchemaVersion)
+                    Dim sa_schemaVersion As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_SchemaVersion)
 
-                    Dim sa_regUnit As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_RegistrationUnitById)
-                    Dim sa_projUnit As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_ProjectUnitById)
+                    Dim sa_regUnit As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_RegistrationUnitById)
+                    Dim sa_projUnit As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProjectUnitById)
 
-                    Dim sa_LocSps As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LocalSpeciesByRegUnit)
-                    Dim sa_AuxSps As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_AuxSpeciesByRegUnit)
-                    Dim sa_LUlifeFormByMSGuid As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_LifeFormByByMSGuid)
-                    Dim sa_LUlifeFormByLFGuid As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_LifeFormByLifeFormGuid)
-                    Dim sa_MM_LclSpsPickList As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_LocalSpeciesPickListByRegId)
-                    Dim sa_SpsPickList As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_SpeciesPickListByRegId)
+                    Dim sa_LocSps As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LocalSpeciesByRegUnit)
+                    Dim sa_AuxSps As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_AuxSpeciesByRegUnit)
+                    Dim sa_LUlifeFormByMSGuid As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_LifeFormByByMSGuid)
+                    Dim sa_LUlifeFormByLFGuid As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_LifeFormByLifeFormGuid)
+                    Dim sa_MM_LclSpsPickList As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_LocalSpeciesPickListByRegId)
+                    Dim sa_SpsPickList As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_SpeciesPickListByRegId)
 
-                    Dim sa_CandPlots As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_CandidatePlotByRegId)
-                    Dim sa_CandPlotsByProjUnit As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_CandidatePlotByProjUnit)
-                    Dim sa_MM_ProjUnitMacroPlot As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_ProjectUnitMacroPlotByProjUnitAndMacroPlot)
-                    Dim sa_MacroPlots As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MacroPlotByMacroPlot)
-                    Dim sa_Metadata As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MetaDataByProjUnit)
-                    Dim sa_MonitorStatus As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MonitoringStatusByProjUnit)
-                    Dim sa_MM_MonStatusSampEvnt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_MonitoringStatus_SampleEventByProjUnitAndSampleEvent)
-                    Dim sa_SampleEvents As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_SampleEventByMacroPlot)
-                    Dim sa_MM_SampPro As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_SampleEvent_ProtocolBySampleEventAndProtocol)
+                    Dim sa_CandPlots As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_CandidatePlotByRegId)
+                    Dim sa_CandPlotsByProjUnit As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_CandidatePlotByProjUnit)
+                    Dim sa_MM_ProjUnitMacroPlot As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_ProjectUnitMacroPlotByProjUnitAndMacroPlot)
+                    Dim sa_MacroPlots As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MacroPlotByMacroPlot)
+                    Dim sa_Metadata As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MetaDataByProjUnit)
+                    Dim sa_MonitorStatus As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MonitoringStatusByProjUnit)
+                    Dim sa_MM_MonStatusSampEvnt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_MonitoringStatus_SampleEventByProjUnitAndSampleEvent)
+                    Dim sa_SampleEvents As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_SampleEventByMacroPlot)
+                    Dim sa_MM_SampPro As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_SampleEvent_ProtocolBySampleEventAndProtocol)
 
-                    Dim sa_SampAttByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_SampleAttributeByMethod)
-                    Dim sa_MethodAttByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MethodAttributeMyMethod)
-                    Dim sa_LUdataLevelByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_DataLevelByMethod)
-                    Dim sa_LUunitByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_UnitByMethod)
-                    Dim sa_LUdataTypeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_DataTypeByMethod)
-                    Dim sa_MethodAttCodeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MethodAttributeCodeByMethod)
-                    Dim sa_SampleAttCodeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_SampleAttributeCodeByMethod)
-                    Dim sa_MethodByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MethodbyMethod)
-                    Dim sa_MethodVersionByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MethodVersionByMethod)
-                    Dim sa_MM_MethodRefByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_Method_ReferenceByMethod)
-                    Dim sa_MM_OrgMethByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_OrganizationMethodByMethod)
-                    Dim sa_OrgByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_OrganizationByMethod)
-                    Dim sa_OrgGrpByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_OrganizationGroupByMethod)
-                    Dim sa_MM_ProtMethByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_Protocol_MethodByMethod)
+                    Dim sa_SampAttByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_SampleAttributeByMethod)
+                    Dim sa_MethodAttByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MethodAttributeMyMethod)
+                    Dim sa_LUdataLevelByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_DataLevelByMethod)
+                    Dim sa_LUunitByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_UnitByMethod)
+                    Dim sa_LUdataTypeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_DataTypeByMethod)
+                    Dim sa_MethodAttCodeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MethodAttributeCodeByMethod)
+                    Dim sa_SampleAttCodeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_SampleAttributeCodeByMethod)
+                    Dim sa_MethodByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MethodbyMethod)
+                    Dim sa_MethodVersionByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MethodVersionByMethod)
+                    Dim sa_MM_MethodRefByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_Method_ReferenceByMethod)
+                    Dim sa_MM_OrgMethByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_OrganizationMethodByMethod)
+                    Dim sa_OrgByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_OrganizationByMethod)
+                    Dim sa_OrgGrpByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_OrganizationGroupByMethod)
+                    Dim sa_MM_ProtMethByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_Protocol_MethodByMethod)
 
-                    Dim sa_ProtByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_ProtocolByProtocol)
-                    Dim sa_MM_ProtProjByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_Project_ProtocolByProtocol)
-                    Dim sa_ProjByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_ProjectByProtocol)
-                    Dim sa_ProgByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_ProgramByProtocol)
-                    Dim sa_LUcontactByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_ContactByProtocol)
-                    Dim sa_ProtVwrsionByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_ProtocolVersionByProtocol)
+                    Dim sa_ProtByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProtocolByProtocol)
+                    Dim sa_MM_ProtProjByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_Project_ProtocolByProtocol)
+                    Dim sa_ProjByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProjectByProtocol)
+                    Dim sa_ProgByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProgramByProtocol)
+                    Dim sa_LUcontactByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_ContactByProtocol)
+                    Dim sa_ProtVwrsionByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProtocolVersionByProtocol)
 
-                    Dim sa_RefByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_Reference_BookByMethod)
-                    Dim sa_JouByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_Reference_JournalByMethod)
-                    Dim sa_WebsiByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_Reference_WebsiteByMethod)
+                    Dim sa_RefByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Reference_BookByMethod)
+                    Dim sa_JouByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Reference_JournalByMethod)
+                    Dim sa_WebsiByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Reference_WebsiteByMethod)
 
-                    Dim sa_DataGridViewSettings As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_DataGridViewSettings)
-                    Dim sa_fueConstCWD As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_FuelConstants_CWD)
-                    Dim sa_fueConstDL As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_FuelConstants_DL)
-                    Dim sa_fueConstExDL As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_FuelConstants_ExpDL)
-                    Dim sa_fueConstFWD As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_FuelConstants_FWD)
-                    Dim sa_fueConstVeg As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_FuelConstants_Veg)
-                    Dim sa_LU_lifeCycle As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_LifeCycle)
-                    Dim sa_LU_macroPlotType As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_MacroPlot_Type)
-                    Dim sa_LU_shapeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_LU_ShapeByMethod)
-                    Dim sa_MSLastModified As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_MasterSpecies_LastModified)
-                    Dim sa_Settiings As SqlDataAdapter = InitAdapter(projectConnection, SqlCEQuery.Sel_Settings)
+                    Dim sa_DataGridViewSettings As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_DataGridViewSettings)
+                    Dim sa_fueConstCWD As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_FuelConstants_CWD)
+                    Dim sa_fueConstDL As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_FuelConstants_DL)
+                    Dim sa_fueConstExDL As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_FuelConstants_ExpDL)
+                    Dim sa_fueConstFWD As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_FuelConstants_FWD)
+                    Dim sa_fueConstVeg As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_FuelConstants_Veg)
+                    Dim sa_LU_lifeCycle As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_LifeCycle)
+                    Dim sa_LU_macroPlotType As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_MacroPlot_Type)
+                    Dim sa_LU_shapeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_ShapeByMethod)
+                    Dim sa_MSLastModified As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MasterSpecies_LastModified)
+                    Dim sa_Settiings As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Settings)
 
                     Dim macroPlotGuidsList As List(Of Guid) _
                         = DataViewTools.TransformGuidStringsToList(macroPlotGuids)
@@ -146,19 +148,19 @@ Namespace PELTALINDataAccess
                     Using datasetLookupHelp As New PELTALINDataSet
 
                         Dim regUnitAdapter As SqlDataAdapter _
-                            = InitAdapter(projectConnection, SqlCEQuery.Sel_RegistrationUnit)
+                            = InitAdapter(projectConnection, SqlMTQuery.Sel_RegistrationUnit)
                         Dim projUnitAdapter As SqlDataAdapter _
-                            = InitAdapter(projectConnection, SqlCEQuery.Sel_ProjectUnit)
+                            = InitAdapter(projectConnection, SqlMTQuery.Sel_ProjectUnit)
 
                         Dim macroPlotAdapter As SqlDataAdapter _
-                            = InitAdapter(projectConnection, SqlCEQuery.Sel_MacroPlot)
+                            = InitAdapter(projectConnection, SqlMTQuery.Sel_MacroPlot)
                         Dim projectMacroPlotAdapter As SqlDataAdapter _
-                            = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_ProjectUnit_MacroPlot)
+                            = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_ProjectUnit_MacroPlot)
 
                         Dim sampleEventAdapter As SqlDataAdapter _
-                            = InitAdapter(projectConnection, SqlCEQuery.Sel_SampleEvent)
+                            = InitAdapter(projectConnection, SqlMTQuery.Sel_SampleEvent)
                         Dim sampleEventProtAdapter As SqlDataAdapter _
-                            = InitAdapter(projectConnection, SqlCEQuery.Sel_MM_SampleEvent_Protocol)
+                            = InitAdapter(projectConnection, SqlMTQuery.Sel_MM_SampleEvent_Protocol)
 
                         ' Whole tables are read here with no filter, because the selection steps
                         ' below filter them in memory.

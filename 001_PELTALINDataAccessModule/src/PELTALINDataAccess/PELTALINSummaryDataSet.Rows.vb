@@ -213,77 +213,9 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsRegistrationUnit_NameNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.RegistrationUnit_NameColumn)
-        End Function
-        
-        Public Sub SetRegistrationUnit_NameNull()
-            Me(Me.tablesp_PlotReport.RegistrationUnit_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tablesp_PlotReport.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMM_ProjectUnit_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.MM_ProjectUnit_GUIDColumn)
-        End Function
-        
-        Public Sub SetMM_ProjectUnit_GUIDNull()
-            Me(Me.tablesp_PlotReport.MM_ProjectUnit_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMacroPlot_NameNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.MacroPlot_NameColumn)
-        End Function
-        
-        Public Sub SetMacroPlot_NameNull()
-            Me(Me.tablesp_PlotReport.MacroPlot_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMulti_PUNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.Multi_PUColumn)
-        End Function
-        
-        Public Sub SetMulti_PUNull()
-            Me(Me.tablesp_PlotReport.Multi_PUColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_DateNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.SampleEvent_DateColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_DateNull()
-            Me(Me.tablesp_PlotReport.SampleEvent_DateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEvent_DefaultMonitoringStatusNull() As Boolean
             Return Me.IsNull(Me.tablesp_PlotReport.SampleEvent_DefaultMonitoringStatusColumn)
         End Function
-        
-        Public Sub SetSampleEvent_DefaultMonitoringStatusNull()
-            Me(Me.tablesp_PlotReport.SampleEvent_DefaultMonitoringStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_NameNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.ProjectUnit_NameColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_NameNull()
-            Me(Me.tablesp_PlotReport.ProjectUnit_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.ProjectUnit_GUIDColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_GUIDNull()
-            Me(Me.tablesp_PlotReport.ProjectUnit_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonitoringStatus_NameNull() As Boolean
             Return Me.IsNull(Me.tablesp_PlotReport.MonitoringStatus_NameColumn)
@@ -291,46 +223,6 @@ Partial Public Class PELTALINSummaryDataSet
         
         Public Sub SetMonitoringStatus_NameNull()
             Me(Me.tablesp_PlotReport.MonitoringStatus_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProtocol_GuidNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.Protocol_GuidColumn)
-        End Function
-        
-        Public Sub SetProtocol_GuidNull()
-            Me(Me.tablesp_PlotReport.Protocol_GuidColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProtocolsNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.ProtocolsColumn)
-        End Function
-        
-        Public Sub SetProtocolsNull()
-            Me(Me.tablesp_PlotReport.ProtocolsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVisitedNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.VisitedColumn)
-        End Function
-        
-        Public Sub SetVisitedNull()
-            Me(Me.tablesp_PlotReport.VisitedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethod_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.Method_GUIDColumn)
-        End Function
-        
-        Public Sub SetMethod_GUIDNull()
-            Me(Me.tablesp_PlotReport.Method_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodsNull() As Boolean
-            Return Me.IsNull(Me.tablesp_PlotReport.MethodsColumn)
-        End Function
-        
-        Public Sub SetMethodsNull()
-            Me(Me.tablesp_PlotReport.MethodsColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -401,22 +293,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me(Me.tablesp_ProjectUnitAssignmentReport.ProjectUnit_NameColumn) = value
             End Set
         End Property
-        
-        Public Function IsMacroPlot_NameNull() As Boolean
-            Return Me.IsNull(Me.tablesp_ProjectUnitAssignmentReport.MacroPlot_NameColumn)
-        End Function
-        
-        Public Sub SetMacroPlot_NameNull()
-            Me(Me.tablesp_ProjectUnitAssignmentReport.MacroPlot_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnit_NameNull() As Boolean
-            Return Me.IsNull(Me.tablesp_ProjectUnitAssignmentReport.ProjectUnit_NameColumn)
-        End Function
-        
-        Public Sub SetProjectUnit_NameNull()
-            Me(Me.tablesp_ProjectUnitAssignmentReport.ProjectUnit_NameColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -647,113 +523,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumCF.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumCF.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumCF.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumCF.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumCF.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumCF.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumCF.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumCF.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumCF.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumCF.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumCF.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF.Frame1Column)
-        End Function
-        
-        Public Sub SetFrame1Null()
-            Me(Me.tableDataSumCF.Frame1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF.Frame2Column)
-        End Function
-        
-        Public Sub SetFrame2Null()
-            Me(Me.tableDataSumCF.Frame2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame3Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF.Frame3Column)
-        End Function
-        
-        Public Sub SetFrame3Null()
-            Me(Me.tableDataSumCF.Frame3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame4Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF.Frame4Column)
-        End Function
-        
-        Public Sub SetFrame4Null()
-            Me(Me.tableDataSumCF.Frame4Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -971,105 +771,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumDEBelt.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumDEBelt.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumDEBelt.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumDEBelt.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumDEBelt.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumDEBelt.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumDEBelt.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumDEBelt.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumDEBelt.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumDEBelt.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSqFtmNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.SqFtmColumn)
         End Function
         
-        Public Sub SetSqFtmNull()
-            Me(Me.tableDataSumDEBelt.SqFtmColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAcreHaNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt.AcreHaColumn)
         End Function
-        
-        Public Sub SetAcreHaNull()
-            Me(Me.tableDataSumDEBelt.AcreHaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBeltNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDEBelt.BeltColumn)
-        End Function
-        
-        Public Sub SetBeltNull()
-            Me(Me.tableDataSumDEBelt.BeltColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDEBelt.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableDataSumDEBelt.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -1274,97 +1014,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumDEQuad.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumDEQuad.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumDEQuad.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumDEQuad.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumDEQuad.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumDEQuad.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumDEQuad.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumDEQuad.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumDEQuad.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDEQuad.QuadColumn)
-        End Function
-        
-        Public Sub SetQuadNull()
-            Me(Me.tableDataSumDEQuad.QuadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSqFtmNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.SqFtmColumn)
         End Function
         
-        Public Sub SetSqFtmNull()
-            Me(Me.tableDataSumDEQuad.SqFtmColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAcreHaNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.AcreHaColumn)
         End Function
         
-        Public Sub SetAcreHaNull()
-            Me(Me.tableDataSumDEQuad.AcreHaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumDEQuad.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -1569,97 +1257,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFLV.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFLV.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFLV.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFLV.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFLV.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFLV.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFLV.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFLV.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFLV.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFLV.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumFLV.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumFLV.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBiomassNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.BiomassColumn)
         End Function
         
-        Public Sub SetBiomassNull()
-            Me(Me.tableDataSumFLV.BiomassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableDataSumFLV.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -1851,89 +1487,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumLI.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumLI.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumLI.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumLI.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumLI.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumLI.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumLI.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumLI.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumLI.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumLI.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumLI.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumLI.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumLI.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableDataSumLI.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -2151,105 +1735,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPOPoints.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPOPoints.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPOPoints.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPOPoints.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPOPoints.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPOPoints.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPOPoints.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPOPoints.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPOPoints.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumPOPoints.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints.CountColumn)
         End Function
-        
-        Public Sub SetCountNull()
-            Me(Me.tableDataSumPOPoints.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHitsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOPoints.HitsColumn)
-        End Function
-        
-        Public Sub SetHitsNull()
-            Me(Me.tableDataSumPOPoints.HitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOPoints.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumPOPoints.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsOverlapCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOPoints.OverlapCoverColumn)
-        End Function
-        
-        Public Sub SetOverlapCoverNull()
-            Me(Me.tableDataSumPOPoints.OverlapCoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -2428,81 +1948,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPOTran.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPOTran.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPOTran.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPOTran.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPOTran.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPOTran.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPOTran.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPOTran.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPOTran.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOTran.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumPOTran.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumPOTran.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -2733,113 +2209,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumSC.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumSC.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumSC.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumSC.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumSC.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumSC.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumSC.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumSC.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumSC.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumSC.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableDataSumSC.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableDataSumSC.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC.SizeClColumn)
-        End Function
-        
-        Public Sub SetSizeClNull()
-            Me(Me.tableDataSumSC.SizeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableDataSumSC.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumSC.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -3304,257 +2708,105 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumTD.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumTD.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumTD.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableDataSumTD.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableDataSumTD.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableDataSumTD.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumTD.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumTD.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumTD.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumTD.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumTD.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumTD.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSumTD.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.SaplingColumn)
         End Function
-        
-        Public Sub SetSaplingNull()
-            Me(Me.tableDataSumTD.SaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.SeedlingColumn)
         End Function
         
-        Public Sub SetSeedlingNull()
-            Me(Me.tableDataSumTD.SeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSumTD.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumTD.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSumTD.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSumTD.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumTD.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.QMDColumn)
         End Function
         
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSumTD.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.DBH2SumColumn)
         End Function
-        
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSumTD.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSumTD.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.CrFuBHtColumn)
         End Function
         
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableDataSumTD.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableDataSumTD.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.ScorchHtColumn)
         End Function
-        
-        Public Sub SetScorchHtNull()
-            Me(Me.tableDataSumTD.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.CharHtColumn)
         End Function
         
-        Public Sub SetCharHtNull()
-            Me(Me.tableDataSumTD.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.LiveSeedlingColumn)
         End Function
-        
-        Public Sub SetLiveSeedlingNull()
-            Me(Me.tableDataSumTD.LiveSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.DeadSeedlingColumn)
         End Function
         
-        Public Sub SetDeadSeedlingNull()
-            Me(Me.tableDataSumTD.DeadSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.LiveSaplingColumn)
         End Function
-        
-        Public Sub SetLiveSaplingNull()
-            Me(Me.tableDataSumTD.LiveSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.DeadSaplingColumn)
         End Function
         
-        Public Sub SetDeadSaplingNull()
-            Me(Me.tableDataSumTD.DeadSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBASaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD.BASaplingColumn)
         End Function
-        
-        Public Sub SetBASaplingNull()
-            Me(Me.tableDataSumTD.BASaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD.CrwnRtoColumn)
-        End Function
-        
-        Public Sub SetCrwnRtoNull()
-            Me(Me.tableDataSumTD.CrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -4071,289 +3323,113 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumTDSpp.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumTDSpp.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumTDSpp.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableDataSumTDSpp.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableDataSumTDSpp.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableDataSumTDSpp.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumTDSpp.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumTDSpp.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumTDSpp.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumTDSpp.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumTDSpp.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumTDSpp.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableDataSumTDSpp.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableDataSumTDSpp.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableDataSumTDSpp.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableDataSumTDSpp.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSumTDSpp.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.SaplingColumn)
         End Function
-        
-        Public Sub SetSaplingNull()
-            Me(Me.tableDataSumTDSpp.SaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.SeedlingColumn)
         End Function
         
-        Public Sub SetSeedlingNull()
-            Me(Me.tableDataSumTDSpp.SeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSumTDSpp.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumTDSpp.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSumTDSpp.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSumTDSpp.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumTDSpp.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.QMDColumn)
         End Function
         
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSumTDSpp.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.DBH2SumColumn)
         End Function
-        
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSumTDSpp.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSumTDSpp.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.CrFuBHtColumn)
         End Function
         
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableDataSumTDSpp.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableDataSumTDSpp.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.ScorchHtColumn)
         End Function
-        
-        Public Sub SetScorchHtNull()
-            Me(Me.tableDataSumTDSpp.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.CharHtColumn)
         End Function
         
-        Public Sub SetCharHtNull()
-            Me(Me.tableDataSumTDSpp.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.LiveSeedlingColumn)
         End Function
-        
-        Public Sub SetLiveSeedlingNull()
-            Me(Me.tableDataSumTDSpp.LiveSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.DeadSeedlingColumn)
         End Function
         
-        Public Sub SetDeadSeedlingNull()
-            Me(Me.tableDataSumTDSpp.DeadSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.LiveSaplingColumn)
         End Function
-        
-        Public Sub SetLiveSaplingNull()
-            Me(Me.tableDataSumTDSpp.LiveSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.DeadSaplingColumn)
         End Function
         
-        Public Sub SetDeadSaplingNull()
-            Me(Me.tableDataSumTDSpp.DeadSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBASaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp.BASaplingColumn)
         End Function
-        
-        Public Sub SetBASaplingNull()
-            Me(Me.tableDataSumTDSpp.BASaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp.CrwnRtoColumn)
-        End Function
-        
-        Public Sub SetCrwnRtoNull()
-            Me(Me.tableDataSumTDSpp.CrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -4532,81 +3608,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumBiomass.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumBiomass.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumBiomass.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumBiomass.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumBiomass.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumBiomass.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumBiomass.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumBiomass.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumBiomass.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBiomassNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass.BiomassColumn)
         End Function
-        
-        Public Sub SetBiomassNull()
-            Me(Me.tableDataSumBiomass.BiomassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumBiomass.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableDataSumBiomass.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -4915,161 +3947,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPBS.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPBS.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPBS.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPBS.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPBS.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPBS.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPBS.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPBS.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPBS.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVegSevNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.VegSevColumn)
-        End Function
-        
-        Public Sub SetVegSevNull()
-            Me(Me.tableDataSumPBS.VegSevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg1PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Veg1PctColumn)
-        End Function
-        
-        Public Sub SetVeg1PctNull()
-            Me(Me.tableDataSumPBS.Veg1PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg2PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Veg2PctColumn)
-        End Function
-        
-        Public Sub SetVeg2PctNull()
-            Me(Me.tableDataSumPBS.Veg2PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg3PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Veg3PctColumn)
-        End Function
-        
-        Public Sub SetVeg3PctNull()
-            Me(Me.tableDataSumPBS.Veg3PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg4PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Veg4PctColumn)
-        End Function
-        
-        Public Sub SetVeg4PctNull()
-            Me(Me.tableDataSumPBS.Veg4PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg5PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Veg5PctColumn)
-        End Function
-        
-        Public Sub SetVeg5PctNull()
-            Me(Me.tableDataSumPBS.Veg5PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubSevNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.SubSevColumn)
-        End Function
-        
-        Public Sub SetSubSevNull()
-            Me(Me.tableDataSumPBS.SubSevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub1PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Sub1PctColumn)
-        End Function
-        
-        Public Sub SetSub1PctNull()
-            Me(Me.tableDataSumPBS.Sub1PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub2PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Sub2PctColumn)
-        End Function
-        
-        Public Sub SetSub2PctNull()
-            Me(Me.tableDataSumPBS.Sub2PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub3PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Sub3PctColumn)
-        End Function
-        
-        Public Sub SetSub3PctNull()
-            Me(Me.tableDataSumPBS.Sub3PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub4PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Sub4PctColumn)
-        End Function
-        
-        Public Sub SetSub4PctNull()
-            Me(Me.tableDataSumPBS.Sub4PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub5PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS.Sub5PctColumn)
-        End Function
-        
-        Public Sub SetSub5PctNull()
-            Me(Me.tableDataSumPBS.Sub5PctColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -5738,377 +4642,97 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataDefinition.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataDefinition.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataDefinition.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataDefinition.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataDefinition.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataDefinition.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataDefinition.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataDefinition.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataDefinition.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDefaultMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.DefaultMonStatusColumn)
         End Function
         
-        Public Sub SetDefaultMonStatusNull()
-            Me(Me.tableDataDefinition.DefaultMonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEventYearNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.SampleEventYearColumn)
-        End Function
-        
-        Public Sub SetSampleEventYearNull()
-            Me(Me.tableDataDefinition.SampleEventYearColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEventDateNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.SampleEventDateColumn)
         End Function
-        
-        Public Sub SetSampleEventDateNull()
-            Me(Me.tableDataDefinition.SampleEventDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVisitedNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.VisitedColumn)
-        End Function
-        
-        Public Sub SetVisitedNull()
-            Me(Me.tableDataDefinition.VisitedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPurposeNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.PurposeColumn)
-        End Function
-        
-        Public Sub SetPurposeNull()
-            Me(Me.tableDataDefinition.PurposeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLocatedByNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.LocatedByColumn)
-        End Function
-        
-        Public Sub SetLocatedByNull()
-            Me(Me.tableDataDefinition.LocatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTypeNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.TypeColumn)
-        End Function
-        
-        Public Sub SetTypeNull()
-            Me(Me.tableDataDefinition.TypeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.LatitudeColumn)
         End Function
         
-        Public Sub SetLatitudeNull()
-            Me(Me.tableDataDefinition.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.LongitudeColumn)
         End Function
-        
-        Public Sub SetLongitudeNull()
-            Me(Me.tableDataDefinition.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUTM_XNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.UTM_XColumn)
         End Function
         
-        Public Sub SetUTM_XNull()
-            Me(Me.tableDataDefinition.UTM_XColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUTM_YNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.UTM_YColumn)
         End Function
-        
-        Public Sub SetUTM_YNull()
-            Me(Me.tableDataDefinition.UTM_YColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUTM_ZoneNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.UTM_ZoneColumn)
         End Function
         
-        Public Sub SetUTM_ZoneNull()
-            Me(Me.tableDataDefinition.UTM_ZoneColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDatumNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.DatumColumn)
         End Function
-        
-        Public Sub SetDatumNull()
-            Me(Me.tableDataDefinition.DatumColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPDOPNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.PDOPColumn)
         End Function
         
-        Public Sub SetPDOPNull()
-            Me(Me.tableDataDefinition.PDOPColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPrecisionNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.PrecisionColumn)
         End Function
-        
-        Public Sub SetPrecisionNull()
-            Me(Me.tableDataDefinition.PrecisionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDateInNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.DateInColumn)
-        End Function
-        
-        Public Sub SetDateInNull()
-            Me(Me.tableDataDefinition.DateInColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDateOutNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.DateOutColumn)
-        End Function
-        
-        Public Sub SetDateOutNull()
-            Me(Me.tableDataDefinition.DateOutColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.ElevationColumn)
         End Function
         
-        Public Sub SetElevationNull()
-            Me(Me.tableDataDefinition.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsElevationUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.ElevationUnitsColumn)
-        End Function
-        
-        Public Sub SetElevationUnitsNull()
-            Me(Me.tableDataDefinition.ElevationUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAzimuthNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.AzimuthColumn)
-        End Function
-        
-        Public Sub SetAzimuthNull()
-            Me(Me.tableDataDefinition.AzimuthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.AspectColumn)
         End Function
-        
-        Public Sub SetAspectNull()
-            Me(Me.tableDataDefinition.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSlopeHillNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.SlopeHillColumn)
         End Function
         
-        Public Sub SetSlopeHillNull()
-            Me(Me.tableDataDefinition.SlopeHillColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSlopeTransectNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.SlopeTransectColumn)
-        End Function
-        
-        Public Sub SetSlopeTransectNull()
-            Me(Me.tableDataDefinition.SlopeTransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartPointNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.StartPointColumn)
-        End Function
-        
-        Public Sub SetStartPointNull()
-            Me(Me.tableDataDefinition.StartPointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDirectionsNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.DirectionsColumn)
-        End Function
-        
-        Public Sub SetDirectionsNull()
-            Me(Me.tableDataDefinition.DirectionsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFutureVisitNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.FutureVisitColumn)
-        End Function
-        
-        Public Sub SetFutureVisitNull()
-            Me(Me.tableDataDefinition.FutureVisitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommentsNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.CommentsColumn)
-        End Function
-        
-        Public Sub SetCommentsNull()
-            Me(Me.tableDataDefinition.CommentsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMetaDataNull() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.MetaDataColumn)
-        End Function
-        
-        Public Sub SetMetaDataNull()
-            Me(Me.tableDataDefinition.MetaDataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV1Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV1Column)
-        End Function
-        
-        Public Sub SetUV1Null()
-            Me(Me.tableDataDefinition.UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV2Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV2Column)
-        End Function
-        
-        Public Sub SetUV2Null()
-            Me(Me.tableDataDefinition.UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV3Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV3Column)
-        End Function
-        
-        Public Sub SetUV3Null()
-            Me(Me.tableDataDefinition.UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV4Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV4Column)
-        End Function
-        
-        Public Sub SetUV4Null()
-            Me(Me.tableDataDefinition.UV4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV5Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV5Column)
-        End Function
-        
-        Public Sub SetUV5Null()
-            Me(Me.tableDataDefinition.UV5Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV6Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV6Column)
-        End Function
-        
-        Public Sub SetUV6Null()
-            Me(Me.tableDataDefinition.UV6Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV7Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV7Column)
-        End Function
-        
-        Public Sub SetUV7Null()
-            Me(Me.tableDataDefinition.UV7Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV8Null() As Boolean
-            Return Me.IsNull(Me.tableDataDefinition.UV8Column)
-        End Function
-        
-        Public Sub SetUV8Null()
-            Me(Me.tableDataDefinition.UV8Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTreesNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.TreesColumn)
         End Function
-        
-        Public Sub SetTreesNull()
-            Me(Me.tableDataDefinition.TreesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSaplingsNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.SaplingsColumn)
         End Function
         
-        Public Sub SetSaplingsNull()
-            Me(Me.tableDataDefinition.SaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeedlingsNull() As Boolean
             Return Me.IsNull(Me.tableDataDefinition.SeedlingsColumn)
         End Function
-        
-        Public Sub SetSeedlingsNull()
-            Me(Me.tableDataDefinition.SeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -6417,161 +5041,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableLI_TranSum.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableLI_TranSum.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableLI_TranSum.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableLI_TranSum.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableLI_TranSum.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableLI_TranSum.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableLI_TranSum.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableLI_TranSum.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableLI_TranSum.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableLI_TranSum.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableLI_TranSum.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectLenNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.TransectLenColumn)
-        End Function
-        
-        Public Sub SetTransectLenNull()
-            Me(Me.tableLI_TranSum.TransectLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableLI_TranSum.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableLI_TranSum.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.ItemColumn)
         End Function
         
-        Public Sub SetItemNull()
-            Me(Me.tableLI_TranSum.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableLI_TranSum.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.SizeClColumn)
-        End Function
-        
-        Public Sub SetSizeClNull()
-            Me(Me.tableLI_TranSum.SizeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableLI_TranSum.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTypeCovNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.TypeCovColumn)
-        End Function
-        
-        Public Sub SetTypeCovNull()
-            Me(Me.tableLI_TranSum.TypeCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableLI_TranSum.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableLI_TranSum.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableLI_TranSum.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableLI_TranSum.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -6880,161 +5384,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableLI_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableLI_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableLI_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableLI_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableLI_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableLI_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableLI_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableLI_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableLI_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableLI_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectLenNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.TransectLenColumn)
-        End Function
-        
-        Public Sub SetTransectLenNull()
-            Me(Me.tableLI_Data.TransectLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableLI_Data.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableLI_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableLI_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.SizeClColumn)
-        End Function
-        
-        Public Sub SetSizeClNull()
-            Me(Me.tableLI_Data.SizeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableLI_Data.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTypeCovNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.TypeCovColumn)
-        End Function
-        
-        Public Sub SetTypeCovNull()
-            Me(Me.tableLI_Data.TypeCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.IntColumn)
-        End Function
-        
-        Public Sub SetIntNull()
-            Me(Me.tableLI_Data.IntColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableLI_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableLI_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableLI_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableLI_Data.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableLI_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -7265,113 +5649,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePOTran_TranSum.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePOTran_TranSum.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePOTran_TranSum.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePOTran_TranSum.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePOTran_TranSum.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePOTran_TranSum.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePOTran_TranSum.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePOTran_TranSum.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePOTran_TranSum.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_TranSum.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tablePOTran_TranSum.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_TranSum.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tablePOTran_TranSum.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_TranSum.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tablePOTran_TranSum.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_TranSum.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tablePOTran_TranSum.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_TranSum.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tablePOTran_TranSum.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_TranSum.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tablePOTran_TranSum.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -7628,129 +5936,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePOTran_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePOTran_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePOTran_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePOTran_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePOTran_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePOTran_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePOTran_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePOTran_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePOTran_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tablePOTran_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_Data.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tablePOTran_Data.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tablePOTran_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.ItemColumn)
         End Function
         
-        Public Sub SetItemNull()
-            Me(Me.tablePOTran_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tablePOTran_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tablePOTran_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHitsNull() As Boolean
-            Return Me.IsNull(Me.tablePOTran_Data.HitsColumn)
-        End Function
-        
-        Public Sub SetHitsNull()
-            Me(Me.tablePOTran_Data.HitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tablePOTran_Data.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tablePOTran_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -8098,185 +6318,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDEQuad_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDEQuad_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDEQuad_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDEQuad_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDEQuad_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDEQuad_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDEQuad_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDEQuad_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDEQuad_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableDEQuad_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumQuadTranNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.NumQuadTranColumn)
-        End Function
-        
-        Public Sub SetNumQuadTranNull()
-            Me(Me.tableDEQuad_Data.NumQuadTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableDEQuad_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadratNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.QuadratColumn)
-        End Function
-        
-        Public Sub SetQuadratNull()
-            Me(Me.tableDEQuad_Data.QuadratColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadLenNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.QuadLenColumn)
-        End Function
-        
-        Public Sub SetQuadLenNull()
-            Me(Me.tableDEQuad_Data.QuadLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadWidNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.QuadWidColumn)
-        End Function
-        
-        Public Sub SetQuadWidNull()
-            Me(Me.tableDEQuad_Data.QuadWidColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAreaNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.AreaColumn)
-        End Function
-        
-        Public Sub SetAreaNull()
-            Me(Me.tableDEQuad_Data.AreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableDEQuad_Data.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableDEQuad_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.SizeClColumn)
-        End Function
-        
-        Public Sub SetSizeClNull()
-            Me(Me.tableDEQuad_Data.SizeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableDEQuad_Data.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.CountColumn)
         End Function
         
-        Public Sub SetCountNull()
-            Me(Me.tableDEQuad_Data.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDEQuad_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableDEQuad_Data.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableDEQuad_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDEQuad_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableDEQuad_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -8598,169 +6678,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDEBelt_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDEBelt_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDEBelt_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDEBelt_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDEBelt_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDEBelt_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDEBelt_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDEBelt_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDEBelt_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableDEBelt_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableDEBelt_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableDEBelt_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.ItemColumn)
         End Function
         
-        Public Sub SetItemNull()
-            Me(Me.tableDEBelt_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableDEBelt_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.SizeClColumn)
-        End Function
-        
-        Public Sub SetSizeClNull()
-            Me(Me.tableDEBelt_Data.SizeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableDEBelt_Data.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTranLenNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.TranLenColumn)
-        End Function
-        
-        Public Sub SetTranLenNull()
-            Me(Me.tableDEBelt_Data.TranLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTranWidNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.TranWidColumn)
-        End Function
-        
-        Public Sub SetTranWidNull()
-            Me(Me.tableDEBelt_Data.TranWidColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAreaNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.AreaColumn)
-        End Function
-        
-        Public Sub SetAreaNull()
-            Me(Me.tableDEBelt_Data.AreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableDEBelt_Data.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableDEBelt_Data.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.CountColumn)
         End Function
         
-        Public Sub SetCountNull()
-            Me(Me.tableDEBelt_Data.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDEBelt_Data.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDEBelt_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -9082,169 +7038,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableBiomass_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableBiomass_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableBiomass_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableBiomass_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableBiomass_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableBiomass_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableBiomass_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableBiomass_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableBiomass_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableBiomass_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumQuadTranNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.NumQuadTranColumn)
-        End Function
-        
-        Public Sub SetNumQuadTranNull()
-            Me(Me.tableBiomass_Data.NumQuadTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableBiomass_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadratNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.QuadratColumn)
-        End Function
-        
-        Public Sub SetQuadratNull()
-            Me(Me.tableBiomass_Data.QuadratColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableBiomass_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableBiomass_Data.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableBiomass_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableBiomass_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadLenNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.QuadLenColumn)
-        End Function
-        
-        Public Sub SetQuadLenNull()
-            Me(Me.tableBiomass_Data.QuadLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadWidNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.QuadWidColumn)
-        End Function
-        
-        Public Sub SetQuadWidNull()
-            Me(Me.tableBiomass_Data.QuadWidColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTareWtNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.TareWtColumn)
-        End Function
-        
-        Public Sub SetTareWtNull()
-            Me(Me.tableBiomass_Data.TareWtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGreenWtNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.GreenWtColumn)
-        End Function
-        
-        Public Sub SetGreenWtNull()
-            Me(Me.tableBiomass_Data.GreenWtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDryWtNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.DryWtColumn)
-        End Function
-        
-        Public Sub SetDryWtNull()
-            Me(Me.tableBiomass_Data.DryWtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDryMinusTareWtNull() As Boolean
-            Return Me.IsNull(Me.tableBiomass_Data.DryMinusTareWtColumn)
-        End Function
-        
-        Public Sub SetDryMinusTareWtNull()
-            Me(Me.tableBiomass_Data.DryMinusTareWtColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -9540,153 +7364,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableCF_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableCF_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableCF_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableCF_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableCF_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableCF_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableCF_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableCF_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableCF_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableCF_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumQuadTranNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.NumQuadTranColumn)
-        End Function
-        
-        Public Sub SetNumQuadTranNull()
-            Me(Me.tableCF_Data.NumQuadTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableCF_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadratNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.QuadratColumn)
-        End Function
-        
-        Public Sub SetQuadratNull()
-            Me(Me.tableCF_Data.QuadratColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.ItemColumn)
         End Function
         
-        Public Sub SetItemNull()
-            Me(Me.tableCF_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableCF_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTypeCovNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.TypeCovColumn)
-        End Function
-        
-        Public Sub SetTypeCovNull()
-            Me(Me.tableCF_Data.TypeCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableCF_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableCF_Data.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNRFNull() As Boolean
-            Return Me.IsNull(Me.tableCF_Data.NRFColumn)
-        End Function
-        
-        Public Sub SetNRFNull()
-            Me(Me.tableCF_Data.NRFColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableCF_Data.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableCF_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -9982,153 +7694,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePOPoints_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePOPoints_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePOPoints_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePOPoints_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePOPoints_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePOPoints_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePOPoints_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePOPoints_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePOPoints_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tablePOPoints_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tablePOPoints_Data.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tablePOPoints_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPointNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.PointColumn)
-        End Function
-        
-        Public Sub SetPointNull()
-            Me(Me.tablePOPoints_Data.PointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLifeformNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.LifeformColumn)
-        End Function
-        
-        Public Sub SetLifeformNull()
-            Me(Me.tablePOPoints_Data.LifeformColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tablePOPoints_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNotBiologicalNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.NotBiologicalColumn)
-        End Function
-        
-        Public Sub SetNotBiologicalNull()
-            Me(Me.tablePOPoints_Data.NotBiologicalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyLayerNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.CanopyLayerColumn)
-        End Function
-        
-        Public Sub SetCanopyLayerNull()
-            Me(Me.tablePOPoints_Data.CanopyLayerColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tablePOPoints_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tablePOPoints_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_Data.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tablePOPoints_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -10385,129 +7985,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePOPoints_TranSum.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePOPoints_TranSum.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePOPoints_TranSum.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePOPoints_TranSum.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePOPoints_TranSum.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePOPoints_TranSum.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePOPoints_TranSum.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePOPoints_TranSum.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePOPoints_TranSum.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_TranSum.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tablePOPoints_TranSum.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_TranSum.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tablePOPoints_TranSum.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_TranSum.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tablePOPoints_TranSum.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.CountColumn)
         End Function
         
-        Public Sub SetCountNull()
-            Me(Me.tablePOPoints_TranSum.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_TranSum.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tablePOPoints_TranSum.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHitsNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_TranSum.HitsColumn)
-        End Function
-        
-        Public Sub SetHitsNull()
-            Me(Me.tablePOPoints_TranSum.HitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_TranSum.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tablePOPoints_TranSum.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsOverlapCoverNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_TranSum.OverlapCoverColumn)
-        End Function
-        
-        Public Sub SetOverlapCoverNull()
-            Me(Me.tablePOPoints_TranSum.OverlapCoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -10777,137 +8289,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFLV_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableFLV_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableFLV_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableFLV_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableFLV_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableFLV_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableFLV_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFLV_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFLV_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableFLV_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableFLV_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampLocNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.SampLocColumn)
-        End Function
-        
-        Public Sub SetSampLocNull()
-            Me(Me.tableFLV_Data.SampLocColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableFLV_Data.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableFLV_Data.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVegFuConNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.VegFuConColumn)
-        End Function
-        
-        Public Sub SetVegFuConNull()
-            Me(Me.tableFLV_Data.VegFuConColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableFLV_Data.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVegBDNull() As Boolean
-            Return Me.IsNull(Me.tableFLV_Data.VegBDColumn)
-        End Function
-        
-        Public Sub SetVegBDNull()
-            Me(Me.tableFLV_Data.VegBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableFLV_Data.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableFLV_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetVegFuelConstantsRows() As VegFuelConstantsRow()
             If (Me.Table.ChildRelations("FLV_Data_VegFuelConstants") Is Nothing) Then
@@ -11146,113 +8562,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePBS_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePBS_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePBS_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePBS_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePBS_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePBS_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePBS_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePBS_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePBS_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePBS_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tablePBS_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tablePBS_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tablePBS_Data.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tablePBS_Data.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tablePBS_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tablePBS_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTapeDistNull() As Boolean
-            Return Me.IsNull(Me.tablePBS_Data.TapeDistColumn)
-        End Function
-        
-        Public Sub SetTapeDistNull()
-            Me(Me.tablePBS_Data.TapeDistColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVegSevNull() As Boolean
-            Return Me.IsNull(Me.tablePBS_Data.VegSevColumn)
-        End Function
-        
-        Public Sub SetVegSevNull()
-            Me(Me.tablePBS_Data.VegSevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubSevNull() As Boolean
-            Return Me.IsNull(Me.tablePBS_Data.SubSevColumn)
-        End Function
-        
-        Public Sub SetSubSevNull()
-            Me(Me.tablePBS_Data.SubSevColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -11665,225 +9001,49 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFLFine_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableFLFine_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableFLFine_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableFLFine_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableFLFine_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableFLFine_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableFLFine_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFLFine_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFLFine_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableFLFine_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsOneHrTranLenNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.OneHrTranLenColumn)
-        End Function
-        
-        Public Sub SetOneHrTranLenNull()
-            Me(Me.tableFLFine_Data.OneHrTranLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTenHrTranLenNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.TenHrTranLenColumn)
-        End Function
-        
-        Public Sub SetTenHrTranLenNull()
-            Me(Me.tableFLFine_Data.TenHrTranLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHunHrTranLenNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.HunHrTranLenColumn)
-        End Function
-        
-        Public Sub SetHunHrTranLenNull()
-            Me(Me.tableFLFine_Data.HunHrTranLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableFLFine_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAzimuthNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.AzimuthColumn)
-        End Function
-        
-        Public Sub SetAzimuthNull()
-            Me(Me.tableFLFine_Data.AzimuthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.SlopeColumn)
         End Function
         
-        Public Sub SetSlopeNull()
-            Me(Me.tableFLFine_Data.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.OneHrColumn)
         End Function
-        
-        Public Sub SetOneHrNull()
-            Me(Me.tableFLFine_Data.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.TenHrColumn)
         End Function
         
-        Public Sub SetTenHrNull()
-            Me(Me.tableFLFine_Data.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.HunHrColumn)
         End Function
-        
-        Public Sub SetHunHrNull()
-            Me(Me.tableFLFine_Data.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFWDFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.FWDFuConStColumn)
-        End Function
-        
-        Public Sub SetFWDFuConStNull()
-            Me(Me.tableFLFine_Data.FWDFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQMD1Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.QMD1Column)
-        End Function
-        
-        Public Sub SetQMD1Null()
-            Me(Me.tableFLFine_Data.QMD1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQMD10Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.QMD10Column)
-        End Function
-        
-        Public Sub SetQMD10Null()
-            Me(Me.tableFLFine_Data.QMD10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQMD100Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.QMD100Column)
-        End Function
-        
-        Public Sub SetQMD100Null()
-            Me(Me.tableFLFine_Data.QMD100Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNHC1Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.NHC1Column)
-        End Function
-        
-        Public Sub SetNHC1Null()
-            Me(Me.tableFLFine_Data.NHC1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNHC10Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.NHC10Column)
-        End Function
-        
-        Public Sub SetNHC10Null()
-            Me(Me.tableFLFine_Data.NHC10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNHC100Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.NHC100Column)
-        End Function
-        
-        Public Sub SetNHC100Null()
-            Me(Me.tableFLFine_Data.NHC100Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSG1Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.SG1Column)
-        End Function
-        
-        Public Sub SetSG1Null()
-            Me(Me.tableFLFine_Data.SG1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSG10Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.SG10Column)
-        End Function
-        
-        Public Sub SetSG10Null()
-            Me(Me.tableFLFine_Data.SG10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSG100Null() As Boolean
-            Return Me.IsNull(Me.tableFLFine_Data.SG100Column)
-        End Function
-        
-        Public Sub SetSG100Null()
-            Me(Me.tableFLFine_Data.SG100Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetFWDFuelConstantsRows() As FWDFuelConstantsRow()
             If (Me.Table.ChildRelations("FLFine_Data_FWDFuelConstants") Is Nothing) Then
@@ -12213,169 +9373,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFLCoarse_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableFLCoarse_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableFLCoarse_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableFLCoarse_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableFLCoarse_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableFLCoarse_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableFLCoarse_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFLCoarse_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFLCoarse_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableFLCoarse_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTranLenNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.TranLenColumn)
-        End Function
-        
-        Public Sub SetTranLenNull()
-            Me(Me.tableFLCoarse_Data.TranLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableFLCoarse_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFLCoarse_Data.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableFLCoarse_Data.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLogNumNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.LogNumColumn)
-        End Function
-        
-        Public Sub SetLogNumNull()
-            Me(Me.tableFLCoarse_Data.LogNumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDiaNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.DiaColumn)
-        End Function
-        
-        Public Sub SetDiaNull()
-            Me(Me.tableFLCoarse_Data.DiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDecayClNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.DecayClColumn)
-        End Function
-        
-        Public Sub SetDecayClNull()
-            Me(Me.tableFLCoarse_Data.DecayClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCWDFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.CWDFuConStColumn)
-        End Function
-        
-        Public Sub SetCWDFuConStNull()
-            Me(Me.tableFLCoarse_Data.CWDFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh1Null() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.SGTh1Column)
-        End Function
-        
-        Public Sub SetSGTh1Null()
-            Me(Me.tableFLCoarse_Data.SGTh1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh2Null() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.SGTh2Column)
-        End Function
-        
-        Public Sub SetSGTh2Null()
-            Me(Me.tableFLCoarse_Data.SGTh2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh3Null() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.SGTh3Column)
-        End Function
-        
-        Public Sub SetSGTh3Null()
-            Me(Me.tableFLCoarse_Data.SGTh3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh4Null() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.SGTh4Column)
-        End Function
-        
-        Public Sub SetSGTh4Null()
-            Me(Me.tableFLCoarse_Data.SGTh4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh5Null() As Boolean
-            Return Me.IsNull(Me.tableFLCoarse_Data.SGTh5Column)
-        End Function
-        
-        Public Sub SetSGTh5Null()
-            Me(Me.tableFLCoarse_Data.SGTh5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetCWDFuelConstantsRows() As CWDFuelConstantsRow()
             If (Me.Table.ChildRelations("FLCoarse_Data_CWDFuelConstants") Is Nothing) Then
@@ -12653,137 +9681,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFLDuffLitt_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableFLDuffLitt_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableFLDuffLitt_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableFLDuffLitt_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableFLDuffLitt_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableFLDuffLitt_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableFLDuffLitt_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFLDuffLitt_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFLDuffLitt_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableFLDuffLitt_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableFLDuffLitt_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableFLDuffLitt_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableFLDuffLitt_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampLocNull() As Boolean
-            Return Me.IsNull(Me.tableFLDuffLitt_Data.SampLocColumn)
-        End Function
-        
-        Public Sub SetSampLocNull()
-            Me(Me.tableFLDuffLitt_Data.SampLocColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.LittDepColumn)
         End Function
         
-        Public Sub SetLittDepNull()
-            Me(Me.tableFLDuffLitt_Data.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.DuffDepColumn)
         End Function
         
-        Public Sub SetDuffDepNull()
-            Me(Me.tableFLDuffLitt_Data.DuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableFLDuffLitt_Data.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableFLDuffLitt_Data.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDLFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableFLDuffLitt_Data.DLFuConStColumn)
-        End Function
-        
-        Public Sub SetDLFuConStNull()
-            Me(Me.tableFLDuffLitt_Data.DLFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLittBDNull() As Boolean
-            Return Me.IsNull(Me.tableFLDuffLitt_Data.LittBDColumn)
-        End Function
-        
-        Public Sub SetLittBDNull()
-            Me(Me.tableFLDuffLitt_Data.LittBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDuffBDNull() As Boolean
-            Return Me.IsNull(Me.tableFLDuffLitt_Data.DuffBDColumn)
-        End Function
-        
-        Public Sub SetDuffBDNull()
-            Me(Me.tableFLDuffLitt_Data.DuffBDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetDLFuelConstantsRows() As DLFuelConstantsRow()
             If (Me.Table.ChildRelations("FLDuffLitt_Data_DLFuelConstants") Is Nothing) Then
@@ -13646,497 +10582,229 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFL_Temp.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFL_Temp.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFL_Temp.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotCountFineNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Temp.PlotCountFineColumn)
-        End Function
-        
-        Public Sub SetPlotCountFineNull()
-            Me(Me.tableDataSumFL_Temp.PlotCountFineColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotCountCoarseNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Temp.PlotCountCoarseColumn)
-        End Function
-        
-        Public Sub SetPlotCountCoarseNull()
-            Me(Me.tableDataSumFL_Temp.PlotCountCoarseColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotCountDuffLittNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Temp.PlotCountDuffLittColumn)
-        End Function
-        
-        Public Sub SetPlotCountDuffLittNull()
-            Me(Me.tableDataSumFL_Temp.PlotCountDuffLittColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFL_Temp.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFL_Temp.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFL_Temp.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFL_Temp.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFL_Temp.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFL_Temp.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.OneHrColumn)
         End Function
         
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSumFL_Temp.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.TenHrColumn)
         End Function
-        
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSumFL_Temp.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.HunHrColumn)
         End Function
         
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSumFL_Temp.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFineWoodNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.FineWoodColumn)
         End Function
-        
-        Public Sub SetFineWoodNull()
-            Me(Me.tableDataSumFL_Temp.FineWoodColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThSoundColumn)
         End Function
         
-        Public Sub SetThSoundNull()
-            Me(Me.tableDataSumFL_Temp.ThSoundColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThRottenColumn)
         End Function
-        
-        Public Sub SetThRottenNull()
-            Me(Me.tableDataSumFL_Temp.ThRottenColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc1Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz1Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc1Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz2Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc1Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz3Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc1Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz4Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc1Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz5Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc2Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz1Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc2Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz2Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc2Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz3Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc2Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz4Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc2Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz5Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc3Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz1Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc3Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz2Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc3Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz3Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc3Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz4Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc3Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz5Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc4Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz1Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc4Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz2Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc4Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz3Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc4Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz4Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc4Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz5Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc5Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz1Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc5Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz2Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc5Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz3Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc5Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz4Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.ThousandHourDc5Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz5Null()
-            Me(Me.tableDataSumFL_Temp.ThousandHourDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_3_6_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_3_6_SndColumn)
         End Function
-        
-        Public Sub SetTh_3_6_SndNull()
-            Me(Me.tableDataSumFL_Temp.Th_3_6_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_6_12_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_6_12_SndColumn)
         End Function
         
-        Public Sub SetTh_6_12_SndNull()
-            Me(Me.tableDataSumFL_Temp.Th_6_12_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_12_20_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_12_20_SndColumn)
         End Function
-        
-        Public Sub SetTh_12_20_SndNull()
-            Me(Me.tableDataSumFL_Temp.Th_12_20_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_20_35_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_20_35_SndColumn)
         End Function
         
-        Public Sub SetTh_20_35_SndNull()
-            Me(Me.tableDataSumFL_Temp.Th_20_35_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_35_50_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_35_50_SndColumn)
         End Function
-        
-        Public Sub SetTh_35_50_SndNull()
-            Me(Me.tableDataSumFL_Temp.Th_35_50_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTh_GT_50_SndNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Temp.Th_GT_50_SndColumn)
-        End Function
-        
-        Public Sub SetTh_GT_50_SndNull()
-            Me(Me.tableDataSumFL_Temp.Th_GT_50_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_3_6_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_3_6_RotColumn)
         End Function
         
-        Public Sub SetTh_3_6_RotNull()
-            Me(Me.tableDataSumFL_Temp.Th_3_6_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_6_12_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_6_12_RotColumn)
         End Function
-        
-        Public Sub SetTh_6_12_RotNull()
-            Me(Me.tableDataSumFL_Temp.Th_6_12_RotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_12_20_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_12_20_RotColumn)
         End Function
         
-        Public Sub SetTh_12_20_RotNull()
-            Me(Me.tableDataSumFL_Temp.Th_12_20_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_20_35_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_20_35_RotColumn)
         End Function
-        
-        Public Sub SetTh_20_35_RotNull()
-            Me(Me.tableDataSumFL_Temp.Th_20_35_RotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_35_50_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.Th_35_50_RotColumn)
         End Function
         
-        Public Sub SetTh_35_50_RotNull()
-            Me(Me.tableDataSumFL_Temp.Th_35_50_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTh_GT_50_RotNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Temp.Th_GT_50_RotColumn)
-        End Function
-        
-        Public Sub SetTh_GT_50_RotNull()
-            Me(Me.tableDataSumFL_Temp.Th_GT_50_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalWoodNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.TotalWoodColumn)
         End Function
-        
-        Public Sub SetTotalWoodNull()
-            Me(Me.tableDataSumFL_Temp.TotalWoodColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSumFL_Temp.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumFL_Temp.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalAllNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.TotalAllColumn)
         End Function
         
-        Public Sub SetTotalAllNull()
-            Me(Me.tableDataSumFL_Temp.TotalAllColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.DuffDepColumn)
         End Function
-        
-        Public Sub SetDuffDepNull()
-            Me(Me.tableDataSumFL_Temp.DuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.LittDepColumn)
         End Function
         
-        Public Sub SetLittDepNull()
-            Me(Me.tableDataSumFL_Temp.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.TotDepColumn)
         End Function
         
-        Public Sub SetTotDepNull()
-            Me(Me.tableDataSumFL_Temp.TotDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Temp.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableDataSumFL_Temp.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -14215,22 +10883,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me.SetParentRow(value, Me.Table.ParentRelations("FLV_Data_VegFuelConstants"))
             End Set
         End Property
-        
-        Public Function IsVegFuConNull() As Boolean
-            Return Me.IsNull(Me.tableVegFuelConstants.VegFuConColumn)
-        End Function
-        
-        Public Sub SetVegFuConNull()
-            Me(Me.tableVegFuelConstants.VegFuConColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVegBDNull() As Boolean
-            Return Me.IsNull(Me.tableVegFuelConstants.VegBDColumn)
-        End Function
-        
-        Public Sub SetVegBDNull()
-            Me(Me.tableVegFuelConstants.VegBDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -14413,86 +11065,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me.SetParentRow(value, Me.Table.ParentRelations("FLFine_Data_FWDFuelConstants"))
             End Set
         End Property
-        
-        Public Function IsFWDFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.FWDFuConStColumn)
-        End Function
-        
-        Public Sub SetFWDFuConStNull()
-            Me(Me.tableFWDFuelConstants.FWDFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQMD1Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.QMD1Column)
-        End Function
-        
-        Public Sub SetQMD1Null()
-            Me(Me.tableFWDFuelConstants.QMD1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQMD10Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.QMD10Column)
-        End Function
-        
-        Public Sub SetQMD10Null()
-            Me(Me.tableFWDFuelConstants.QMD10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQMD100Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.QMD100Column)
-        End Function
-        
-        Public Sub SetQMD100Null()
-            Me(Me.tableFWDFuelConstants.QMD100Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNHC1Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.NHC1Column)
-        End Function
-        
-        Public Sub SetNHC1Null()
-            Me(Me.tableFWDFuelConstants.NHC1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNHC10Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.NHC10Column)
-        End Function
-        
-        Public Sub SetNHC10Null()
-            Me(Me.tableFWDFuelConstants.NHC10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNHC100Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.NHC100Column)
-        End Function
-        
-        Public Sub SetNHC100Null()
-            Me(Me.tableFWDFuelConstants.NHC100Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSG1Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.SG1Column)
-        End Function
-        
-        Public Sub SetSG1Null()
-            Me(Me.tableFWDFuelConstants.SG1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSG10Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.SG10Column)
-        End Function
-        
-        Public Sub SetSG10Null()
-            Me(Me.tableFWDFuelConstants.SG10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSG100Null() As Boolean
-            Return Me.IsNull(Me.tableFWDFuelConstants.SG100Column)
-        End Function
-        
-        Public Sub SetSG100Null()
-            Me(Me.tableFWDFuelConstants.SG100Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -14823,169 +11395,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableCWDFuelConstants.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableCWDFuelConstants.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableCWDFuelConstants.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableCWDFuelConstants.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableCWDFuelConstants.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableCWDFuelConstants.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableCWDFuelConstants.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableCWDFuelConstants.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableCWDFuelConstants.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableCWDFuelConstants.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTranLenNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.TranLenColumn)
-        End Function
-        
-        Public Sub SetTranLenNull()
-            Me(Me.tableCWDFuelConstants.TranLenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCWDFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.CWDFuConStColumn)
-        End Function
-        
-        Public Sub SetCWDFuConStNull()
-            Me(Me.tableCWDFuelConstants.CWDFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableCWDFuelConstants.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableCWDFuelConstants.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLogNumNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.LogNumColumn)
-        End Function
-        
-        Public Sub SetLogNumNull()
-            Me(Me.tableCWDFuelConstants.LogNumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDiaNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.DiaColumn)
-        End Function
-        
-        Public Sub SetDiaNull()
-            Me(Me.tableCWDFuelConstants.DiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDecayClNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.DecayClColumn)
-        End Function
-        
-        Public Sub SetDecayClNull()
-            Me(Me.tableCWDFuelConstants.DecayClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh1Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.SGTh1Column)
-        End Function
-        
-        Public Sub SetSGTh1Null()
-            Me(Me.tableCWDFuelConstants.SGTh1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh2Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.SGTh2Column)
-        End Function
-        
-        Public Sub SetSGTh2Null()
-            Me(Me.tableCWDFuelConstants.SGTh2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh3Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.SGTh3Column)
-        End Function
-        
-        Public Sub SetSGTh3Null()
-            Me(Me.tableCWDFuelConstants.SGTh3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh4Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.SGTh4Column)
-        End Function
-        
-        Public Sub SetSGTh4Null()
-            Me(Me.tableCWDFuelConstants.SGTh4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh5Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants.SGTh5Column)
-        End Function
-        
-        Public Sub SetSGTh5Null()
-            Me(Me.tableCWDFuelConstants.SGTh5Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -15077,30 +11517,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me.SetParentRow(value, Me.Table.ParentRelations("FLDuffLitt_Data_DLFuelConstants"))
             End Set
         End Property
-        
-        Public Function IsDLFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableDLFuelConstants.DLFuConStColumn)
-        End Function
-        
-        Public Sub SetDLFuConStNull()
-            Me(Me.tableDLFuelConstants.DLFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLittBDNull() As Boolean
-            Return Me.IsNull(Me.tableDLFuelConstants.LittBDColumn)
-        End Function
-        
-        Public Sub SetLittBDNull()
-            Me(Me.tableDLFuelConstants.LittBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDuffBDNull() As Boolean
-            Return Me.IsNull(Me.tableDLFuelConstants.DuffBDColumn)
-        End Function
-        
-        Public Sub SetDuffBDNull()
-            Me(Me.tableDLFuelConstants.DuffBDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -15539,241 +11955,69 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableTDTree_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableTDTree_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableTDTree_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableTDTree_Data.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableTDTree_Data.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableTDTree_Data.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableTDTree_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableTDTree_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableTDTree_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableTDTree_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableTDTree_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableTDTree_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMacroPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.MacroPlotSizeColumn)
-        End Function
-        
-        Public Sub SetMacroPlotSizeNull()
-            Me(Me.tableTDTree_Data.MacroPlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSnagPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.SnagPlotSizeColumn)
-        End Function
-        
-        Public Sub SetSnagPlotSizeNull()
-            Me(Me.tableTDTree_Data.SnagPlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableTDTree_Data.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTagNoNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.TagNoColumn)
-        End Function
-        
-        Public Sub SetTagNoNull()
-            Me(Me.tableTDTree_Data.TagNoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableTDTree_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableTDTree_Data.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableTDTree_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBHNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.DBHColumn)
         End Function
-        
-        Public Sub SetDBHNull()
-            Me(Me.tableTDTree_Data.DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDRCNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.DRCColumn)
-        End Function
-        
-        Public Sub SetDRCNull()
-            Me(Me.tableTDTree_Data.DRCColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHtNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.HtColumn)
         End Function
         
-        Public Sub SetHtNull()
-            Me(Me.tableTDTree_Data.HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.LiCrBHtColumn)
         End Function
-        
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableTDTree_Data.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.CrFuBHtColumn)
         End Function
         
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableTDTree_Data.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableTDTree_Data.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.ScorchHtColumn)
         End Function
-        
-        Public Sub SetScorchHtNull()
-            Me(Me.tableTDTree_Data.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.CharHtColumn)
         End Function
         
-        Public Sub SetCharHtNull()
-            Me(Me.tableTDTree_Data.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCrwnClNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.CrwnClColumn)
         End Function
         
-        Public Sub SetCrwnClNull()
-            Me(Me.tableTDTree_Data.CrwnClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.CrwnRtoColumn)
-        End Function
-        
-        Public Sub SetCrwnRtoNull()
-            Me(Me.tableTDTree_Data.CrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableTDTree_Data.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableTDTree_Data.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableTDTree_Data.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableTDTree_Data.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -16108,177 +12352,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableTDSapling_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableTDSapling_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableTDSapling_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableTDSapling_Data.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableTDSapling_Data.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableTDSapling_Data.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableTDSapling_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableTDSapling_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableTDSapling_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableTDSapling_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableTDSapling_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableTDSapling_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMacroPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.MacroPlotSizeColumn)
-        End Function
-        
-        Public Sub SetMacroPlotSizeNull()
-            Me(Me.tableTDSapling_Data.MacroPlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableTDSapling_Data.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClDiaNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.SizeClDiaColumn)
-        End Function
-        
-        Public Sub SetSizeClDiaNull()
-            Me(Me.tableTDSapling_Data.SizeClDiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableTDSapling_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableTDSapling_Data.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableTDSapling_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.CountColumn)
         End Function
         
-        Public Sub SetCountNull()
-            Me(Me.tableTDSapling_Data.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAvgCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.AvgCrwnRtoColumn)
-        End Function
-        
-        Public Sub SetAvgCrwnRtoNull()
-            Me(Me.tableTDSapling_Data.AvgCrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAvgHtNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.AvgHtColumn)
-        End Function
-        
-        Public Sub SetAvgHtNull()
-            Me(Me.tableTDSapling_Data.AvgHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableTDSapling_Data.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableTDSapling_Data.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableTDSapling_Data.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableTDSapling_Data.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -16626,185 +12738,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableTDSeedling_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableTDSeedling_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableTDSeedling_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableTDSeedling_Data.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableTDSeedling_Data.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableTDSeedling_Data.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableTDSeedling_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableTDSeedling_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableTDSeedling_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableTDSeedling_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableTDSeedling_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableTDSeedling_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMicroPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.MicroPlotSizeColumn)
-        End Function
-        
-        Public Sub SetMicroPlotSizeNull()
-            Me(Me.tableTDSeedling_Data.MicroPlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubFracNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.SubFracColumn)
-        End Function
-        
-        Public Sub SetSubFracNull()
-            Me(Me.tableTDSeedling_Data.SubFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClHtNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.SizeClHtColumn)
-        End Function
-        
-        Public Sub SetSizeClHtNull()
-            Me(Me.tableTDSeedling_Data.SizeClHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableTDSeedling_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableTDSeedling_Data.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableTDSeedling_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableTDSeedling_Data.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAvgDiaNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.AvgDiaColumn)
-        End Function
-        
-        Public Sub SetAvgDiaNull()
-            Me(Me.tableTDSeedling_Data.AvgDiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAvgCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.AvgCrwnRtoColumn)
-        End Function
-        
-        Public Sub SetAvgCrwnRtoNull()
-            Me(Me.tableTDSeedling_Data.AvgCrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.CountColumn)
         End Function
         
-        Public Sub SetCountNull()
-            Me(Me.tableTDSeedling_Data.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableTDSeedling_Data.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableTDSeedling_Data.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableTDSeedling_Data.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableTDSeedling_Data.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -17395,329 +13367,109 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumTD_Temp.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumTD_Temp.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumTD_Temp.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableDataSumTD_Temp.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableDataSumTD_Temp.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableDataSumTD_Temp.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotCountTreeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.PlotCountTreeColumn)
-        End Function
-        
-        Public Sub SetPlotCountTreeNull()
-            Me(Me.tableDataSumTD_Temp.PlotCountTreeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotCountSapNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.PlotCountSapColumn)
-        End Function
-        
-        Public Sub SetPlotCountSapNull()
-            Me(Me.tableDataSumTD_Temp.PlotCountSapColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotCountSeedNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.PlotCountSeedColumn)
-        End Function
-        
-        Public Sub SetPlotCountSeedNull()
-            Me(Me.tableDataSumTD_Temp.PlotCountSeedColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumTD_Temp.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumTD_Temp.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumTD_Temp.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumTD_Temp.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumTD_Temp.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableDataSumTD_Temp.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.SpeciesColumn)
         End Function
-        
-        Public Sub SetSpeciesNull()
-            Me(Me.tableDataSumTD_Temp.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSumTD_Temp.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.SaplingColumn)
         End Function
-        
-        Public Sub SetSaplingNull()
-            Me(Me.tableDataSumTD_Temp.SaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.SeedlingColumn)
         End Function
         
-        Public Sub SetSeedlingNull()
-            Me(Me.tableDataSumTD_Temp.SeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSumTD_Temp.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumTD_Temp.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSumTD_Temp.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSumTD_Temp.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumTD_Temp.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.QMDColumn)
         End Function
         
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSumTD_Temp.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.DBH2SumColumn)
         End Function
-        
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSumTD_Temp.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSumTD_Temp.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.CrFuBHtColumn)
         End Function
         
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableDataSumTD_Temp.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableDataSumTD_Temp.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.ScorchHtColumn)
         End Function
-        
-        Public Sub SetScorchHtNull()
-            Me(Me.tableDataSumTD_Temp.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.CharHtColumn)
         End Function
         
-        Public Sub SetCharHtNull()
-            Me(Me.tableDataSumTD_Temp.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.LiveSeedlingColumn)
         End Function
-        
-        Public Sub SetLiveSeedlingNull()
-            Me(Me.tableDataSumTD_Temp.LiveSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.DeadSeedlingColumn)
         End Function
         
-        Public Sub SetDeadSeedlingNull()
-            Me(Me.tableDataSumTD_Temp.DeadSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.LiveSaplingColumn)
         End Function
-        
-        Public Sub SetLiveSaplingNull()
-            Me(Me.tableDataSumTD_Temp.LiveSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.DeadSaplingColumn)
         End Function
         
-        Public Sub SetDeadSaplingNull()
-            Me(Me.tableDataSumTD_Temp.DeadSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableDataSumTD_Temp.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.SciNameColumn)
         End Function
         
-        Public Sub SetSciNameNull()
-            Me(Me.tableDataSumTD_Temp.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBASaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Temp.BASaplingColumn)
         End Function
-        
-        Public Sub SetBASaplingNull()
-            Me(Me.tableDataSumTD_Temp.BASaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.CrwnRtoColumn)
-        End Function
-        
-        Public Sub SetCrwnRtoNull()
-            Me(Me.tableDataSumTD_Temp.CrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTreePlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.TreePlotSizeColumn)
-        End Function
-        
-        Public Sub SetTreePlotSizeNull()
-            Me(Me.tableDataSumTD_Temp.TreePlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSapPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.SapPlotSizeColumn)
-        End Function
-        
-        Public Sub SetSapPlotSizeNull()
-            Me(Me.tableDataSumTD_Temp.SapPlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSeedPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Temp.SeedPlotSizeColumn)
-        End Function
-        
-        Public Sub SetSeedPlotSizeNull()
-            Me(Me.tableDataSumTD_Temp.SeedPlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -18111,1105 +13863,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableCBI_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableCBI_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableCBI_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableCBI_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableCBI_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableCBI_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableCBI_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableCBI_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableCBI_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.LatitudeColumn)
         End Function
         
-        Public Sub SetLatitudeNull()
-            Me(Me.tableCBI_Data.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.LongitudeColumn)
         End Function
-        
-        Public Sub SetLongitudeNull()
-            Me(Me.tableCBI_Data.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUTM_XNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.UTM_XColumn)
         End Function
         
-        Public Sub SetUTM_XNull()
-            Me(Me.tableCBI_Data.UTM_XColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUTM_YNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.UTM_YColumn)
         End Function
-        
-        Public Sub SetUTM_YNull()
-            Me(Me.tableCBI_Data.UTM_YColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUTM_ZoneNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.UTM_ZoneColumn)
         End Function
         
-        Public Sub SetUTM_ZoneNull()
-            Me(Me.tableCBI_Data.UTM_ZoneColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDatumNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.DatumColumn)
         End Function
-        
-        Public Sub SetDatumNull()
-            Me(Me.tableCBI_Data.DatumColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPDOPNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.PDOPColumn)
         End Function
         
-        Public Sub SetPDOPNull()
-            Me(Me.tableCBI_Data.PDOPColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPrecisionNull() As Boolean
             Return Me.IsNull(Me.tableCBI_Data.PrecisionColumn)
         End Function
-        
-        Public Sub SetPrecisionNull()
-            Me(Me.tableCBI_Data.PrecisionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_CBIUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_CBIUnitsColumn)
-        End Function
-        
-        Public Sub SetInfo_CBIUnitsNull()
-            Me(Me.tableCBI_Data.Info_CBIUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_DiameterOverNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_DiameterOverColumn)
-        End Function
-        
-        Public Sub SetInfo_DiameterOverNull()
-            Me(Me.tableCBI_Data.Info_DiameterOverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_DiameterUnderNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_DiameterUnderColumn)
-        End Function
-        
-        Public Sub SetInfo_DiameterUnderNull()
-            Me(Me.tableCBI_Data.Info_DiameterUnderColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_FireDateNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_FireDateColumn)
-        End Function
-        
-        Public Sub SetInfo_FireDateNull()
-            Me(Me.tableCBI_Data.Info_FireDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_FireNameNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_FireNameColumn)
-        End Function
-        
-        Public Sub SetInfo_FireNameNull()
-            Me(Me.tableCBI_Data.Info_FireNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_Pct20BurnNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_Pct20BurnColumn)
-        End Function
-        
-        Public Sub SetInfo_Pct20BurnNull()
-            Me(Me.tableCBI_Data.Info_Pct20BurnColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_Pct30BurnNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_Pct30BurnColumn)
-        End Function
-        
-        Public Sub SetInfo_Pct30BurnNull()
-            Me(Me.tableCBI_Data.Info_Pct30BurnColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_NumPlotPhotosNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_NumPlotPhotosColumn)
-        End Function
-        
-        Public Sub SetInfo_NumPlotPhotosNull()
-            Me(Me.tableCBI_Data.Info_NumPlotPhotosColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_PlotPhotosNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_PlotPhotosColumn)
-        End Function
-        
-        Public Sub SetInfo_PlotPhotosNull()
-            Me(Me.tableCBI_Data.Info_PlotPhotosColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_CommentColumn)
-        End Function
-        
-        Public Sub SetInfo_CommentNull()
-            Me(Me.tableCBI_Data.Info_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_UV1Column)
-        End Function
-        
-        Public Sub SetInfo_UV1Null()
-            Me(Me.tableCBI_Data.Info_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_UV2Column)
-        End Function
-        
-        Public Sub SetInfo_UV2Null()
-            Me(Me.tableCBI_Data.Info_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsInfo_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Info_UV3Column)
-        End Function
-        
-        Public Sub SetInfo_UV3Null()
-            Me(Me.tableCBI_Data.Info_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_pfLittCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_pfLittCovColumn)
-        End Function
-        
-        Public Sub SetSub_pfLittCovNull()
-            Me(Me.tableCBI_Data.Sub_pfLittCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_pfDuffCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_pfDuffCovColumn)
-        End Function
-        
-        Public Sub SetSub_pfDuffCovNull()
-            Me(Me.tableCBI_Data.Sub_pfDuffCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_pfSoilRockCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_pfSoilRockCovColumn)
-        End Function
-        
-        Public Sub SetSub_pfSoilRockCovNull()
-            Me(Me.tableCBI_Data.Sub_pfSoilRockCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_DepUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_DepUnitsColumn)
-        End Function
-        
-        Public Sub SetSub_DepUnitsNull()
-            Me(Me.tableCBI_Data.Sub_DepUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_pfLittDepNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_pfLittDepColumn)
-        End Function
-        
-        Public Sub SetSub_pfLittDepNull()
-            Me(Me.tableCBI_Data.Sub_pfLittDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_pfDuffDepNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_pfDuffDepColumn)
-        End Function
-        
-        Public Sub SetSub_pfDuffDepNull()
-            Me(Me.tableCBI_Data.Sub_pfDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_pfFuelBedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_pfFuelBedColumn)
-        End Function
-        
-        Public Sub SetSub_pfFuelBedNull()
-            Me(Me.tableCBI_Data.Sub_pfFuelBedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_LittLgtFuelNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_LittLgtFuelColumn)
-        End Function
-        
-        Public Sub SetSub_LittLgtFuelNull()
-            Me(Me.tableCBI_Data.Sub_LittLgtFuelColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_DuffNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_DuffColumn)
-        End Function
-        
-        Public Sub SetSub_DuffNull()
-            Me(Me.tableCBI_Data.Sub_DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_MedFuelNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_MedFuelColumn)
-        End Function
-        
-        Public Sub SetSub_MedFuelNull()
-            Me(Me.tableCBI_Data.Sub_MedFuelColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_HeavyFuelNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_HeavyFuelColumn)
-        End Function
-        
-        Public Sub SetSub_HeavyFuelNull()
-            Me(Me.tableCBI_Data.Sub_HeavyFuelColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_SoilColorNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_SoilColorColumn)
-        End Function
-        
-        Public Sub SetSub_SoilColorNull()
-            Me(Me.tableCBI_Data.Sub_SoilColorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_CBI1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_CBI1Column)
-        End Function
-        
-        Public Sub SetSub_CBI1Null()
-            Me(Me.tableCBI_Data.Sub_CBI1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_CBI2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_CBI2Column)
-        End Function
-        
-        Public Sub SetSub_CBI2Null()
-            Me(Me.tableCBI_Data.Sub_CBI2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_CBI3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_CBI3Column)
-        End Function
-        
-        Public Sub SetSub_CBI3Null()
-            Me(Me.tableCBI_Data.Sub_CBI3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_SumColumn)
-        End Function
-        
-        Public Sub SetSub_SumNull()
-            Me(Me.tableCBI_Data.Sub_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_NRatedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_NRatedColumn)
-        End Function
-        
-        Public Sub SetSub_NRatedNull()
-            Me(Me.tableCBI_Data.Sub_NRatedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_MeanColumn)
-        End Function
-        
-        Public Sub SetSub_MeanNull()
-            Me(Me.tableCBI_Data.Sub_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_CommentColumn)
-        End Function
-        
-        Public Sub SetSub_CommentNull()
-            Me(Me.tableCBI_Data.Sub_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_UV1Column)
-        End Function
-        
-        Public Sub SetSub_UV1Null()
-            Me(Me.tableCBI_Data.Sub_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_UV2Column)
-        End Function
-        
-        Public Sub SetSub_UV2Null()
-            Me(Me.tableCBI_Data.Sub_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sub_UV3Column)
-        End Function
-        
-        Public Sub SetSub_UV3Null()
-            Me(Me.tableCBI_Data.Sub_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_pfCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_pfCovColumn)
-        End Function
-        
-        Public Sub SetHerb_pfCovNull()
-            Me(Me.tableCBI_Data.Herb_pfCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_pfGrowFactNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_pfGrowFactColumn)
-        End Function
-        
-        Public Sub SetHerb_pfGrowFactNull()
-            Me(Me.tableCBI_Data.Herb_pfGrowFactColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_pctFolAltNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_pctFolAltColumn)
-        End Function
-        
-        Public Sub SetHerb_pctFolAltNull()
-            Me(Me.tableCBI_Data.Herb_pctFolAltColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_FreqLiveNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_FreqLiveColumn)
-        End Function
-        
-        Public Sub SetHerb_FreqLiveNull()
-            Me(Me.tableCBI_Data.Herb_FreqLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_ColonizersNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_ColonizersColumn)
-        End Function
-        
-        Public Sub SetHerb_ColonizersNull()
-            Me(Me.tableCBI_Data.Herb_ColonizersColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_SppCompNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_SppCompColumn)
-        End Function
-        
-        Public Sub SetHerb_SppCompNull()
-            Me(Me.tableCBI_Data.Herb_SppCompColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_CBI1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_CBI1Column)
-        End Function
-        
-        Public Sub SetHerb_CBI1Null()
-            Me(Me.tableCBI_Data.Herb_CBI1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_CBI2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_CBI2Column)
-        End Function
-        
-        Public Sub SetHerb_CBI2Null()
-            Me(Me.tableCBI_Data.Herb_CBI2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_CBI3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_CBI3Column)
-        End Function
-        
-        Public Sub SetHerb_CBI3Null()
-            Me(Me.tableCBI_Data.Herb_CBI3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_SumColumn)
-        End Function
-        
-        Public Sub SetHerb_SumNull()
-            Me(Me.tableCBI_Data.Herb_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_NRatedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_NRatedColumn)
-        End Function
-        
-        Public Sub SetHerb_NRatedNull()
-            Me(Me.tableCBI_Data.Herb_NRatedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_MeanColumn)
-        End Function
-        
-        Public Sub SetHerb_MeanNull()
-            Me(Me.tableCBI_Data.Herb_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_CommentColumn)
-        End Function
-        
-        Public Sub SetHerb_CommentNull()
-            Me(Me.tableCBI_Data.Herb_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_UV1Column)
-        End Function
-        
-        Public Sub SetHerb_UV1Null()
-            Me(Me.tableCBI_Data.Herb_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_UV2Column)
-        End Function
-        
-        Public Sub SetHerb_UV2Null()
-            Me(Me.tableCBI_Data.Herb_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Herb_UV3Column)
-        End Function
-        
-        Public Sub SetHerb_UV3Null()
-            Me(Me.tableCBI_Data.Herb_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_pfCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_pfCovColumn)
-        End Function
-        
-        Public Sub SetTallShr_pfCovNull()
-            Me(Me.tableCBI_Data.TallShr_pfCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_pfGrowFactNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_pfGrowFactColumn)
-        End Function
-        
-        Public Sub SetTallShr_pfGrowFactNull()
-            Me(Me.tableCBI_Data.TallShr_pfGrowFactColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_PctFolAltNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_PctFolAltColumn)
-        End Function
-        
-        Public Sub SetTallShr_PctFolAltNull()
-            Me(Me.tableCBI_Data.TallShr_PctFolAltColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_FreqLiveNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_FreqLiveColumn)
-        End Function
-        
-        Public Sub SetTallShr_FreqLiveNull()
-            Me(Me.tableCBI_Data.TallShr_FreqLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_ChangeCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_ChangeCovColumn)
-        End Function
-        
-        Public Sub SetTallShr_ChangeCovNull()
-            Me(Me.tableCBI_Data.TallShr_ChangeCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_SppCompNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_SppCompColumn)
-        End Function
-        
-        Public Sub SetTallShr_SppCompNull()
-            Me(Me.tableCBI_Data.TallShr_SppCompColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_CBI1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_CBI1Column)
-        End Function
-        
-        Public Sub SetTallShr_CBI1Null()
-            Me(Me.tableCBI_Data.TallShr_CBI1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_CBI2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_CBI2Column)
-        End Function
-        
-        Public Sub SetTallShr_CBI2Null()
-            Me(Me.tableCBI_Data.TallShr_CBI2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_CBI3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_CBI3Column)
-        End Function
-        
-        Public Sub SetTallShr_CBI3Null()
-            Me(Me.tableCBI_Data.TallShr_CBI3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_SumColumn)
-        End Function
-        
-        Public Sub SetTallShr_SumNull()
-            Me(Me.tableCBI_Data.TallShr_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_NRatedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_NRatedColumn)
-        End Function
-        
-        Public Sub SetTallShr_NRatedNull()
-            Me(Me.tableCBI_Data.TallShr_NRatedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_MeanColumn)
-        End Function
-        
-        Public Sub SetTallShr_MeanNull()
-            Me(Me.tableCBI_Data.TallShr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_UV1Column)
-        End Function
-        
-        Public Sub SetTallShr_UV1Null()
-            Me(Me.tableCBI_Data.TallShr_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_UV2Column)
-        End Function
-        
-        Public Sub SetTallShr_UV2Null()
-            Me(Me.tableCBI_Data.TallShr_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_UV3Column)
-        End Function
-        
-        Public Sub SetTallShr_UV3Null()
-            Me(Me.tableCBI_Data.TallShr_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.TallShr_CommentColumn)
-        End Function
-        
-        Public Sub SetTallShr_CommentNull()
-            Me(Me.tableCBI_Data.TallShr_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_pfCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_pfCovColumn)
-        End Function
-        
-        Public Sub SetIntTr_pfCovNull()
-            Me(Me.tableCBI_Data.IntTr_pfCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_pfLiveTreesNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_pfLiveTreesColumn)
-        End Function
-        
-        Public Sub SetIntTr_pfLiveTreesNull()
-            Me(Me.tableCBI_Data.IntTr_pfLiveTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_pfDeadTreesNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_pfDeadTreesColumn)
-        End Function
-        
-        Public Sub SetIntTr_pfDeadTreesNull()
-            Me(Me.tableCBI_Data.IntTr_pfDeadTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_GreenNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_GreenColumn)
-        End Function
-        
-        Public Sub SetIntTr_GreenNull()
-            Me(Me.tableCBI_Data.IntTr_GreenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_BlackNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_BlackColumn)
-        End Function
-        
-        Public Sub SetIntTr_BlackNull()
-            Me(Me.tableCBI_Data.IntTr_BlackColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_BrownNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_BrownColumn)
-        End Function
-        
-        Public Sub SetIntTr_BrownNull()
-            Me(Me.tableCBI_Data.IntTr_BrownColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_CanopyMortNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_CanopyMortColumn)
-        End Function
-        
-        Public Sub SetIntTr_CanopyMortNull()
-            Me(Me.tableCBI_Data.IntTr_CanopyMortColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_CharHgtNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_CharHgtColumn)
-        End Function
-        
-        Public Sub SetIntTr_CharHgtNull()
-            Me(Me.tableCBI_Data.IntTr_CharHgtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_CBI1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_CBI1Column)
-        End Function
-        
-        Public Sub SetIntTr_CBI1Null()
-            Me(Me.tableCBI_Data.IntTr_CBI1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_CBI2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_CBI2Column)
-        End Function
-        
-        Public Sub SetIntTr_CBI2Null()
-            Me(Me.tableCBI_Data.IntTr_CBI2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_CBI3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_CBI3Column)
-        End Function
-        
-        Public Sub SetIntTr_CBI3Null()
-            Me(Me.tableCBI_Data.IntTr_CBI3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_SumColumn)
-        End Function
-        
-        Public Sub SetIntTr_SumNull()
-            Me(Me.tableCBI_Data.IntTr_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_NRatedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_NRatedColumn)
-        End Function
-        
-        Public Sub SetIntTr_NRatedNull()
-            Me(Me.tableCBI_Data.IntTr_NRatedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_MeanColumn)
-        End Function
-        
-        Public Sub SetIntTr_MeanNull()
-            Me(Me.tableCBI_Data.IntTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_postfGirdledNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_postfGirdledColumn)
-        End Function
-        
-        Public Sub SetIntTr_postfGirdledNull()
-            Me(Me.tableCBI_Data.IntTr_postfGirdledColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_postfFelledNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_postfFelledColumn)
-        End Function
-        
-        Public Sub SetIntTr_postfFelledNull()
-            Me(Me.tableCBI_Data.IntTr_postfFelledColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_postfTreeMortNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_postfTreeMortColumn)
-        End Function
-        
-        Public Sub SetIntTr_postfTreeMortNull()
-            Me(Me.tableCBI_Data.IntTr_postfTreeMortColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_CommentColumn)
-        End Function
-        
-        Public Sub SetIntTr_CommentNull()
-            Me(Me.tableCBI_Data.IntTr_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_UV1Column)
-        End Function
-        
-        Public Sub SetIntTr_UV1Null()
-            Me(Me.tableCBI_Data.IntTr_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_UV2Column)
-        End Function
-        
-        Public Sub SetIntTr_UV2Null()
-            Me(Me.tableCBI_Data.IntTr_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.IntTr_UV3Column)
-        End Function
-        
-        Public Sub SetIntTr_UV3Null()
-            Me(Me.tableCBI_Data.IntTr_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_pfCovNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_pfCovColumn)
-        End Function
-        
-        Public Sub SetBigTr_pfCovNull()
-            Me(Me.tableCBI_Data.BigTr_pfCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_pfLiveTreesNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_pfLiveTreesColumn)
-        End Function
-        
-        Public Sub SetBigTr_pfLiveTreesNull()
-            Me(Me.tableCBI_Data.BigTr_pfLiveTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_pfDeadTreesNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_pfDeadTreesColumn)
-        End Function
-        
-        Public Sub SetBigTr_pfDeadTreesNull()
-            Me(Me.tableCBI_Data.BigTr_pfDeadTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_GreenNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_GreenColumn)
-        End Function
-        
-        Public Sub SetBigTr_GreenNull()
-            Me(Me.tableCBI_Data.BigTr_GreenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_BlackNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_BlackColumn)
-        End Function
-        
-        Public Sub SetBigTr_BlackNull()
-            Me(Me.tableCBI_Data.BigTr_BlackColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_BrownNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_BrownColumn)
-        End Function
-        
-        Public Sub SetBigTr_BrownNull()
-            Me(Me.tableCBI_Data.BigTr_BrownColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_CanopyMortNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_CanopyMortColumn)
-        End Function
-        
-        Public Sub SetBigTr_CanopyMortNull()
-            Me(Me.tableCBI_Data.BigTr_CanopyMortColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_CharHgtNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_CharHgtColumn)
-        End Function
-        
-        Public Sub SetBigTr_CharHgtNull()
-            Me(Me.tableCBI_Data.BigTr_CharHgtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_CBI1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_CBI1Column)
-        End Function
-        
-        Public Sub SetBigTr_CBI1Null()
-            Me(Me.tableCBI_Data.BigTr_CBI1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_CBI2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_CBI2Column)
-        End Function
-        
-        Public Sub SetBigTr_CBI2Null()
-            Me(Me.tableCBI_Data.BigTr_CBI2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_CBI3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_CBI3Column)
-        End Function
-        
-        Public Sub SetBigTr_CBI3Null()
-            Me(Me.tableCBI_Data.BigTr_CBI3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_SumColumn)
-        End Function
-        
-        Public Sub SetBigTr_SumNull()
-            Me(Me.tableCBI_Data.BigTr_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_NRatedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_NRatedColumn)
-        End Function
-        
-        Public Sub SetBigTr_NRatedNull()
-            Me(Me.tableCBI_Data.BigTr_NRatedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_MeanColumn)
-        End Function
-        
-        Public Sub SetBigTr_MeanNull()
-            Me(Me.tableCBI_Data.BigTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_postfGirdledNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_postfGirdledColumn)
-        End Function
-        
-        Public Sub SetBigTr_postfGirdledNull()
-            Me(Me.tableCBI_Data.BigTr_postfGirdledColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_postfFelledNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_postfFelledColumn)
-        End Function
-        
-        Public Sub SetBigTr_postfFelledNull()
-            Me(Me.tableCBI_Data.BigTr_postfFelledColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_postfTreeMortNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_postfTreeMortColumn)
-        End Function
-        
-        Public Sub SetBigTr_postfTreeMortNull()
-            Me(Me.tableCBI_Data.BigTr_postfTreeMortColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_CommentColumn)
-        End Function
-        
-        Public Sub SetBigTr_CommentNull()
-            Me(Me.tableCBI_Data.BigTr_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_UV1Column)
-        End Function
-        
-        Public Sub SetBigTr_UV1Null()
-            Me(Me.tableCBI_Data.BigTr_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_UV2Column)
-        End Function
-        
-        Public Sub SetBigTr_UV2Null()
-            Me(Me.tableCBI_Data.BigTr_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.BigTr_UV3Column)
-        End Function
-        
-        Public Sub SetBigTr_UV3Null()
-            Me(Me.tableCBI_Data.BigTr_UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_US_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_US_SumColumn)
-        End Function
-        
-        Public Sub SetSum_US_SumNull()
-            Me(Me.tableCBI_Data.Sum_US_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_US_NratedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_US_NratedColumn)
-        End Function
-        
-        Public Sub SetSum_US_NratedNull()
-            Me(Me.tableCBI_Data.Sum_US_NratedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_US_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_US_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_US_MeanNull()
-            Me(Me.tableCBI_Data.Sum_US_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_OS_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_OS_SumColumn)
-        End Function
-        
-        Public Sub SetSum_OS_SumNull()
-            Me(Me.tableCBI_Data.Sum_OS_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_OS_NratedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_OS_NratedColumn)
-        End Function
-        
-        Public Sub SetSum_OS_NratedNull()
-            Me(Me.tableCBI_Data.Sum_OS_NratedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_OS_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_OS_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_OS_MeanNull()
-            Me(Me.tableCBI_Data.Sum_OS_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_PT_SumNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_PT_SumColumn)
-        End Function
-        
-        Public Sub SetSum_PT_SumNull()
-            Me(Me.tableCBI_Data.Sum_PT_SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_PT_NratedNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_PT_NratedColumn)
-        End Function
-        
-        Public Sub SetSum_PT_NratedNull()
-            Me(Me.tableCBI_Data.Sum_PT_NratedColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_PT_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_PT_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_PT_MeanNull()
-            Me(Me.tableCBI_Data.Sum_PT_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_CommentNull() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_CommentColumn)
-        End Function
-        
-        Public Sub SetSum_CommentNull()
-            Me(Me.tableCBI_Data.Sum_CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_UV1Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_UV1Column)
-        End Function
-        
-        Public Sub SetSum_UV1Null()
-            Me(Me.tableCBI_Data.Sum_UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_UV2Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_UV2Column)
-        End Function
-        
-        Public Sub SetSum_UV2Null()
-            Me(Me.tableCBI_Data.Sum_UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_UV3Null() As Boolean
-            Return Me.IsNull(Me.tableCBI_Data.Sum_UV3Column)
-        End Function
-        
-        Public Sub SetSum_UV3Null()
-            Me(Me.tableCBI_Data.Sum_UV3Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -19583,201 +14295,57 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableExpDuffLitt_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableExpDuffLitt_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.RegUnitColumn)
         End Function
-        
-        Public Sub SetRegUnitNull()
-            Me(Me.tableExpDuffLitt_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.PlotCountColumn)
         End Function
         
-        Public Sub SetPlotCountNull()
-            Me(Me.tableExpDuffLitt_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableExpDuffLitt_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableExpDuffLitt_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableExpDuffLitt_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableExpDuffLitt_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableExpDuffLitt_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableExpDuffLitt_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableExpDuffLitt_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampLocNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.SampLocColumn)
-        End Function
-        
-        Public Sub SetSampLocNull()
-            Me(Me.tableExpDuffLitt_Data.SampLocColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.LittDepColumn)
         End Function
         
-        Public Sub SetLittDepNull()
-            Me(Me.tableExpDuffLitt_Data.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveMossNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.LiveMossColumn)
         End Function
-        
-        Public Sub SetLiveMossNull()
-            Me(Me.tableExpDuffLitt_Data.LiveMossColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadMossNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.DeadMossColumn)
         End Function
         
-        Public Sub SetDeadMossNull()
-            Me(Me.tableExpDuffLitt_Data.DeadMossColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUppDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.UppDuffDepColumn)
         End Function
-        
-        Public Sub SetUppDuffDepNull()
-            Me(Me.tableExpDuffLitt_Data.UppDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLowDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.LowDuffDepColumn)
         End Function
         
-        Public Sub SetLowDuffDepNull()
-            Me(Me.tableExpDuffLitt_Data.LowDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLichDepNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.LichDepColumn)
-        End Function
-        
-        Public Sub SetLichDepNull()
-            Me(Me.tableExpDuffLitt_Data.LichDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableExpDuffLitt_Data.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableExpDuffLitt_Data.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsExpDLFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.ExpDLFuConStColumn)
-        End Function
-        
-        Public Sub SetExpDLFuConStNull()
-            Me(Me.tableExpDuffLitt_Data.ExpDLFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLittBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.LittBDColumn)
-        End Function
-        
-        Public Sub SetLittBDNull()
-            Me(Me.tableExpDuffLitt_Data.LittBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLiveMossBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.LiveMossBDColumn)
-        End Function
-        
-        Public Sub SetLiveMossBDNull()
-            Me(Me.tableExpDuffLitt_Data.LiveMossBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDeadMossBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.DeadMossBDColumn)
-        End Function
-        
-        Public Sub SetDeadMossBDNull()
-            Me(Me.tableExpDuffLitt_Data.DeadMossBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUpperDuffBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.UpperDuffBDColumn)
-        End Function
-        
-        Public Sub SetUpperDuffBDNull()
-            Me(Me.tableExpDuffLitt_Data.UpperDuffBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowerDuffBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.LowerDuffBDColumn)
-        End Function
-        
-        Public Sub SetLowerDuffBDNull()
-            Me(Me.tableExpDuffLitt_Data.LowerDuffBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLichenBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDuffLitt_Data.LichenBDColumn)
-        End Function
-        
-        Public Sub SetLichenBDNull()
-            Me(Me.tableExpDuffLitt_Data.LichenBDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetExpDLFuelConstantsRows() As ExpDLFuelConstantsRow()
             If (Me.Table.ChildRelations("ExpDuffLitt_Data_ExpDLFuelConstants") Is Nothing) Then
@@ -19929,62 +14497,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me.SetParentRow(value, Me.Table.ParentRelations("ExpDuffLitt_Data_ExpDLFuelConstants"))
             End Set
         End Property
-        
-        Public Function IsExpDLFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.ExpDLFuConStColumn)
-        End Function
-        
-        Public Sub SetExpDLFuConStNull()
-            Me(Me.tableExpDLFuelConstants.ExpDLFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLittBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.LittBDColumn)
-        End Function
-        
-        Public Sub SetLittBDNull()
-            Me(Me.tableExpDLFuelConstants.LittBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLiveMossBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.LiveMossBDColumn)
-        End Function
-        
-        Public Sub SetLiveMossBDNull()
-            Me(Me.tableExpDLFuelConstants.LiveMossBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDeadMossBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.DeadMossBDColumn)
-        End Function
-        
-        Public Sub SetDeadMossBDNull()
-            Me(Me.tableExpDLFuelConstants.DeadMossBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUpperDuffBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.UpperDuffBDColumn)
-        End Function
-        
-        Public Sub SetUpperDuffBDNull()
-            Me(Me.tableExpDLFuelConstants.UpperDuffBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowerDuffBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.LowerDuffBDColumn)
-        End Function
-        
-        Public Sub SetLowerDuffBDNull()
-            Me(Me.tableExpDLFuelConstants.LowerDuffBDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLichenBDNull() As Boolean
-            Return Me.IsNull(Me.tableExpDLFuelConstants.LichenBDColumn)
-        End Function
-        
-        Public Sub SetLichenBDNull()
-            Me(Me.tableExpDLFuelConstants.LichenBDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -20332,185 +14844,93 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumExpDuffLitt.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumExpDuffLitt.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumExpDuffLitt.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumExpDuffLitt.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumExpDuffLitt.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumExpDuffLitt.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumExpDuffLitt.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumExpDuffLitt.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LitterColumn)
         End Function
         
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumExpDuffLitt.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LiveMossColumn)
         End Function
-        
-        Public Sub SetLiveMossNull()
-            Me(Me.tableDataSumExpDuffLitt.LiveMossColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.DeadMossColumn)
         End Function
         
-        Public Sub SetDeadMossNull()
-            Me(Me.tableDataSumExpDuffLitt.DeadMossColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUpperDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.UpperDuffColumn)
         End Function
-        
-        Public Sub SetUpperDuffNull()
-            Me(Me.tableDataSumExpDuffLitt.UpperDuffColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLowerDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LowerDuffColumn)
         End Function
         
-        Public Sub SetLowerDuffNull()
-            Me(Me.tableDataSumExpDuffLitt.LowerDuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLichenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LichenColumn)
         End Function
-        
-        Public Sub SetLichenNull()
-            Me(Me.tableDataSumExpDuffLitt.LichenColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumExpDuffLitt.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LittDepColumn)
         End Function
-        
-        Public Sub SetLittDepNull()
-            Me(Me.tableDataSumExpDuffLitt.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiveMossDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LiveMossDepColumn)
         End Function
         
-        Public Sub SetLiveMossDepNull()
-            Me(Me.tableDataSumExpDuffLitt.LiveMossDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDeadMossDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.DeadMossDepColumn)
         End Function
-        
-        Public Sub SetDeadMossDepNull()
-            Me(Me.tableDataSumExpDuffLitt.DeadMossDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUppDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.UppDuffDepColumn)
         End Function
         
-        Public Sub SetUppDuffDepNull()
-            Me(Me.tableDataSumExpDuffLitt.UppDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLowDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LowDuffDepColumn)
         End Function
-        
-        Public Sub SetLowDuffDepNull()
-            Me(Me.tableDataSumExpDuffLitt.LowDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLichenDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.LichenDepColumn)
         End Function
         
-        Public Sub SetLichenDepNull()
-            Me(Me.tableDataSumExpDuffLitt.LichenDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.TotalDepColumn)
         End Function
         
-        Public Sub SetTotalDepNull()
-            Me(Me.tableDataSumExpDuffLitt.TotalDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableDataSumExpDuffLitt.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -20728,105 +15148,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePOPoints_PointSum.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePOPoints_PointSum.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePOPoints_PointSum.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePOPoints_PointSum.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePOPoints_PointSum.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePOPoints_PointSum.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePOPoints_PointSum.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePOPoints_PointSum.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePOPoints_PointSum.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.CountColumn)
         End Function
         
-        Public Sub SetCountNull()
-            Me(Me.tablePOPoints_PointSum.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tablePOPoints_PointSum.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tablePOPoints_PointSum.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHitsNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_PointSum.HitsColumn)
-        End Function
-        
-        Public Sub SetHitsNull()
-            Me(Me.tablePOPoints_PointSum.HitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_PointSum.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tablePOPoints_PointSum.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsOverlapCoverNull() As Boolean
-            Return Me.IsNull(Me.tablePOPoints_PointSum.OverlapCoverColumn)
-        End Function
-        
-        Public Sub SetOverlapCoverNull()
-            Me(Me.tablePOPoints_PointSum.OverlapCoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -21330,281 +15686,117 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFVS_Tree.Stand_CNColumn)
         End Function
         
-        Public Sub SetStand_CNNull()
-            Me(Me.tableFVS_Tree.Stand_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStand_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Stand_IDColumn)
         End Function
-        
-        Public Sub SetStand_IDNull()
-            Me(Me.tableFVS_Tree.Stand_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsStandPlot_CNNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.StandPlot_CNColumn)
         End Function
         
-        Public Sub SetStandPlot_CNNull()
-            Me(Me.tableFVS_Tree.StandPlot_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStandPlot_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.StandPlot_IDColumn)
         End Function
-        
-        Public Sub SetStandPlot_IDNull()
-            Me(Me.tableFVS_Tree.StandPlot_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPlot_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Plot_IDColumn)
         End Function
         
-        Public Sub SetPlot_IDNull()
-            Me(Me.tableFVS_Tree.Plot_IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEventDateNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.SampleEventDateColumn)
         End Function
-        
-        Public Sub SetSampleEventDateNull()
-            Me(Me.tableFVS_Tree.SampleEventDateColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFVS_Tree.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDefaultMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.DefaultMonStatusColumn)
         End Function
-        
-        Public Sub SetDefaultMonStatusNull()
-            Me(Me.tableFVS_Tree.DefaultMonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTree_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Tree_IDColumn)
         End Function
         
-        Public Sub SetTree_IDNull()
-            Me(Me.tableFVS_Tree.Tree_IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTree_CountNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Tree_CountColumn)
         End Function
-        
-        Public Sub SetTree_CountNull()
-            Me(Me.tableFVS_Tree.Tree_CountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHistoryNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.HistoryColumn)
         End Function
         
-        Public Sub SetHistoryNull()
-            Me(Me.tableFVS_Tree.HistoryColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.SpeciesColumn)
         End Function
-        
-        Public Sub SetSpeciesNull()
-            Me(Me.tableFVS_Tree.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.SciNameColumn)
         End Function
         
-        Public Sub SetSciNameNull()
-            Me(Me.tableFVS_Tree.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBHNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.DBHColumn)
         End Function
-        
-        Public Sub SetDBHNull()
-            Me(Me.tableFVS_Tree.DBHColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDGNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.DGColumn)
         End Function
         
-        Public Sub SetDGNull()
-            Me(Me.tableFVS_Tree.DGColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.HtColumn)
         End Function
-        
-        Public Sub SetHtNull()
-            Me(Me.tableFVS_Tree.HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHtGNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree.HtGColumn)
-        End Function
-        
-        Public Sub SetHtGNull()
-            Me(Me.tableFVS_Tree.HtGColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHtTopKNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.HtTopKColumn)
         End Function
         
-        Public Sub SetHtTopKNull()
-            Me(Me.tableFVS_Tree.HtTopKColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCrRatioNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.CrRatioColumn)
         End Function
-        
-        Public Sub SetCrRatioNull()
-            Me(Me.tableFVS_Tree.CrRatioColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrwnClNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.CrwnClColumn)
         End Function
         
-        Public Sub SetCrwnClNull()
-            Me(Me.tableFVS_Tree.CrwnClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.LiCrBHtColumn)
         End Function
-        
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableFVS_Tree.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDamage1Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Damage1Column)
         End Function
         
-        Public Sub SetDamage1Null()
-            Me(Me.tableFVS_Tree.Damage1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeverity1Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Severity1Column)
         End Function
-        
-        Public Sub SetSeverity1Null()
-            Me(Me.tableFVS_Tree.Severity1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDamage2Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Damage2Column)
         End Function
         
-        Public Sub SetDamage2Null()
-            Me(Me.tableFVS_Tree.Damage2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeverity2Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Severity2Column)
         End Function
-        
-        Public Sub SetSeverity2Null()
-            Me(Me.tableFVS_Tree.Severity2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDamage3Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Damage3Column)
         End Function
         
-        Public Sub SetDamage3Null()
-            Me(Me.tableFVS_Tree.Damage3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeverity3Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.Severity3Column)
         End Function
-        
-        Public Sub SetSeverity3Null()
-            Me(Me.tableFVS_Tree.Severity3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTreeValueNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree.TreeValueColumn)
-        End Function
-        
-        Public Sub SetTreeValueNull()
-            Me(Me.tableFVS_Tree.TreeValueColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPrescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree.PrescriptionColumn)
-        End Function
-        
-        Public Sub SetPrescriptionNull()
-            Me(Me.tableFVS_Tree.PrescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree.AgeColumn)
-        End Function
-        
-        Public Sub SetAgeNull()
-            Me(Me.tableFVS_Tree.AgeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.SlopeColumn)
         End Function
         
-        Public Sub SetSlopeNull()
-            Me(Me.tableFVS_Tree.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableFVS_Tree.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPV_CodeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree.PV_CodeColumn)
         End Function
-        
-        Public Sub SetPV_CodeNull()
-            Me(Me.tableFVS_Tree.PV_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTopoCodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree.TopoCodeColumn)
-        End Function
-        
-        Public Sub SetTopoCodeNull()
-            Me(Me.tableFVS_Tree.TopoCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSitePrepNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree.SitePrepColumn)
-        End Function
-        
-        Public Sub SetSitePrepNull()
-            Me(Me.tableFVS_Tree.SitePrepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -21998,505 +16190,165 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Stand_CNColumn)
         End Function
         
-        Public Sub SetStand_CNNull()
-            Me(Me.tableFVS_Stand_Strata.Stand_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStand_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Stand_IDColumn)
         End Function
-        
-        Public Sub SetStand_IDNull()
-            Me(Me.tableFVS_Stand_Strata.Stand_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function Is_VariantNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.VariantColumn)
         End Function
         
-        Public Sub Set_VariantNull()
-            Me(Me.tableFVS_Stand_Strata.VariantColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_YearNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Inv_YearColumn)
         End Function
-        
-        Public Sub SetInv_YearNull()
-            Me(Me.tableFVS_Stand_Strata.Inv_YearColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGroupsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.GroupsColumn)
         End Function
         
-        Public Sub SetGroupsNull()
-            Me(Me.tableFVS_Stand_Strata.GroupsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAddFilesNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.AddFilesColumn)
-        End Function
-        
-        Public Sub SetAddFilesNull()
-            Me(Me.tableFVS_Stand_Strata.AddFilesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFVSKeywordsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.FVSKeywordsColumn)
-        End Function
-        
-        Public Sub SetFVSKeywordsNull()
-            Me(Me.tableFVS_Stand_Strata.FVSKeywordsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.LatitudeColumn)
         End Function
-        
-        Public Sub SetLatitudeNull()
-            Me(Me.tableFVS_Stand_Strata.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.LongitudeColumn)
         End Function
         
-        Public Sub SetLongitudeNull()
-            Me(Me.tableFVS_Stand_Strata.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function Is_RegionNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.RegionColumn)
         End Function
-        
-        Public Sub Set_RegionNull()
-            Me(Me.tableFVS_Stand_Strata.RegionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsForestNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.ForestColumn)
         End Function
         
-        Public Sub SetForestNull()
-            Me(Me.tableFVS_Stand_Strata.ForestColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDistrictNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.DistrictColumn)
         End Function
-        
-        Public Sub SetDistrictNull()
-            Me(Me.tableFVS_Stand_Strata.DistrictColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCompartmentNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.CompartmentColumn)
         End Function
         
-        Public Sub SetCompartmentNull()
-            Me(Me.tableFVS_Stand_Strata.CompartmentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEcoRegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.EcoRegionColumn)
-        End Function
-        
-        Public Sub SetEcoRegionNull()
-            Me(Me.tableFVS_Stand_Strata.EcoRegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPV_CodeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.PV_CodeColumn)
         End Function
-        
-        Public Sub SetPV_CodeNull()
-            Me(Me.tableFVS_Stand_Strata.PV_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPV_Ref_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.PV_Ref_CodeColumn)
-        End Function
-        
-        Public Sub SetPV_Ref_CodeNull()
-            Me(Me.tableFVS_Stand_Strata.PV_Ref_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.AgeColumn)
-        End Function
-        
-        Public Sub SetAgeNull()
-            Me(Me.tableFVS_Stand_Strata.AgeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableFVS_Stand_Strata.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableFVS_Stand_Strata.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.ElevationColumn)
         End Function
         
-        Public Sub SetElevationNull()
-            Me(Me.tableFVS_Stand_Strata.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsElevFtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.ElevFtColumn)
         End Function
-        
-        Public Sub SetElevFtNull()
-            Me(Me.tableFVS_Stand_Strata.ElevFtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBasal_Area_FactorNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Basal_Area_FactorColumn)
         End Function
         
-        Public Sub SetBasal_Area_FactorNull()
-            Me(Me.tableFVS_Stand_Strata.Basal_Area_FactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_Plot_SizeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Inv_Plot_SizeColumn)
         End Function
-        
-        Public Sub SetInv_Plot_SizeNull()
-            Me(Me.tableFVS_Stand_Strata.Inv_Plot_SizeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBrk_DBHNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Brk_DBHColumn)
         End Function
         
-        Public Sub SetBrk_DBHNull()
-            Me(Me.tableFVS_Stand_Strata.Brk_DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsNum_PlotsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Num_PlotsColumn)
         End Function
-        
-        Public Sub SetNum_PlotsNull()
-            Me(Me.tableFVS_Stand_Strata.Num_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNonStk_PlotsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.NonStk_PlotsColumn)
-        End Function
-        
-        Public Sub SetNonStk_PlotsNull()
-            Me(Me.tableFVS_Stand_Strata.NonStk_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSam_WtNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Sam_WtColumn)
-        End Function
-        
-        Public Sub SetSam_WtNull()
-            Me(Me.tableFVS_Stand_Strata.Sam_WtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStk_PctNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Stk_PctColumn)
-        End Function
-        
-        Public Sub SetStk_PctNull()
-            Me(Me.tableFVS_Stand_Strata.Stk_PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.DG_TransColumn)
-        End Function
-        
-        Public Sub SetDG_TransNull()
-            Me(Me.tableFVS_Stand_Strata.DG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDG_MeasureNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.DG_MeasureColumn)
         End Function
         
-        Public Sub SetDG_MeasureNull()
-            Me(Me.tableFVS_Stand_Strata.DG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.HTG_TransColumn)
-        End Function
-        
-        Public Sub SetHTG_TransNull()
-            Me(Me.tableFVS_Stand_Strata.HTG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.HTG_MeasureColumn)
-        End Function
-        
-        Public Sub SetHTG_MeasureNull()
-            Me(Me.tableFVS_Stand_Strata.HTG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMort_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Mort_MeasureColumn)
-        End Function
-        
-        Public Sub SetMort_MeasureNull()
-            Me(Me.tableFVS_Stand_Strata.Mort_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_BANull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Max_BAColumn)
-        End Function
-        
-        Public Sub SetMax_BANull()
-            Me(Me.tableFVS_Stand_Strata.Max_BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_SDINull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Max_SDIColumn)
-        End Function
-        
-        Public Sub SetMax_SDINull()
-            Me(Me.tableFVS_Stand_Strata.Max_SDIColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSite_SpeciesNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Site_SpeciesColumn)
         End Function
-        
-        Public Sub SetSite_SpeciesNull()
-            Me(Me.tableFVS_Stand_Strata.Site_SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSite_IndexNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Site_IndexColumn)
         End Function
         
-        Public Sub SetSite_IndexNull()
-            Me(Me.tableFVS_Stand_Strata.Site_IndexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsModel_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Model_TypeColumn)
-        End Function
-        
-        Public Sub SetModel_TypeNull()
-            Me(Me.tableFVS_Stand_Strata.Model_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhysio_RegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Physio_RegionColumn)
-        End Function
-        
-        Public Sub SetPhysio_RegionNull()
-            Me(Me.tableFVS_Stand_Strata.Physio_RegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsForest_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Forest_TypeColumn)
-        End Function
-        
-        Public Sub SetForest_TypeNull()
-            Me(Me.tableFVS_Stand_Strata.Forest_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStateNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.StateColumn)
-        End Function
-        
-        Public Sub SetStateNull()
-            Me(Me.tableFVS_Stand_Strata.StateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCountyNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.CountyColumn)
-        End Function
-        
-        Public Sub SetCountyNull()
-            Me(Me.tableFVS_Stand_Strata.CountyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_ModelNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_ModelColumn)
         End Function
-        
-        Public Sub SetFuel_ModelNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_ModelColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_0_25_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_0_25_HColumn)
         End Function
         
-        Public Sub SetFuel_0_25_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_0_25_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_25_1_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_25_1_HColumn)
         End Function
-        
-        Public Sub SetFuel_25_1_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_25_1_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_1_3_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_1_3_HColumn)
         End Function
         
-        Public Sub SetFuel_1_3_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_1_3_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_3_6_HColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_3_6_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_6_12_HColumn)
         End Function
         
-        Public Sub SetFuel_6_12_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_6_12_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_12_20_HColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_12_20_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_20_35_HColumn)
         End Function
         
-        Public Sub SetFuel_20_35_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_20_35_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_35_50_HColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_35_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_gt_50_HColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_HNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_gt_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_3_6_SColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_SNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_3_6_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_6_12_SColumn)
         End Function
         
-        Public Sub SetFuel_6_12_SNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_6_12_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_12_20_SColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_SNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_12_20_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_20_35_SColumn)
         End Function
         
-        Public Sub SetFuel_20_35_SNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_20_35_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_35_50_SColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_SNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_35_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_gt_50_SColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_SNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_gt_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_LitterNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_LitterColumn)
         End Function
         
-        Public Sub SetFuel_LitterNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_DuffNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand_Strata.Fuel_DuffColumn)
         End Function
-        
-        Public Sub SetFuel_DuffNull()
-            Me(Me.tableFVS_Stand_Strata.Fuel_DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_RefNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Photo_RefColumn)
-        End Function
-        
-        Public Sub SetPhoto_RefNull()
-            Me(Me.tableFVS_Stand_Strata.Photo_RefColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.Photo_CodeColumn)
-        End Function
-        
-        Public Sub SetPhoto_CodeNull()
-            Me(Me.tableFVS_Stand_Strata.Photo_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMoistureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand_Strata.MoistureColumn)
-        End Function
-        
-        Public Sub SetMoistureNull()
-            Me(Me.tableFVS_Stand_Strata.MoistureColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -22779,145 +16631,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumDistHist.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumDistHist.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumDistHist.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumDistHist.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumDistHist.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumDistHist.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumDistHist.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumDistHist.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDistHist.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumDistHist.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsChAgentNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.ChAgentColumn)
-        End Function
-        
-        Public Sub SetChAgentNull()
-            Me(Me.tableDataSumDistHist.ChAgentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSevCodeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.SevCodeColumn)
-        End Function
-        
-        Public Sub SetSevCodeNull()
-            Me(Me.tableDataSumDistHist.SevCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartYrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.StartYrColumn)
-        End Function
-        
-        Public Sub SetStartYrNull()
-            Me(Me.tableDataSumDistHist.StartYrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartMoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.StartMoColumn)
-        End Function
-        
-        Public Sub SetStartMoNull()
-            Me(Me.tableDataSumDistHist.StartMoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartDyNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.StartDyColumn)
-        End Function
-        
-        Public Sub SetStartDyNull()
-            Me(Me.tableDataSumDistHist.StartDyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEndYrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.EndYrColumn)
-        End Function
-        
-        Public Sub SetEndYrNull()
-            Me(Me.tableDataSumDistHist.EndYrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEndMoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.EndMoColumn)
-        End Function
-        
-        Public Sub SetEndMoNull()
-            Me(Me.tableDataSumDistHist.EndMoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEndDyNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.EndDyColumn)
-        End Function
-        
-        Public Sub SetEndDyNull()
-            Me(Me.tableDataSumDistHist.EndDyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDatePrecNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.DatePrecColumn)
-        End Function
-        
-        Public Sub SetDatePrecNull()
-            Me(Me.tableDataSumDistHist.DatePrecColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDistHist.DescriptionColumn)
-        End Function
-        
-        Public Sub SetDescriptionNull()
-            Me(Me.tableDataSumDistHist.DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -23265,185 +17005,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePilotSamp_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePilotSamp_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePilotSamp_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePilotSamp_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePilotSamp_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePilotSamp_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePilotSamp_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePilotSamp_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePilotSamp_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tablePilotSamp_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumQuadTranNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.NumQuadTranColumn)
-        End Function
-        
-        Public Sub SetNumQuadTranNull()
-            Me(Me.tablePilotSamp_Data.NumQuadTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tablePilotSamp_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadratNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.QuadratColumn)
-        End Function
-        
-        Public Sub SetQuadratNull()
-            Me(Me.tablePilotSamp_Data.QuadratColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tablePilotSamp_Data.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tablePilotSamp_Data.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsChAgentNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.ChAgentColumn)
-        End Function
-        
-        Public Sub SetChAgentNull()
-            Me(Me.tablePilotSamp_Data.ChAgentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSevCodeNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.SevCodeColumn)
-        End Function
-        
-        Public Sub SetSevCodeNull()
-            Me(Me.tablePilotSamp_Data.SevCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartYrNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.StartYrColumn)
-        End Function
-        
-        Public Sub SetStartYrNull()
-            Me(Me.tablePilotSamp_Data.StartYrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartMoNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.StartMoColumn)
-        End Function
-        
-        Public Sub SetStartMoNull()
-            Me(Me.tablePilotSamp_Data.StartMoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartDyNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.StartDyColumn)
-        End Function
-        
-        Public Sub SetStartDyNull()
-            Me(Me.tablePilotSamp_Data.StartDyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEndYrNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.EndYrColumn)
-        End Function
-        
-        Public Sub SetEndYrNull()
-            Me(Me.tablePilotSamp_Data.EndYrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEndMoNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.EndMoColumn)
-        End Function
-        
-        Public Sub SetEndMoNull()
-            Me(Me.tablePilotSamp_Data.EndMoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEndDyNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.EndDyColumn)
-        End Function
-        
-        Public Sub SetEndDyNull()
-            Me(Me.tablePilotSamp_Data.EndDyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDatePrecNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.DatePrecColumn)
-        End Function
-        
-        Public Sub SetDatePrecNull()
-            Me(Me.tablePilotSamp_Data.DatePrecColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDescriptionNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.DescriptionColumn)
-        End Function
-        
-        Public Sub SetDescriptionNull()
-            Me(Me.tablePilotSamp_Data.DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Property Quad1Sum() As Double
             Get
@@ -23458,14 +17050,6 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsQuad1SumNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.Quad1SumColumn)
-        End Function
-        
-        Public Sub SetQuad1SumNull()
-            Me(Me.tablePilotSamp_Data.Quad1SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Property Quad2Sum() As Double
             Get
                 Try 
@@ -23478,14 +17062,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me(Me.tablePilotSamp_Data.Quad2SumColumn) = value
             End Set
         End Property
-        
-        Public Function IsQuad2SumNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.Quad2SumColumn)
-        End Function
-        
-        Public Sub SetQuad2SumNull()
-            Me(Me.tablePilotSamp_Data.Quad2SumColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Property Quad3Sum() As Double
             Get
@@ -23500,14 +17076,6 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsQuad3SumNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.Quad3SumColumn)
-        End Function
-        
-        Public Sub SetQuad3SumNull()
-            Me(Me.tablePilotSamp_Data.Quad3SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Property Quad4Sum() As Double
             Get
                 Try 
@@ -23520,14 +17088,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me(Me.tablePilotSamp_Data.Quad4SumColumn) = value
             End Set
         End Property
-        
-        Public Function IsQuad4SumNull() As Boolean
-            Return Me.IsNull(Me.tablePilotSamp_Data.Quad4SumColumn)
-        End Function
-        
-        Public Sub SetQuad4SumNull()
-            Me(Me.tablePilotSamp_Data.Quad4SumColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -23836,161 +17396,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_PilotSamp.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_PilotSamp.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_PilotSamp.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_PilotSamp.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_PilotSamp.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_PilotSamp.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_PilotSamp.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_PilotSamp.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_PilotSamp.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Sub_MeanColumn)
-        End Function
-        
-        Public Sub SetSub_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.Sub_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Herb_MeanColumn)
-        End Function
-        
-        Public Sub SetHerb_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.Herb_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.TallShr_MeanColumn)
-        End Function
-        
-        Public Sub SetTallShr_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.TallShr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.IntTr_MeanColumn)
-        End Function
-        
-        Public Sub SetIntTr_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.IntTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.BigTr_MeanColumn)
-        End Function
-        
-        Public Sub SetBigTr_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.BigTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_US_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Sum_US_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_US_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.Sum_US_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_OS_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Sum_OS_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_OS_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.Sum_OS_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_PT_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Sum_PT_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_PT_MeanNull()
-            Me(Me.tableDataSum_PilotSamp.Sum_PT_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad1SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Quad1SumColumn)
-        End Function
-        
-        Public Sub SetQuad1SumNull()
-            Me(Me.tableDataSum_PilotSamp.Quad1SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad2SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Quad2SumColumn)
-        End Function
-        
-        Public Sub SetQuad2SumNull()
-            Me(Me.tableDataSum_PilotSamp.Quad2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad3SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Quad3SumColumn)
-        End Function
-        
-        Public Sub SetQuad3SumNull()
-            Me(Me.tableDataSum_PilotSamp.Quad3SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad4SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp.Quad4SumColumn)
-        End Function
-        
-        Public Sub SetQuad4SumNull()
-            Me(Me.tableDataSum_PilotSamp.Quad4SumColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -24371,481 +17803,173 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFuelCalcTemp.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableFuelCalcTemp.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotIdNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.PlotIdColumn)
         End Function
-        
-        Public Sub SetPlotIdNull()
-            Me(Me.tableFuelCalcTemp.PlotIdColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFuelCalcTemp.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.MonStatusOrdColumn)
         End Function
-        
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFuelCalcTemp.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUpperDuffLoadNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.UpperDuffLoadColumn)
-        End Function
-        
-        Public Sub SetUpperDuffLoadNull()
-            Me(Me.tableFuelCalcTemp.UpperDuffLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowerDuffLoadNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.LowerDuffLoadColumn)
-        End Function
-        
-        Public Sub SetLowerDuffLoadNull()
-            Me(Me.tableFuelCalcTemp.LowerDuffLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.DuffLoadColumn)
         End Function
         
-        Public Sub SetDuffLoadNull()
-            Me(Me.tableFuelCalcTemp.DuffLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffDepthNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.DuffDepthColumn)
         End Function
-        
-        Public Sub SetDuffDepthNull()
-            Me(Me.tableFuelCalcTemp.DuffDepthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLitterLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.LitterLoadColumn)
         End Function
         
-        Public Sub SetLitterLoadNull()
-            Me(Me.tableFuelCalcTemp.LitterLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLichenLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.LichenLoadColumn)
         End Function
-        
-        Public Sub SetLichenLoadNull()
-            Me(Me.tableFuelCalcTemp.LichenLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiveMossLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.LiveMossLoadColumn)
         End Function
         
-        Public Sub SetLiveMossLoadNull()
-            Me(Me.tableFuelCalcTemp.LiveMossLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDeadMossLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.DeadMossLoadColumn)
         End Function
-        
-        Public Sub SetDeadMossLoadNull()
-            Me(Me.tableFuelCalcTemp.DeadMossLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.OneHourColumn)
         End Function
         
-        Public Sub SetOneHourNull()
-            Me(Me.tableFuelCalcTemp.OneHourColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.TenHourColumn)
         End Function
-        
-        Public Sub SetTenHourNull()
-            Me(Me.tableFuelCalcTemp.TenHourColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHundredHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.HundredHourColumn)
         End Function
         
-        Public Sub SetHundredHourNull()
-            Me(Me.tableFuelCalcTemp.HundredHourColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc1Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz1Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc1Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz2Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc1Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz3Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc1Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz4Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc1Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz5Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc2Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz1Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc2Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz2Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc2Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz3Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc2Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz4Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc2Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz5Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc3Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz1Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc3Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz2Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc3Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz3Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc3Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz4Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc3Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz5Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc4Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz1Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc4Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz2Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc4Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz3Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc4Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz4Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc4Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz5Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc5Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz1Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc5Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz2Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc5Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz3Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc5Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz4Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsThousandHourDc5sz5Null() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.ThousandHourDc5sz5Column)
-        End Function
-        
-        Public Sub SetThousandHourDc5sz5Null()
-            Me(Me.tableFuelCalcTemp.ThousandHourDc5sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGrassLoadDeadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.GrassLoadDeadColumn)
         End Function
-        
-        Public Sub SetGrassLoadDeadNull()
-            Me(Me.tableFuelCalcTemp.GrassLoadDeadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGrassLoadLiveNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.GrassLoadLiveColumn)
         End Function
         
-        Public Sub SetGrassLoadLiveNull()
-            Me(Me.tableFuelCalcTemp.GrassLoadLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsShrubLoadDeadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ShrubLoadDeadColumn)
         End Function
-        
-        Public Sub SetShrubLoadDeadNull()
-            Me(Me.tableFuelCalcTemp.ShrubLoadDeadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsShrubLoadLiveNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.ShrubLoadLiveColumn)
         End Function
         
-        Public Sub SetShrubLoadLiveNull()
-            Me(Me.tableFuelCalcTemp.ShrubLoadLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLitterSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.LitterSAVColumn)
-        End Function
-        
-        Public Sub SetLitterSAVNull()
-            Me(Me.tableFuelCalcTemp.LitterSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubLiveSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.ShrubLiveSAVColumn)
-        End Function
-        
-        Public Sub SetShrubLiveSAVNull()
-            Me(Me.tableFuelCalcTemp.ShrubLiveSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGrassSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.GrassSAVColumn)
-        End Function
-        
-        Public Sub SetGrassSAVNull()
-            Me(Me.tableFuelCalcTemp.GrassSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWoodySAVOneHrNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.WoodySAVOneHrColumn)
-        End Function
-        
-        Public Sub SetWoodySAVOneHrNull()
-            Me(Me.tableFuelCalcTemp.WoodySAVOneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFuelBedDepthNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.FuelBedDepthColumn)
-        End Function
-        
-        Public Sub SetFuelBedDepthNull()
-            Me(Me.tableFuelCalcTemp.FuelBedDepthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubLiveHeatContentNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.ShrubLiveHeatContentColumn)
-        End Function
-        
-        Public Sub SetShrubLiveHeatContentNull()
-            Me(Me.tableFuelCalcTemp.ShrubLiveHeatContentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTotalPileAreaNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.TotalPileAreaColumn)
-        End Function
-        
-        Public Sub SetTotalPileAreaNull()
-            Me(Me.tableFuelCalcTemp.TotalPileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTotalPileMassNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.TotalPileMassColumn)
-        End Function
-        
-        Public Sub SetTotalPileMassNull()
-            Me(Me.tableFuelCalcTemp.TotalPileMassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFractionGroundAreaPileCoveredNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.FractionGroundAreaPileCoveredColumn)
         End Function
         
-        Public Sub SetFractionGroundAreaPileCoveredNull()
-            Me(Me.tableFuelCalcTemp.FractionGroundAreaPileCoveredColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPileLoadWholePlotNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcTemp.PileLoadWholePlotColumn)
         End Function
-        
-        Public Sub SetPileLoadWholePlotNull()
-            Me(Me.tableFuelCalcTemp.PileLoadWholePlotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyBaseHeightNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.CanopyBaseHeightColumn)
-        End Function
-        
-        Public Sub SetCanopyBaseHeightNull()
-            Me(Me.tableFuelCalcTemp.CanopyBaseHeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStandHeightNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.StandHeightColumn)
-        End Function
-        
-        Public Sub SetStandHeightNull()
-            Me(Me.tableFuelCalcTemp.StandHeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyBulkDensityNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.CanopyBulkDensityColumn)
-        End Function
-        
-        Public Sub SetCanopyBulkDensityNull()
-            Me(Me.tableFuelCalcTemp.CanopyBulkDensityColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyFuelLoadNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.CanopyFuelLoadColumn)
-        End Function
-        
-        Public Sub SetCanopyFuelLoadNull()
-            Me(Me.tableFuelCalcTemp.CanopyFuelLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyCoverNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.CanopyCoverColumn)
-        End Function
-        
-        Public Sub SetCanopyCoverNull()
-            Me(Me.tableFuelCalcTemp.CanopyCoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSurfaceFuelModelNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcTemp.SurfaceFuelModelColumn)
-        End Function
-        
-        Public Sub SetSurfaceFuelModelNull()
-            Me(Me.tableFuelCalcTemp.SurfaceFuelModelColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -25205,477 +18329,181 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsPlotFKNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.PlotFKColumn)
-        End Function
-        
-        Public Sub SetPlotFKNull()
-            Me(Me.tableFuelCalc.PlotFKColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStrataNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.StrataColumn)
         End Function
-        
-        Public Sub SetStrataNull()
-            Me(Me.tableFuelCalc.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPlotIdNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.PlotIdColumn)
         End Function
         
-        Public Sub SetPlotIdNull()
-            Me(Me.tableFuelCalc.PlotIdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFuelCalc.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFuelCalc.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.DuffLoadColumn)
         End Function
-        
-        Public Sub SetDuffLoadNull()
-            Me(Me.tableFuelCalc.DuffLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffDepthNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.DuffDepthColumn)
         End Function
         
-        Public Sub SetDuffDepthNull()
-            Me(Me.tableFuelCalc.DuffDepthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.LitterLoadColumn)
         End Function
-        
-        Public Sub SetLitterLoadNull()
-            Me(Me.tableFuelCalc.LitterLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLichenLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.LichenLoadColumn)
         End Function
         
-        Public Sub SetLichenLoadNull()
-            Me(Me.tableFuelCalc.LichenLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveMossLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.LiveMossLoadColumn)
         End Function
-        
-        Public Sub SetLiveMossLoadNull()
-            Me(Me.tableFuelCalc.LiveMossLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadMossLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.DeadMossLoadColumn)
         End Function
         
-        Public Sub SetDeadMossLoadNull()
-            Me(Me.tableFuelCalc.DeadMossLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOneHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.OneHourColumn)
         End Function
-        
-        Public Sub SetOneHourNull()
-            Me(Me.tableFuelCalc.OneHourColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTenHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.TenHourColumn)
         End Function
         
-        Public Sub SetTenHourNull()
-            Me(Me.tableFuelCalc.TenHourColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHundredHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.HundredHourColumn)
         End Function
-        
-        Public Sub SetHundredHourNull()
-            Me(Me.tableFuelCalc.HundredHourColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc1Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz1Null()
-            Me(Me.tableFuelCalc.ThousandHourDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc1Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz2Null()
-            Me(Me.tableFuelCalc.ThousandHourDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc1Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz3Null()
-            Me(Me.tableFuelCalc.ThousandHourDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc1Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz4Null()
-            Me(Me.tableFuelCalc.ThousandHourDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc1Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz5Null()
-            Me(Me.tableFuelCalc.ThousandHourDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc2Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz1Null()
-            Me(Me.tableFuelCalc.ThousandHourDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc2Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz2Null()
-            Me(Me.tableFuelCalc.ThousandHourDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc2Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz3Null()
-            Me(Me.tableFuelCalc.ThousandHourDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc2Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz4Null()
-            Me(Me.tableFuelCalc.ThousandHourDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc2Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz5Null()
-            Me(Me.tableFuelCalc.ThousandHourDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc3Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz1Null()
-            Me(Me.tableFuelCalc.ThousandHourDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc3Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz2Null()
-            Me(Me.tableFuelCalc.ThousandHourDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc3Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz3Null()
-            Me(Me.tableFuelCalc.ThousandHourDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc3Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz4Null()
-            Me(Me.tableFuelCalc.ThousandHourDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc3Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz5Null()
-            Me(Me.tableFuelCalc.ThousandHourDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc4Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz1Null()
-            Me(Me.tableFuelCalc.ThousandHourDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc4Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz2Null()
-            Me(Me.tableFuelCalc.ThousandHourDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc4Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz3Null()
-            Me(Me.tableFuelCalc.ThousandHourDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc4Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz4Null()
-            Me(Me.tableFuelCalc.ThousandHourDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc4Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz5Null()
-            Me(Me.tableFuelCalc.ThousandHourDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc5Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz1Null()
-            Me(Me.tableFuelCalc.ThousandHourDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc5Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz2Null()
-            Me(Me.tableFuelCalc.ThousandHourDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc5Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz3Null()
-            Me(Me.tableFuelCalc.ThousandHourDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc5Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz4Null()
-            Me(Me.tableFuelCalc.ThousandHourDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ThousandHourDc5Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz5Null()
-            Me(Me.tableFuelCalc.ThousandHourDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGrassLoadDeadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.GrassLoadDeadColumn)
         End Function
-        
-        Public Sub SetGrassLoadDeadNull()
-            Me(Me.tableFuelCalc.GrassLoadDeadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGrassLoadLiveNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.GrassLoadLiveColumn)
         End Function
         
-        Public Sub SetGrassLoadLiveNull()
-            Me(Me.tableFuelCalc.GrassLoadLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsShrubLoadDeadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ShrubLoadDeadColumn)
         End Function
-        
-        Public Sub SetShrubLoadDeadNull()
-            Me(Me.tableFuelCalc.ShrubLoadDeadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsShrubLoadLiveNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.ShrubLoadLiveColumn)
         End Function
         
-        Public Sub SetShrubLoadLiveNull()
-            Me(Me.tableFuelCalc.ShrubLoadLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLitterSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.LitterSAVColumn)
-        End Function
-        
-        Public Sub SetLitterSAVNull()
-            Me(Me.tableFuelCalc.LitterSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubLiveSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.ShrubLiveSAVColumn)
-        End Function
-        
-        Public Sub SetShrubLiveSAVNull()
-            Me(Me.tableFuelCalc.ShrubLiveSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGrassSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.GrassSAVColumn)
-        End Function
-        
-        Public Sub SetGrassSAVNull()
-            Me(Me.tableFuelCalc.GrassSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWoodySAVOneHrNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.WoodySAVOneHrColumn)
-        End Function
-        
-        Public Sub SetWoodySAVOneHrNull()
-            Me(Me.tableFuelCalc.WoodySAVOneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFuelBedDepthNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.FuelBedDepthColumn)
-        End Function
-        
-        Public Sub SetFuelBedDepthNull()
-            Me(Me.tableFuelCalc.FuelBedDepthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubLiveHeatContentNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.ShrubLiveHeatContentColumn)
-        End Function
-        
-        Public Sub SetShrubLiveHeatContentNull()
-            Me(Me.tableFuelCalc.ShrubLiveHeatContentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTotalPileAreaNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.TotalPileAreaColumn)
-        End Function
-        
-        Public Sub SetTotalPileAreaNull()
-            Me(Me.tableFuelCalc.TotalPileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTotalPileMassNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.TotalPileMassColumn)
-        End Function
-        
-        Public Sub SetTotalPileMassNull()
-            Me(Me.tableFuelCalc.TotalPileMassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFractionGroundAreaPileCoveredNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.FractionGroundAreaPileCoveredColumn)
         End Function
         
-        Public Sub SetFractionGroundAreaPileCoveredNull()
-            Me(Me.tableFuelCalc.FractionGroundAreaPileCoveredColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPileLoadWholePlotNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalc.PileLoadWholePlotColumn)
         End Function
-        
-        Public Sub SetPileLoadWholePlotNull()
-            Me(Me.tableFuelCalc.PileLoadWholePlotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyBaseHeightNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.CanopyBaseHeightColumn)
-        End Function
-        
-        Public Sub SetCanopyBaseHeightNull()
-            Me(Me.tableFuelCalc.CanopyBaseHeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStandHeightNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.StandHeightColumn)
-        End Function
-        
-        Public Sub SetStandHeightNull()
-            Me(Me.tableFuelCalc.StandHeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyBulkDensityNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.CanopyBulkDensityColumn)
-        End Function
-        
-        Public Sub SetCanopyBulkDensityNull()
-            Me(Me.tableFuelCalc.CanopyBulkDensityColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyFuelLoadNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.CanopyFuelLoadColumn)
-        End Function
-        
-        Public Sub SetCanopyFuelLoadNull()
-            Me(Me.tableFuelCalc.CanopyFuelLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyCoverNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.CanopyCoverColumn)
-        End Function
-        
-        Public Sub SetCanopyCoverNull()
-            Me(Me.tableFuelCalc.CanopyCoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSurfaceFuelModelNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalc.SurfaceFuelModelColumn)
-        End Function
-        
-        Public Sub SetSurfaceFuelModelNull()
-            Me(Me.tableFuelCalc.SurfaceFuelModelColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -26023,185 +18851,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePiles_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePiles_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.RegUnitColumn)
         End Function
-        
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePiles_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.PlotCountColumn)
         End Function
         
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePiles_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePiles_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePiles_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePiles_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePiles_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePiles_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePiles_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPilesAcNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.NumPilesAcColumn)
-        End Function
-        
-        Public Sub SetNumPilesAcNull()
-            Me(Me.tablePiles_Data.NumPilesAcColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPileNumNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.PileNumColumn)
-        End Function
-        
-        Public Sub SetPileNumNull()
-            Me(Me.tablePiles_Data.PileNumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPileCntNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.PileCntColumn)
-        End Function
-        
-        Public Sub SetPileCntNull()
-            Me(Me.tablePiles_Data.PileCntColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPileTypeNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.PileTypeColumn)
-        End Function
-        
-        Public Sub SetPileTypeNull()
-            Me(Me.tablePiles_Data.PileTypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPileCompNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.PileCompColumn)
-        End Function
-        
-        Public Sub SetPileCompNull()
-            Me(Me.tablePiles_Data.PileCompColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPileShpNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.PileShpColumn)
-        End Function
-        
-        Public Sub SetPileShpNull()
-            Me(Me.tablePiles_Data.PileShpColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWidth1Null() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.Width1Column)
-        End Function
-        
-        Public Sub SetWidth1Null()
-            Me(Me.tablePiles_Data.Width1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWidth2Null() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.Width2Column)
-        End Function
-        
-        Public Sub SetWidth2Null()
-            Me(Me.tablePiles_Data.Width2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLength1Null() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.Length1Column)
-        End Function
-        
-        Public Sub SetLength1Null()
-            Me(Me.tablePiles_Data.Length1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLength2Null() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.Length2Column)
-        End Function
-        
-        Public Sub SetLength2Null()
-            Me(Me.tablePiles_Data.Length2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHeight1Null() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.Height1Column)
-        End Function
-        
-        Public Sub SetHeight1Null()
-            Me(Me.tablePiles_Data.Height1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHeight2Null() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.Height2Column)
-        End Function
-        
-        Public Sub SetHeight2Null()
-            Me(Me.tablePiles_Data.Height2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPackRatioNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.PackRatioColumn)
-        End Function
-        
-        Public Sub SetPackRatioNull()
-            Me(Me.tablePiles_Data.PackRatioColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpecGravNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.SpecGravColumn)
-        End Function
-        
-        Public Sub SetSpecGravNull()
-            Me(Me.tablePiles_Data.SpecGravColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSoilContNull() As Boolean
-            Return Me.IsNull(Me.tablePiles_Data.SoilContColumn)
-        End Function
-        
-        Public Sub SetSoilContNull()
-            Me(Me.tablePiles_Data.SoilContColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -26458,129 +19134,61 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_Piles.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_Piles.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_Piles.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_Piles.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_Piles.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_Piles.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_Piles.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_Piles.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_Piles.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMachinePileAreaNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MachinePileAreaColumn)
         End Function
         
-        Public Sub SetMachinePileAreaNull()
-            Me(Me.tableDataSum_Piles.MachinePileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMachinePileLoadNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MachinePileLoadColumn)
         End Function
-        
-        Public Sub SetMachinePileLoadNull()
-            Me(Me.tableDataSum_Piles.MachinePileLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMachinePileMassNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MachinePileMassColumn)
         End Function
         
-        Public Sub SetMachinePileMassNull()
-            Me(Me.tableDataSum_Piles.MachinePileMassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHandPileAreaNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.HandPileAreaColumn)
         End Function
-        
-        Public Sub SetHandPileAreaNull()
-            Me(Me.tableDataSum_Piles.HandPileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHandPileLoadNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.HandPileLoadColumn)
         End Function
         
-        Public Sub SetHandPileLoadNull()
-            Me(Me.tableDataSum_Piles.HandPileLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHandPileMassNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.HandPileMassColumn)
         End Function
         
-        Public Sub SetHandPileMassNull()
-            Me(Me.tableDataSum_Piles.HandPileMassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMachineGroundAreaFracNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Piles.MachineGroundAreaFracColumn)
         End Function
-        
-        Public Sub SetMachineGroundAreaFracNull()
-            Me(Me.tableDataSum_Piles.MachineGroundAreaFracColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHandGroundAreaFracNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_Piles.HandGroundAreaFracColumn)
-        End Function
-        
-        Public Sub SetHandGroundAreaFracNull()
-            Me(Me.tableDataSum_Piles.HandGroundAreaFracColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -27058,265 +19666,133 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_Biomass_Fuels.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_Biomass_Fuels.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_Biomass_Fuels.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_Biomass_Fuels.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_Biomass_Fuels.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_Biomass_Fuels.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_Biomass_Fuels.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_Biomass_Fuels.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSum_Biomass_Fuels.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUppDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.UppDuffColumn)
         End Function
-        
-        Public Sub SetUppDuffNull()
-            Me(Me.tableDataSum_Biomass_Fuels.UppDuffColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLowDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.LowDuffColumn)
         End Function
         
-        Public Sub SetLowDuffNull()
-            Me(Me.tableDataSum_Biomass_Fuels.LowDuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSum_Biomass_Fuels.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLichenNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.LichenColumn)
         End Function
         
-        Public Sub SetLichenNull()
-            Me(Me.tableDataSum_Biomass_Fuels.LichenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.LiveMossColumn)
         End Function
-        
-        Public Sub SetLiveMossNull()
-            Me(Me.tableDataSum_Biomass_Fuels.LiveMossColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.DeadMossColumn)
         End Function
         
-        Public Sub SetDeadMossNull()
-            Me(Me.tableDataSum_Biomass_Fuels.DeadMossColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.OneHrColumn)
         End Function
-        
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSum_Biomass_Fuels.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.TenHrColumn)
         End Function
         
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSum_Biomass_Fuels.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.HunHrColumn)
         End Function
-        
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSum_Biomass_Fuels.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThouHrSndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.ThouHrSndColumn)
         End Function
         
-        Public Sub SetThouHrSndNull()
-            Me(Me.tableDataSum_Biomass_Fuels.ThouHrSndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThouHrRottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.ThouHrRottColumn)
         End Function
-        
-        Public Sub SetThouHrRottNull()
-            Me(Me.tableDataSum_Biomass_Fuels.ThouHrRottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGT3To9SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GT3To9SndColumn)
         End Function
         
-        Public Sub SetGT3To9SndNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GT3To9SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGT3To9RottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GT3To9RottColumn)
         End Function
-        
-        Public Sub SetGT3To9RottNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GT3To9RottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGT9To20SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GT9To20SndColumn)
         End Function
         
-        Public Sub SetGT9To20SndNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GT9To20SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGT9To20RottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GT9To20RottColumn)
         End Function
-        
-        Public Sub SetGT9To20RottNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GT9To20RottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGT20SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GT20SndColumn)
         End Function
         
-        Public Sub SetGT20SndNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GT20SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGT20RottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GT20RottColumn)
         End Function
-        
-        Public Sub SetGT20RottNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GT20RottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGrassNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.GrassColumn)
         End Function
         
-        Public Sub SetGrassNull()
-            Me(Me.tableDataSum_Biomass_Fuels.GrassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsShrubNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.ShrubColumn)
         End Function
-        
-        Public Sub SetShrubNull()
-            Me(Me.tableDataSum_Biomass_Fuels.ShrubColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPilesNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.PilesColumn)
         End Function
         
-        Public Sub SetPilesNull()
-            Me(Me.tableDataSum_Biomass_Fuels.PilesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanFuelNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.CanFuelColumn)
         End Function
-        
-        Public Sub SetCanFuelNull()
-            Me(Me.tableDataSum_Biomass_Fuels.CanFuelColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsStandHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.StandHtColumn)
         End Function
         
-        Public Sub SetStandHtNull()
-            Me(Me.tableDataSum_Biomass_Fuels.StandHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanBaseHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.CanBaseHtColumn)
         End Function
         
-        Public Sub SetCanBaseHtNull()
-            Me(Me.tableDataSum_Biomass_Fuels.CanBaseHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanFuelBDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels.CanFuelBDColumn)
         End Function
-        
-        Public Sub SetCanFuelBDNull()
-            Me(Me.tableDataSum_Biomass_Fuels.CanFuelBDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -27628,777 +20104,57 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_PD.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_PD.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_PD.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_PD.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_PD.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_PD.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_PD.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_PD.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLandformNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.LandformColumn)
-        End Function
-        
-        Public Sub SetLandformNull()
-            Me(Me.tableDataSum_PD.LandformColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVShapeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.VShapeColumn)
-        End Function
-        
-        Public Sub SetVShapeNull()
-            Me(Me.tableDataSum_PD.VShapeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHShapeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.HShapeColumn)
-        End Function
-        
-        Public Sub SetHShapeNull()
-            Me(Me.tableDataSum_PD.HShapeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGeol1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Geol1Column)
-        End Function
-        
-        Public Sub SetGeol1Null()
-            Me(Me.tableDataSum_PD.Geol1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGeol2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Geol2Column)
-        End Function
-        
-        Public Sub SetGeol2Null()
-            Me(Me.tableDataSum_PD.Geol2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSoilTexNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.SoilTexColumn)
-        End Function
-        
-        Public Sub SetSoilTexNull()
-            Me(Me.tableDataSum_PD.SoilTexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsETypeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.ETypeColumn)
-        End Function
-        
-        Public Sub SetETypeNull()
-            Me(Me.tableDataSum_PD.ETypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsESevNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.ESevColumn)
-        End Function
-        
-        Public Sub SetESevNull()
-            Me(Me.tableDataSum_PD.ESevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTreeCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.TreeCColumn)
-        End Function
-        
-        Public Sub SetTreeCNull()
-            Me(Me.tableDataSum_PD.TreeCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSeedCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.SeedCColumn)
-        End Function
-        
-        Public Sub SetSeedCNull()
-            Me(Me.tableDataSum_PD.SeedCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSapCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.SapCColumn)
-        End Function
-        
-        Public Sub SetSapCNull()
-            Me(Me.tableDataSum_PD.SapCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPoleCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.PoleCColumn)
-        End Function
-        
-        Public Sub SetPoleCNull()
-            Me(Me.tableDataSum_PD.PoleCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMedCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.MedCColumn)
-        End Function
-        
-        Public Sub SetMedCNull()
-            Me(Me.tableDataSum_PD.MedCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLTreeCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.LTreeCColumn)
-        End Function
-        
-        Public Sub SetLTreeCNull()
-            Me(Me.tableDataSum_PD.LTreeCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVLTreeCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.VLTreeCColumn)
-        End Function
-        
-        Public Sub SetVLTreeCNull()
-            Me(Me.tableDataSum_PD.VLTreeCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.ShrubCColumn)
-        End Function
-        
-        Public Sub SetShrubCNull()
-            Me(Me.tableDataSum_PD.ShrubCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLShrubCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.LShrubCColumn)
-        End Function
-        
-        Public Sub SetLShrubCNull()
-            Me(Me.tableDataSum_PD.LShrubCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMShrubCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.MShrubCColumn)
-        End Function
-        
-        Public Sub SetMShrubCNull()
-            Me(Me.tableDataSum_PD.MShrubCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTShrubCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.TShrubCColumn)
-        End Function
-        
-        Public Sub SetTShrubCNull()
-            Me(Me.tableDataSum_PD.TShrubCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGramCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.GramCColumn)
-        End Function
-        
-        Public Sub SetGramCNull()
-            Me(Me.tableDataSum_PD.GramCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsForbCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.ForbCColumn)
-        End Function
-        
-        Public Sub SetForbCNull()
-            Me(Me.tableDataSum_PD.ForbCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFernCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.FernCColumn)
-        End Function
-        
-        Public Sub SetFernCNull()
-            Me(Me.tableDataSum_PD.FernCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMossCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.MossCColumn)
-        End Function
-        
-        Public Sub SetMossCNull()
-            Me(Me.tableDataSum_PD.MossCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUSpp1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.USpp1Column)
-        End Function
-        
-        Public Sub SetUSpp1Null()
-            Me(Me.tableDataSum_PD.USpp1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUSpp2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.USpp2Column)
-        End Function
-        
-        Public Sub SetUSpp2Null()
-            Me(Me.tableDataSum_PD.USpp2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMSpp1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.MSpp1Column)
-        End Function
-        
-        Public Sub SetMSpp1Null()
-            Me(Me.tableDataSum_PD.MSpp1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMSpp2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.MSpp2Column)
-        End Function
-        
-        Public Sub SetMSpp2Null()
-            Me(Me.tableDataSum_PD.MSpp2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLSpp1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.LSpp1Column)
-        End Function
-        
-        Public Sub SetLSpp1Null()
-            Me(Me.tableDataSum_PD.LSpp1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLSpp2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.LSpp2Column)
-        End Function
-        
-        Public Sub SetLSpp2Null()
-            Me(Me.tableDataSum_PD.LSpp2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPVTIdNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.PVTIdColumn)
-        End Function
-        
-        Public Sub SetPVTIdNull()
-            Me(Me.tableDataSum_PD.PVTIdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPotFormNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.PotFormColumn)
-        End Function
-        
-        Public Sub SetPotFormNull()
-            Me(Me.tableDataSum_PD.PotFormColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBSoilGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.BSoilGCColumn)
-        End Function
-        
-        Public Sub SetBSoilGCNull()
-            Me(Me.tableDataSum_PD.BSoilGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGravelGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.GravelGCColumn)
-        End Function
-        
-        Public Sub SetGravelGCNull()
-            Me(Me.tableDataSum_PD.GravelGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsRockGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.RockGCColumn)
-        End Function
-        
-        Public Sub SetRockGCNull()
-            Me(Me.tableDataSum_PD.RockGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDuffGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.DuffGCColumn)
-        End Function
-        
-        Public Sub SetDuffGCNull()
-            Me(Me.tableDataSum_PD.DuffGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWoodGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.WoodGCColumn)
-        End Function
-        
-        Public Sub SetWoodGCNull()
-            Me(Me.tableDataSum_PD.WoodGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMossGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.MossGCColumn)
-        End Function
-        
-        Public Sub SetMossGCNull()
-            Me(Me.tableDataSum_PD.MossGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCharGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.CharGCColumn)
-        End Function
-        
-        Public Sub SetCharGCNull()
-            Me(Me.tableDataSum_PD.CharGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAshGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.AshGCColumn)
-        End Function
-        
-        Public Sub SetAshGCNull()
-            Me(Me.tableDataSum_PD.AshGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBVegGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.BVegGCColumn)
-        End Function
-        
-        Public Sub SetBVegGCNull()
-            Me(Me.tableDataSum_PD.BVegGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWaterGCNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.WaterGCColumn)
-        End Function
-        
-        Public Sub SetWaterGCNull()
-            Me(Me.tableDataSum_PD.WaterGCColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFBFMNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.FBFMColumn)
-        End Function
-        
-        Public Sub SetFBFMNull()
-            Me(Me.tableDataSum_PD.FBFMColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFBFMCodeNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.FBFMCodeColumn)
         End Function
         
-        Public Sub SetFBFMCodeNull()
-            Me(Me.tableDataSum_PD.FBFMCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhotoSeriesNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.PhotoSeriesColumn)
-        End Function
-        
-        Public Sub SetPhotoSeriesNull()
-            Me(Me.tableDataSum_PD.PhotoSeriesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSHTNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.SHTColumn)
         End Function
-        
-        Public Sub SetSHTNull()
-            Me(Me.tableDataSum_PD.SHTColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCBHNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.CBHColumn)
         End Function
         
-        Public Sub SetCBHNull()
-            Me(Me.tableDataSum_PD.CBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanopyCNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.CanopyCColumn)
         End Function
-        
-        Public Sub SetCanopyCNull()
-            Me(Me.tableDataSum_PD.CanopyCColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFLengthNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.FLengthColumn)
         End Function
         
-        Public Sub SetFLengthNull()
-            Me(Me.tableDataSum_PD.FLengthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSRateNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PD.SRateColumn)
         End Function
-        
-        Public Sub SetSRateNull()
-            Me(Me.tableDataSum_PD.SRateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFBehavPicNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.FBehavPicColumn)
-        End Function
-        
-        Public Sub SetFBehavPicNull()
-            Me(Me.tableDataSum_PD.FBehavPicColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFSCSubNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.FSCSubColumn)
-        End Function
-        
-        Public Sub SetFSCSubNull()
-            Me(Me.tableDataSum_PD.FSCSubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFSCVegNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.FSCVegColumn)
-        End Function
-        
-        Public Sub SetFSCVegNull()
-            Me(Me.tableDataSum_PD.FSCVegColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFireIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.FireIDColumn)
-        End Function
-        
-        Public Sub SetFireIDNull()
-            Me(Me.tableDataSum_PD.FireIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo1Column)
-        End Function
-        
-        Public Sub SetPhoto1Null()
-            Me(Me.tableDataSum_PD.Photo1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto1AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo1AzColumn)
-        End Function
-        
-        Public Sub SetPhoto1AzNull()
-            Me(Me.tableDataSum_PD.Photo1AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto1CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo1CommColumn)
-        End Function
-        
-        Public Sub SetPhoto1CommNull()
-            Me(Me.tableDataSum_PD.Photo1CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo2Column)
-        End Function
-        
-        Public Sub SetPhoto2Null()
-            Me(Me.tableDataSum_PD.Photo2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto2AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo2AzColumn)
-        End Function
-        
-        Public Sub SetPhoto2AzNull()
-            Me(Me.tableDataSum_PD.Photo2AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto2CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo2CommColumn)
-        End Function
-        
-        Public Sub SetPhoto2CommNull()
-            Me(Me.tableDataSum_PD.Photo2CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto3Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo3Column)
-        End Function
-        
-        Public Sub SetPhoto3Null()
-            Me(Me.tableDataSum_PD.Photo3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto3AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo3AzColumn)
-        End Function
-        
-        Public Sub SetPhoto3AzNull()
-            Me(Me.tableDataSum_PD.Photo3AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto3CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo3CommColumn)
-        End Function
-        
-        Public Sub SetPhoto3CommNull()
-            Me(Me.tableDataSum_PD.Photo3CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto4Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo4Column)
-        End Function
-        
-        Public Sub SetPhoto4Null()
-            Me(Me.tableDataSum_PD.Photo4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto4AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo4AzColumn)
-        End Function
-        
-        Public Sub SetPhoto4AzNull()
-            Me(Me.tableDataSum_PD.Photo4AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto4CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo4CommColumn)
-        End Function
-        
-        Public Sub SetPhoto4CommNull()
-            Me(Me.tableDataSum_PD.Photo4CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto5Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo5Column)
-        End Function
-        
-        Public Sub SetPhoto5Null()
-            Me(Me.tableDataSum_PD.Photo5Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto5AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo5AzColumn)
-        End Function
-        
-        Public Sub SetPhoto5AzNull()
-            Me(Me.tableDataSum_PD.Photo5AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto5CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo5CommColumn)
-        End Function
-        
-        Public Sub SetPhoto5CommNull()
-            Me(Me.tableDataSum_PD.Photo5CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto6Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo6Column)
-        End Function
-        
-        Public Sub SetPhoto6Null()
-            Me(Me.tableDataSum_PD.Photo6Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto6AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo6AzColumn)
-        End Function
-        
-        Public Sub SetPhoto6AzNull()
-            Me(Me.tableDataSum_PD.Photo6AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto6CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo6CommColumn)
-        End Function
-        
-        Public Sub SetPhoto6CommNull()
-            Me(Me.tableDataSum_PD.Photo6CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto7Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo7Column)
-        End Function
-        
-        Public Sub SetPhoto7Null()
-            Me(Me.tableDataSum_PD.Photo7Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto7AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo7AzColumn)
-        End Function
-        
-        Public Sub SetPhoto7AzNull()
-            Me(Me.tableDataSum_PD.Photo7AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto7CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo7CommColumn)
-        End Function
-        
-        Public Sub SetPhoto7CommNull()
-            Me(Me.tableDataSum_PD.Photo7CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto8Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo8Column)
-        End Function
-        
-        Public Sub SetPhoto8Null()
-            Me(Me.tableDataSum_PD.Photo8Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto8AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo8AzColumn)
-        End Function
-        
-        Public Sub SetPhoto8AzNull()
-            Me(Me.tableDataSum_PD.Photo8AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto8CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo8CommColumn)
-        End Function
-        
-        Public Sub SetPhoto8CommNull()
-            Me(Me.tableDataSum_PD.Photo8CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto9Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo9Column)
-        End Function
-        
-        Public Sub SetPhoto9Null()
-            Me(Me.tableDataSum_PD.Photo9Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto9AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo9AzColumn)
-        End Function
-        
-        Public Sub SetPhoto9AzNull()
-            Me(Me.tableDataSum_PD.Photo9AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto9CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo9CommColumn)
-        End Function
-        
-        Public Sub SetPhoto9CommNull()
-            Me(Me.tableDataSum_PD.Photo9CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto10Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo10Column)
-        End Function
-        
-        Public Sub SetPhoto10Null()
-            Me(Me.tableDataSum_PD.Photo10Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto10AzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo10AzColumn)
-        End Function
-        
-        Public Sub SetPhoto10AzNull()
-            Me(Me.tableDataSum_PD.Photo10AzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto10CommNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.Photo10CommColumn)
-        End Function
-        
-        Public Sub SetPhoto10CommNull()
-            Me(Me.tableDataSum_PD.Photo10CommColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommentNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.CommentColumn)
-        End Function
-        
-        Public Sub SetCommentNull()
-            Me(Me.tableDataSum_PD.CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.UV1Column)
-        End Function
-        
-        Public Sub SetUV1Null()
-            Me(Me.tableDataSum_PD.UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.UV2Column)
-        End Function
-        
-        Public Sub SetUV2Null()
-            Me(Me.tableDataSum_PD.UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV3Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.UV3Column)
-        End Function
-        
-        Public Sub SetUV3Null()
-            Me(Me.tableDataSum_PD.UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSiteIndexNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.SiteIndexColumn)
-        End Function
-        
-        Public Sub SetSiteIndexNull()
-            Me(Me.tableDataSum_PD.SiteIndexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSiteIndSppNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PD.SiteIndSppColumn)
-        End Function
-        
-        Public Sub SetSiteIndSppNull()
-            Me(Me.tableDataSum_PD.SiteIndSppColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -29214,473 +20970,229 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFL.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFL.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFL.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFL.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFL.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFL.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFL.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFL.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFL.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.OneHrColumn)
         End Function
         
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSumFL.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.TenHrColumn)
         End Function
-        
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSumFL.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.HunHrColumn)
         End Function
         
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSumFL.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFineWoodNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.FineWoodColumn)
         End Function
-        
-        Public Sub SetFineWoodNull()
-            Me(Me.tableDataSumFL.FineWoodColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThSoundColumn)
         End Function
         
-        Public Sub SetThSoundNull()
-            Me(Me.tableDataSumFL.ThSoundColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThRottenColumn)
         End Function
-        
-        Public Sub SetThRottenNull()
-            Me(Me.tableDataSumFL.ThRottenColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc1Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz1Null()
-            Me(Me.tableDataSumFL.ThousandHourDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc1Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz2Null()
-            Me(Me.tableDataSumFL.ThousandHourDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc1Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz3Null()
-            Me(Me.tableDataSumFL.ThousandHourDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc1Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz4Null()
-            Me(Me.tableDataSumFL.ThousandHourDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc1Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz5Null()
-            Me(Me.tableDataSumFL.ThousandHourDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc2Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz1Null()
-            Me(Me.tableDataSumFL.ThousandHourDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc2Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz2Null()
-            Me(Me.tableDataSumFL.ThousandHourDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc2Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz3Null()
-            Me(Me.tableDataSumFL.ThousandHourDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc2Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz4Null()
-            Me(Me.tableDataSumFL.ThousandHourDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc2Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz5Null()
-            Me(Me.tableDataSumFL.ThousandHourDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc3Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz1Null()
-            Me(Me.tableDataSumFL.ThousandHourDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc3Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz2Null()
-            Me(Me.tableDataSumFL.ThousandHourDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc3Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz3Null()
-            Me(Me.tableDataSumFL.ThousandHourDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc3Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz4Null()
-            Me(Me.tableDataSumFL.ThousandHourDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc3Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz5Null()
-            Me(Me.tableDataSumFL.ThousandHourDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc4Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz1Null()
-            Me(Me.tableDataSumFL.ThousandHourDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc4Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz2Null()
-            Me(Me.tableDataSumFL.ThousandHourDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc4Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz3Null()
-            Me(Me.tableDataSumFL.ThousandHourDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc4Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz4Null()
-            Me(Me.tableDataSumFL.ThousandHourDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc4Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz5Null()
-            Me(Me.tableDataSumFL.ThousandHourDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc5Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz1Null()
-            Me(Me.tableDataSumFL.ThousandHourDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc5Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz2Null()
-            Me(Me.tableDataSumFL.ThousandHourDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc5Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz3Null()
-            Me(Me.tableDataSumFL.ThousandHourDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc5Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz4Null()
-            Me(Me.tableDataSumFL.ThousandHourDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.ThousandHourDc5Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz5Null()
-            Me(Me.tableDataSumFL.ThousandHourDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_3_6_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_3_6_SndColumn)
         End Function
-        
-        Public Sub SetTh_3_6_SndNull()
-            Me(Me.tableDataSumFL.Th_3_6_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_6_12_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_6_12_SndColumn)
         End Function
         
-        Public Sub SetTh_6_12_SndNull()
-            Me(Me.tableDataSumFL.Th_6_12_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_12_20_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_12_20_SndColumn)
         End Function
-        
-        Public Sub SetTh_12_20_SndNull()
-            Me(Me.tableDataSumFL.Th_12_20_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_20_35_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_20_35_SndColumn)
         End Function
         
-        Public Sub SetTh_20_35_SndNull()
-            Me(Me.tableDataSumFL.Th_20_35_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_35_50_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_35_50_SndColumn)
         End Function
-        
-        Public Sub SetTh_35_50_SndNull()
-            Me(Me.tableDataSumFL.Th_35_50_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTh_GT_50_SndNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL.Th_GT_50_SndColumn)
-        End Function
-        
-        Public Sub SetTh_GT_50_SndNull()
-            Me(Me.tableDataSumFL.Th_GT_50_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_3_6_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_3_6_RotColumn)
         End Function
         
-        Public Sub SetTh_3_6_RotNull()
-            Me(Me.tableDataSumFL.Th_3_6_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_6_12_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_6_12_RotColumn)
         End Function
-        
-        Public Sub SetTh_6_12_RotNull()
-            Me(Me.tableDataSumFL.Th_6_12_RotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_12_20_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_12_20_RotColumn)
         End Function
         
-        Public Sub SetTh_12_20_RotNull()
-            Me(Me.tableDataSumFL.Th_12_20_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_20_35_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_20_35_RotColumn)
         End Function
-        
-        Public Sub SetTh_20_35_RotNull()
-            Me(Me.tableDataSumFL.Th_20_35_RotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_35_50_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.Th_35_50_RotColumn)
         End Function
         
-        Public Sub SetTh_35_50_RotNull()
-            Me(Me.tableDataSumFL.Th_35_50_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTh_GT_50_RotNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL.Th_GT_50_RotColumn)
-        End Function
-        
-        Public Sub SetTh_GT_50_RotNull()
-            Me(Me.tableDataSumFL.Th_GT_50_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalWoodNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.TotalWoodColumn)
         End Function
-        
-        Public Sub SetTotalWoodNull()
-            Me(Me.tableDataSumFL.TotalWoodColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSumFL.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumFL.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalAllNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.TotalAllColumn)
         End Function
         
-        Public Sub SetTotalAllNull()
-            Me(Me.tableDataSumFL.TotalAllColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.DuffDepColumn)
         End Function
-        
-        Public Sub SetDuffDepNull()
-            Me(Me.tableDataSumFL.DuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.LittDepColumn)
         End Function
         
-        Public Sub SetLittDepNull()
-            Me(Me.tableDataSumFL.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.TotDepColumn)
         End Function
         
-        Public Sub SetTotDepNull()
-            Me(Me.tableDataSumFL.TotDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableDataSumFL.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -30041,193 +21553,69 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableVRTree_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableVRTree_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableVRTree_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableVRTree_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableVRTree_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableVRTree_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableVRTree_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableVRTree_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableVRTree_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBAFNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.BAFColumn)
-        End Function
-        
-        Public Sub SetBAFNull()
-            Me(Me.tableVRTree_Data.BAFColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTagNoNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.TagNoColumn)
-        End Function
-        
-        Public Sub SetTagNoNull()
-            Me(Me.tableVRTree_Data.TagNoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableVRTree_Data.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableVRTree_Data.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableVRTree_Data.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableVRTree_Data.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableVRTree_Data.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDBHNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.DBHColumn)
         End Function
         
-        Public Sub SetDBHNull()
-            Me(Me.tableVRTree_Data.DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHtNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.HtColumn)
         End Function
-        
-        Public Sub SetHtNull()
-            Me(Me.tableVRTree_Data.HtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableVRTree_Data.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.CrFuBHtColumn)
         End Function
-        
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableVRTree_Data.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableVRTree_Data.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.ScorchHtColumn)
         End Function
         
-        Public Sub SetScorchHtNull()
-            Me(Me.tableVRTree_Data.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.CharHtColumn)
         End Function
         
-        Public Sub SetCharHtNull()
-            Me(Me.tableVRTree_Data.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNuLiStemsNull() As Boolean
-            Return Me.IsNull(Me.tableVRTree_Data.NuLiStemsColumn)
-        End Function
-        
-        Public Sub SetNuLiStemsNull()
-            Me(Me.tableVRTree_Data.NuLiStemsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCrwnClNull() As Boolean
             Return Me.IsNull(Me.tableVRTree_Data.CrwnClColumn)
         End Function
-        
-        Public Sub SetCrwnClNull()
-            Me(Me.tableVRTree_Data.CrwnClColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -30601,201 +21989,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableARSPoints_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableARSPoints_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableARSPoints_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableARSPoints_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableARSPoints_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableARSPoints_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableARSPoints_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableARSPoints_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableARSPoints_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableARSPoints_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tableARSPoints_Data.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableARSPoints_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPointNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.PointColumn)
-        End Function
-        
-        Public Sub SetPointNull()
-            Me(Me.tableARSPoints_Data.PointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTopCanNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.TopCanColumn)
-        End Function
-        
-        Public Sub SetTopCanNull()
-            Me(Me.tableARSPoints_Data.TopCanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan1Null() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan1Column)
-        End Function
-        
-        Public Sub SetLowCan1Null()
-            Me(Me.tableARSPoints_Data.LowCan1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan2Null() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan2Column)
-        End Function
-        
-        Public Sub SetLowCan2Null()
-            Me(Me.tableARSPoints_Data.LowCan2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan3Null() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan3Column)
-        End Function
-        
-        Public Sub SetLowCan3Null()
-            Me(Me.tableARSPoints_Data.LowCan3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan4Null() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan4Column)
-        End Function
-        
-        Public Sub SetLowCan4Null()
-            Me(Me.tableARSPoints_Data.LowCan4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan5Null() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan5Column)
-        End Function
-        
-        Public Sub SetLowCan5Null()
-            Me(Me.tableARSPoints_Data.LowCan5Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSoilSurfNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.SoilSurfColumn)
-        End Function
-        
-        Public Sub SetSoilSurfNull()
-            Me(Me.tableARSPoints_Data.SoilSurfColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTopCanHtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.TopCanHtColumn)
-        End Function
-        
-        Public Sub SetTopCanHtNull()
-            Me(Me.tableARSPoints_Data.TopCanHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan1HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan1HtColumn)
-        End Function
-        
-        Public Sub SetLowCan1HtNull()
-            Me(Me.tableARSPoints_Data.LowCan1HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan2HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan2HtColumn)
-        End Function
-        
-        Public Sub SetLowCan2HtNull()
-            Me(Me.tableARSPoints_Data.LowCan2HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan3HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan3HtColumn)
-        End Function
-        
-        Public Sub SetLowCan3HtNull()
-            Me(Me.tableARSPoints_Data.LowCan3HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan4HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan4HtColumn)
-        End Function
-        
-        Public Sub SetLowCan4HtNull()
-            Me(Me.tableARSPoints_Data.LowCan4HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan5HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_Data.LowCan5HtColumn)
-        End Function
-        
-        Public Sub SetLowCan5HtNull()
-            Me(Me.tableARSPoints_Data.LowCan5HtColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -31065,137 +22285,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_VRTree.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_VRTree.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_VRTree.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_VRTree.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_VRTree.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_VRTree.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_VRTree.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_VRTree.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_VRTree.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.BAColumn)
         End Function
         
-        Public Sub SetBANull()
-            Me(Me.tableDataSum_VRTree.BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.QMDColumn)
         End Function
-        
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSum_VRTree.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.DBH2SumColumn)
         End Function
         
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSum_VRTree.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_VRTree.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSum_VRTree.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.MatureColumn)
         End Function
-        
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSum_VRTree.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.SnagColumn)
         End Function
         
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSum_VRTree.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSum_VRTree.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSum_VRTree.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree.TotalColumn)
         End Function
-        
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSum_VRTree.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -31439,121 +22587,57 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_ARSPoints.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_ARSPoints.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_ARSPoints.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_ARSPoints.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_ARSPoints.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_ARSPoints.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_ARSPoints.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_ARSPoints.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_ARSPoints.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAvgTopCanHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.AvgTopCanHtColumn)
         End Function
         
-        Public Sub SetAvgTopCanHtNull()
-            Me(Me.tableDataSum_ARSPoints.AvgTopCanHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAvgLowCan1HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.AvgLowCan1HtColumn)
         End Function
-        
-        Public Sub SetAvgLowCan1HtNull()
-            Me(Me.tableDataSum_ARSPoints.AvgLowCan1HtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAvgLowCan2HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.AvgLowCan2HtColumn)
         End Function
         
-        Public Sub SetAvgLowCan2HtNull()
-            Me(Me.tableDataSum_ARSPoints.AvgLowCan2HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAvgLowCan3HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.AvgLowCan3HtColumn)
         End Function
-        
-        Public Sub SetAvgLowCan3HtNull()
-            Me(Me.tableDataSum_ARSPoints.AvgLowCan3HtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAvgLowCan4HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.AvgLowCan4HtColumn)
         End Function
         
-        Public Sub SetAvgLowCan4HtNull()
-            Me(Me.tableDataSum_ARSPoints.AvgLowCan4HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAvgLowCan5HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints.AvgLowCan5HtColumn)
         End Function
-        
-        Public Sub SetAvgLowCan5HtNull()
-            Me(Me.tableDataSum_ARSPoints.AvgLowCan5HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_ARSPoints.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSum_ARSPoints.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -31823,137 +22907,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_VRTreeSpp.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_VRTreeSpp.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_VRTreeSpp.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_VRTreeSpp.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_VRTreeSpp.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_VRTreeSpp.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_VRTreeSpp.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_VRTreeSpp.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSum_VRTreeSpp.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSum_VRTreeSpp.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSum_VRTreeSpp.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSum_VRTreeSpp.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSum_VRTreeSpp.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSum_VRTreeSpp.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.QMDColumn)
         End Function
         
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSum_VRTreeSpp.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp.DBH2SumColumn)
         End Function
-        
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSum_VRTreeSpp.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_VRTreeSpp.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSum_VRTreeSpp.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -32262,161 +23274,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableARSPoints_PointSum.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableARSPoints_PointSum.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableARSPoints_PointSum.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableARSPoints_PointSum.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableARSPoints_PointSum.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableARSPoints_PointSum.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableARSPoints_PointSum.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableARSPoints_PointSum.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableARSPoints_PointSum.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableARSPoints_PointSum.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tableARSPoints_PointSum.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableARSPoints_PointSum.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPointNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.PointColumn)
-        End Function
-        
-        Public Sub SetPointNull()
-            Me(Me.tableARSPoints_PointSum.PointColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.ItemColumn)
         End Function
         
-        Public Sub SetItemNull()
-            Me(Me.tableARSPoints_PointSum.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableARSPoints_PointSum.CountColumn)
         End Function
-        
-        Public Sub SetCountNull()
-            Me(Me.tableARSPoints_PointSum.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTopCanHtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.TopCanHtColumn)
-        End Function
-        
-        Public Sub SetTopCanHtNull()
-            Me(Me.tableARSPoints_PointSum.TopCanHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan1HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.LowCan1HtColumn)
-        End Function
-        
-        Public Sub SetLowCan1HtNull()
-            Me(Me.tableARSPoints_PointSum.LowCan1HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan2HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.LowCan2HtColumn)
-        End Function
-        
-        Public Sub SetLowCan2HtNull()
-            Me(Me.tableARSPoints_PointSum.LowCan2HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan3HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.LowCan3HtColumn)
-        End Function
-        
-        Public Sub SetLowCan3HtNull()
-            Me(Me.tableARSPoints_PointSum.LowCan3HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan4HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.LowCan4HtColumn)
-        End Function
-        
-        Public Sub SetLowCan4HtNull()
-            Me(Me.tableARSPoints_PointSum.LowCan4HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLowCan5HtNull() As Boolean
-            Return Me.IsNull(Me.tableARSPoints_PointSum.LowCan5HtColumn)
-        End Function
-        
-        Public Sub SetLowCan5HtNull()
-            Me(Me.tableARSPoints_PointSum.LowCan5HtColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -32979,625 +23871,109 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_FB.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_FB.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_FB.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_FB.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_FB.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_FB.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_FB.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_FB.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_FB.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFireIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FireIDColumn)
-        End Function
-        
-        Public Sub SetFireIDNull()
-            Me(Me.tableDataSum_FB.FireIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFDateNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FDateColumn)
-        End Function
-        
-        Public Sub SetFDateNull()
-            Me(Me.tableDataSum_FB.FDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFTimeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FTimeColumn)
-        End Function
-        
-        Public Sub SetFTimeNull()
-            Me(Me.tableDataSum_FB.FTimeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFNameNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FNameColumn)
-        End Function
-        
-        Public Sub SetFNameNull()
-            Me(Me.tableDataSum_FB.FNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsRefIdNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.RefIdColumn)
-        End Function
-        
-        Public Sub SetRefIdNull()
-            Me(Me.tableDataSum_FB.RefIdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLocDescNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.LocDescColumn)
-        End Function
-        
-        Public Sub SetLocDescNull()
-            Me(Me.tableDataSum_FB.LocDescColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLatNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.LatColumn)
-        End Function
-        
-        Public Sub SetLatNull()
-            Me(Me.tableDataSum_FB.LatColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function Is_LongNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.LongColumn)
-        End Function
-        
-        Public Sub Set_LongNull()
-            Me(Me.tableDataSum_FB.LongColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUTMNorthNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.UTMNorthColumn)
-        End Function
-        
-        Public Sub SetUTMNorthNull()
-            Me(Me.tableDataSum_FB.UTMNorthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUTMEastNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.UTMEastColumn)
-        End Function
-        
-        Public Sub SetUTMEastNull()
-            Me(Me.tableDataSum_FB.UTMEastColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDatumNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.DatumColumn)
         End Function
         
-        Public Sub SetDatumNull()
-            Me(Me.tableDataSum_FB.DatumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUTMZoneNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.UTMZoneColumn)
-        End Function
-        
-        Public Sub SetUTMZoneNull()
-            Me(Me.tableDataSum_FB.UTMZoneColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGPSErrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.GPSErrColumn)
-        End Function
-        
-        Public Sub SetGPSErrNull()
-            Me(Me.tableDataSum_FB.GPSErrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGPSErrUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.GPSErrUnitsColumn)
-        End Function
-        
-        Public Sub SetGPSErrUnitsNull()
-            Me(Me.tableDataSum_FB.GPSErrUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFBFMNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FBFMColumn)
-        End Function
-        
-        Public Sub SetFBFMNull()
-            Me(Me.tableDataSum_FB.FBFMColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFBFMCodeNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.FBFMCodeColumn)
         End Function
-        
-        Public Sub SetFBFMCodeNull()
-            Me(Me.tableDataSum_FB.FBFMCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPrimFireCarrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.PrimFireCarrColumn)
-        End Function
-        
-        Public Sub SetPrimFireCarrNull()
-            Me(Me.tableDataSum_FB.PrimFireCarrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFuelContNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FuelContColumn)
-        End Function
-        
-        Public Sub SetFuelContNull()
-            Me(Me.tableDataSum_FB.FuelContColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.SlopeColumn)
         End Function
         
-        Public Sub SetSlopeNull()
-            Me(Me.tableDataSum_FB.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.AspectColumn)
         End Function
-        
-        Public Sub SetAspectNull()
-            Me(Me.tableDataSum_FB.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsElevNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.ElevColumn)
         End Function
         
-        Public Sub SetElevNull()
-            Me(Me.tableDataSum_FB.ElevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanCovNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.CanCovColumn)
-        End Function
-        
-        Public Sub SetCanCovNull()
-            Me(Me.tableDataSum_FB.CanCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDaysRainNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.DaysRainColumn)
-        End Function
-        
-        Public Sub SetDaysRainNull()
-            Me(Me.tableDataSum_FB.DaysRainColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPOINull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.POIColumn)
-        End Function
-        
-        Public Sub SetPOINull()
-            Me(Me.tableDataSum_FB.POIColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDryBulbNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.DryBulbColumn)
         End Function
-        
-        Public Sub SetDryBulbNull()
-            Me(Me.tableDataSum_FB.DryBulbColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsWetBulbNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.WetBulbColumn)
         End Function
         
-        Public Sub SetWetBulbNull()
-            Me(Me.tableDataSum_FB.WetBulbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDewPointNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.DewPointColumn)
         End Function
-        
-        Public Sub SetDewPointNull()
-            Me(Me.tableDataSum_FB.DewPointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsRHNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.RHColumn)
-        End Function
-        
-        Public Sub SetRHNull()
-            Me(Me.tableDataSum_FB.RHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWindDirNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.WindDirColumn)
-        End Function
-        
-        Public Sub SetWindDirNull()
-            Me(Me.tableDataSum_FB.WindDirColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsWindSpNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.WindSpColumn)
         End Function
         
-        Public Sub SetWindSpNull()
-            Me(Me.tableDataSum_FB.WindSpColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGustSpNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.GustSpColumn)
         End Function
-        
-        Public Sub SetGustSpNull()
-            Me(Me.tableDataSum_FB.GustSpColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStabIdxNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.StabIdxColumn)
-        End Function
-        
-        Public Sub SetStabIdxNull()
-            Me(Me.tableDataSum_FB.StabIdxColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCloudNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.CloudColumn)
-        End Function
-        
-        Public Sub SetCloudNull()
-            Me(Me.tableDataSum_FB.CloudColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFFShadNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FFShadColumn)
-        End Function
-        
-        Public Sub SetFFShadNull()
-            Me(Me.tableDataSum_FB.FFShadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsW1HrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.W1HrColumn)
-        End Function
-        
-        Public Sub SetW1HrNull()
-            Me(Me.tableDataSum_FB.W1HrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsW10HrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.W10HrColumn)
-        End Function
-        
-        Public Sub SetW10HrNull()
-            Me(Me.tableDataSum_FB.W10HrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsW100HrNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.W100HrColumn)
-        End Function
-        
-        Public Sub SetW100HrNull()
-            Me(Me.tableDataSum_FB.W100HrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsW1000HrSndNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.W1000HrSndColumn)
-        End Function
-        
-        Public Sub SetW1000HrSndNull()
-            Me(Me.tableDataSum_FB.W1000HrSndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsW1000HrRotNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.W1000HrRotColumn)
-        End Function
-        
-        Public Sub SetW1000HrRotNull()
-            Me(Me.tableDataSum_FB.W1000HrRotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.LitterColumn)
         End Function
         
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSum_FB.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.DuffColumn)
         End Function
-        
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSum_FB.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSoilNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.SoilColumn)
-        End Function
-        
-        Public Sub SetSoilNull()
-            Me(Me.tableDataSum_FB.SoilColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMossNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.MossColumn)
-        End Function
-        
-        Public Sub SetMossNull()
-            Me(Me.tableDataSum_FB.MossColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMixedHerbNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.MixedHerbColumn)
-        End Function
-        
-        Public Sub SetMixedHerbNull()
-            Me(Me.tableDataSum_FB.MixedHerbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLiveHerbNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.LiveHerbColumn)
-        End Function
-        
-        Public Sub SetLiveHerbNull()
-            Me(Me.tableDataSum_FB.LiveHerbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDeadHerbNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.DeadHerbColumn)
-        End Function
-        
-        Public Sub SetDeadHerbNull()
-            Me(Me.tableDataSum_FB.DeadHerbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPctDdHerbCovNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.PctDdHerbCovColumn)
-        End Function
-        
-        Public Sub SetPctDdHerbCovNull()
-            Me(Me.tableDataSum_FB.PctDdHerbCovColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMixedShrubNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.MixedShrubColumn)
-        End Function
-        
-        Public Sub SetMixedShrubNull()
-            Me(Me.tableDataSum_FB.MixedShrubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLiveShrubNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.LiveShrubColumn)
-        End Function
-        
-        Public Sub SetLiveShrubNull()
-            Me(Me.tableDataSum_FB.LiveShrubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDeadShrubNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.DeadShrubColumn)
-        End Function
-        
-        Public Sub SetDeadShrubNull()
-            Me(Me.tableDataSum_FB.DeadShrubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMixedCrownNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.MixedCrownColumn)
-        End Function
-        
-        Public Sub SetMixedCrownNull()
-            Me(Me.tableDataSum_FB.MixedCrownColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLiveCrownNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.LiveCrownColumn)
-        End Function
-        
-        Public Sub SetLiveCrownNull()
-            Me(Me.tableDataSum_FB.LiveCrownColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDeadCrownNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.DeadCrownColumn)
-        End Function
-        
-        Public Sub SetDeadCrownNull()
-            Me(Me.tableDataSum_FB.DeadCrownColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFireTypeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FireTypeColumn)
-        End Function
-        
-        Public Sub SetFireTypeNull()
-            Me(Me.tableDataSum_FB.FireTypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFireActNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FireActColumn)
-        End Function
-        
-        Public Sub SetFireActNull()
-            Me(Me.tableDataSum_FB.FireActColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSRateNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.SRateColumn)
         End Function
         
-        Public Sub SetSRateNull()
-            Me(Me.tableDataSum_FB.SRateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFireSprAzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.FireSprAzColumn)
-        End Function
-        
-        Public Sub SetFireSprAzNull()
-            Me(Me.tableDataSum_FB.FireSprAzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFLengthNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.FLengthColumn)
         End Function
-        
-        Public Sub SetFLengthNull()
-            Me(Me.tableDataSum_FB.FLengthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFlameHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.FlameHtColumn)
         End Function
         
-        Public Sub SetFlameHtNull()
-            Me(Me.tableDataSum_FB.FlameHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFDepthNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.FDepthColumn)
         End Function
-        
-        Public Sub SetFDepthNull()
-            Me(Me.tableDataSum_FB.FDepthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpotNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.SpotColumn)
-        End Function
-        
-        Public Sub SetSpotNull()
-            Me(Me.tableDataSum_FB.SpotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpotMinNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.SpotMinColumn)
         End Function
         
-        Public Sub SetSpotMinNull()
-            Me(Me.tableDataSum_FB.SpotMinColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSpotMaxNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.SpotMaxColumn)
         End Function
         
-        Public Sub SetSpotMaxNull()
-            Me(Me.tableDataSum_FB.SpotMaxColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlumeNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.PlumeColumn)
-        End Function
-        
-        Public Sub SetPlumeNull()
-            Me(Me.tableDataSum_FB.PlumeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlumeAzNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.PlumeAzColumn)
-        End Function
-        
-        Public Sub SetPlumeAzNull()
-            Me(Me.tableDataSum_FB.PlumeAzColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlumeHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_FB.PlumeHtColumn)
         End Function
-        
-        Public Sub SetPlumeHtNull()
-            Me(Me.tableDataSum_FB.PlumeHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommentNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.CommentColumn)
-        End Function
-        
-        Public Sub SetCommentNull()
-            Me(Me.tableDataSum_FB.CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.UV1Column)
-        End Function
-        
-        Public Sub SetUV1Null()
-            Me(Me.tableDataSum_FB.UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.UV2Column)
-        End Function
-        
-        Public Sub SetUV2Null()
-            Me(Me.tableDataSum_FB.UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV3Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_FB.UV3Column)
-        End Function
-        
-        Public Sub SetUV3Null()
-            Me(Me.tableDataSum_FB.UV3Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -33958,193 +24334,81 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_CTR.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_CTR.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_CTR.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_CTR.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_CTR.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_CTR.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_CTR.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_CTR.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_CTR.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataSettingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_CTR.StrataSettingsColumn)
-        End Function
-        
-        Public Sub SetStrataSettingsNull()
-            Me(Me.tableDataSum_CTR.StrataSettingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableDataSum_CTR.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.MatureColumn)
         End Function
-        
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSum_CTR.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.BAColumn)
         End Function
         
-        Public Sub SetBANull()
-            Me(Me.tableDataSum_CTR.BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBHNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.DBHColumn)
         End Function
-        
-        Public Sub SetDBHNull()
-            Me(Me.tableDataSum_CTR.DBHColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.DBH2SumColumn)
         End Function
         
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSum_CTR.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.QMDColumn)
         End Function
-        
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSum_CTR.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSum_CTR.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrRtoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_CTR.CrRtoColumn)
-        End Function
-        
-        Public Sub SetCrRtoNull()
-            Me(Me.tableDataSum_CTR.CrRtoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.LiCrBHtColumn)
         End Function
-        
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSum_CTR.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.CrFuBHtColumn)
         End Function
         
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableDataSum_CTR.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_CTR.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableDataSum_CTR.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScorchHtNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_CTR.CrScorchHtColumn)
-        End Function
-        
-        Public Sub SetCrScorchHtNull()
-            Me(Me.tableDataSum_CTR.CrScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.CharHtColumn)
         End Function
-        
-        Public Sub SetCharHtNull()
-            Me(Me.tableDataSum_CTR.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.SeedlingColumn)
         End Function
         
-        Public Sub SetSeedlingNull()
-            Me(Me.tableDataSum_CTR.SeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CTR.SaplingColumn)
         End Function
-        
-        Public Sub SetSaplingNull()
-            Me(Me.tableDataSum_CTR.SaplingColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -34375,113 +24639,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumCF_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumCF_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumCF_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumCF_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumCF_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumCF_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumCF_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumCF_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumCF_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumCF_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF_Strata.Frame1Column)
-        End Function
-        
-        Public Sub SetFrame1Null()
-            Me(Me.tableDataSumCF_Strata.Frame1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF_Strata.Frame2Column)
-        End Function
-        
-        Public Sub SetFrame2Null()
-            Me(Me.tableDataSumCF_Strata.Frame2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame3Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF_Strata.Frame3Column)
-        End Function
-        
-        Public Sub SetFrame3Null()
-            Me(Me.tableDataSumCF_Strata.Frame3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFrame4Null() As Boolean
-            Return Me.IsNull(Me.tableDataSumCF_Strata.Frame4Column)
-        End Function
-        
-        Public Sub SetFrame4Null()
-            Me(Me.tableDataSumCF_Strata.Frame4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCF_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumCF_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -34712,113 +24900,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumSC_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumSC_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumSC_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumSC_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumSC_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumSC_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumSC_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumSC_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumSC_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumSC_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumSC_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableDataSumSC_Strata.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableDataSumSC_Strata.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC_Strata.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableDataSumSC_Strata.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSizeClNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC_Strata.SizeClColumn)
-        End Function
-        
-        Public Sub SetSizeClNull()
-            Me(Me.tableDataSumSC_Strata.SizeClColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeClNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumSC_Strata.AgeClColumn)
-        End Function
-        
-        Public Sub SetAgeClNull()
-            Me(Me.tableDataSumSC_Strata.AgeClColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -35010,89 +25126,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumLI_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumLI_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumLI_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumLI_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumLI_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumLI_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumLI_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumLI_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumLI_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumLI_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumLI_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumLI_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumLI_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumLI_Strata.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableDataSumLI_Strata.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -35271,81 +25335,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPOTran_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPOTran_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPOTran_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPOTran_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPOTran_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPOTran_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPOTran_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPOTran_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOTran_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumPOTran_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOTran_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumPOTran_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -35563,105 +25583,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPOPoints_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPOPoints_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPOPoints_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPOPoints_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPOPoints_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPOPoints_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPOPoints_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPOPoints_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumPOPoints_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPOPoints_Strata.CountColumn)
         End Function
-        
-        Public Sub SetCountNull()
-            Me(Me.tableDataSumPOPoints_Strata.CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHitsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOPoints_Strata.HitsColumn)
-        End Function
-        
-        Public Sub SetHitsNull()
-            Me(Me.tableDataSumPOPoints_Strata.HitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOPoints_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumPOPoints_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsOverlapCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPOPoints_Strata.OverlapCoverColumn)
-        End Function
-        
-        Public Sub SetOverlapCoverNull()
-            Me(Me.tableDataSumPOPoints_Strata.OverlapCoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -35905,121 +25861,57 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAvgTopCanHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.AvgTopCanHtColumn)
         End Function
         
-        Public Sub SetAvgTopCanHtNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.AvgTopCanHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAvgLowCan1HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.AvgLowCan1HtColumn)
         End Function
-        
-        Public Sub SetAvgLowCan1HtNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.AvgLowCan1HtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAvgLowCan2HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.AvgLowCan2HtColumn)
         End Function
         
-        Public Sub SetAvgLowCan2HtNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.AvgLowCan2HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAvgLowCan3HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.AvgLowCan3HtColumn)
         End Function
-        
-        Public Sub SetAvgLowCan3HtNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.AvgLowCan3HtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAvgLowCan4HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.AvgLowCan4HtColumn)
         End Function
         
-        Public Sub SetAvgLowCan4HtNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.AvgLowCan4HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAvgLowCan5HtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.AvgLowCan5HtColumn)
         End Function
-        
-        Public Sub SetAvgLowCan5HtNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.AvgLowCan5HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_ARSPoints_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSum_ARSPoints_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -36224,97 +26116,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumDEQuad_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumDEQuad_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumDEQuad_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumDEQuad_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumDEQuad_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumDEQuad_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumDEQuad_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumDEQuad_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDEQuad_Strata.QuadColumn)
-        End Function
-        
-        Public Sub SetQuadNull()
-            Me(Me.tableDataSumDEQuad_Strata.QuadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSqFtmNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.SqFtmColumn)
         End Function
         
-        Public Sub SetSqFtmNull()
-            Me(Me.tableDataSumDEQuad_Strata.SqFtmColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAcreHaNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.AcreHaColumn)
         End Function
         
-        Public Sub SetAcreHaNull()
-            Me(Me.tableDataSumDEQuad_Strata.AcreHaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEQuad_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumDEQuad_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -36532,105 +26372,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumDEBelt_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumDEBelt_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumDEBelt_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumDEBelt_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumDEBelt_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumDEBelt_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumDEBelt_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumDEBelt_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumDEBelt_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSqFtmNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.SqFtmColumn)
         End Function
         
-        Public Sub SetSqFtmNull()
-            Me(Me.tableDataSumDEBelt_Strata.SqFtmColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsAcreHaNull() As Boolean
             Return Me.IsNull(Me.tableDataSumDEBelt_Strata.AcreHaColumn)
         End Function
-        
-        Public Sub SetAcreHaNull()
-            Me(Me.tableDataSumDEBelt_Strata.AcreHaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBeltNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDEBelt_Strata.BeltColumn)
-        End Function
-        
-        Public Sub SetBeltNull()
-            Me(Me.tableDataSumDEBelt_Strata.BeltColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumDEBelt_Strata.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableDataSumDEBelt_Strata.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -36809,81 +26589,37 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumBiomass_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumBiomass_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumBiomass_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumBiomass_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumBiomass_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumBiomass_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumBiomass_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumBiomass_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBiomassNull() As Boolean
             Return Me.IsNull(Me.tableDataSumBiomass_Strata.BiomassColumn)
         End Function
-        
-        Public Sub SetBiomassNull()
-            Me(Me.tableDataSumBiomass_Strata.BiomassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEvent_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumBiomass_Strata.SampleEvent_GUIDColumn)
-        End Function
-        
-        Public Sub SetSampleEvent_GUIDNull()
-            Me(Me.tableDataSumBiomass_Strata.SampleEvent_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -37192,161 +26928,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPBS_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPBS_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPBS_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPBS_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPBS_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPBS_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPBS_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPBS_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPBS_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPBS_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVegSevNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.VegSevColumn)
-        End Function
-        
-        Public Sub SetVegSevNull()
-            Me(Me.tableDataSumPBS_Strata.VegSevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg1PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Veg1PctColumn)
-        End Function
-        
-        Public Sub SetVeg1PctNull()
-            Me(Me.tableDataSumPBS_Strata.Veg1PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg2PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Veg2PctColumn)
-        End Function
-        
-        Public Sub SetVeg2PctNull()
-            Me(Me.tableDataSumPBS_Strata.Veg2PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg3PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Veg3PctColumn)
-        End Function
-        
-        Public Sub SetVeg3PctNull()
-            Me(Me.tableDataSumPBS_Strata.Veg3PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg4PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Veg4PctColumn)
-        End Function
-        
-        Public Sub SetVeg4PctNull()
-            Me(Me.tableDataSumPBS_Strata.Veg4PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsVeg5PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Veg5PctColumn)
-        End Function
-        
-        Public Sub SetVeg5PctNull()
-            Me(Me.tableDataSumPBS_Strata.Veg5PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSubSevNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.SubSevColumn)
-        End Function
-        
-        Public Sub SetSubSevNull()
-            Me(Me.tableDataSumPBS_Strata.SubSevColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub1PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Sub1PctColumn)
-        End Function
-        
-        Public Sub SetSub1PctNull()
-            Me(Me.tableDataSumPBS_Strata.Sub1PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub2PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Sub2PctColumn)
-        End Function
-        
-        Public Sub SetSub2PctNull()
-            Me(Me.tableDataSumPBS_Strata.Sub2PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub3PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Sub3PctColumn)
-        End Function
-        
-        Public Sub SetSub3PctNull()
-            Me(Me.tableDataSumPBS_Strata.Sub3PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub4PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Sub4PctColumn)
-        End Function
-        
-        Public Sub SetSub4PctNull()
-            Me(Me.tableDataSumPBS_Strata.Sub4PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub5PctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumPBS_Strata.Sub5PctColumn)
-        End Function
-        
-        Public Sub SetSub5PctNull()
-            Me(Me.tableDataSumPBS_Strata.Sub5PctColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -37655,161 +27263,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumCBI_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumCBI_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumCBI_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumCBI_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumCBI_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumCBI_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumCBI_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumCBI_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumCBI_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumCBI_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Sub_MeanColumn)
-        End Function
-        
-        Public Sub SetSub_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.Sub_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Herb_MeanColumn)
-        End Function
-        
-        Public Sub SetHerb_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.Herb_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.TallShr_MeanColumn)
-        End Function
-        
-        Public Sub SetTallShr_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.TallShr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.IntTr_MeanColumn)
-        End Function
-        
-        Public Sub SetIntTr_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.IntTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.BigTr_MeanColumn)
-        End Function
-        
-        Public Sub SetBigTr_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.BigTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_US_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Sum_US_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_US_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.Sum_US_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_OS_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Sum_OS_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_OS_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.Sum_OS_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_PT_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Sum_PT_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_PT_MeanNull()
-            Me(Me.tableDataSumCBI_Strata.Sum_PT_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad1SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Quad1SumColumn)
-        End Function
-        
-        Public Sub SetQuad1SumNull()
-            Me(Me.tableDataSumCBI_Strata.Quad1SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad2SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Quad2SumColumn)
-        End Function
-        
-        Public Sub SetQuad2SumNull()
-            Me(Me.tableDataSumCBI_Strata.Quad2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad3SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Quad3SumColumn)
-        End Function
-        
-        Public Sub SetQuad3SumNull()
-            Me(Me.tableDataSumCBI_Strata.Quad3SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad4SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumCBI_Strata.Quad4SumColumn)
-        End Function
-        
-        Public Sub SetQuad4SumNull()
-            Me(Me.tableDataSumCBI_Strata.Quad4SumColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -38118,161 +27598,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSub_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Sub_MeanColumn)
-        End Function
-        
-        Public Sub SetSub_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Sub_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerb_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Herb_MeanColumn)
-        End Function
-        
-        Public Sub SetHerb_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Herb_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTallShr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.TallShr_MeanColumn)
-        End Function
-        
-        Public Sub SetTallShr_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.TallShr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsIntTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.IntTr_MeanColumn)
-        End Function
-        
-        Public Sub SetIntTr_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.IntTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsBigTr_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.BigTr_MeanColumn)
-        End Function
-        
-        Public Sub SetBigTr_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.BigTr_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_US_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Sum_US_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_US_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Sum_US_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_OS_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Sum_OS_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_OS_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Sum_OS_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSum_PT_MeanNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Sum_PT_MeanColumn)
-        End Function
-        
-        Public Sub SetSum_PT_MeanNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Sum_PT_MeanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad1SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Quad1SumColumn)
-        End Function
-        
-        Public Sub SetQuad1SumNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Quad1SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad2SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Quad2SumColumn)
-        End Function
-        
-        Public Sub SetQuad2SumNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Quad2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad3SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Quad3SumColumn)
-        End Function
-        
-        Public Sub SetQuad3SumNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Quad3SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuad4SumNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilotSamp_Strata.Quad4SumColumn)
-        End Function
-        
-        Public Sub SetQuad4SumNull()
-            Me(Me.tableDataSum_PilotSamp_Strata.Quad4SumColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -38750,265 +28102,133 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUppDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.UppDuffColumn)
         End Function
-        
-        Public Sub SetUppDuffNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.UppDuffColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLowDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.LowDuffColumn)
         End Function
         
-        Public Sub SetLowDuffNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.LowDuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLichenNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.LichenColumn)
         End Function
         
-        Public Sub SetLichenNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.LichenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.LiveMossColumn)
         End Function
-        
-        Public Sub SetLiveMossNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.LiveMossColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.DeadMossColumn)
         End Function
         
-        Public Sub SetDeadMossNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.DeadMossColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.OneHrColumn)
         End Function
-        
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.TenHrColumn)
         End Function
         
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.HunHrColumn)
         End Function
-        
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThouHrSndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.ThouHrSndColumn)
         End Function
         
-        Public Sub SetThouHrSndNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.ThouHrSndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThouHrRottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.ThouHrRottColumn)
         End Function
-        
-        Public Sub SetThouHrRottNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.ThouHrRottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGT3To9SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GT3To9SndColumn)
         End Function
         
-        Public Sub SetGT3To9SndNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GT3To9SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGT3To9RottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GT3To9RottColumn)
         End Function
-        
-        Public Sub SetGT3To9RottNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GT3To9RottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGT9To20SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GT9To20SndColumn)
         End Function
         
-        Public Sub SetGT9To20SndNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GT9To20SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGT9To20RottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GT9To20RottColumn)
         End Function
-        
-        Public Sub SetGT9To20RottNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GT9To20RottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGT20SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GT20SndColumn)
         End Function
         
-        Public Sub SetGT20SndNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GT20SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGT20RottNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GT20RottColumn)
         End Function
-        
-        Public Sub SetGT20RottNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GT20RottColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGrassNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.GrassColumn)
         End Function
         
-        Public Sub SetGrassNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.GrassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsShrubNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.ShrubColumn)
         End Function
-        
-        Public Sub SetShrubNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.ShrubColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPilesNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.PilesColumn)
         End Function
         
-        Public Sub SetPilesNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.PilesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanFuelNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.CanFuelColumn)
         End Function
-        
-        Public Sub SetCanFuelNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.CanFuelColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsStandHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.StandHtColumn)
         End Function
         
-        Public Sub SetStandHtNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.StandHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanBaseHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.CanBaseHtColumn)
         End Function
         
-        Public Sub SetCanBaseHtNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.CanBaseHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCanFuelBDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Biomass_Fuels_Strata.CanFuelBDColumn)
         End Function
-        
-        Public Sub SetCanFuelBDNull()
-            Me(Me.tableDataSum_Biomass_Fuels_Strata.CanFuelBDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -39473,257 +28693,105 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumTD_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumTD_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumTD_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumTD_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumTD_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumTD_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumTD_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumTD_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumTD_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSumTD_Strata.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.SaplingColumn)
         End Function
-        
-        Public Sub SetSaplingNull()
-            Me(Me.tableDataSumTD_Strata.SaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.SeedlingColumn)
         End Function
         
-        Public Sub SetSeedlingNull()
-            Me(Me.tableDataSumTD_Strata.SeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.LiveSeedlingColumn)
         End Function
-        
-        Public Sub SetLiveSeedlingNull()
-            Me(Me.tableDataSumTD_Strata.LiveSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.DeadSeedlingColumn)
         End Function
         
-        Public Sub SetDeadSeedlingNull()
-            Me(Me.tableDataSumTD_Strata.DeadSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.LiveSaplingColumn)
         End Function
-        
-        Public Sub SetLiveSaplingNull()
-            Me(Me.tableDataSumTD_Strata.LiveSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.DeadSaplingColumn)
         End Function
         
-        Public Sub SetDeadSaplingNull()
-            Me(Me.tableDataSumTD_Strata.DeadSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSumTD_Strata.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumTD_Strata.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSumTD_Strata.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSumTD_Strata.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.CrFuBHtColumn)
         End Function
-        
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableDataSumTD_Strata.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.ScorchHtColumn)
         End Function
         
-        Public Sub SetScorchHtNull()
-            Me(Me.tableDataSumTD_Strata.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.CharHtColumn)
         End Function
-        
-        Public Sub SetCharHtNull()
-            Me(Me.tableDataSumTD_Strata.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumTD_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.QMDColumn)
         End Function
-        
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSumTD_Strata.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.DBH2SumColumn)
         End Function
         
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSumTD_Strata.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBASaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTD_Strata.BASaplingColumn)
         End Function
-        
-        Public Sub SetBASaplingNull()
-            Me(Me.tableDataSumTD_Strata.BASaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Strata.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableDataSumTD_Strata.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Strata.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSumTD_Strata.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Strata.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableDataSumTD_Strata.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Strata.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableDataSumTD_Strata.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Strata.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableDataSumTD_Strata.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTD_Strata.CrwnRtoColumn)
-        End Function
-        
-        Public Sub SetCrwnRtoNull()
-            Me(Me.tableDataSumTD_Strata.CrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -40240,289 +29308,113 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumTDSpp_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumTDSpp_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountTreesNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.StrataCountTreesColumn)
-        End Function
-        
-        Public Sub SetStrataCountTreesNull()
-            Me(Me.tableDataSumTDSpp_Strata.StrataCountTreesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSaplingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.StrataCountSaplingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSaplingsNull()
-            Me(Me.tableDataSumTDSpp_Strata.StrataCountSaplingsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStrataCountSeedlingsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.StrataCountSeedlingsColumn)
-        End Function
-        
-        Public Sub SetStrataCountSeedlingsNull()
-            Me(Me.tableDataSumTDSpp_Strata.StrataCountSeedlingsColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumTDSpp_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumTDSpp_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumTDSpp_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumTDSpp_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumTDSpp_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumTDSpp_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableDataSumTDSpp_Strata.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableDataSumTDSpp_Strata.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableDataSumTDSpp_Strata.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommNameNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.CommNameColumn)
-        End Function
-        
-        Public Sub SetCommNameNull()
-            Me(Me.tableDataSumTDSpp_Strata.CommNameColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSumTDSpp_Strata.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.SaplingColumn)
         End Function
-        
-        Public Sub SetSaplingNull()
-            Me(Me.tableDataSumTDSpp_Strata.SaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.SeedlingColumn)
         End Function
         
-        Public Sub SetSeedlingNull()
-            Me(Me.tableDataSumTDSpp_Strata.SeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSumTDSpp_Strata.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumTDSpp_Strata.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSumTDSpp_Strata.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSumTDSpp_Strata.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumTDSpp_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.QMDColumn)
         End Function
         
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSumTDSpp_Strata.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.DBH2SumColumn)
         End Function
-        
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSumTDSpp_Strata.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSumTDSpp_Strata.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrFuBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.CrFuBHtColumn)
         End Function
         
-        Public Sub SetCrFuBHtNull()
-            Me(Me.tableDataSumTDSpp_Strata.CrFuBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrScPctNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.CrScPctColumn)
-        End Function
-        
-        Public Sub SetCrScPctNull()
-            Me(Me.tableDataSumTDSpp_Strata.CrScPctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsScorchHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.ScorchHtColumn)
         End Function
-        
-        Public Sub SetScorchHtNull()
-            Me(Me.tableDataSumTDSpp_Strata.ScorchHtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCharHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.CharHtColumn)
         End Function
         
-        Public Sub SetCharHtNull()
-            Me(Me.tableDataSumTDSpp_Strata.CharHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.LiveSeedlingColumn)
         End Function
-        
-        Public Sub SetLiveSeedlingNull()
-            Me(Me.tableDataSumTDSpp_Strata.LiveSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSeedlingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.DeadSeedlingColumn)
         End Function
         
-        Public Sub SetDeadSeedlingNull()
-            Me(Me.tableDataSumTDSpp_Strata.DeadSeedlingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.LiveSaplingColumn)
         End Function
-        
-        Public Sub SetLiveSaplingNull()
-            Me(Me.tableDataSumTDSpp_Strata.LiveSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadSaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.DeadSaplingColumn)
         End Function
         
-        Public Sub SetDeadSaplingNull()
-            Me(Me.tableDataSumTDSpp_Strata.DeadSaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBASaplingNull() As Boolean
             Return Me.IsNull(Me.tableDataSumTDSpp_Strata.BASaplingColumn)
         End Function
-        
-        Public Sub SetBASaplingNull()
-            Me(Me.tableDataSumTDSpp_Strata.BASaplingColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCrwnRtoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumTDSpp_Strata.CrwnRtoColumn)
-        End Function
-        
-        Public Sub SetCrwnRtoNull()
-            Me(Me.tableDataSumTDSpp_Strata.CrwnRtoColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -40792,137 +29684,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_VRTree_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_VRTree_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_VRTree_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_VRTree_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_VRTree_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_VRTree_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_VRTree_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_VRTree_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.BAColumn)
         End Function
         
-        Public Sub SetBANull()
-            Me(Me.tableDataSum_VRTree_Strata.BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.QMDColumn)
         End Function
-        
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSum_VRTree_Strata.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.DBH2SumColumn)
         End Function
         
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSum_VRTree_Strata.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_VRTree_Strata.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSum_VRTree_Strata.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.MatureColumn)
         End Function
-        
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSum_VRTree_Strata.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.SnagColumn)
         End Function
         
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSum_VRTree_Strata.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSum_VRTree_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSum_VRTree_Strata.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTree_Strata.TotalColumn)
         End Function
-        
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSum_VRTree_Strata.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -41192,137 +30012,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMatureNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.MatureColumn)
         End Function
         
-        Public Sub SetMatureNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.MatureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSnagNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.SnagColumn)
         End Function
-        
-        Public Sub SetSnagNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.SnagColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBANull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.BAColumn)
         End Function
-        
-        Public Sub SetBANull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.BAColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsQMDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.QMDColumn)
         End Function
         
-        Public Sub SetQMDNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.QMDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDBH2SumNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.DBH2SumColumn)
         End Function
-        
-        Public Sub SetDBH2SumNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.DBH2SumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDBH2SumCountNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_VRTreeSpp_Strata.DBH2SumCountColumn)
-        End Function
-        
-        Public Sub SetDBH2SumCountNull()
-            Me(Me.tableDataSum_VRTreeSpp_Strata.DBH2SumCountColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -41690,473 +30438,229 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFL_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFL_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFL_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFL_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFL_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFL_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFL_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFL_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFL_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.OneHrColumn)
         End Function
         
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSumFL_Strata.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.TenHrColumn)
         End Function
-        
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSumFL_Strata.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.HunHrColumn)
         End Function
         
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSumFL_Strata.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFineWoodNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.FineWoodColumn)
         End Function
-        
-        Public Sub SetFineWoodNull()
-            Me(Me.tableDataSumFL_Strata.FineWoodColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThSoundColumn)
         End Function
         
-        Public Sub SetThSoundNull()
-            Me(Me.tableDataSumFL_Strata.ThSoundColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThRottenColumn)
         End Function
-        
-        Public Sub SetThRottenNull()
-            Me(Me.tableDataSumFL_Strata.ThRottenColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc1Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz1Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc1Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz2Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc1Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz3Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc1Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz4Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc1Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz5Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc2Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz1Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc2Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz2Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc2Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz3Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc2Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz4Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc2Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz5Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc3Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz1Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc3Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz2Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc3Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz3Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc3Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz4Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc3Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz5Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc4Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz1Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc4Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz2Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc4Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz3Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc4Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz4Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc4Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz5Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc5Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz1Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc5Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz2Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc5Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz3Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc5Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz4Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.ThousandHourDc5Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz5Null()
-            Me(Me.tableDataSumFL_Strata.ThousandHourDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_3_6_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_3_6_SndColumn)
         End Function
-        
-        Public Sub SetTh_3_6_SndNull()
-            Me(Me.tableDataSumFL_Strata.Th_3_6_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_6_12_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_6_12_SndColumn)
         End Function
         
-        Public Sub SetTh_6_12_SndNull()
-            Me(Me.tableDataSumFL_Strata.Th_6_12_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_12_20_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_12_20_SndColumn)
         End Function
-        
-        Public Sub SetTh_12_20_SndNull()
-            Me(Me.tableDataSumFL_Strata.Th_12_20_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_20_35_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_20_35_SndColumn)
         End Function
         
-        Public Sub SetTh_20_35_SndNull()
-            Me(Me.tableDataSumFL_Strata.Th_20_35_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_35_50_SndNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_35_50_SndColumn)
         End Function
-        
-        Public Sub SetTh_35_50_SndNull()
-            Me(Me.tableDataSumFL_Strata.Th_35_50_SndColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTh_GT_50_SndNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Strata.Th_GT_50_SndColumn)
-        End Function
-        
-        Public Sub SetTh_GT_50_SndNull()
-            Me(Me.tableDataSumFL_Strata.Th_GT_50_SndColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_3_6_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_3_6_RotColumn)
         End Function
         
-        Public Sub SetTh_3_6_RotNull()
-            Me(Me.tableDataSumFL_Strata.Th_3_6_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_6_12_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_6_12_RotColumn)
         End Function
-        
-        Public Sub SetTh_6_12_RotNull()
-            Me(Me.tableDataSumFL_Strata.Th_6_12_RotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_12_20_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_12_20_RotColumn)
         End Function
         
-        Public Sub SetTh_12_20_RotNull()
-            Me(Me.tableDataSumFL_Strata.Th_12_20_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTh_20_35_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_20_35_RotColumn)
         End Function
-        
-        Public Sub SetTh_20_35_RotNull()
-            Me(Me.tableDataSumFL_Strata.Th_20_35_RotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTh_35_50_RotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.Th_35_50_RotColumn)
         End Function
         
-        Public Sub SetTh_35_50_RotNull()
-            Me(Me.tableDataSumFL_Strata.Th_35_50_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTh_GT_50_RotNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFL_Strata.Th_GT_50_RotColumn)
-        End Function
-        
-        Public Sub SetTh_GT_50_RotNull()
-            Me(Me.tableDataSumFL_Strata.Th_GT_50_RotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalWoodNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.TotalWoodColumn)
         End Function
-        
-        Public Sub SetTotalWoodNull()
-            Me(Me.tableDataSumFL_Strata.TotalWoodColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSumFL_Strata.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumFL_Strata.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalAllNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.TotalAllColumn)
         End Function
         
-        Public Sub SetTotalAllNull()
-            Me(Me.tableDataSumFL_Strata.TotalAllColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.DuffDepColumn)
         End Function
-        
-        Public Sub SetDuffDepNull()
-            Me(Me.tableDataSumFL_Strata.DuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.LittDepColumn)
         End Function
         
-        Public Sub SetLittDepNull()
-            Me(Me.tableDataSumFL_Strata.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.TotDepColumn)
         End Function
         
-        Public Sub SetTotDepNull()
-            Me(Me.tableDataSumFL_Strata.TotDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFL_Strata.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableDataSumFL_Strata.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -42504,185 +31008,93 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.RegUnitColumn)
         End Function
-        
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.PlotCountColumn)
         End Function
         
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LitterColumn)
         End Function
         
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLiveMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LiveMossColumn)
         End Function
-        
-        Public Sub SetLiveMossNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LiveMossColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDeadMossNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.DeadMossColumn)
         End Function
         
-        Public Sub SetDeadMossNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.DeadMossColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUpperDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.UpperDuffColumn)
         End Function
-        
-        Public Sub SetUpperDuffNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.UpperDuffColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLowerDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LowerDuffColumn)
         End Function
         
-        Public Sub SetLowerDuffNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LowerDuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLichenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LichenColumn)
         End Function
-        
-        Public Sub SetLichenNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LichenColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTotalNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.TotalColumn)
         End Function
         
-        Public Sub SetTotalNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.TotalColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLittDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LittDepColumn)
         End Function
-        
-        Public Sub SetLittDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LittDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiveMossDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LiveMossDepColumn)
         End Function
         
-        Public Sub SetLiveMossDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LiveMossDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDeadMossDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.DeadMossDepColumn)
         End Function
-        
-        Public Sub SetDeadMossDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.DeadMossDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUppDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.UppDuffDepColumn)
         End Function
         
-        Public Sub SetUppDuffDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.UppDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLowDuffDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LowDuffDepColumn)
         End Function
-        
-        Public Sub SetLowDuffDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LowDuffDepColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLichenDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.LichenDepColumn)
         End Function
         
-        Public Sub SetLichenDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.LichenDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTotalDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.TotalDepColumn)
         End Function
         
-        Public Sub SetTotalDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.TotalDepColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuelBedDepNull() As Boolean
             Return Me.IsNull(Me.tableDataSumExpDuffLitt_Strata.FuelBedDepColumn)
         End Function
-        
-        Public Sub SetFuelBedDepNull()
-            Me(Me.tableDataSumExpDuffLitt_Strata.FuelBedDepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -42939,129 +31351,61 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_PilesStrata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_PilesStrata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_PilesStrata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_PilesStrata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_PilesStrata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_PilesStrata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_PilesStrata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_PilesStrata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_PilesStrata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMachinePileAreaNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MachinePileAreaColumn)
         End Function
         
-        Public Sub SetMachinePileAreaNull()
-            Me(Me.tableDataSum_PilesStrata.MachinePileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMachinePileMassNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MachinePileMassColumn)
         End Function
-        
-        Public Sub SetMachinePileMassNull()
-            Me(Me.tableDataSum_PilesStrata.MachinePileMassColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMachinePileLoadNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MachinePileLoadColumn)
         End Function
         
-        Public Sub SetMachinePileLoadNull()
-            Me(Me.tableDataSum_PilesStrata.MachinePileLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMachineGroundAreaFracNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.MachineGroundAreaFracColumn)
         End Function
-        
-        Public Sub SetMachineGroundAreaFracNull()
-            Me(Me.tableDataSum_PilesStrata.MachineGroundAreaFracColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHandPileAreaNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.HandPileAreaColumn)
         End Function
         
-        Public Sub SetHandPileAreaNull()
-            Me(Me.tableDataSum_PilesStrata.HandPileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHandPileMassNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.HandPileMassColumn)
         End Function
         
-        Public Sub SetHandPileMassNull()
-            Me(Me.tableDataSum_PilesStrata.HandPileMassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHandPileLoadNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_PilesStrata.HandPileLoadColumn)
         End Function
-        
-        Public Sub SetHandPileLoadNull()
-            Me(Me.tableDataSum_PilesStrata.HandPileLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHandGroundAreaFracNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_PilesStrata.HandGroundAreaFracColumn)
-        End Function
-        
-        Public Sub SetHandGroundAreaFracNull()
-            Me(Me.tableDataSum_PilesStrata.HandGroundAreaFracColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -43266,97 +31610,45 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFLV_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFLV_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFLV_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFLV_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFLV_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFLV_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFLV_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFLV_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFLV_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSumFLV_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSumFLV_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.HeightColumn)
         End Function
         
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSumFLV_Strata.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsBiomassNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.BiomassColumn)
         End Function
         
-        Public Sub SetBiomassNull()
-            Me(Me.tableDataSumFLV_Strata.BiomassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFLV_Strata.ItemColumn)
         End Function
-        
-        Public Sub SetItemNull()
-            Me(Me.tableDataSumFLV_Strata.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -43737,505 +32029,165 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFVS_Stand.Stand_CNColumn)
         End Function
         
-        Public Sub SetStand_CNNull()
-            Me(Me.tableFVS_Stand.Stand_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStand_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Stand_IDColumn)
         End Function
-        
-        Public Sub SetStand_IDNull()
-            Me(Me.tableFVS_Stand.Stand_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function Is_VariantNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.VariantColumn)
         End Function
         
-        Public Sub Set_VariantNull()
-            Me(Me.tableFVS_Stand.VariantColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_YearNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Inv_YearColumn)
         End Function
-        
-        Public Sub SetInv_YearNull()
-            Me(Me.tableFVS_Stand.Inv_YearColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGroupsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.GroupsColumn)
         End Function
         
-        Public Sub SetGroupsNull()
-            Me(Me.tableFVS_Stand.GroupsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAddFilesNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.AddFilesColumn)
-        End Function
-        
-        Public Sub SetAddFilesNull()
-            Me(Me.tableFVS_Stand.AddFilesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFVSKeywordsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.FVSKeywordsColumn)
-        End Function
-        
-        Public Sub SetFVSKeywordsNull()
-            Me(Me.tableFVS_Stand.FVSKeywordsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.LatitudeColumn)
         End Function
-        
-        Public Sub SetLatitudeNull()
-            Me(Me.tableFVS_Stand.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.LongitudeColumn)
         End Function
         
-        Public Sub SetLongitudeNull()
-            Me(Me.tableFVS_Stand.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function Is_RegionNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.RegionColumn)
         End Function
-        
-        Public Sub Set_RegionNull()
-            Me(Me.tableFVS_Stand.RegionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsForestNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.ForestColumn)
         End Function
         
-        Public Sub SetForestNull()
-            Me(Me.tableFVS_Stand.ForestColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDistrictNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.DistrictColumn)
         End Function
-        
-        Public Sub SetDistrictNull()
-            Me(Me.tableFVS_Stand.DistrictColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCompartmentNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.CompartmentColumn)
         End Function
         
-        Public Sub SetCompartmentNull()
-            Me(Me.tableFVS_Stand.CompartmentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEcoRegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.EcoRegionColumn)
-        End Function
-        
-        Public Sub SetEcoRegionNull()
-            Me(Me.tableFVS_Stand.EcoRegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPV_CodeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.PV_CodeColumn)
         End Function
-        
-        Public Sub SetPV_CodeNull()
-            Me(Me.tableFVS_Stand.PV_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPV_Ref_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.PV_Ref_CodeColumn)
-        End Function
-        
-        Public Sub SetPV_Ref_CodeNull()
-            Me(Me.tableFVS_Stand.PV_Ref_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.AgeColumn)
-        End Function
-        
-        Public Sub SetAgeNull()
-            Me(Me.tableFVS_Stand.AgeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableFVS_Stand.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableFVS_Stand.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.ElevationColumn)
         End Function
         
-        Public Sub SetElevationNull()
-            Me(Me.tableFVS_Stand.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsElevFtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.ElevFtColumn)
         End Function
-        
-        Public Sub SetElevFtNull()
-            Me(Me.tableFVS_Stand.ElevFtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBasal_Area_FactorNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Basal_Area_FactorColumn)
         End Function
         
-        Public Sub SetBasal_Area_FactorNull()
-            Me(Me.tableFVS_Stand.Basal_Area_FactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_Plot_SizeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Inv_Plot_SizeColumn)
         End Function
-        
-        Public Sub SetInv_Plot_SizeNull()
-            Me(Me.tableFVS_Stand.Inv_Plot_SizeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBrk_DBHNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Brk_DBHColumn)
         End Function
         
-        Public Sub SetBrk_DBHNull()
-            Me(Me.tableFVS_Stand.Brk_DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsNum_PlotsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Num_PlotsColumn)
         End Function
-        
-        Public Sub SetNum_PlotsNull()
-            Me(Me.tableFVS_Stand.Num_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNonStk_PlotsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.NonStk_PlotsColumn)
-        End Function
-        
-        Public Sub SetNonStk_PlotsNull()
-            Me(Me.tableFVS_Stand.NonStk_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSam_WtNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Sam_WtColumn)
-        End Function
-        
-        Public Sub SetSam_WtNull()
-            Me(Me.tableFVS_Stand.Sam_WtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStk_PctNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Stk_PctColumn)
-        End Function
-        
-        Public Sub SetStk_PctNull()
-            Me(Me.tableFVS_Stand.Stk_PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.DG_TransColumn)
-        End Function
-        
-        Public Sub SetDG_TransNull()
-            Me(Me.tableFVS_Stand.DG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDG_MeasureNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.DG_MeasureColumn)
         End Function
         
-        Public Sub SetDG_MeasureNull()
-            Me(Me.tableFVS_Stand.DG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.HTG_TransColumn)
-        End Function
-        
-        Public Sub SetHTG_TransNull()
-            Me(Me.tableFVS_Stand.HTG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.HTG_MeasureColumn)
-        End Function
-        
-        Public Sub SetHTG_MeasureNull()
-            Me(Me.tableFVS_Stand.HTG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMort_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Mort_MeasureColumn)
-        End Function
-        
-        Public Sub SetMort_MeasureNull()
-            Me(Me.tableFVS_Stand.Mort_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_BANull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Max_BAColumn)
-        End Function
-        
-        Public Sub SetMax_BANull()
-            Me(Me.tableFVS_Stand.Max_BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_SDINull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Max_SDIColumn)
-        End Function
-        
-        Public Sub SetMax_SDINull()
-            Me(Me.tableFVS_Stand.Max_SDIColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSite_SpeciesNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Site_SpeciesColumn)
         End Function
-        
-        Public Sub SetSite_SpeciesNull()
-            Me(Me.tableFVS_Stand.Site_SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSite_IndexNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Site_IndexColumn)
         End Function
         
-        Public Sub SetSite_IndexNull()
-            Me(Me.tableFVS_Stand.Site_IndexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsModel_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Model_TypeColumn)
-        End Function
-        
-        Public Sub SetModel_TypeNull()
-            Me(Me.tableFVS_Stand.Model_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhysio_RegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Physio_RegionColumn)
-        End Function
-        
-        Public Sub SetPhysio_RegionNull()
-            Me(Me.tableFVS_Stand.Physio_RegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsForest_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Forest_TypeColumn)
-        End Function
-        
-        Public Sub SetForest_TypeNull()
-            Me(Me.tableFVS_Stand.Forest_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStateNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.StateColumn)
-        End Function
-        
-        Public Sub SetStateNull()
-            Me(Me.tableFVS_Stand.StateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCountyNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.CountyColumn)
-        End Function
-        
-        Public Sub SetCountyNull()
-            Me(Me.tableFVS_Stand.CountyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_ModelNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_ModelColumn)
         End Function
-        
-        Public Sub SetFuel_ModelNull()
-            Me(Me.tableFVS_Stand.Fuel_ModelColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_0_25_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_0_25_HColumn)
         End Function
         
-        Public Sub SetFuel_0_25_HNull()
-            Me(Me.tableFVS_Stand.Fuel_0_25_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_25_1_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_25_1_HColumn)
         End Function
-        
-        Public Sub SetFuel_25_1_HNull()
-            Me(Me.tableFVS_Stand.Fuel_25_1_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_1_3_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_1_3_HColumn)
         End Function
         
-        Public Sub SetFuel_1_3_HNull()
-            Me(Me.tableFVS_Stand.Fuel_1_3_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_3_6_HColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_HNull()
-            Me(Me.tableFVS_Stand.Fuel_3_6_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_6_12_HColumn)
         End Function
         
-        Public Sub SetFuel_6_12_HNull()
-            Me(Me.tableFVS_Stand.Fuel_6_12_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_12_20_HColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_HNull()
-            Me(Me.tableFVS_Stand.Fuel_12_20_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_20_35_HColumn)
         End Function
         
-        Public Sub SetFuel_20_35_HNull()
-            Me(Me.tableFVS_Stand.Fuel_20_35_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_35_50_HColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_HNull()
-            Me(Me.tableFVS_Stand.Fuel_35_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_gt_50_HColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_HNull()
-            Me(Me.tableFVS_Stand.Fuel_gt_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_3_6_SColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_SNull()
-            Me(Me.tableFVS_Stand.Fuel_3_6_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_6_12_SColumn)
         End Function
         
-        Public Sub SetFuel_6_12_SNull()
-            Me(Me.tableFVS_Stand.Fuel_6_12_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_12_20_SColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_SNull()
-            Me(Me.tableFVS_Stand.Fuel_12_20_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_20_35_SColumn)
         End Function
         
-        Public Sub SetFuel_20_35_SNull()
-            Me(Me.tableFVS_Stand.Fuel_20_35_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_35_50_SColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_SNull()
-            Me(Me.tableFVS_Stand.Fuel_35_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_gt_50_SColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_SNull()
-            Me(Me.tableFVS_Stand.Fuel_gt_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_LitterNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_LitterColumn)
         End Function
         
-        Public Sub SetFuel_LitterNull()
-            Me(Me.tableFVS_Stand.Fuel_LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_DuffNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Stand.Fuel_DuffColumn)
         End Function
-        
-        Public Sub SetFuel_DuffNull()
-            Me(Me.tableFVS_Stand.Fuel_DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_RefNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Photo_RefColumn)
-        End Function
-        
-        Public Sub SetPhoto_RefNull()
-            Me(Me.tableFVS_Stand.Photo_RefColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.Photo_CodeColumn)
-        End Function
-        
-        Public Sub SetPhoto_CodeNull()
-            Me(Me.tableFVS_Stand.Photo_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMoistureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Stand.MoistureColumn)
-        End Function
-        
-        Public Sub SetMoistureNull()
-            Me(Me.tableFVS_Stand.MoistureColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -44642,521 +32594,173 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFVS_Plot.Stand_CNColumn)
         End Function
         
-        Public Sub SetStand_CNNull()
-            Me(Me.tableFVS_Plot.Stand_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStand_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Stand_IDColumn)
         End Function
-        
-        Public Sub SetStand_IDNull()
-            Me(Me.tableFVS_Plot.Stand_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsStandPlot_CNNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.StandPlot_CNColumn)
         End Function
         
-        Public Sub SetStandPlot_CNNull()
-            Me(Me.tableFVS_Plot.StandPlot_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStandPlot_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.StandPlot_IDColumn)
         End Function
-        
-        Public Sub SetStandPlot_IDNull()
-            Me(Me.tableFVS_Plot.StandPlot_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function Is_VariantNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.VariantColumn)
         End Function
         
-        Public Sub Set_VariantNull()
-            Me(Me.tableFVS_Plot.VariantColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_YearNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Inv_YearColumn)
         End Function
-        
-        Public Sub SetInv_YearNull()
-            Me(Me.tableFVS_Plot.Inv_YearColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGroupsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.GroupsColumn)
         End Function
         
-        Public Sub SetGroupsNull()
-            Me(Me.tableFVS_Plot.GroupsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAddFilesNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.AddFilesColumn)
-        End Function
-        
-        Public Sub SetAddFilesNull()
-            Me(Me.tableFVS_Plot.AddFilesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFVSKeywordsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.FVSKeywordsColumn)
-        End Function
-        
-        Public Sub SetFVSKeywordsNull()
-            Me(Me.tableFVS_Plot.FVSKeywordsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.LatitudeColumn)
         End Function
-        
-        Public Sub SetLatitudeNull()
-            Me(Me.tableFVS_Plot.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.LongitudeColumn)
         End Function
         
-        Public Sub SetLongitudeNull()
-            Me(Me.tableFVS_Plot.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function Is_RegionNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.RegionColumn)
         End Function
-        
-        Public Sub Set_RegionNull()
-            Me(Me.tableFVS_Plot.RegionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsForestNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.ForestColumn)
         End Function
         
-        Public Sub SetForestNull()
-            Me(Me.tableFVS_Plot.ForestColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDistrictNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.DistrictColumn)
         End Function
-        
-        Public Sub SetDistrictNull()
-            Me(Me.tableFVS_Plot.DistrictColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCompartmentNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.CompartmentColumn)
         End Function
         
-        Public Sub SetCompartmentNull()
-            Me(Me.tableFVS_Plot.CompartmentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEcoRegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.EcoRegionColumn)
-        End Function
-        
-        Public Sub SetEcoRegionNull()
-            Me(Me.tableFVS_Plot.EcoRegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPV_CodeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.PV_CodeColumn)
         End Function
-        
-        Public Sub SetPV_CodeNull()
-            Me(Me.tableFVS_Plot.PV_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPV_Ref_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.PV_Ref_CodeColumn)
-        End Function
-        
-        Public Sub SetPV_Ref_CodeNull()
-            Me(Me.tableFVS_Plot.PV_Ref_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.AgeColumn)
-        End Function
-        
-        Public Sub SetAgeNull()
-            Me(Me.tableFVS_Plot.AgeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableFVS_Plot.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableFVS_Plot.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.ElevationColumn)
         End Function
         
-        Public Sub SetElevationNull()
-            Me(Me.tableFVS_Plot.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsElevFtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.ElevFtColumn)
         End Function
-        
-        Public Sub SetElevFtNull()
-            Me(Me.tableFVS_Plot.ElevFtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBasal_Area_FactorNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Basal_Area_FactorColumn)
         End Function
         
-        Public Sub SetBasal_Area_FactorNull()
-            Me(Me.tableFVS_Plot.Basal_Area_FactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_Plot_SizeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Inv_Plot_SizeColumn)
         End Function
-        
-        Public Sub SetInv_Plot_SizeNull()
-            Me(Me.tableFVS_Plot.Inv_Plot_SizeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBrk_DBHNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Brk_DBHColumn)
         End Function
         
-        Public Sub SetBrk_DBHNull()
-            Me(Me.tableFVS_Plot.Brk_DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsNum_PlotsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Num_PlotsColumn)
         End Function
-        
-        Public Sub SetNum_PlotsNull()
-            Me(Me.tableFVS_Plot.Num_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNonStk_PlotsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.NonStk_PlotsColumn)
-        End Function
-        
-        Public Sub SetNonStk_PlotsNull()
-            Me(Me.tableFVS_Plot.NonStk_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSam_WtNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Sam_WtColumn)
-        End Function
-        
-        Public Sub SetSam_WtNull()
-            Me(Me.tableFVS_Plot.Sam_WtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStk_PctNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Stk_PctColumn)
-        End Function
-        
-        Public Sub SetStk_PctNull()
-            Me(Me.tableFVS_Plot.Stk_PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.DG_TransColumn)
-        End Function
-        
-        Public Sub SetDG_TransNull()
-            Me(Me.tableFVS_Plot.DG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDG_MeasureNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.DG_MeasureColumn)
         End Function
         
-        Public Sub SetDG_MeasureNull()
-            Me(Me.tableFVS_Plot.DG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.HTG_TransColumn)
-        End Function
-        
-        Public Sub SetHTG_TransNull()
-            Me(Me.tableFVS_Plot.HTG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.HTG_MeasureColumn)
-        End Function
-        
-        Public Sub SetHTG_MeasureNull()
-            Me(Me.tableFVS_Plot.HTG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMort_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Mort_MeasureColumn)
-        End Function
-        
-        Public Sub SetMort_MeasureNull()
-            Me(Me.tableFVS_Plot.Mort_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_BANull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Max_BAColumn)
-        End Function
-        
-        Public Sub SetMax_BANull()
-            Me(Me.tableFVS_Plot.Max_BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_SDINull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Max_SDIColumn)
-        End Function
-        
-        Public Sub SetMax_SDINull()
-            Me(Me.tableFVS_Plot.Max_SDIColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSite_SpeciesNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Site_SpeciesColumn)
         End Function
-        
-        Public Sub SetSite_SpeciesNull()
-            Me(Me.tableFVS_Plot.Site_SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSite_IndexNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Site_IndexColumn)
         End Function
         
-        Public Sub SetSite_IndexNull()
-            Me(Me.tableFVS_Plot.Site_IndexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsModel_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Model_TypeColumn)
-        End Function
-        
-        Public Sub SetModel_TypeNull()
-            Me(Me.tableFVS_Plot.Model_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhysio_RegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Physio_RegionColumn)
-        End Function
-        
-        Public Sub SetPhysio_RegionNull()
-            Me(Me.tableFVS_Plot.Physio_RegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsForest_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Forest_TypeColumn)
-        End Function
-        
-        Public Sub SetForest_TypeNull()
-            Me(Me.tableFVS_Plot.Forest_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStateNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.StateColumn)
-        End Function
-        
-        Public Sub SetStateNull()
-            Me(Me.tableFVS_Plot.StateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCountyNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.CountyColumn)
-        End Function
-        
-        Public Sub SetCountyNull()
-            Me(Me.tableFVS_Plot.CountyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_ModelNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_ModelColumn)
         End Function
-        
-        Public Sub SetFuel_ModelNull()
-            Me(Me.tableFVS_Plot.Fuel_ModelColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_0_25_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_0_25_HColumn)
         End Function
         
-        Public Sub SetFuel_0_25_HNull()
-            Me(Me.tableFVS_Plot.Fuel_0_25_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_25_1_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_25_1_HColumn)
         End Function
-        
-        Public Sub SetFuel_25_1_HNull()
-            Me(Me.tableFVS_Plot.Fuel_25_1_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_1_3_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_1_3_HColumn)
         End Function
         
-        Public Sub SetFuel_1_3_HNull()
-            Me(Me.tableFVS_Plot.Fuel_1_3_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_3_6_HColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_HNull()
-            Me(Me.tableFVS_Plot.Fuel_3_6_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_6_12_HColumn)
         End Function
         
-        Public Sub SetFuel_6_12_HNull()
-            Me(Me.tableFVS_Plot.Fuel_6_12_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_12_20_HColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_HNull()
-            Me(Me.tableFVS_Plot.Fuel_12_20_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_20_35_HColumn)
         End Function
         
-        Public Sub SetFuel_20_35_HNull()
-            Me(Me.tableFVS_Plot.Fuel_20_35_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_35_50_HColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_HNull()
-            Me(Me.tableFVS_Plot.Fuel_35_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_gt_50_HColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_HNull()
-            Me(Me.tableFVS_Plot.Fuel_gt_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_3_6_SColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_SNull()
-            Me(Me.tableFVS_Plot.Fuel_3_6_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_6_12_SColumn)
         End Function
         
-        Public Sub SetFuel_6_12_SNull()
-            Me(Me.tableFVS_Plot.Fuel_6_12_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_12_20_SColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_SNull()
-            Me(Me.tableFVS_Plot.Fuel_12_20_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_20_35_SColumn)
         End Function
         
-        Public Sub SetFuel_20_35_SNull()
-            Me(Me.tableFVS_Plot.Fuel_20_35_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_35_50_SColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_SNull()
-            Me(Me.tableFVS_Plot.Fuel_35_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_gt_50_SColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_SNull()
-            Me(Me.tableFVS_Plot.Fuel_gt_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_LitterNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_LitterColumn)
         End Function
         
-        Public Sub SetFuel_LitterNull()
-            Me(Me.tableFVS_Plot.Fuel_LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_DuffNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot.Fuel_DuffColumn)
         End Function
-        
-        Public Sub SetFuel_DuffNull()
-            Me(Me.tableFVS_Plot.Fuel_DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_RefNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Photo_RefColumn)
-        End Function
-        
-        Public Sub SetPhoto_RefNull()
-            Me(Me.tableFVS_Plot.Photo_RefColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.Photo_CodeColumn)
-        End Function
-        
-        Public Sub SetPhoto_CodeNull()
-            Me(Me.tableFVS_Plot.Photo_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMoistureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot.MoistureColumn)
-        End Function
-        
-        Public Sub SetMoistureNull()
-            Me(Me.tableFVS_Plot.MoistureColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -45576,521 +33180,173 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Stand_CNColumn)
         End Function
         
-        Public Sub SetStand_CNNull()
-            Me(Me.tableFVS_Plot_Strata.Stand_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStand_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Stand_IDColumn)
         End Function
-        
-        Public Sub SetStand_IDNull()
-            Me(Me.tableFVS_Plot_Strata.Stand_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsStandPlot_CNNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.StandPlot_CNColumn)
         End Function
         
-        Public Sub SetStandPlot_CNNull()
-            Me(Me.tableFVS_Plot_Strata.StandPlot_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStandPlot_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.StandPlot_IDColumn)
         End Function
-        
-        Public Sub SetStandPlot_IDNull()
-            Me(Me.tableFVS_Plot_Strata.StandPlot_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function Is_VariantNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.VariantColumn)
         End Function
         
-        Public Sub Set_VariantNull()
-            Me(Me.tableFVS_Plot_Strata.VariantColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_YearNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Inv_YearColumn)
         End Function
-        
-        Public Sub SetInv_YearNull()
-            Me(Me.tableFVS_Plot_Strata.Inv_YearColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGroupsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.GroupsColumn)
         End Function
         
-        Public Sub SetGroupsNull()
-            Me(Me.tableFVS_Plot_Strata.GroupsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAddFilesNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.AddFilesColumn)
-        End Function
-        
-        Public Sub SetAddFilesNull()
-            Me(Me.tableFVS_Plot_Strata.AddFilesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFVSKeywordsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.FVSKeywordsColumn)
-        End Function
-        
-        Public Sub SetFVSKeywordsNull()
-            Me(Me.tableFVS_Plot_Strata.FVSKeywordsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.LatitudeColumn)
         End Function
-        
-        Public Sub SetLatitudeNull()
-            Me(Me.tableFVS_Plot_Strata.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.LongitudeColumn)
         End Function
         
-        Public Sub SetLongitudeNull()
-            Me(Me.tableFVS_Plot_Strata.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function Is_RegionNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.RegionColumn)
         End Function
-        
-        Public Sub Set_RegionNull()
-            Me(Me.tableFVS_Plot_Strata.RegionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsForestNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.ForestColumn)
         End Function
         
-        Public Sub SetForestNull()
-            Me(Me.tableFVS_Plot_Strata.ForestColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDistrictNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.DistrictColumn)
         End Function
-        
-        Public Sub SetDistrictNull()
-            Me(Me.tableFVS_Plot_Strata.DistrictColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCompartmentNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.CompartmentColumn)
         End Function
         
-        Public Sub SetCompartmentNull()
-            Me(Me.tableFVS_Plot_Strata.CompartmentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsEcoRegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.EcoRegionColumn)
-        End Function
-        
-        Public Sub SetEcoRegionNull()
-            Me(Me.tableFVS_Plot_Strata.EcoRegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPV_CodeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.PV_CodeColumn)
         End Function
-        
-        Public Sub SetPV_CodeNull()
-            Me(Me.tableFVS_Plot_Strata.PV_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPV_Ref_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.PV_Ref_CodeColumn)
-        End Function
-        
-        Public Sub SetPV_Ref_CodeNull()
-            Me(Me.tableFVS_Plot_Strata.PV_Ref_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.AgeColumn)
-        End Function
-        
-        Public Sub SetAgeNull()
-            Me(Me.tableFVS_Plot_Strata.AgeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableFVS_Plot_Strata.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableFVS_Plot_Strata.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.ElevationColumn)
         End Function
         
-        Public Sub SetElevationNull()
-            Me(Me.tableFVS_Plot_Strata.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsElevFtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.ElevFtColumn)
         End Function
-        
-        Public Sub SetElevFtNull()
-            Me(Me.tableFVS_Plot_Strata.ElevFtColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBasal_Area_FactorNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Basal_Area_FactorColumn)
         End Function
         
-        Public Sub SetBasal_Area_FactorNull()
-            Me(Me.tableFVS_Plot_Strata.Basal_Area_FactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsInv_Plot_SizeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Inv_Plot_SizeColumn)
         End Function
-        
-        Public Sub SetInv_Plot_SizeNull()
-            Me(Me.tableFVS_Plot_Strata.Inv_Plot_SizeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsBrk_DBHNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Brk_DBHColumn)
         End Function
         
-        Public Sub SetBrk_DBHNull()
-            Me(Me.tableFVS_Plot_Strata.Brk_DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsNum_PlotsNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Num_PlotsColumn)
         End Function
-        
-        Public Sub SetNum_PlotsNull()
-            Me(Me.tableFVS_Plot_Strata.Num_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNonStk_PlotsNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.NonStk_PlotsColumn)
-        End Function
-        
-        Public Sub SetNonStk_PlotsNull()
-            Me(Me.tableFVS_Plot_Strata.NonStk_PlotsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSam_WtNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Sam_WtColumn)
-        End Function
-        
-        Public Sub SetSam_WtNull()
-            Me(Me.tableFVS_Plot_Strata.Sam_WtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStk_PctNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Stk_PctColumn)
-        End Function
-        
-        Public Sub SetStk_PctNull()
-            Me(Me.tableFVS_Plot_Strata.Stk_PctColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.DG_TransColumn)
-        End Function
-        
-        Public Sub SetDG_TransNull()
-            Me(Me.tableFVS_Plot_Strata.DG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDG_MeasureNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.DG_MeasureColumn)
         End Function
         
-        Public Sub SetDG_MeasureNull()
-            Me(Me.tableFVS_Plot_Strata.DG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_TransNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.HTG_TransColumn)
-        End Function
-        
-        Public Sub SetHTG_TransNull()
-            Me(Me.tableFVS_Plot_Strata.HTG_TransColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHTG_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.HTG_MeasureColumn)
-        End Function
-        
-        Public Sub SetHTG_MeasureNull()
-            Me(Me.tableFVS_Plot_Strata.HTG_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMort_MeasureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Mort_MeasureColumn)
-        End Function
-        
-        Public Sub SetMort_MeasureNull()
-            Me(Me.tableFVS_Plot_Strata.Mort_MeasureColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_BANull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Max_BAColumn)
-        End Function
-        
-        Public Sub SetMax_BANull()
-            Me(Me.tableFVS_Plot_Strata.Max_BAColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMax_SDINull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Max_SDIColumn)
-        End Function
-        
-        Public Sub SetMax_SDINull()
-            Me(Me.tableFVS_Plot_Strata.Max_SDIColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSite_SpeciesNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Site_SpeciesColumn)
         End Function
-        
-        Public Sub SetSite_SpeciesNull()
-            Me(Me.tableFVS_Plot_Strata.Site_SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSite_IndexNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Site_IndexColumn)
         End Function
         
-        Public Sub SetSite_IndexNull()
-            Me(Me.tableFVS_Plot_Strata.Site_IndexColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsModel_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Model_TypeColumn)
-        End Function
-        
-        Public Sub SetModel_TypeNull()
-            Me(Me.tableFVS_Plot_Strata.Model_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhysio_RegionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Physio_RegionColumn)
-        End Function
-        
-        Public Sub SetPhysio_RegionNull()
-            Me(Me.tableFVS_Plot_Strata.Physio_RegionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsForest_TypeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Forest_TypeColumn)
-        End Function
-        
-        Public Sub SetForest_TypeNull()
-            Me(Me.tableFVS_Plot_Strata.Forest_TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStateNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.StateColumn)
-        End Function
-        
-        Public Sub SetStateNull()
-            Me(Me.tableFVS_Plot_Strata.StateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCountyNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.CountyColumn)
-        End Function
-        
-        Public Sub SetCountyNull()
-            Me(Me.tableFVS_Plot_Strata.CountyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_ModelNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_ModelColumn)
         End Function
-        
-        Public Sub SetFuel_ModelNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_ModelColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_0_25_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_0_25_HColumn)
         End Function
         
-        Public Sub SetFuel_0_25_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_0_25_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_25_1_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_25_1_HColumn)
         End Function
-        
-        Public Sub SetFuel_25_1_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_25_1_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_1_3_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_1_3_HColumn)
         End Function
         
-        Public Sub SetFuel_1_3_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_1_3_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_3_6_HColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_3_6_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_6_12_HColumn)
         End Function
         
-        Public Sub SetFuel_6_12_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_6_12_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_12_20_HColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_12_20_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_20_35_HColumn)
         End Function
         
-        Public Sub SetFuel_20_35_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_20_35_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_35_50_HColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_35_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_HNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_gt_50_HColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_HNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_gt_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_3_6_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_3_6_SColumn)
         End Function
-        
-        Public Sub SetFuel_3_6_SNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_3_6_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_6_12_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_6_12_SColumn)
         End Function
         
-        Public Sub SetFuel_6_12_SNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_6_12_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_12_20_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_12_20_SColumn)
         End Function
-        
-        Public Sub SetFuel_12_20_SNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_12_20_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_20_35_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_20_35_SColumn)
         End Function
         
-        Public Sub SetFuel_20_35_SNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_20_35_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_35_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_35_50_SColumn)
         End Function
-        
-        Public Sub SetFuel_35_50_SNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_35_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_gt_50_SNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_gt_50_SColumn)
         End Function
         
-        Public Sub SetFuel_gt_50_SNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_gt_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_LitterNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_LitterColumn)
         End Function
         
-        Public Sub SetFuel_LitterNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_LitterColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_DuffNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Plot_Strata.Fuel_DuffColumn)
         End Function
-        
-        Public Sub SetFuel_DuffNull()
-            Me(Me.tableFVS_Plot_Strata.Fuel_DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_RefNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Photo_RefColumn)
-        End Function
-        
-        Public Sub SetPhoto_RefNull()
-            Me(Me.tableFVS_Plot_Strata.Photo_RefColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPhoto_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.Photo_CodeColumn)
-        End Function
-        
-        Public Sub SetPhoto_CodeNull()
-            Me(Me.tableFVS_Plot_Strata.Photo_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMoistureNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Plot_Strata.MoistureColumn)
-        End Function
-        
-        Public Sub SetMoistureNull()
-            Me(Me.tableFVS_Plot_Strata.MoistureColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -46594,281 +33850,117 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Stand_IDColumn)
         End Function
         
-        Public Sub SetStand_IDNull()
-            Me(Me.tableFVS_Tree_Strata.Stand_IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStand_CNNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Stand_CNColumn)
         End Function
-        
-        Public Sub SetStand_CNNull()
-            Me(Me.tableFVS_Tree_Strata.Stand_CNColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsStandPlot_CNNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.StandPlot_CNColumn)
         End Function
         
-        Public Sub SetStandPlot_CNNull()
-            Me(Me.tableFVS_Tree_Strata.StandPlot_CNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsStandPlot_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.StandPlot_IDColumn)
         End Function
-        
-        Public Sub SetStandPlot_IDNull()
-            Me(Me.tableFVS_Tree_Strata.StandPlot_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTree_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Tree_IDColumn)
         End Function
         
-        Public Sub SetTree_IDNull()
-            Me(Me.tableFVS_Tree_Strata.Tree_IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlot_IDNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Plot_IDColumn)
         End Function
-        
-        Public Sub SetPlot_IDNull()
-            Me(Me.tableFVS_Tree_Strata.Plot_IDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsTree_CountNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Tree_CountColumn)
         End Function
         
-        Public Sub SetTree_CountNull()
-            Me(Me.tableFVS_Tree_Strata.Tree_CountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHistoryNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.HistoryColumn)
         End Function
-        
-        Public Sub SetHistoryNull()
-            Me(Me.tableFVS_Tree_Strata.HistoryColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableFVS_Tree_Strata.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSciNameNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.SciNameColumn)
         End Function
-        
-        Public Sub SetSciNameNull()
-            Me(Me.tableFVS_Tree_Strata.SciNameColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDBHNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.DBHColumn)
         End Function
         
-        Public Sub SetDBHNull()
-            Me(Me.tableFVS_Tree_Strata.DBHColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDGNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.DGColumn)
         End Function
-        
-        Public Sub SetDGNull()
-            Me(Me.tableFVS_Tree_Strata.DGColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.HtColumn)
         End Function
         
-        Public Sub SetHtNull()
-            Me(Me.tableFVS_Tree_Strata.HtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHtTopKNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.HtTopKColumn)
         End Function
-        
-        Public Sub SetHtTopKNull()
-            Me(Me.tableFVS_Tree_Strata.HtTopKColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCrRatioNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.CrRatioColumn)
         End Function
         
-        Public Sub SetCrRatioNull()
-            Me(Me.tableFVS_Tree_Strata.CrRatioColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCrwnClNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.CrwnClColumn)
         End Function
-        
-        Public Sub SetCrwnClNull()
-            Me(Me.tableFVS_Tree_Strata.CrwnClColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiCrBHtNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.LiCrBHtColumn)
         End Function
         
-        Public Sub SetLiCrBHtNull()
-            Me(Me.tableFVS_Tree_Strata.LiCrBHtColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.SlopeColumn)
         End Function
-        
-        Public Sub SetSlopeNull()
-            Me(Me.tableFVS_Tree_Strata.SlopeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDamage1Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Damage1Column)
         End Function
         
-        Public Sub SetDamage1Null()
-            Me(Me.tableFVS_Tree_Strata.Damage1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeverity1Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Severity1Column)
         End Function
-        
-        Public Sub SetSeverity1Null()
-            Me(Me.tableFVS_Tree_Strata.Severity1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDamage2Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Damage2Column)
         End Function
         
-        Public Sub SetDamage2Null()
-            Me(Me.tableFVS_Tree_Strata.Damage2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeverity2Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Severity2Column)
         End Function
-        
-        Public Sub SetSeverity2Null()
-            Me(Me.tableFVS_Tree_Strata.Severity2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDamage3Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Damage3Column)
         End Function
         
-        Public Sub SetDamage3Null()
-            Me(Me.tableFVS_Tree_Strata.Damage3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSeverity3Null() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.Severity3Column)
         End Function
-        
-        Public Sub SetSeverity3Null()
-            Me(Me.tableFVS_Tree_Strata.Severity3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableFVS_Tree_Strata.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEventDateNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.SampleEventDateColumn)
         End Function
-        
-        Public Sub SetSampleEventDateNull()
-            Me(Me.tableFVS_Tree_Strata.SampleEventDateColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFVS_Tree_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDefaultMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.DefaultMonStatusColumn)
         End Function
         
-        Public Sub SetDefaultMonStatusNull()
-            Me(Me.tableFVS_Tree_Strata.DefaultMonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHtGNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree_Strata.HtGColumn)
-        End Function
-        
-        Public Sub SetHtGNull()
-            Me(Me.tableFVS_Tree_Strata.HtGColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTreeValueNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree_Strata.TreeValueColumn)
-        End Function
-        
-        Public Sub SetTreeValueNull()
-            Me(Me.tableFVS_Tree_Strata.TreeValueColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPrescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree_Strata.PrescriptionColumn)
-        End Function
-        
-        Public Sub SetPrescriptionNull()
-            Me(Me.tableFVS_Tree_Strata.PrescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAgeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree_Strata.AgeColumn)
-        End Function
-        
-        Public Sub SetAgeNull()
-            Me(Me.tableFVS_Tree_Strata.AgeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPV_CodeNull() As Boolean
             Return Me.IsNull(Me.tableFVS_Tree_Strata.PV_CodeColumn)
         End Function
-        
-        Public Sub SetPV_CodeNull()
-            Me(Me.tableFVS_Tree_Strata.PV_CodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTopoCodeNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree_Strata.TopoCodeColumn)
-        End Function
-        
-        Public Sub SetTopoCodeNull()
-            Me(Me.tableFVS_Tree_Strata.TopoCodeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSitePrepNull() As Boolean
-            Return Me.IsNull(Me.tableFVS_Tree_Strata.SitePrepColumn)
-        End Function
-        
-        Public Sub SetSitePrepNull()
-            Me(Me.tableFVS_Tree_Strata.SitePrepColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -47073,97 +34165,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableCoverPointsLayer_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableCoverPointsLayer_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableCoverPointsLayer_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableCoverPointsLayer_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableCoverPointsLayer_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableCoverPointsLayer_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableCoverPointsLayer_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableCoverPointsLayer_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableCoverPointsLayer_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tableCoverPointsLayer_Data.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableCoverPointsLayer_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPointNull() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.PointColumn)
-        End Function
-        
-        Public Sub SetPointNull()
-            Me(Me.tableCoverPointsLayer_Data.PointColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Property TopCan() As String
             Get
@@ -47178,14 +34206,6 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsTopCanNull() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.TopCanColumn)
-        End Function
-        
-        Public Sub SetTopCanNull()
-            Me(Me.tableCoverPointsLayer_Data.TopCanColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Property LowCan1() As String
             Get
                 Try 
@@ -47198,14 +34218,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me(Me.tableCoverPointsLayer_Data.LowCan1Column) = value
             End Set
         End Property
-        
-        Public Function IsLowCan1Null() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan1Column)
-        End Function
-        
-        Public Sub SetLowCan1Null()
-            Me(Me.tableCoverPointsLayer_Data.LowCan1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Property LowCan2() As String
             Get
@@ -47220,14 +34232,6 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsLowCan2Null() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan2Column)
-        End Function
-        
-        Public Sub SetLowCan2Null()
-            Me(Me.tableCoverPointsLayer_Data.LowCan2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Property LowCan3() As String
             Get
                 Try 
@@ -47240,14 +34244,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me(Me.tableCoverPointsLayer_Data.LowCan3Column) = value
             End Set
         End Property
-        
-        Public Function IsLowCan3Null() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan3Column)
-        End Function
-        
-        Public Sub SetLowCan3Null()
-            Me(Me.tableCoverPointsLayer_Data.LowCan3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Property LowCan4() As String
             Get
@@ -47262,14 +34258,6 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsLowCan4Null() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan4Column)
-        End Function
-        
-        Public Sub SetLowCan4Null()
-            Me(Me.tableCoverPointsLayer_Data.LowCan4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Property LowCan5() As String
             Get
                 Try 
@@ -47283,14 +34271,6 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsLowCan5Null() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.LowCan5Column)
-        End Function
-        
-        Public Sub SetLowCan5Null()
-            Me(Me.tableCoverPointsLayer_Data.LowCan5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Property SoilSurf() As String
             Get
                 Try 
@@ -47303,14 +34283,6 @@ Partial Public Class PELTALINSummaryDataSet
                 Me(Me.tableCoverPointsLayer_Data.SoilSurfColumn) = value
             End Set
         End Property
-        
-        Public Function IsSoilSurfNull() As Boolean
-            Return Me.IsNull(Me.tableCoverPointsLayer_Data.SoilSurfColumn)
-        End Function
-        
-        Public Sub SetSoilSurfNull()
-            Me(Me.tableCoverPointsLayer_Data.SoilSurfColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -47489,81 +34461,41 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableCoverPointsLayer_PointSum.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableCoverPointsLayer_PointSum.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableCoverPointsLayer_PointSum.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableCoverPointsLayer_PointSum.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableCoverPointsLayer_PointSum.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableCoverPointsLayer_PointSum.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableCoverPointsLayer_PointSum.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableCoverPointsLayer_PointSum.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsItemNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.ItemColumn)
         End Function
         
-        Public Sub SetItemNull()
-            Me(Me.tableCoverPointsLayer_PointSum.ItemColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableCoverPointsLayer_PointSum.CountColumn)
         End Function
-        
-        Public Sub SetCountNull()
-            Me(Me.tableCoverPointsLayer_PointSum.CountColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -47729,73 +34661,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_CoverPointsLayer.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_CoverPointsLayer.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_CoverPointsLayer.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_CoverPointsLayer.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_CoverPointsLayer.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_CoverPointsLayer.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_CoverPointsLayer.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_CoverPointsLayer.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_CoverPointsLayer.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSum_CoverPointsLayer.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -47961,73 +34853,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_CoverPointsLayer_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSum_CoverPointsLayer_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -48401,201 +35253,69 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tablePhotoLoad_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tablePhotoLoad_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tablePhotoLoad_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tablePhotoLoad_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tablePhotoLoad_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tablePhotoLoad_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tablePhotoLoad_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tablePhotoLoad_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tablePhotoLoad_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumQuadPerPlotNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.NumQuadPerPlotColumn)
-        End Function
-        
-        Public Sub SetNumQuadPerPlotNull()
-            Me(Me.tablePhotoLoad_Data.NumQuadPerPlotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsQuadratNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.QuadratColumn)
-        End Function
-        
-        Public Sub SetQuadratNull()
-            Me(Me.tablePhotoLoad_Data.QuadratColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tablePhotoLoad_Data.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tablePhotoLoad_Data.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.OneHrColumn)
         End Function
         
-        Public Sub SetOneHrNull()
-            Me(Me.tablePhotoLoad_Data.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsOneHrAdjFactorNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.OneHrAdjFactorColumn)
-        End Function
-        
-        Public Sub SetOneHrAdjFactorNull()
-            Me(Me.tablePhotoLoad_Data.OneHrAdjFactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.TenHrColumn)
         End Function
-        
-        Public Sub SetTenHrNull()
-            Me(Me.tablePhotoLoad_Data.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTenHrAdjFactorNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.TenHrAdjFactorColumn)
-        End Function
-        
-        Public Sub SetTenHrAdjFactorNull()
-            Me(Me.tablePhotoLoad_Data.TenHrAdjFactorColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.HunHrColumn)
         End Function
         
-        Public Sub SetHunHrNull()
-            Me(Me.tablePhotoLoad_Data.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHunHrAdjFactorNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.HunHrAdjFactorColumn)
-        End Function
-        
-        Public Sub SetHunHrAdjFactorNull()
-            Me(Me.tablePhotoLoad_Data.HunHrAdjFactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.ThHrColumn)
         End Function
-        
-        Public Sub SetThHrNull()
-            Me(Me.tablePhotoLoad_Data.ThHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsThHrAdjFactorNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.ThHrAdjFactorColumn)
-        End Function
-        
-        Public Sub SetThHrAdjFactorNull()
-            Me(Me.tablePhotoLoad_Data.ThHrAdjFactorColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsShrubNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.ShrubColumn)
         End Function
         
-        Public Sub SetShrubNull()
-            Me(Me.tablePhotoLoad_Data.ShrubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubAdjFactorNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.ShrubAdjFactorColumn)
-        End Function
-        
-        Public Sub SetShrubAdjFactorNull()
-            Me(Me.tablePhotoLoad_Data.ShrubAdjFactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHerbNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.HerbColumn)
         End Function
         
-        Public Sub SetHerbNull()
-            Me(Me.tablePhotoLoad_Data.HerbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsHerbAdjFactorNull() As Boolean
-            Return Me.IsNull(Me.tablePhotoLoad_Data.HerbAdjFactorColumn)
-        End Function
-        
-        Public Sub SetHerbAdjFactorNull()
-            Me(Me.tablePhotoLoad_Data.HerbAdjFactorColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOtherNull() As Boolean
             Return Me.IsNull(Me.tablePhotoLoad_Data.OtherColumn)
         End Function
-        
-        Public Sub SetOtherNull()
-            Me(Me.tablePhotoLoad_Data.OtherColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -48865,137 +35585,69 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPhotoLoad.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPhotoLoad.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPhotoLoad.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPhotoLoad.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPhotoLoad.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPhotoLoad.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPhotoLoad.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPhotoLoad.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPhotoLoad.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSumPhotoLoad.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumPhotoLoad.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.OneHrColumn)
         End Function
         
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSumPhotoLoad.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.TenHrColumn)
         End Function
-        
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSumPhotoLoad.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.HunHrColumn)
         End Function
         
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSumPhotoLoad.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.ThHrColumn)
         End Function
-        
-        Public Sub SetThHrNull()
-            Me(Me.tableDataSumPhotoLoad.ThHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsShrubNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.ShrubColumn)
         End Function
         
-        Public Sub SetShrubNull()
-            Me(Me.tableDataSumPhotoLoad.ShrubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHerbNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.HerbColumn)
         End Function
         
-        Public Sub SetHerbNull()
-            Me(Me.tableDataSumPhotoLoad.HerbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOtherNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad.OtherColumn)
         End Function
-        
-        Public Sub SetOtherNull()
-            Me(Me.tableDataSumPhotoLoad.OtherColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -49265,137 +35917,69 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.DuffColumn)
         End Function
         
-        Public Sub SetDuffNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.DuffColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLitterNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.LitterColumn)
         End Function
-        
-        Public Sub SetLitterNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.LitterColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.OneHrColumn)
         End Function
         
-        Public Sub SetOneHrNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.OneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.TenHrColumn)
         End Function
-        
-        Public Sub SetTenHrNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.TenHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHunHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.HunHrColumn)
         End Function
         
-        Public Sub SetHunHrNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.HunHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.ThHrColumn)
         End Function
-        
-        Public Sub SetThHrNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.ThHrColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsShrubNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.ShrubColumn)
         End Function
         
-        Public Sub SetShrubNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.ShrubColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHerbNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.HerbColumn)
         End Function
         
-        Public Sub SetHerbNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.HerbColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsOtherNull() As Boolean
             Return Me.IsNull(Me.tableDataSumPhotoLoad_Strata.OtherColumn)
         End Function
-        
-        Public Sub SetOtherNull()
-            Me(Me.tableDataSumPhotoLoad_Strata.OtherColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -49977,329 +36561,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableMacroplot_Report.MacroplotColumn)
         End Function
         
-        Public Sub SetMacroplotNull()
-            Me(Me.tableMacroplot_Report.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSampleEventDateNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.SampleEventDateColumn)
         End Function
-        
-        Public Sub SetSampleEventDateNull()
-            Me(Me.tableMacroplot_Report.SampleEventDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEventTeamNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.SampleEventTeamColumn)
-        End Function
-        
-        Public Sub SetSampleEventTeamNull()
-            Me(Me.tableMacroplot_Report.SampleEventTeamColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEventCommentNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.SampleEventCommentColumn)
-        End Function
-        
-        Public Sub SetSampleEventCommentNull()
-            Me(Me.tableMacroplot_Report.SampleEventCommentColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableMacroplot_Report.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableMacroplot_Report.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDefaultMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.DefaultMonStatusColumn)
         End Function
         
-        Public Sub SetDefaultMonStatusNull()
-            Me(Me.tableMacroplot_Report.DefaultMonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPurposeNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.PurposeColumn)
-        End Function
-        
-        Public Sub SetPurposeNull()
-            Me(Me.tableMacroplot_Report.PurposeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLocatedByNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.LocatedByColumn)
-        End Function
-        
-        Public Sub SetLocatedByNull()
-            Me(Me.tableMacroplot_Report.LocatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTypeNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.TypeColumn)
-        End Function
-        
-        Public Sub SetTypeNull()
-            Me(Me.tableMacroplot_Report.TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.LatitudeColumn)
         End Function
-        
-        Public Sub SetLatitudeNull()
-            Me(Me.tableMacroplot_Report.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.LongitudeColumn)
         End Function
         
-        Public Sub SetLongitudeNull()
-            Me(Me.tableMacroplot_Report.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUTM_XNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.UTM_XColumn)
         End Function
-        
-        Public Sub SetUTM_XNull()
-            Me(Me.tableMacroplot_Report.UTM_XColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUTM_YNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.UTM_YColumn)
         End Function
         
-        Public Sub SetUTM_YNull()
-            Me(Me.tableMacroplot_Report.UTM_YColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUTM_ZoneNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.UTM_ZoneColumn)
         End Function
-        
-        Public Sub SetUTM_ZoneNull()
-            Me(Me.tableMacroplot_Report.UTM_ZoneColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDatumNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.DatumColumn)
         End Function
         
-        Public Sub SetDatumNull()
-            Me(Me.tableMacroplot_Report.DatumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPDOPNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.PDOPColumn)
         End Function
-        
-        Public Sub SetPDOPNull()
-            Me(Me.tableMacroplot_Report.PDOPColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPrecisionNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.PrecisionColumn)
         End Function
         
-        Public Sub SetPrecisionNull()
-            Me(Me.tableMacroplot_Report.PrecisionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDateInNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.DateInColumn)
-        End Function
-        
-        Public Sub SetDateInNull()
-            Me(Me.tableMacroplot_Report.DateInColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFutureVisitNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.FutureVisitColumn)
-        End Function
-        
-        Public Sub SetFutureVisitNull()
-            Me(Me.tableMacroplot_Report.FutureVisitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDateOutNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.DateOutColumn)
-        End Function
-        
-        Public Sub SetDateOutNull()
-            Me(Me.tableMacroplot_Report.DateOutColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.ElevationColumn)
         End Function
-        
-        Public Sub SetElevationNull()
-            Me(Me.tableMacroplot_Report.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsElevationUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.ElevationUnitsColumn)
-        End Function
-        
-        Public Sub SetElevationUnitsNull()
-            Me(Me.tableMacroplot_Report.ElevationUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAzimuthNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.AzimuthColumn)
-        End Function
-        
-        Public Sub SetAzimuthNull()
-            Me(Me.tableMacroplot_Report.AzimuthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableMacroplot_Report.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeHillNull() As Boolean
             Return Me.IsNull(Me.tableMacroplot_Report.SlopeHillColumn)
         End Function
-        
-        Public Sub SetSlopeHillNull()
-            Me(Me.tableMacroplot_Report.SlopeHillColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSlopeTransectNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.SlopeTransectColumn)
-        End Function
-        
-        Public Sub SetSlopeTransectNull()
-            Me(Me.tableMacroplot_Report.SlopeTransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartPointNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.StartPointColumn)
-        End Function
-        
-        Public Sub SetStartPointNull()
-            Me(Me.tableMacroplot_Report.StartPointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDirectionsNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.DirectionsColumn)
-        End Function
-        
-        Public Sub SetDirectionsNull()
-            Me(Me.tableMacroplot_Report.DirectionsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommentsNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.CommentsColumn)
-        End Function
-        
-        Public Sub SetCommentsNull()
-            Me(Me.tableMacroplot_Report.CommentsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMetaDataNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.MetaDataColumn)
-        End Function
-        
-        Public Sub SetMetaDataNull()
-            Me(Me.tableMacroplot_Report.MetaDataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV1Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV1Column)
-        End Function
-        
-        Public Sub SetUV1Null()
-            Me(Me.tableMacroplot_Report.UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV2Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV2Column)
-        End Function
-        
-        Public Sub SetUV2Null()
-            Me(Me.tableMacroplot_Report.UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV3Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV3Column)
-        End Function
-        
-        Public Sub SetUV3Null()
-            Me(Me.tableMacroplot_Report.UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV4Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV4Column)
-        End Function
-        
-        Public Sub SetUV4Null()
-            Me(Me.tableMacroplot_Report.UV4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV5Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV5Column)
-        End Function
-        
-        Public Sub SetUV5Null()
-            Me(Me.tableMacroplot_Report.UV5Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV6Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV6Column)
-        End Function
-        
-        Public Sub SetUV6Null()
-            Me(Me.tableMacroplot_Report.UV6Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV7Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV7Column)
-        End Function
-        
-        Public Sub SetUV7Null()
-            Me(Me.tableMacroplot_Report.UV7Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV8Null() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.UV8Column)
-        End Function
-        
-        Public Sub SetUV8Null()
-            Me(Me.tableMacroplot_Report.UV8Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnitNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.ProjectUnitColumn)
-        End Function
-        
-        Public Sub SetProjectUnitNull()
-            Me(Me.tableMacroplot_Report.ProjectUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMulti_PUNull() As Boolean
-            Return Me.IsNull(Me.tableMacroplot_Report.Multi_PUColumn)
-        End Function
-        
-        Public Sub SetMulti_PUNull()
-            Me(Me.tableMacroplot_Report.Multi_PUColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -50608,161 +36928,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFA_Logs_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableFA_Logs_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableFA_Logs_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableFA_Logs_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableFA_Logs_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableFA_Logs_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableFA_Logs_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFA_Logs_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFA_Logs_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFA_Logs_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.PlotSizeColumn)
-        End Function
-        
-        Public Sub SetPlotSizeNull()
-            Me(Me.tableFA_Logs_Data.PlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCWDFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.CWDFuConStColumn)
-        End Function
-        
-        Public Sub SetCWDFuConStNull()
-            Me(Me.tableFA_Logs_Data.CWDFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLogNumberNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.LogNumberColumn)
-        End Function
-        
-        Public Sub SetLogNumberNull()
-            Me(Me.tableFA_Logs_Data.LogNumberColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLargeEndDiaNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.LargeEndDiaColumn)
-        End Function
-        
-        Public Sub SetLargeEndDiaNull()
-            Me(Me.tableFA_Logs_Data.LargeEndDiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSmallEndDiaNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.SmallEndDiaColumn)
-        End Function
-        
-        Public Sub SetSmallEndDiaNull()
-            Me(Me.tableFA_Logs_Data.SmallEndDiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLogLengthNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.LogLengthColumn)
-        End Function
-        
-        Public Sub SetLogLengthNull()
-            Me(Me.tableFA_Logs_Data.LogLengthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDecayClassNull() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.DecayClassColumn)
-        End Function
-        
-        Public Sub SetDecayClassNull()
-            Me(Me.tableFA_Logs_Data.DecayClassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh1Null() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.SGTh1Column)
-        End Function
-        
-        Public Sub SetSGTh1Null()
-            Me(Me.tableFA_Logs_Data.SGTh1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh2Null() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.SGTh2Column)
-        End Function
-        
-        Public Sub SetSGTh2Null()
-            Me(Me.tableFA_Logs_Data.SGTh2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh3Null() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.SGTh3Column)
-        End Function
-        
-        Public Sub SetSGTh3Null()
-            Me(Me.tableFA_Logs_Data.SGTh3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh4Null() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.SGTh4Column)
-        End Function
-        
-        Public Sub SetSGTh4Null()
-            Me(Me.tableFA_Logs_Data.SGTh4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh5Null() As Boolean
-            Return Me.IsNull(Me.tableFA_Logs_Data.SGTh5Column)
-        End Function
-        
-        Public Sub SetSGTh5Null()
-            Me(Me.tableFA_Logs_Data.SGTh5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetCWDFuelConstants_FA_LogsRows() As CWDFuelConstants_FA_LogsRow()
             If (Me.Table.ChildRelations("FA_Logs_Data_CWDFuelConstants1") Is Nothing) Then
@@ -51088,161 +37280,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlotSizeNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.PlotSizeColumn)
-        End Function
-        
-        Public Sub SetPlotSizeNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.PlotSizeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCWDFuConStNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.CWDFuConStColumn)
-        End Function
-        
-        Public Sub SetCWDFuConStNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.CWDFuConStColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLogNumberNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.LogNumberColumn)
-        End Function
-        
-        Public Sub SetLogNumberNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.LogNumberColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLargeEndDiaNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.LargeEndDiaColumn)
-        End Function
-        
-        Public Sub SetLargeEndDiaNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.LargeEndDiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSmallEndDiaNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.SmallEndDiaColumn)
-        End Function
-        
-        Public Sub SetSmallEndDiaNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.SmallEndDiaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLogLengthNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.LogLengthColumn)
-        End Function
-        
-        Public Sub SetLogLengthNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.LogLengthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDecayClassNull() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.DecayClassColumn)
-        End Function
-        
-        Public Sub SetDecayClassNull()
-            Me(Me.tableCWDFuelConstants_FA_Logs.DecayClassColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh1Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.SGTh1Column)
-        End Function
-        
-        Public Sub SetSGTh1Null()
-            Me(Me.tableCWDFuelConstants_FA_Logs.SGTh1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh2Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.SGTh2Column)
-        End Function
-        
-        Public Sub SetSGTh2Null()
-            Me(Me.tableCWDFuelConstants_FA_Logs.SGTh2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh3Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.SGTh3Column)
-        End Function
-        
-        Public Sub SetSGTh3Null()
-            Me(Me.tableCWDFuelConstants_FA_Logs.SGTh3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh4Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.SGTh4Column)
-        End Function
-        
-        Public Sub SetSGTh4Null()
-            Me(Me.tableCWDFuelConstants_FA_Logs.SGTh4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSGTh5Null() As Boolean
-            Return Me.IsNull(Me.tableCWDFuelConstants_FA_Logs.SGTh5Column)
-        End Function
-        
-        Public Sub SetSGTh5Null()
-            Me(Me.tableCWDFuelConstants_FA_Logs.SGTh5Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -51532,433 +37596,217 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFA_Logs.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFA_Logs.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFA_Logs.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFA_Logs.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFA_Logs.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFA_Logs.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFA_Logs.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFA_Logs.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFA_Logs.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrColumn)
         End Function
         
-        Public Sub SetThHrNull()
-            Me(Me.tableDataSumFA_Logs.ThHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThSoundColumn)
         End Function
-        
-        Public Sub SetThSoundNull()
-            Me(Me.tableDataSumFA_Logs.ThSoundColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThRottenColumn)
         End Function
         
-        Public Sub SetThRottenNull()
-            Me(Me.tableDataSumFA_Logs.ThRottenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc1Sz1Column)
         End Function
-        
-        Public Sub SetThHrDc1Sz1Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc1Sz2Column)
         End Function
         
-        Public Sub SetThHrDc1Sz2Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc1Sz3Column)
         End Function
-        
-        Public Sub SetThHrDc1Sz3Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc1Sz4Column)
         End Function
         
-        Public Sub SetThHrDc1Sz4Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc1Sz5Column)
         End Function
-        
-        Public Sub SetThHrDc1Sz5Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc2Sz1Column)
         End Function
         
-        Public Sub SetThHrDc2Sz1Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc2Sz2Column)
         End Function
-        
-        Public Sub SetThHrDc2Sz2Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc2Sz3Column)
         End Function
         
-        Public Sub SetThHrDc2Sz3Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc2Sz4Column)
         End Function
-        
-        Public Sub SetThHrDc2Sz4Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc2Sz5Column)
         End Function
         
-        Public Sub SetThHrDc2Sz5Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc3Sz1Column)
         End Function
-        
-        Public Sub SetThHrDc3Sz1Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc3Sz2Column)
         End Function
         
-        Public Sub SetThHrDc3Sz2Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc3Sz3Column)
         End Function
-        
-        Public Sub SetThHrDc3Sz3Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc3Sz4Column)
         End Function
         
-        Public Sub SetThHrDc3Sz4Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc3Sz5Column)
         End Function
-        
-        Public Sub SetThHrDc3Sz5Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc4Sz1Column)
         End Function
         
-        Public Sub SetThHrDc4Sz1Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc4Sz2Column)
         End Function
-        
-        Public Sub SetThHrDc4Sz2Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc4Sz3Column)
         End Function
         
-        Public Sub SetThHrDc4Sz3Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc4Sz4Column)
         End Function
-        
-        Public Sub SetThHrDc4Sz4Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc4Sz5Column)
         End Function
         
-        Public Sub SetThHrDc4Sz5Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc5Sz1Column)
         End Function
-        
-        Public Sub SetThHrDc5Sz1Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc5Sz2Column)
         End Function
         
-        Public Sub SetThHrDc5Sz2Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc5Sz3Column)
         End Function
-        
-        Public Sub SetThHrDc5Sz3Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc5Sz4Column)
         End Function
         
-        Public Sub SetThHrDc5Sz4Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.ThHrDc5Sz5Column)
         End Function
-        
-        Public Sub SetThHrDc5Sz5Null()
-            Me(Me.tableDataSumFA_Logs.ThHrDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_3_6_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_3_6_HColumn)
         End Function
         
-        Public Sub SetFuel_3_6_HNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_3_6_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_6_12_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_6_12_HColumn)
         End Function
-        
-        Public Sub SetFuel_6_12_HNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_6_12_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_12_20_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_12_20_HColumn)
         End Function
         
-        Public Sub SetFuel_12_20_HNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_12_20_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_20_35_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_20_35_HColumn)
         End Function
-        
-        Public Sub SetFuel_20_35_HNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_20_35_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_35_50_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_35_50_HColumn)
         End Function
         
-        Public Sub SetFuel_35_50_HNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_35_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_gt_50_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_gt_50_HColumn)
         End Function
-        
-        Public Sub SetFuel_gt_50_HNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_gt_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_3_6_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_3_6_SColumn)
         End Function
         
-        Public Sub SetFuel_3_6_SNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_3_6_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_6_12_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_6_12_SColumn)
         End Function
-        
-        Public Sub SetFuel_6_12_SNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_6_12_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_12_20_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_12_20_SColumn)
         End Function
         
-        Public Sub SetFuel_12_20_SNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_12_20_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_20_35_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_20_35_SColumn)
         End Function
-        
-        Public Sub SetFuel_20_35_SNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_20_35_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_35_50_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_35_50_SColumn)
         End Function
         
-        Public Sub SetFuel_35_50_SNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_35_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_gt_50_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.Fuel_gt_50_SColumn)
         End Function
-        
-        Public Sub SetFuel_gt_50_SNull()
-            Me(Me.tableDataSumFA_Logs.Fuel_gt_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsVolNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.VolColumn)
         End Function
         
-        Public Sub SetVolNull()
-            Me(Me.tableDataSumFA_Logs.VolColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsVolSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.VolSoundColumn)
         End Function
-        
-        Public Sub SetVolSoundNull()
-            Me(Me.tableDataSumFA_Logs.VolSoundColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsVolRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.VolRottenColumn)
         End Function
         
-        Public Sub SetVolRottenNull()
-            Me(Me.tableDataSumFA_Logs.VolRottenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.CountColumn)
         End Function
-        
-        Public Sub SetCountNull()
-            Me(Me.tableDataSumFA_Logs.CountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCountSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.CountSoundColumn)
         End Function
         
-        Public Sub SetCountSoundNull()
-            Me(Me.tableDataSumFA_Logs.CountSoundColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_Logs.CountRottenColumn)
         End Function
-        
-        Public Sub SetCountRottenNull()
-            Me(Me.tableDataSumFA_Logs.CountRottenColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -52261,433 +38109,217 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSumFA_LogsStrata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSumFA_LogsStrata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSumFA_LogsStrata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSumFA_LogsStrata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSumFA_LogsStrata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSumFA_LogsStrata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSumFA_LogsStrata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSumFA_LogsStrata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrColumn)
         End Function
         
-        Public Sub SetThHrNull()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThSoundColumn)
         End Function
-        
-        Public Sub SetThSoundNull()
-            Me(Me.tableDataSumFA_LogsStrata.ThSoundColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThRottenColumn)
         End Function
         
-        Public Sub SetThRottenNull()
-            Me(Me.tableDataSumFA_LogsStrata.ThRottenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz1Column)
         End Function
-        
-        Public Sub SetThHrDc1Sz1Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz2Column)
         End Function
         
-        Public Sub SetThHrDc1Sz2Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz3Column)
         End Function
-        
-        Public Sub SetThHrDc1Sz3Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz4Column)
         End Function
         
-        Public Sub SetThHrDc1Sz4Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz5Column)
         End Function
-        
-        Public Sub SetThHrDc1Sz5Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz1Column)
         End Function
         
-        Public Sub SetThHrDc2Sz1Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz2Column)
         End Function
-        
-        Public Sub SetThHrDc2Sz2Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz3Column)
         End Function
         
-        Public Sub SetThHrDc2Sz3Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz4Column)
         End Function
-        
-        Public Sub SetThHrDc2Sz4Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz5Column)
         End Function
         
-        Public Sub SetThHrDc2Sz5Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz1Column)
         End Function
-        
-        Public Sub SetThHrDc3Sz1Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz2Column)
         End Function
         
-        Public Sub SetThHrDc3Sz2Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz3Column)
         End Function
-        
-        Public Sub SetThHrDc3Sz3Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz4Column)
         End Function
         
-        Public Sub SetThHrDc3Sz4Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz5Column)
         End Function
-        
-        Public Sub SetThHrDc3Sz5Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz1Column)
         End Function
         
-        Public Sub SetThHrDc4Sz1Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz2Column)
         End Function
-        
-        Public Sub SetThHrDc4Sz2Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz3Column)
         End Function
         
-        Public Sub SetThHrDc4Sz3Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz4Column)
         End Function
-        
-        Public Sub SetThHrDc4Sz4Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz5Column)
         End Function
         
-        Public Sub SetThHrDc4Sz5Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz1Column)
         End Function
-        
-        Public Sub SetThHrDc5Sz1Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz2Column)
         End Function
         
-        Public Sub SetThHrDc5Sz2Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz3Column)
         End Function
-        
-        Public Sub SetThHrDc5Sz3Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThHrDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz4Column)
         End Function
         
-        Public Sub SetThHrDc5Sz4Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThHrDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz5Column)
         End Function
-        
-        Public Sub SetThHrDc5Sz5Null()
-            Me(Me.tableDataSumFA_LogsStrata.ThHrDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_3_6_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_3_6_HColumn)
         End Function
         
-        Public Sub SetFuel_3_6_HNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_3_6_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_6_12_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_6_12_HColumn)
         End Function
-        
-        Public Sub SetFuel_6_12_HNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_6_12_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_12_20_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_12_20_HColumn)
         End Function
         
-        Public Sub SetFuel_12_20_HNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_12_20_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_20_35_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_20_35_HColumn)
         End Function
-        
-        Public Sub SetFuel_20_35_HNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_20_35_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_35_50_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_35_50_HColumn)
         End Function
         
-        Public Sub SetFuel_35_50_HNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_35_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_gt_50_HNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_gt_50_HColumn)
         End Function
-        
-        Public Sub SetFuel_gt_50_HNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_gt_50_HColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_3_6_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_3_6_SColumn)
         End Function
         
-        Public Sub SetFuel_3_6_SNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_3_6_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_6_12_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_6_12_SColumn)
         End Function
-        
-        Public Sub SetFuel_6_12_SNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_6_12_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_12_20_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_12_20_SColumn)
         End Function
         
-        Public Sub SetFuel_12_20_SNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_12_20_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_20_35_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_20_35_SColumn)
         End Function
-        
-        Public Sub SetFuel_20_35_SNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_20_35_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFuel_35_50_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_35_50_SColumn)
         End Function
         
-        Public Sub SetFuel_35_50_SNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_35_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsFuel_gt_50_SNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.Fuel_gt_50_SColumn)
         End Function
-        
-        Public Sub SetFuel_gt_50_SNull()
-            Me(Me.tableDataSumFA_LogsStrata.Fuel_gt_50_SColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsVolNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.VolColumn)
         End Function
         
-        Public Sub SetVolNull()
-            Me(Me.tableDataSumFA_LogsStrata.VolColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsVolSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.VolSoundColumn)
         End Function
-        
-        Public Sub SetVolSoundNull()
-            Me(Me.tableDataSumFA_LogsStrata.VolSoundColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsVolRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.VolRottenColumn)
         End Function
         
-        Public Sub SetVolRottenNull()
-            Me(Me.tableDataSumFA_LogsStrata.VolRottenColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.CountColumn)
         End Function
-        
-        Public Sub SetCountNull()
-            Me(Me.tableDataSumFA_LogsStrata.CountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsCountSoundNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.CountSoundColumn)
         End Function
         
-        Public Sub SetCountSoundNull()
-            Me(Me.tableDataSumFA_LogsStrata.CountSoundColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsCountRottenNull() As Boolean
             Return Me.IsNull(Me.tableDataSumFA_LogsStrata.CountRottenColumn)
         End Function
-        
-        Public Sub SetCountRottenNull()
-            Me(Me.tableDataSumFA_LogsStrata.CountRottenColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -52970,145 +38602,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDensiometer_Data.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDensiometer_Data.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDensiometer_Data.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDensiometer_Data.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDensiometer_Data.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDensiometer_Data.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDensiometer_Data.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDensiometer_Data.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDensiometer_Data.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDensiometer_Data.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumTranNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.NumTranColumn)
-        End Function
-        
-        Public Sub SetNumTranNull()
-            Me(Me.tableDensiometer_Data.NumTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsNumPtsTranNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.NumPtsTranColumn)
-        End Function
-        
-        Public Sub SetNumPtsTranNull()
-            Me(Me.tableDensiometer_Data.NumPtsTranColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTransectNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.TransectColumn)
-        End Function
-        
-        Public Sub SetTransectNull()
-            Me(Me.tableDensiometer_Data.TransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPointNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.PointColumn)
-        End Function
-        
-        Public Sub SetPointNull()
-            Me(Me.tableDensiometer_Data.PointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDenNNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.DenNColumn)
-        End Function
-        
-        Public Sub SetDenNNull()
-            Me(Me.tableDensiometer_Data.DenNColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDenENull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.DenEColumn)
-        End Function
-        
-        Public Sub SetDenENull()
-            Me(Me.tableDensiometer_Data.DenEColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDenSNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.DenSColumn)
-        End Function
-        
-        Public Sub SetDenSNull()
-            Me(Me.tableDensiometer_Data.DenSColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDenWNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.DenWColumn)
-        End Function
-        
-        Public Sub SetDenWNull()
-            Me(Me.tableDensiometer_Data.DenWColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.CanopyColumn)
-        End Function
-        
-        Public Sub SetCanopyNull()
-            Me(Me.tableDensiometer_Data.CanopyColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDotsCountNull() As Boolean
-            Return Me.IsNull(Me.tableDensiometer_Data.DotsCountColumn)
-        End Function
-        
-        Public Sub SetDotsCountNull()
-            Me(Me.tableDensiometer_Data.DotsCountColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -53287,81 +38807,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_Densiometer.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_Densiometer.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_Densiometer.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_Densiometer.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_Densiometer.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_Densiometer.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_Densiometer.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_Densiometer.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_Densiometer.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDenAvgNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_Densiometer.DenAvgColumn)
-        End Function
-        
-        Public Sub SetDenAvgNull()
-            Me(Me.tableDataSum_Densiometer.DenAvgColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_Densiometer.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSum_Densiometer.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -53540,81 +39012,33 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_Densiometer_Strata.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_Densiometer_Strata.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_Densiometer_Strata.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_Densiometer_Strata.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_Densiometer_Strata.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_Densiometer_Strata.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_Densiometer_Strata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_Densiometer_Strata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDenAvgNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.DenAvgColumn)
-        End Function
-        
-        Public Sub SetDenAvgNull()
-            Me(Me.tableDataSum_Densiometer_Strata.DenAvgColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCoverNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_Densiometer_Strata.CoverColumn)
-        End Function
-        
-        Public Sub SetCoverNull()
-            Me(Me.tableDataSum_Densiometer_Strata.CoverColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -53988,201 +39412,57 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableDataSum_RarePlants.StrataColumn)
         End Function
         
-        Public Sub SetStrataNull()
-            Me(Me.tableDataSum_RarePlants.StrataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotCountNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.PlotCountColumn)
         End Function
-        
-        Public Sub SetPlotCountNull()
-            Me(Me.tableDataSum_RarePlants.PlotCountColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsRegUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.RegUnitColumn)
         End Function
         
-        Public Sub SetRegUnitNull()
-            Me(Me.tableDataSum_RarePlants.RegUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsProjUnitNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.ProjUnitColumn)
         End Function
-        
-        Public Sub SetProjUnitNull()
-            Me(Me.tableDataSum_RarePlants.ProjUnitColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMacroplot_GUIDNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.Macroplot_GUIDColumn)
         End Function
         
-        Public Sub SetMacroplot_GUIDNull()
-            Me(Me.tableDataSum_RarePlants.Macroplot_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMacroplotNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.MacroplotColumn)
         End Function
-        
-        Public Sub SetMacroplotNull()
-            Me(Me.tableDataSum_RarePlants.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.MonStatusOrdColumn)
         End Function
         
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableDataSum_RarePlants.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.MonStatusColumn)
         End Function
-        
-        Public Sub SetMonStatusNull()
-            Me(Me.tableDataSum_RarePlants.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSpp_GUIDNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.Spp_GUIDColumn)
-        End Function
-        
-        Public Sub SetSpp_GUIDNull()
-            Me(Me.tableDataSum_RarePlants.Spp_GUIDColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSpeciesNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.SpeciesColumn)
         End Function
         
-        Public Sub SetSpeciesNull()
-            Me(Me.tableDataSum_RarePlants.SpeciesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPlantNoNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.PlantNoColumn)
-        End Function
-        
-        Public Sub SetPlantNoNull()
-            Me(Me.tableDataSum_RarePlants.PlantNoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDistAlongBLNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.DistAlongBLColumn)
         End Function
-        
-        Public Sub SetDistAlongBLNull()
-            Me(Me.tableDataSum_RarePlants.DistAlongBLColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDistFromBLNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.DistFromBLColumn)
         End Function
         
-        Public Sub SetDistFromBLNull()
-            Me(Me.tableDataSum_RarePlants.DistFromBLColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStatusNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.StatusColumn)
-        End Function
-        
-        Public Sub SetStatusNull()
-            Me(Me.tableDataSum_RarePlants.StatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStageNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.StageColumn)
-        End Function
-        
-        Public Sub SetStageNull()
-            Me(Me.tableDataSum_RarePlants.StageColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMaxDiaNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.MaxDiaColumn)
         End Function
-        
-        Public Sub SetMaxDiaNull()
-            Me(Me.tableDataSum_RarePlants.MaxDiaColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDia2Null() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.Dia2Column)
         End Function
         
-        Public Sub SetDia2Null()
-            Me(Me.tableDataSum_RarePlants.Dia2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsHeightNull() As Boolean
             Return Me.IsNull(Me.tableDataSum_RarePlants.HeightColumn)
         End Function
-        
-        Public Sub SetHeightNull()
-            Me(Me.tableDataSum_RarePlants.HeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStemsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.StemsColumn)
-        End Function
-        
-        Public Sub SetStemsNull()
-            Me(Me.tableDataSum_RarePlants.StemsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFlowersNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.FlowersColumn)
-        End Function
-        
-        Public Sub SetFlowersNull()
-            Me(Me.tableDataSum_RarePlants.FlowersColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFruitsNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.FruitsColumn)
-        End Function
-        
-        Public Sub SetFruitsNull()
-            Me(Me.tableDataSum_RarePlants.FruitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommentNull() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.CommentColumn)
-        End Function
-        
-        Public Sub SetCommentNull()
-            Me(Me.tableDataSum_RarePlants.CommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV1Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.UV1Column)
-        End Function
-        
-        Public Sub SetUV1Null()
-            Me(Me.tableDataSum_RarePlants.UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV2Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.UV2Column)
-        End Function
-        
-        Public Sub SetUV2Null()
-            Me(Me.tableDataSum_RarePlants.UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV3Null() As Boolean
-            Return Me.IsNull(Me.tableDataSum_RarePlants.UV3Column)
-        End Function
-        
-        Public Sub SetUV3Null()
-            Me(Me.tableDataSum_RarePlants.UV3Column) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -54529,469 +39809,177 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Function IsPlotFKNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.PlotFKColumn)
-        End Function
-        
-        Public Sub SetPlotFKNull()
-            Me(Me.tableFuelCalcStrata.PlotFKColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPlotIdNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.PlotIdColumn)
         End Function
-        
-        Public Sub SetPlotIdNull()
-            Me(Me.tableFuelCalcStrata.PlotIdColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableFuelCalcStrata.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.MonStatusOrdColumn)
         End Function
-        
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableFuelCalcStrata.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDuffLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.DuffLoadColumn)
         End Function
         
-        Public Sub SetDuffLoadNull()
-            Me(Me.tableFuelCalcStrata.DuffLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDuffDepthNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.DuffDepthColumn)
         End Function
-        
-        Public Sub SetDuffDepthNull()
-            Me(Me.tableFuelCalcStrata.DuffDepthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLitterLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.LitterLoadColumn)
         End Function
         
-        Public Sub SetLitterLoadNull()
-            Me(Me.tableFuelCalcStrata.LitterLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLichenLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.LichenLoadColumn)
         End Function
-        
-        Public Sub SetLichenLoadNull()
-            Me(Me.tableFuelCalcStrata.LichenLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLiveMossLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.LiveMossLoadColumn)
         End Function
         
-        Public Sub SetLiveMossLoadNull()
-            Me(Me.tableFuelCalcStrata.LiveMossLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDeadMossLoadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.DeadMossLoadColumn)
         End Function
-        
-        Public Sub SetDeadMossLoadNull()
-            Me(Me.tableFuelCalcStrata.DeadMossLoadColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsOneHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.OneHourColumn)
         End Function
         
-        Public Sub SetOneHourNull()
-            Me(Me.tableFuelCalcStrata.OneHourColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsTenHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.TenHourColumn)
         End Function
-        
-        Public Sub SetTenHourNull()
-            Me(Me.tableFuelCalcStrata.TenHourColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsHundredHourNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.HundredHourColumn)
         End Function
         
-        Public Sub SetHundredHourNull()
-            Me(Me.tableFuelCalcStrata.HundredHourColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc1Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz1Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc1Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc1Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz2Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc1Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc1Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz3Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc1Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc1Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc1Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc1Sz4Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc1Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc1Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc1Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc1Sz5Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc1Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc2Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz1Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc2Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc2Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz2Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc2Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc2Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz3Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc2Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc2Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc2Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc2Sz4Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc2Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc2Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc2Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc2Sz5Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc2Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc3Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz1Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc3Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc3Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz2Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc3Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc3Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz3Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc3Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc3Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc3Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc3Sz4Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc3Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc3Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc3Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc3Sz5Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc3Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc4Sz1Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz1Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc4Sz1Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc4Sz2Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz2Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc4Sz2Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc4Sz3Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz3Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc4Sz3Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc4Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc4Sz4Column)
         End Function
-        
-        Public Sub SetThousandHourDc4Sz4Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc4Sz4Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc4Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc4Sz5Column)
         End Function
         
-        Public Sub SetThousandHourDc4Sz5Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc4Sz5Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz1Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc5Sz1Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz1Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc5Sz1Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz2Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc5Sz2Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz2Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc5Sz2Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz3Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc5Sz3Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz3Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc5Sz3Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsThousandHourDc5Sz4Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc5Sz4Column)
         End Function
         
-        Public Sub SetThousandHourDc5Sz4Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc5Sz4Column) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsThousandHourDc5Sz5Null() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ThousandHourDc5Sz5Column)
         End Function
-        
-        Public Sub SetThousandHourDc5Sz5Null()
-            Me(Me.tableFuelCalcStrata.ThousandHourDc5Sz5Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsGrassLoadDeadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.GrassLoadDeadColumn)
         End Function
         
-        Public Sub SetGrassLoadDeadNull()
-            Me(Me.tableFuelCalcStrata.GrassLoadDeadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsGrassLoadLiveNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.GrassLoadLiveColumn)
         End Function
-        
-        Public Sub SetGrassLoadLiveNull()
-            Me(Me.tableFuelCalcStrata.GrassLoadLiveColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsShrubLoadDeadNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ShrubLoadDeadColumn)
         End Function
         
-        Public Sub SetShrubLoadDeadNull()
-            Me(Me.tableFuelCalcStrata.ShrubLoadDeadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsShrubLoadLiveNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.ShrubLoadLiveColumn)
         End Function
-        
-        Public Sub SetShrubLoadLiveNull()
-            Me(Me.tableFuelCalcStrata.ShrubLoadLiveColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLitterSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.LitterSAVColumn)
-        End Function
-        
-        Public Sub SetLitterSAVNull()
-            Me(Me.tableFuelCalcStrata.LitterSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubLiveSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.ShrubLiveSAVColumn)
-        End Function
-        
-        Public Sub SetShrubLiveSAVNull()
-            Me(Me.tableFuelCalcStrata.ShrubLiveSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsGrassSAVNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.GrassSAVColumn)
-        End Function
-        
-        Public Sub SetGrassSAVNull()
-            Me(Me.tableFuelCalcStrata.GrassSAVColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsWoodySAVOneHrNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.WoodySAVOneHrColumn)
-        End Function
-        
-        Public Sub SetWoodySAVOneHrNull()
-            Me(Me.tableFuelCalcStrata.WoodySAVOneHrColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFuelBedDepthNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.FuelBedDepthColumn)
-        End Function
-        
-        Public Sub SetFuelBedDepthNull()
-            Me(Me.tableFuelCalcStrata.FuelBedDepthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsShrubLiveHeatContentNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.ShrubLiveHeatContentColumn)
-        End Function
-        
-        Public Sub SetShrubLiveHeatContentNull()
-            Me(Me.tableFuelCalcStrata.ShrubLiveHeatContentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTotalPileAreaNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.TotalPileAreaColumn)
-        End Function
-        
-        Public Sub SetTotalPileAreaNull()
-            Me(Me.tableFuelCalcStrata.TotalPileAreaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTotalPileMassNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.TotalPileMassColumn)
-        End Function
-        
-        Public Sub SetTotalPileMassNull()
-            Me(Me.tableFuelCalcStrata.TotalPileMassColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsFractionGroundAreaPileCoveredNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.FractionGroundAreaPileCoveredColumn)
         End Function
         
-        Public Sub SetFractionGroundAreaPileCoveredNull()
-            Me(Me.tableFuelCalcStrata.FractionGroundAreaPileCoveredColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPileLoadWholePlotNull() As Boolean
             Return Me.IsNull(Me.tableFuelCalcStrata.PileLoadWholePlotColumn)
         End Function
-        
-        Public Sub SetPileLoadWholePlotNull()
-            Me(Me.tableFuelCalcStrata.PileLoadWholePlotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyBaseHeightNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.CanopyBaseHeightColumn)
-        End Function
-        
-        Public Sub SetCanopyBaseHeightNull()
-            Me(Me.tableFuelCalcStrata.CanopyBaseHeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStandHeightNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.StandHeightColumn)
-        End Function
-        
-        Public Sub SetStandHeightNull()
-            Me(Me.tableFuelCalcStrata.StandHeightColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyBulkDensityNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.CanopyBulkDensityColumn)
-        End Function
-        
-        Public Sub SetCanopyBulkDensityNull()
-            Me(Me.tableFuelCalcStrata.CanopyBulkDensityColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyFuelLoadNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.CanopyFuelLoadColumn)
-        End Function
-        
-        Public Sub SetCanopyFuelLoadNull()
-            Me(Me.tableFuelCalcStrata.CanopyFuelLoadColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCanopyCoverNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.CanopyCoverColumn)
-        End Function
-        
-        Public Sub SetCanopyCoverNull()
-            Me(Me.tableFuelCalcStrata.CanopyCoverColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSurfaceFuelModelNull() As Boolean
-            Return Me.IsNull(Me.tableFuelCalcStrata.SurfaceFuelModelColumn)
-        End Function
-        
-        Public Sub SetSurfaceFuelModelNull()
-            Me(Me.tableFuelCalcStrata.SurfaceFuelModelColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -55573,329 +40561,65 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.MacroplotColumn)
         End Function
         
-        Public Sub SetMacroplotNull()
-            Me(Me.tableProjectUnitAssignment_Report.MacroplotColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsProjectUnitNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.ProjectUnitColumn)
-        End Function
-        
-        Public Sub SetProjectUnitNull()
-            Me(Me.tableProjectUnitAssignment_Report.ProjectUnitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMulti_PUNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.Multi_PUColumn)
-        End Function
-        
-        Public Sub SetMulti_PUNull()
-            Me(Me.tableProjectUnitAssignment_Report.Multi_PUColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsPurposeNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.PurposeColumn)
-        End Function
-        
-        Public Sub SetPurposeNull()
-            Me(Me.tableProjectUnitAssignment_Report.PurposeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLocatedByNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.LocatedByColumn)
-        End Function
-        
-        Public Sub SetLocatedByNull()
-            Me(Me.tableProjectUnitAssignment_Report.LocatedByColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsTypeNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.TypeColumn)
-        End Function
-        
-        Public Sub SetTypeNull()
-            Me(Me.tableProjectUnitAssignment_Report.TypeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsLatitudeNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.LatitudeColumn)
         End Function
-        
-        Public Sub SetLatitudeNull()
-            Me(Me.tableProjectUnitAssignment_Report.LatitudeColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsLongitudeNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.LongitudeColumn)
         End Function
         
-        Public Sub SetLongitudeNull()
-            Me(Me.tableProjectUnitAssignment_Report.LongitudeColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUTM_XNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UTM_XColumn)
         End Function
-        
-        Public Sub SetUTM_XNull()
-            Me(Me.tableProjectUnitAssignment_Report.UTM_XColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsUTM_YNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UTM_YColumn)
         End Function
         
-        Public Sub SetUTM_YNull()
-            Me(Me.tableProjectUnitAssignment_Report.UTM_YColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsUTM_ZoneNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UTM_ZoneColumn)
         End Function
-        
-        Public Sub SetUTM_ZoneNull()
-            Me(Me.tableProjectUnitAssignment_Report.UTM_ZoneColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsDatumNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.DatumColumn)
         End Function
         
-        Public Sub SetDatumNull()
-            Me(Me.tableProjectUnitAssignment_Report.DatumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsPDOPNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.PDOPColumn)
         End Function
-        
-        Public Sub SetPDOPNull()
-            Me(Me.tableProjectUnitAssignment_Report.PDOPColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsPrecisionNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.PrecisionColumn)
         End Function
         
-        Public Sub SetPrecisionNull()
-            Me(Me.tableProjectUnitAssignment_Report.PrecisionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDateInNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.DateInColumn)
-        End Function
-        
-        Public Sub SetDateInNull()
-            Me(Me.tableProjectUnitAssignment_Report.DateInColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDateOutNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.DateOutColumn)
-        End Function
-        
-        Public Sub SetDateOutNull()
-            Me(Me.tableProjectUnitAssignment_Report.DateOutColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsElevationNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.ElevationColumn)
         End Function
-        
-        Public Sub SetElevationNull()
-            Me(Me.tableProjectUnitAssignment_Report.ElevationColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsElevationUnitsNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.ElevationUnitsColumn)
-        End Function
-        
-        Public Sub SetElevationUnitsNull()
-            Me(Me.tableProjectUnitAssignment_Report.ElevationUnitsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsAzimuthNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.AzimuthColumn)
-        End Function
-        
-        Public Sub SetAzimuthNull()
-            Me(Me.tableProjectUnitAssignment_Report.AzimuthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsAspectNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.AspectColumn)
         End Function
         
-        Public Sub SetAspectNull()
-            Me(Me.tableProjectUnitAssignment_Report.AspectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsSlopeHillNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.SlopeHillColumn)
         End Function
-        
-        Public Sub SetSlopeHillNull()
-            Me(Me.tableProjectUnitAssignment_Report.SlopeHillColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSlopeTransectNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.SlopeTransectColumn)
-        End Function
-        
-        Public Sub SetSlopeTransectNull()
-            Me(Me.tableProjectUnitAssignment_Report.SlopeTransectColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsStartPointNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.StartPointColumn)
-        End Function
-        
-        Public Sub SetStartPointNull()
-            Me(Me.tableProjectUnitAssignment_Report.StartPointColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsDirectionsNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.DirectionsColumn)
-        End Function
-        
-        Public Sub SetDirectionsNull()
-            Me(Me.tableProjectUnitAssignment_Report.DirectionsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsFutureVisitNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.FutureVisitColumn)
-        End Function
-        
-        Public Sub SetFutureVisitNull()
-            Me(Me.tableProjectUnitAssignment_Report.FutureVisitColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsCommentsNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.CommentsColumn)
-        End Function
-        
-        Public Sub SetCommentsNull()
-            Me(Me.tableProjectUnitAssignment_Report.CommentsColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMetaDataNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.MetaDataColumn)
-        End Function
-        
-        Public Sub SetMetaDataNull()
-            Me(Me.tableProjectUnitAssignment_Report.MetaDataColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV1Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV1Column)
-        End Function
-        
-        Public Sub SetUV1Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV1Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV2Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV2Column)
-        End Function
-        
-        Public Sub SetUV2Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV2Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV3Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV3Column)
-        End Function
-        
-        Public Sub SetUV3Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV3Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV4Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV4Column)
-        End Function
-        
-        Public Sub SetUV4Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV4Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV5Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV5Column)
-        End Function
-        
-        Public Sub SetUV5Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV5Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV6Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV6Column)
-        End Function
-        
-        Public Sub SetUV6Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV6Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV7Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV7Column)
-        End Function
-        
-        Public Sub SetUV7Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV7Column) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsUV8Null() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.UV8Column)
-        End Function
-        
-        Public Sub SetUV8Null()
-            Me(Me.tableProjectUnitAssignment_Report.UV8Column) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsSampleEventDateNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.SampleEventDateColumn)
         End Function
         
-        Public Sub SetSampleEventDateNull()
-            Me(Me.tableProjectUnitAssignment_Report.SampleEventDateColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsDefaultMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.DefaultMonStatusColumn)
         End Function
-        
-        Public Sub SetDefaultMonStatusNull()
-            Me(Me.tableProjectUnitAssignment_Report.DefaultMonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEventCommentNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.SampleEventCommentColumn)
-        End Function
-        
-        Public Sub SetSampleEventCommentNull()
-            Me(Me.tableProjectUnitAssignment_Report.SampleEventCommentColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleEventTeamNull() As Boolean
-            Return Me.IsNull(Me.tableProjectUnitAssignment_Report.SampleEventTeamColumn)
-        End Function
-        
-        Public Sub SetSampleEventTeamNull()
-            Me(Me.tableProjectUnitAssignment_Report.SampleEventTeamColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMonStatusNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.MonStatusColumn)
         End Function
         
-        Public Sub SetMonStatusNull()
-            Me(Me.tableProjectUnitAssignment_Report.MonStatusColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMonStatusOrdNull() As Boolean
             Return Me.IsNull(Me.tableProjectUnitAssignment_Report.MonStatusOrdColumn)
         End Function
-        
-        Public Sub SetMonStatusOrdNull()
-            Me(Me.tableProjectUnitAssignment_Report.MonStatusOrdColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>

@@ -17,7 +17,6 @@ Namespace PELTALINDataAccess
         Private _connection As SqlConnection
         Private _transaction As SqlTransaction
         Private _adapter As SqlDataAdapter
-        Private _clearBeforeFill As Boolean = True
 
         ''' <param name="selectByRegUnitText">Select of one registration unit's rows, with the
         ''' parameter @RegUnit; Nothing where the table has none.</param>
@@ -34,15 +33,6 @@ Namespace PELTALINDataAccess
             Set(ByVal value As SqlConnection)
                 _connection = value
                 _adapter = Nothing
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return _clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                _clearBeforeFill = value
             End Set
         End Property
 
@@ -69,7 +59,7 @@ Namespace PELTALINDataAccess
         End Function
 
         Protected Function FillWith(ByVal dataTable As DataTable, ByVal command As SqlCommand) As Integer
-            If _clearBeforeFill Then dataTable.Clear()
+            dataTable.Clear()
             Using adapter As New SqlDataAdapter(command)
                 Return adapter.Fill(dataTable)
             End Using

@@ -128,22 +128,6 @@ Partial Public Class PMDataSet
                 Me(Me.tableSchema_Version.Schema_VersionColumn) = value
             End Set
         End Property
-        
-        Public Function IsSchema_NameNull() As Boolean
-            Return Me.IsNull(Me.tableSchema_Version.Schema_NameColumn)
-        End Function
-        
-        Public Sub SetSchema_NameNull()
-            Me(Me.tableSchema_Version.Schema_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSchema_VersionNull() As Boolean
-            Return Me.IsNull(Me.tableSchema_Version.Schema_VersionColumn)
-        End Function
-        
-        Public Sub SetSchema_VersionNull()
-            Me(Me.tableSchema_Version.Schema_VersionColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
@@ -222,22 +206,6 @@ Partial Public Class PMDataSet
                 Me(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn) = value
             End Set
         End Property
-        
-        Public Function IsLU_DataLevel_NameNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataLevel.LU_DataLevel_NameColumn)
-        End Function
-        
-        Public Sub SetLU_DataLevel_NameNull()
-            Me(Me.tableLU_DataLevel.LU_DataLevel_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLU_DataLevel_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn)
-        End Function
-        
-        Public Sub SetLU_DataLevel_DescriptionNull()
-            Me(Me.tableLU_DataLevel.LU_DataLevel_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetSampleAttributeRows() As SampleAttributeRow()
             If (Me.Table.ChildRelations("LU_DataLevel_SampleAttribute_FK1") Is Nothing) Then
@@ -377,22 +345,6 @@ Partial Public Class PMDataSet
                 Me(Me.tableLU_DataType.LU_DataType_ValueLengthColumn) = value
             End Set
         End Property
-        
-        Public Function IsLU_DataType_NameNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataType.LU_DataType_NameColumn)
-        End Function
-        
-        Public Sub SetLU_DataType_NameNull()
-            Me(Me.tableLU_DataType.LU_DataType_NameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsLU_DataType_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableLU_DataType.LU_DataType_DescriptionColumn)
-        End Function
-        
-        Public Sub SetLU_DataType_DescriptionNull()
-            Me(Me.tableLU_DataType.LU_DataType_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function GetSampleAttributeRows() As SampleAttributeRow()
             If (Me.Table.ChildRelations("LU_DataType_SampleAttribute_FK1") Is Nothing) Then
@@ -879,104 +831,32 @@ Partial Public Class PMDataSet
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_CaptionColumn)
         End Function
         
-        Public Sub SetMethodAtt_CaptionNull()
-            Me(Me.tableMethodAttribute.MethodAtt_CaptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_OrderNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_OrderColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_OrderNull()
-            Me(Me.tableMethodAttribute.MethodAtt_OrderColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_DecimalPlacesNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DecimalPlacesColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_DecimalPlacesNull()
-            Me(Me.tableMethodAttribute.MethodAtt_DecimalPlacesColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_CalculationNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_CalculationColumn)
         End Function
-        
-        Public Sub SetMethodAtt_CalculationNull()
-            Me(Me.tableMethodAttribute.MethodAtt_CalculationColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMethodAtt_Value_DefaultNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_DefaultColumn)
         End Function
         
-        Public Sub SetMethodAtt_Value_DefaultNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_DefaultColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_Value_MinimumNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_MinimumColumn)
         End Function
-        
-        Public Sub SetMethodAtt_Value_MinimumNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_MinimumColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMethodAtt_Value_MaximumNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_MaximumColumn)
         End Function
         
-        Public Sub SetMethodAtt_Value_MaximumNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_MaximumColumn) = Global.System.Convert.DBNull
-        End Sub
-        
         Public Function IsMethodAtt_Value_LengthNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Value_LengthColumn)
         End Function
-        
-        Public Sub SetMethodAtt_Value_LengthNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Value_LengthColumn) = Global.System.Convert.DBNull
-        End Sub
         
         Public Function IsMethodAtt_DescriptionNull() As Boolean
             Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DescriptionColumn)
         End Function
         
-        Public Sub SetMethodAtt_DescriptionNull()
-            Me(Me.tableMethodAttribute.MethodAtt_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_DisplayLengthNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_DisplayLengthColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_DisplayLengthNull()
-            Me(Me.tableMethodAttribute.MethodAtt_DisplayLengthColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_FieldNameNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_FieldNameColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_FieldNameNull()
-            Me(Me.tableMethodAttribute.MethodAtt_FieldNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_IDNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_IDColumn)
-        End Function
-        
         Public Sub SetMethodAtt_IDNull()
             Me(Me.tableMethodAttribute.MethodAtt_IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsMethodAtt_Method_IDNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttribute.MethodAtt_Method_IDColumn)
-        End Function
-        
-        Public Sub SetMethodAtt_Method_IDNull()
-            Me(Me.tableMethodAttribute.MethodAtt_Method_IDColumn) = Global.System.Convert.DBNull
         End Sub
         
         Public Function GetMethodAttributeCodeRows() As MethodAttributeCodeRow()
@@ -1124,10 +1004,6 @@ Partial Public Class PMDataSet
                 Me.SetParentRow(value, Me.Table.ParentRelations("MethodAttribute_MethodAttributeCode_FK1"))
             End Set
         End Property
-        
-        Public Function IsMethodAttributeCode_CodeNull() As Boolean
-            Return Me.IsNull(Me.tableMethodAttributeCode.MethodAttributeCode_CodeColumn)
-        End Function
     End Class
     
     '''<summary>
@@ -1595,38 +1471,6 @@ Partial Public Class PMDataSet
     End Class
     
     Partial Public Class SampleAttributeCodeRow
-        
-        Public Function IsSampleAttributeCode_TextNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_TextColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_TextNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_TextColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleAttributeCode_OrderNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_OrderColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_OrderNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_OrderColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleAttributeCode_DescriptionNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_DescriptionColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_DescriptionNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_DescriptionColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        Public Function IsSampleAttributeCode_SampleAttribute_IDNull() As Boolean
-            Return Me.IsNull(Me.tableSampleAttributeCode.SampleAttributeCode_SampleAttribute_IDColumn)
-        End Function
-        
-        Public Sub SetSampleAttributeCode_SampleAttribute_IDNull()
-            Me(Me.tableSampleAttributeCode.SampleAttributeCode_SampleAttribute_IDColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>

@@ -303,7 +303,7 @@ Namespace ProtocolManagerDataAccess
         ''' definition. The length is read only for the unbounded string type, and every other type
         ''' ignores it. An unknown GUID throws instead of returning a default.
         ''' </summary>
-        Private Function GetDatabaseFieldDefinition(ByVal guid As Guid, Optional ByVal length As Integer = 0) As String
+        Friend Shared Function GetDatabaseFieldDefinition(ByVal guid As Guid, Optional ByVal length As Integer = 0) As String
 
 
 

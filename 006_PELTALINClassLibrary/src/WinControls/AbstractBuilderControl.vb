@@ -37,11 +37,6 @@ Public Class AbstractBuilderControl
     Protected _ElementTypeName As String = "record"
 
     ''' <summary>
-    ''' True only while changes are being discarded, like Abstract_Builder._Closing.
-    ''' </summary>
-    Protected _Closing As Boolean = False
-
-    ''' <summary>
     ''' Leaves the save point unset, so HasChanges is False.
     ''' </summary>
     Public Sub New()
@@ -199,13 +194,10 @@ Public Class AbstractBuilderControl
     Public Sub Cancel_Changes_Without_Dialog()
         Try
             If _Transaction Is Nothing Then Exit Sub
-            _Closing = True
             _Transaction.Undo(_Key)
-            _Closing = False
             UpdateUnboundControls()
             RaiseEvent CancelChanges(Me)
         Catch ex As Exception
-            _Closing = False
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
     End Sub

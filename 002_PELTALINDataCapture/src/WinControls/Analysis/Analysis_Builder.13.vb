@@ -13,8 +13,7 @@ Partial Public Class Analysis_Builder
     ''' <summary>
     ''' Column names shared by both protocol passes for the two diameter measurements.
     ''' </summary>
-    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-    ' Const e_DBH = "DBH"
+    ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
     ''' <summary>
     ''' Appends rows to the caller's TDTree_Data table: one row per tree or snag attribute record,

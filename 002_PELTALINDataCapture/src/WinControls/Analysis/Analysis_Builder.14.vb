@@ -11,8 +11,7 @@ Namespace WinControls.Analysis
 
 #Region "Constants"
 
-		' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-		' Private Const e_DBH As String = "DBH"
+		' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
 #End Region
 

@@ -9,8 +9,7 @@ Namespace WinControls.Analysis
         ''' <summary>
         ''' Attribute column name for diameter, read from the rows of both tree methods.
         ''' </summary>
-        ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-        ' Private Const e_DBH As String = "DBH"
+        ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
 
         ''' <summary>

@@ -23,8 +23,7 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl
 
-    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-    ' Private Const e_DBH As String = "DBH"
+    ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
 
 #Region "Private Methods"

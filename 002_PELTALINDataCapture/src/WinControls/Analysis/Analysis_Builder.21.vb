@@ -9,8 +9,7 @@ Partial Public Class Analysis_Builder
   'they'll aggregates differently than in the above standard summarizations. Therefore, we need a custom
   'summarization.  NOTE: the e_DBH is in data entry, not database; so data can't be summarized according to 
   'this unless in analysis mode (where it's converted to the database DBH).
-  ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-  ' Private Const e_DBH As String = "DBH"
+  ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
   ''' <summary>
   ''' Summarizes VRTree_Data into one DataSum_VRTreeSpp row per run of consecutive sorted rows that

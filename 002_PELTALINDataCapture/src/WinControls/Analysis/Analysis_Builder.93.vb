@@ -12,16 +12,13 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl
 
-    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-    ' Const e_DBH As String = "DBH"
+    ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
     ''' <summary>
     ''' Status checks compare these full labels as exact strings, so grid values must match them
     ''' character for character.
     ''' </summary>
-    ' Repeats of the constants of Analysis_Builder.vb (same values), kept out of the build.
-    ' Const e_All_Live As String = "V - All Live"
-    ' Const e_Healthy As String = "H - Healthy"
+    ' These constants are declared in Analysis_Builder.vb only (they were repeated here).
 
 #Region "Navigation Controls"
     ''' <summary>

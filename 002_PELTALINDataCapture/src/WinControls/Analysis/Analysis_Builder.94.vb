@@ -20,24 +20,15 @@ Namespace WinControls.Analysis
         '   This is the text written into all missing codes.
 
         ' General Purpose
-        ' Repeat of the constants declared in Analysis_Builder.vb (same values), kept out of the build.
-        ' Private Const e_DBH As String = "DBH", e_DRC As String = "DRC"
+        ' The tree-status constants are declared in Analysis_Builder.vb only (they were repeated here).
 
         ' Monitoring Status
-        ' Private Const e_All_Live As String = "V - All Live", e_LiveDead As String = "O - Only Live & Dead", e_Live As String = "L - Live"
-        ' Private Const e_Healthy As String = "H - Healthy", e_Unhealthy As String = "U - Unhealthy", e_Sick As String = "S - Sick", e_Dead As String = "D - Dead", e_Injury As String = "I - Injury"
 
         ' Crown Class values for class browser
-        ' Private Const e_Dominant As String = "D - Dominant", e_Codominant As String = "C - Codominant", e_Intermediate As String = "I - Intermediate", _
-            ' e_Suppressed As String = "S - Suppressed", e_Open_Grown As String = "O - Open_Grown", e_Emergent As String = "E - Emergent", e_Subcanopy As String = "SC - Subcanopy"
         'Snag
-        ' Private Const e_Recent_Snag As String = "RS - Recent_Snag", e_Loose_Bark_Snag As String = "LBS - Loose_Bark_Snag", e_Clean_Snag As String = "CS - Clean_Snag", _
-            ' e_Broken_Above_DBH As String = "BAD - Broken_Above_DBH", e_Broken_Below_DBH As String = "BBD - Broken_Below_DBH", e_Dead_And_Down As String = "DD - Dead_And_Down"
         ' Not Assessed
 
         ' Age Class Codes
-        ' Private Const e_ImmatureSeedling As String = "I - Immature Seedling", e_MatureSeedling As String = "M - Mature Seedling", e_Resprout As String = "R - Resprout", _
-         ' e_Topkill As String = "T - Top kill"
 
 #End Region
 

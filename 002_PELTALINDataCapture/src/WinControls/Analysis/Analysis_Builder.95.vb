@@ -11,8 +11,7 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits AbstractBuilderControl
 
-    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-    ' Private Const e_DBH As String = "DBH"
+    ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
     Public Function Mature_Put_All(mtc As MTC, s_StrataSettings As String, s_Strata As String, s_MonStatus As String, s_MonStatusOrd As Integer, s_Spe As String, ByRef iDataRow As DataRow, ByRef WorkingDataset As PELTALINSummaryDataSet, groupColumns As List(Of String), IndSpp As Boolean) As Integer
         Dim ir_RecNew As PELTALINSummaryDataSet.DataSum_CTRRow

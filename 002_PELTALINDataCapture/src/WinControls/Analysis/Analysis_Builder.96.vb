@@ -14,8 +14,7 @@ Namespace WinControls.Analysis
 Partial Public Class Analysis_Builder
     Inherits PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl
 
-    ' Repeat of e_Dominant of Analysis_Builder.vb, kept out of the build.
-    ' Const e_Dominant As String = "D - Dominant"
+    ' e_Dominant is declared in Analysis_Builder.vb only (it was repeated here).
 
     Private Function Assign_CrownClass_(ByRef WorkingDataset As PELTALINSummaryDataSet, ByVal s_PlotIn As String, ByVal s_MonStatusIn As String, ByVal s_StatusLD_In As String, ByVal d_Hgt_In As Double) As String
 

@@ -18,8 +18,7 @@ Partial Public Class Analysis_Builder
 
 #Region "Module-level variables"
 
-    ' Repeat of e_DBH of Analysis_Builder.vb, kept out of the build.
-    ' Const e_DBH As String = "DBH"
+    ' e_DBH is declared in Analysis_Builder.vb only (it was repeated here).
 
 #End Region
 

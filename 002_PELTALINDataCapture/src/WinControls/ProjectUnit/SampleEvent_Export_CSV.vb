@@ -36,19 +36,12 @@ Public Class SampleEvent_Export_CSV
     End Sub
 
     ''' <summary>
-    ''' A CSV field: quoted, with inner quotes doubled.
-    ''' </summary>
-    Private Shared Function CsvField(ByVal value As Object) As String
-        If value Is Nothing OrElse IsDBNull(value) Then Return """"""
-        Return """" & value.ToString.Replace("""", """""") & """"
-    End Function
-
-    ''' <summary>
     ''' Writes the sample events of the given project units, as linked through their monitoring
     ''' statuses, to a CSV file; returns the number of lines written below the header.
     ''' </summary>
     Friend Shared Function WriteSampleEvents(ByVal dataSet As PELTALINDataSet, ByVal projectUnitGuids As List(Of Guid), ByVal fileName As String) As Integer
         Dim count As Integer = 0
+        Dim csv As New PELTALIN.Utilities.GenericParsing.ExportUtilities
         Using writer As New IO.StreamWriter(fileName)
             writer.WriteLine("ProjectUnit,MacroPlot,SampleEventDate,MonitoringStatus,Protocols,Who,TreatmentUnit,Comment")
             For Each link As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In dataSet.MM_MonitoringStatus_SampleEvent.Select("", "")
@@ -63,14 +56,14 @@ Public Class SampleEvent_Export_CSV
                     If protocol IsNot Nothing Then protocols.Add(protocol.Protocol_Name)
                 Next
                 writer.WriteLine(String.Join(",", New String() {
-                    CsvField(dataSet.ProjectUnit.FindByProjectUnit_GUID(link.MM_ProjectUnit_GUID).ProjectUnit_Name),
-                    CsvField(If(plot Is Nothing, Nothing, plot.MacroPlot_Name)),
-                    CsvField(Format(sampleEvent.SampleEvent_Date, "yyyy/MM/dd")),
-                    CsvField(status.MonitoringStatus_Name),
-                    CsvField(String.Join("; ", protocols.ToArray)),
-                    CsvField(sampleEvent("SampleEvent_Who")),
-                    CsvField(sampleEvent("SampleEvent_TreatmentUnit")),
-                    CsvField(sampleEvent("SampleEvent_Comment"))}))
+                    csv.ValueToCsv(dataSet.ProjectUnit.FindByProjectUnit_GUID(link.MM_ProjectUnit_GUID).ProjectUnit_Name),
+                    csv.ValueToCsv(If(plot Is Nothing, Nothing, plot.MacroPlot_Name)),
+                    csv.ValueToCsv(Format(sampleEvent.SampleEvent_Date, "yyyy/MM/dd")),
+                    csv.ValueToCsv(status.MonitoringStatus_Name),
+                    csv.ValueToCsv(String.Join("; ", protocols.ToArray)),
+                    csv.ValueToCsv(sampleEvent("SampleEvent_Who")),
+                    csv.ValueToCsv(sampleEvent("SampleEvent_TreatmentUnit")),
+                    csv.ValueToCsv(sampleEvent("SampleEvent_Comment"))}))
                 count += 1
             Next
         End Using
