@@ -46,7 +46,6 @@ Me.pnlCommands.Size = New System.Drawing.Size(116, 383)
 '
 'dtgFuelConstants_CWD
 '
-Me.dtgFuelConstants_CWD.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
 Me.dtgFuelConstants_CWD.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
 Me.dtgFuelConstants_CWD.Dock = System.Windows.Forms.DockStyle.Fill
 Me.dtgFuelConstants_CWD.Location = New System.Drawing.Point(0, 58)

@@ -105,6 +105,8 @@ Public Class FuelConstants_CWD_Builder
             ' edited there.
             FuelConstants_CWD_BindingSource.Filter = "NOT (" & My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName & " = 'Default')"
             dtgFuelConstants_CWD.DataSource = FuelConstants_CWD_BindingSource
+            ' Mono cannot size AllCells columns while binding adds them (again when the handle is made), so the mode is set on Load.
+            AddHandler Me.Load, Sub() dtgFuelConstants_CWD.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         Catch ex As Exception
             LogExceptionInFunction(ex, False)
         End Try

@@ -93,7 +93,6 @@ Partial Class FuelConstants_DL_Builder
         '
         'dtgFuelConstants_DL
         '
-        Me.dtgFuelConstants_DL.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dtgFuelConstants_DL.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dtgFuelConstants_DL.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dtgFuelConstants_DL.Location = New System.Drawing.Point(0, 58)

@@ -117,6 +117,8 @@ Public Class FuelConstants_DL_Builder
             ' is shown read-only in the labels above.
             FuelConstants_DL_BindingSource.Filter = "NOT (" & My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.DLFuConStColumn.ColumnName & " = 'Default')"
             dtgFuelConstants_DL.DataSource = FuelConstants_DL_BindingSource
+            ' Mono cannot size AllCells columns while binding adds them (again when the handle is made), so the mode is set on Load.
+            AddHandler Me.Load, Sub() dtgFuelConstants_DL.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)

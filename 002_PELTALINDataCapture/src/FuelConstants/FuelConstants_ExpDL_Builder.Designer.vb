@@ -187,7 +187,6 @@ Partial Class FuelConstants_ExpDL_Builder
         '
         'dtgFuelConstants_ExpDL
         '
-        Me.dtgFuelConstants_ExpDL.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dtgFuelConstants_ExpDL.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dtgFuelConstants_ExpDL.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dtgFuelConstants_ExpDL.Location = New System.Drawing.Point(0, 58)

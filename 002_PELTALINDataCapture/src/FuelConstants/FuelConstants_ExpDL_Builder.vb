@@ -141,6 +141,8 @@ Public Class FuelConstants_ExpDL_Builder
                 'Suppress the "Default" fuel constant value in the list.
                 Me.FuelConstants_ExpDL_BindingSource.Filter = "NOT (" & .DataSet.FuelConstants_ExpDL.ExpDLFuConStColumn.ColumnName & " = 'Default')"
                 Me.dtgFuelConstants_ExpDL.DataSource = Me.FuelConstants_ExpDL_BindingSource
+                ' Mono cannot size AllCells columns while binding adds them (again when the handle is made), so the mode is set on Load.
+                AddHandler Me.Load, Sub() dtgFuelConstants_ExpDL.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
             End With
 

@@ -254,7 +254,6 @@ Partial Class FuelConstants_FWD_Builder
         '
         'dtgFuelConstants_FWD
         '
-        Me.dtgFuelConstants_FWD.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dtgFuelConstants_FWD.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dtgFuelConstants_FWD.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dtgFuelConstants_FWD.Location = New System.Drawing.Point(0, 58)

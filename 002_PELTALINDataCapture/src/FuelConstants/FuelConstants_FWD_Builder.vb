@@ -114,6 +114,8 @@ Public Class FuelConstants_FWD_Builder
             ' and the Default row stays unchanged by this screen.
             FuelConstants_FWD_BindingSource.Filter = "NOT (" & My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.FWDFuConStColumn.ColumnName & " = 'Default')"
             dtgFuelConstants_FWD.DataSource = FuelConstants_FWD_BindingSource
+            ' Mono cannot size AllCells columns while binding adds them (again when the handle is made), so the mode is set on Load.
+            AddHandler Me.Load, Sub() dtgFuelConstants_FWD.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
         Catch ex As Exception
             LogExceptionInFunction(ex, False)

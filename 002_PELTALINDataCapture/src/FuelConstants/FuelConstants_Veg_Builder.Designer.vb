@@ -82,7 +82,6 @@ Partial Class FuelConstants_Veg_Builder
             '
             'dtgFuelConstants_Veg
             '
-            Me.dtgFuelConstants_Veg.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
             Me.dtgFuelConstants_Veg.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
             Me.dtgFuelConstants_Veg.Dock = System.Windows.Forms.DockStyle.Fill
             Me.dtgFuelConstants_Veg.Location = New System.Drawing.Point(0, 58)

@@ -102,6 +102,8 @@ Public Class FuelConstants_Veg_Builder
             ' Keeps the Default row out of the grid, so it cannot be renamed or deleted here.
             Me.FuelConstants_Veg_BindingSource.Filter = "NOT (" & My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg.VegFuConColumn.ColumnName & " = 'Default')"
             Me.dtgFuelConstants_Veg.DataSource = FuelConstants_Veg_BindingSource
+            ' Mono cannot size AllCells columns while binding adds them (again when the handle is made), so the mode is set on Load.
+            AddHandler Me.Load, Sub() dtgFuelConstants_Veg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
         Catch ex As Exception
 
