@@ -21,7 +21,7 @@ Partial Class FuelConstants_CWD_Builder
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-Me.dtgFuelConstants_CWD = New System.Windows.Forms.DataGridView
+Me.dtgFuelConstants_CWD = New PELTALIN.ClassLibrary.WinControls.NewRecordRowDataGridView ' Mono: its own row for new records adds two sets, the first empty, and fills in no defaults
 Me.lblSGTh1 = New System.Windows.Forms.Label
 Me.GroupBox1 = New System.Windows.Forms.GroupBox
 Me.lblSGTh5Display = New System.Windows.Forms.Label

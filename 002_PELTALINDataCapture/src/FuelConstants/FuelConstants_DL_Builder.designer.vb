@@ -26,7 +26,7 @@ Partial Class FuelConstants_DL_Builder
         Me.lblDuffBD = New System.Windows.Forms.Label
         Me.lblLittBDDisplay = New System.Windows.Forms.Label
         Me.lblLittBD = New System.Windows.Forms.Label
-        Me.dtgFuelConstants_DL = New System.Windows.Forms.DataGridView
+        Me.dtgFuelConstants_DL = New PELTALIN.ClassLibrary.WinControls.NewRecordRowDataGridView ' Mono: its own row for new records adds two sets, the first empty, and fills in no defaults
         Me.FuelConstants_DL_BindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.GroupBox1.SuspendLayout()
         CType(Me.dtgFuelConstants_DL, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -36,7 +36,7 @@ Partial Class FuelConstants_ExpDL_Builder
         Me.lblLiveMossBD = New System.Windows.Forms.Label
         Me.lblLittBDDisplay = New System.Windows.Forms.Label
         Me.lblLittBd = New System.Windows.Forms.Label
-        Me.dtgFuelConstants_ExpDL = New System.Windows.Forms.DataGridView
+        Me.dtgFuelConstants_ExpDL = New PELTALIN.ClassLibrary.WinControls.NewRecordRowDataGridView ' Mono: its own row for new records adds two sets, the first empty, and fills in no defaults
         Me.FuelConstants_ExpDL_BindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.GroupBox1.SuspendLayout()
         CType(Me.dtgFuelConstants_ExpDL, System.ComponentModel.ISupportInitialize).BeginInit()

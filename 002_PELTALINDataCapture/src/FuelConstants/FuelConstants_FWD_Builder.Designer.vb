@@ -40,7 +40,7 @@ Partial Class FuelConstants_FWD_Builder
         Me.lblQMD10 = New System.Windows.Forms.Label
         Me.lblQMD1Display = New System.Windows.Forms.Label
         Me.lblQMD1 = New System.Windows.Forms.Label
-        Me.dtgFuelConstants_FWD = New System.Windows.Forms.DataGridView
+        Me.dtgFuelConstants_FWD = New PELTALIN.ClassLibrary.WinControls.NewRecordRowDataGridView ' Mono: its own row for new records adds two sets, the first empty, and fills in no defaults
         Me.FuelConstants_FWD_BindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.GroupBox1.SuspendLayout()
         CType(Me.dtgFuelConstants_FWD, System.ComponentModel.ISupportInitialize).BeginInit()

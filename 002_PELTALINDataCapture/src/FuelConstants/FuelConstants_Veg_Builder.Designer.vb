@@ -26,7 +26,7 @@ Partial Class FuelConstants_Veg_Builder
             Me.GroupBox1 = New System.Windows.Forms.GroupBox
             Me.lblVegBDDisplay = New System.Windows.Forms.Label
             Me.lblVegBD = New System.Windows.Forms.Label
-            Me.dtgFuelConstants_Veg = New System.Windows.Forms.DataGridView
+            Me.dtgFuelConstants_Veg = New PELTALIN.ClassLibrary.WinControls.NewRecordRowDataGridView ' Mono: its own row for new records adds two sets, the first empty, and fills in no defaults
             Me.FuelConstants_Veg_BindingSource = New System.Windows.Forms.BindingSource(Me.components)
             Me.GroupBox1.SuspendLayout()
             CType(Me.dtgFuelConstants_Veg, System.ComponentModel.ISupportInitialize).BeginInit()

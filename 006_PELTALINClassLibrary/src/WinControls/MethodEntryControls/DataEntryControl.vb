@@ -98,6 +98,7 @@ Public Class DataEntryControl
     ''' </summary>
     Public Sub EndEdit()
         Try
+            If _MethodAttributeDataGrid IsNot Nothing Then DirectCast(_MethodAttributeDataGrid, NewRecordRowDataGridView).EndAddedRecord() ' Mono: an untouched new record is dropped, not committed
             If _MethodAttributeDataGrid IsNot Nothing Then _MethodAttributeDataGrid.EndEdit()
             _BindingSource.EndEdit()
         Catch ex As Exception
@@ -1226,7 +1227,7 @@ Public Class DataEntryControl
     End Property
 
     Public Class DataGridViewWithModifiedControlStructures
-        Inherits DataGridView
+        Inherits NewRecordRowDataGridView ' Mono: its row for new records otherwise stores an empty record
 
         Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
             'this override likes to throw equality exceptions.  I am thinkg this is the guid firing the autocomplete.

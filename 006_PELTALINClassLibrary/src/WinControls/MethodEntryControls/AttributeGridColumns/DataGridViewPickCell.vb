@@ -25,7 +25,10 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
         Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
 
             ' Set up the base class first
-            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            Try
+                MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            Catch ex As NullReferenceException ' Mono's base takes the editing control for a ComboBox; .NET's leaves any other alone
+            End Try
 
             Try
                 ' Get the control that is holding the cell currently being edited
