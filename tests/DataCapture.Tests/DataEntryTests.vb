@@ -139,8 +139,8 @@ Public Class DataEntryTests
         App.CurrentPELTALINDataInstance = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(New SqlCEDatabaseInfoObject(App.CurrentPELTALINDataInstance.DatabaseName), App.CurrentPELTALINDataInstance.DataSet.RegistrationUnit(0), True)
         Dim again = OpenVisit(App.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(visit.SampleEvent_GUID))
         Dim saved = GridRows(again).List.Cast(Of DataRowView)().Select(Function(r) r("Comment").ToString() & "=" & r("Height").ToString())
-        ' Under Mono the grid's pending new-record row is also saved, as an empty row (see the report).
-        Assert.Equal({"first=12.5", "second=3.25"}, saved.Where(Function(r) r <> "="))
+        ' No empty row from the grid's row for new records is stored with them.
+        Assert.Equal({"first=12.5", "second=3.25"}, saved)
         again.FindForm().Close()
     End Sub
 
