@@ -82,22 +82,29 @@ Public Class SurfaceFuelsTests
         Return CType(grid.DataSource, BindingSource).List.Cast(Of DataRowView)().Select(Function(r) r(column1).ToString() & "=" & r(column2).ToString()).ToList()
     End Function
 
-    <Fact>
-    Public Sub FineFuels_RowsWithAConstantSetMadeInTheBuilder_AreSavedAfterARefusedRow_AndShownAgain()
-        Dim visit = VisitWithSampleProtocols("Surface Fuels - Fine")
-        Dim fine = OpenVisit(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(visit)
-        Dim host = fine.FindForm()
-        ' FUEL CONSTANTS → FWD CONSTANTS: a set named Oak on the builder's row for new records, OK & Close.
-        Dim messages = ProjectManagementTests.AsUser(host,
+    ''' <summary>
+    ''' FUEL CONSTANTS → FWD CONSTANTS: a set with the name typed into the builder's row for new
+    ''' records (its constants as the row fills them in), then OK &amp; Close.
+    ''' </summary>
+    Private Shared Sub MakeConstantSet(ByVal fine As DataEntry_SurfaceFuelsFineProtocolEntryControl, ByVal name As String)
+        Dim messages = ProjectManagementTests.AsUser(fine.FindForm(),
             Function(f)
                 Dim builder = TryCast(f, FuelConstants_FWD_Builder)
                 If builder Is Nothing Then Return False
-                Type(builder.dtgFuelConstants_FWD, builder.dtgFuelConstants_FWD.NewRowIndex, "FWDFuConSt", "Oak")
+                Type(builder.dtgFuelConstants_FWD, builder.dtgFuelConstants_FWD.NewRowIndex, "FWDFuConSt", name)
                 CType(builder.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
                 Return True
             End Function,
             Sub() ProjectManagementTests.ClickMenu(fine, "FUEL CONSTANTS", "FWD CONSTANTS"))
         Assert.Empty(messages)
+    End Sub
+
+    <Fact>
+    Public Sub FineFuels_RowsWithAConstantSetMadeInTheBuilder_AreSavedAfterARefusedRow()
+        Dim visit = VisitWithSampleProtocols("Surface Fuels - Fine")
+        Dim fine = OpenVisit(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(visit)
+        Dim host = fine.FindForm()
+        MakeConstantSet(fine, "Oak")
 
         ' A transect row without a constant set is refused; once it has one, it saves with a second row.
         Dim grid = Descendants(fine).OfType(Of DataGridView)().Single()
