@@ -11,9 +11,9 @@ Public NotInheritable Class About
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        If My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.SQLite Then
+        If My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.SQLCE Then
             ' The designer sets the Lite image. This choice replaces it by database instance type,
-            ' and any type other than SQLite or SQLServer gets the general About screen.
+            ' and any type other than SQLCE or SQLServer gets the general About screen.
             Me.BackgroundImage = My.Resources.PELTALIN_Lite_About_Screen_750x810_150dpi
         ElseIf My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.SQLServer Then
             Me.BackgroundImage = My.Resources.PELTALIN_SQL_MT_About_Screen_750x810_150dpi

@@ -1460,9 +1460,9 @@ Partial Public Class ProjectManagementMaster
 
             Dim tbl As PELTALINSummaryDataSet.sp_PlotReportDataTable = My.Application.CurrentPELTALINDataInstance.GetPlotReportDataTable(My.Application.gbl_RegistrationUnitGUID())
 
-            ' Only Mobile and Laptop instances get the visited check and lose these columns. Each
+            ' The local and many-tables editions get the visited check and lose these columns. Each
             ' column is removed only if present.
-            If (My.Application.InstanceType = DatabaseInstanceType.Mobile OrElse My.Application.InstanceType = DatabaseInstanceType.Laptop) Then
+            If (My.Application.InstanceType = DatabaseInstanceType.SQLCE OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables) Then
                 'Need to check if any macroplots in report were vsited
                 tbl = My.Application.CurrentPELTALINDataInstance.CheckPlotReportVisited(tbl)
                 'Need to remove the GUID column
@@ -1600,9 +1600,9 @@ Partial Public Class ProjectManagementMaster
             If savedFolderBrowser.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 'only update the value if it changed or if the table was empty
                 If Not String.Equals(savedFolderBrowser.SelectedPath, curVal) OrElse existingSQFolder.Length = 0 Then
-                    ' Server and Laptop go through SqlClient and Mobile through SQL Server
-                    ' Compact. Other instance types write nothing but still set the global below.
-                    If My.Application.InstanceType = DatabaseInstanceType.Server OrElse My.Application.InstanceType = DatabaseInstanceType.Laptop Then
+                    ' The SQL Server editions go through SqlClient and the local edition through
+                    ' SQL Server Compact.
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Using UpdateConnection As New SqlConnection(My.Application.gbl_SqlDatabaseInfoObject.ConnectionString)
 
                             UpdateConnection.Open()
@@ -1627,7 +1627,7 @@ Partial Public Class ProjectManagementMaster
                             UpdateConnection.Close()
 
                         End Using
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Mobile Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Using UpdateConnection As New SqlCeConnection(My.Application.gbl_SqlDatabaseInfoObject.ConnectionString)
                             UpdateConnection.Open()
 

@@ -321,7 +321,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
                     ' The table is emptied before Fill so the rows are reloaded rather than merged
                     ' with the copies already held.
                     Me._FALogsTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                    If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLiteInstance OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServerInstance Then
+                    If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServerManyTables Then
 
                         Dim adapter As System.Data.SqlClient.SqlDataAdapter = _
                             CType(Me._FALogsTableAdapter.MethodAttributeDataAdapter, System.Data.SqlClient.SqlDataAdapter)
@@ -339,7 +339,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
                             ' returns.
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLCeInstance Then
+                    ElseIf My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLCE Then
 
                         Dim adapter As System.Data.SqlServerCe.SqlCeDataAdapter = _
                             CType(Me._FALogsTableAdapter.MethodAttributeDataAdapter, System.Data.SqlServerCe.SqlCeDataAdapter)

@@ -307,7 +307,7 @@ Public Class DataEntry_FALogsProtocolEntryControl
                     ' database. The fill below reloads the rows so the grid reflects the edited
                     ' constants.
                     Me._FALogsTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                    If My.Application.InstanceType = DatabaseInstanceType.MicrosoftSqlServer OrElse My.Application.InstanceType = DatabaseInstanceType.SqlReplicationSubscriber Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim da As System.Data.SqlClient.SqlDataAdapter
                         da = Me._FALogsTableAdapter.MethodAttributeDataAdapter
                         Try
@@ -322,7 +322,7 @@ Public Class DataEntry_FALogsProtocolEntryControl
                             LogExceptionInHandler(ex)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.MicrosoftSqlServerCompact Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim da As System.Data.SqlServerCe.SqlCeDataAdapter
                         da = Me._FALogsTableAdapter.MethodAttributeDataAdapter
                         Try

@@ -348,7 +348,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
                     'that were created by the user.
                     Me._1000HrTableAdapter.MethodAttributeDataTable.Rows.Clear()
                     ' get and fill the _DataTableTableAdapter.MethodAttributeDataAdapter
-                    If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.Access97 OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.Access2000 Then
+                    If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServerManyTables Then
                         ' The method table is refilled only when a sample row exists; with no
                         ' sample row it stays empty. If the fill fails, the handler exits with the
                         ' method table left cleared.

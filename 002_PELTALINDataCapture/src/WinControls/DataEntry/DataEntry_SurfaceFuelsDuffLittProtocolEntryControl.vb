@@ -303,7 +303,7 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
                 If frm.ChangesSaved Then
                     'if changes are saved, refill the dataadapter
                     _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                    If My.Application.InstanceType = DatabaseInstanceType.Original_4_0 OrElse My.Application.InstanceType = DatabaseInstanceType.SQLite Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         With CType(_DuffLittTableAdapter.MethodAttributeDataAdapter, SqlClient.SqlDataAdapter)
                             Try
                                 ' A refill is only run when a sample attribute row exists. With no

@@ -249,7 +249,7 @@ Namespace WinControls.DataEntry
                         ' edited constants. This is why the dialog only opens after a successful
                         ' save: unsaved method rows would be lost here.
                         Me._SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                        If My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.Client OrElse My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.Project Then
+                        If My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.SQLServerManyTables Then
                             Dim sqlDataAdapter As System.Data.SqlClient.SqlDataAdapter = _SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataAdapter
                             Try
                                 ' The refill only runs when a sample row exists. With no sample
@@ -262,7 +262,7 @@ Namespace WinControls.DataEntry
                                 LogExceptionInHandler(ex, False)
                                 Return
                             End Try
-                        ElseIf My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.Tablet Then
+                        ElseIf My.Application.InstanceType = PELTALINDataAccess.DatabaseInstanceType.SQLCE Then
                             Dim sqlCeDataAdapter As System.Data.SqlServerCe.SqlCeDataAdapter = _SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataAdapter
                             Try
                                 If _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then

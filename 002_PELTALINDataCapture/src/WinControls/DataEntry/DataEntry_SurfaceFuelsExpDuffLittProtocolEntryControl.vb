@@ -309,9 +309,8 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
                 If FuelConstants.ChangesSaved Then
                     Me._SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    ' The adapter's concrete type depends on the database instance type. For any
-                    ' other instance type, the table stays cleared.
-                    If My.Application.InstanceType = DatabaseInstanceType.PELTALIN_SQL_Server OrElse My.Application.InstanceType = DatabaseInstanceType.PELTALIN_SQL_Server_Express Then
+                    ' The adapter's concrete type depends on the database instance type.
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim da As SqlClient.SqlDataAdapter = CType(_SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataAdapter, System.Data.SqlClient.SqlDataAdapter)
                         Try
                             ' The refill happens only when a sample row exists. Without one, the
@@ -327,7 +326,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
                             Return
                         End Try
 
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.PELTALIN_SQL_CE Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim da As SqlServerCe.SqlCeDataAdapter = CType(_SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataAdapter, System.Data.SqlServerCe.SqlCeDataAdapter)
 
                         Try

@@ -515,7 +515,7 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
                     _FineTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
                     If My.Application.InstanceType = DatabaseInstanceType.SqlServer OrElse _
-                        My.Application.InstanceType = DatabaseInstanceType.VPCSqlStandard Then
+                        My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim da As SqlClient.SqlDataAdapter = CType(Me._FineTableAdapter.MethodAttributeDataAdapter, SqlClient.SqlDataAdapter)
                         Try
                             ' Fills only when a sample row exists. With no sample row, the method
@@ -530,7 +530,7 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
                             ExceptionHandling.LogExceptionInHandler(ex, False)
                             Return
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Pocket Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim da As SqlServerCe.SqlCeDataAdapter = CType(Me._FineTableAdapter.MethodAttributeDataAdapter, SqlServerCe.SqlCeDataAdapter)
                         Try
                             If _FineTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then

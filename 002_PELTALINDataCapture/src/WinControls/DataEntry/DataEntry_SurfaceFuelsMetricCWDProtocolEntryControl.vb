@@ -323,7 +323,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
                     ' reload happens only when a sample row exists; otherwise the method table
                     ' stays empty.
                     _1000HrTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                    If My.Application.InstanceType = DatabaseInstanceType.SqlServer OrElse My.Application.InstanceType = DatabaseInstanceType.Sqlite Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim dataAdapter = CType(_1000HrTableAdapter.MethodAttributeDataAdapter, System.Data.SqlClient.SqlDataAdapter)
                         Try
                             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -334,7 +334,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
                             ExceptionHandling.LogExceptionInHandler(ex, False)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SqlServerCe Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim dataAdapter = CType(_1000HrTableAdapter.MethodAttributeDataAdapter, System.Data.SqlServerCe.SqlCeDataAdapter)
                         Try
                             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then

@@ -307,10 +307,9 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
                     ' constants saved in the dialog.
                     _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    ' The adapter type follows the instance type: Desktop and SqlServer use
-                    ' SqlClient, and WinCE uses SQL Server Compact. Any other instance type leaves
-                    ' the method table empty.
-                    If My.Application.InstanceType = DatabaseInstanceType.Desktop OrElse My.Application.InstanceType = DatabaseInstanceType.SqlServer Then
+                    ' The adapter type follows the instance type: the SQL Server editions use
+                    ' SqlClient, and SQLCE uses SQL Server Compact.
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim da As SqlDataAdapter = CType(_DuffLittTableAdapter.MethodAttributeDataAdapter, SqlDataAdapter)
                         Try
                             ' The table is refilled only when a sample row exists. With no sample
@@ -323,7 +322,7 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
                             ExceptionHandling.LogExceptionInHandler(ex, False)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.WinCE Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim da As System.Data.SqlServerCe.SqlCeDataAdapter = CType(_DuffLittTableAdapter.MethodAttributeDataAdapter, SqlCeDataAdapter)
                         Try
                             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then da.Fill(_DuffLittTableAdapter.MethodAttributeDataTable)

@@ -288,10 +288,9 @@ Namespace WinControls.DataEntry
                         'I refill the _FineTableAdapter.MethodAttributeDataTable first, so the manual changes to the datatable will be the same as the table in database
                         'then I make changes and finally submit those changes. So I should be able to submit same changes multiple times without encoutering any unique key 
                         'violation. I have done this tests, and this could be a solution, could be worth a try. 
-                        If My.Application.InstanceType = DatabaseInstanceType.Pc Or My.Application.InstanceType = DatabaseInstanceType.Pda Then
-                            ' The adapter type follows the instance type: SQL Server for Pc and
-                            ' Pda, SQL Server Compact for Laptop. For any other instance type the
-                            ' method table is left empty after the clear above.
+                        If My.Application.InstanceType = DatabaseInstanceType.SQLServer Or My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
+                            ' The adapter type follows the instance type: SQL Server for the SQL
+                            ' Server editions, SQL Server Compact for SQLCE.
                             Dim adapter As SqlDataAdapter = CType(_FineTableAdapter.MethodAttributeDataAdapter, SqlDataAdapter)
                             Try
                                 ' The table is refilled only when a sample row exists; without one
@@ -306,7 +305,7 @@ Namespace WinControls.DataEntry
                                 ErrorModule.ExceptionHandling.LogExceptionInHandler(ex)
                                 Exit Sub
                             End Try
-                        ElseIf My.Application.InstanceType = DatabaseInstanceType.Laptop Then
+                        ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                             Dim adapter As SqlServerCe.SqlCeDataAdapter = CType(_FineTableAdapter.MethodAttributeDataAdapter, SqlServerCe.SqlCeDataAdapter)
                             Try
                                 If (_FineTableAdapter.SampleAttributeDataTable.Rows.Count > 0) Then

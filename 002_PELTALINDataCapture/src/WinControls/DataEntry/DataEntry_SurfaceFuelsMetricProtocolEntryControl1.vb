@@ -590,11 +590,10 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                     _FineTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
                     ' and reload it for the new Dataset definition level
-                    If My.Application.InstanceType = DatabaseInstanceType.Server Or My.Application.InstanceType = DatabaseInstanceType.ServerReader Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer Or My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         ' The adapter's concrete type follows the instance type: a SQL Server
-                        ' adapter for Server and ServerReader, and a SQL Server Compact adapter
-                        ' for Client and LocalExport. For any other instance type the table stays
-                        ' empty after the clear.
+                        ' adapter for the SQL Server editions, and a SQL Server Compact adapter
+                        ' for SQLCE.
                         Dim SqlDa As SqlClient.SqlDataAdapter = _FineTableAdapter.MethodAttributeDataAdapter
                         Try
                             ' Refilled only when a sample row exists. With no sample row the
@@ -609,8 +608,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                             ' table stays cleared.
                             Return
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Client _
-                        Or My.Application.InstanceType = DatabaseInstanceType.LocalExport Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim SqlCeDa As System.Data.SqlServerCe.SqlCeDataAdapter = _FineTableAdapter.MethodAttributeDataAdapter
                         Try
                             If _FineTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -641,7 +639,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                     ' Flush the method attribute data
                     _1000HrTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    If My.Application.InstanceType = DatabaseInstanceType.Server Or My.Application.InstanceType = DatabaseInstanceType.ServerReader Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer Or My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim SqlDa As SqlClient.SqlDataAdapter = _1000HrTableAdapter.MethodAttributeDataAdapter
                         Try
                             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -652,8 +650,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                             ExceptionHandling.LogExceptionInHandler(sx, False)
                             Return
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Client _
-                        Or My.Application.InstanceType = DatabaseInstanceType.LocalExport Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim SqlCeDa As System.Data.SqlServerCe.SqlCeDataAdapter = _1000HrTableAdapter.MethodAttributeDataAdapter
                         Try
                             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -685,7 +682,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                     ' Flush the method attribute data
                     _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    If My.Application.InstanceType = DatabaseInstanceType.Server Or My.Application.InstanceType = DatabaseInstanceType.ServerReader Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer Or My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim SqlDa As SqlClient.SqlDataAdapter = _DuffLittTableAdapter.MethodAttributeDataAdapter
                         Try
                             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -696,8 +693,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                             ExceptionHandling.LogExceptionInHandler(sx, False)
                             Return
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Client _
-                        Or My.Application.InstanceType = DatabaseInstanceType.LocalExport Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim SqlCeDa As System.Data.SqlServerCe.SqlCeDataAdapter = _DuffLittTableAdapter.MethodAttributeDataAdapter
                         Try
                             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then

@@ -634,11 +634,11 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                     ' from the database only when a sample row exists; otherwise it stays empty.
                     _FineTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    ' Developer and Remote instances are read through a SqlDataAdapter, and Local
+                    ' The SQL Server editions are read through a SqlDataAdapter, and SQLCE
                     ' through a SqlCeDataAdapter. If the adapter is not of the type cast to, an
                     ' InvalidCastException reaches the outer Catch. On a database error the select
                     ' text is logged and the table is left cleared.
-                    If My.Application.InstanceType = DatabaseInstanceType.Developer OrElse My.Application.InstanceType = DatabaseInstanceType.Remote Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim sqlDa As SqlDataAdapter =
                             DirectCast(_FineTableAdapter.MethodAttributeDataAdapter, SqlDataAdapter)
                         Try
@@ -650,7 +650,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                             ExceptionHandling.LogExceptionInHandler(ex, False)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Local Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim sqlCeDa As SqlCeDataAdapter =
                             DirectCast(_FineTableAdapter.MethodAttributeDataAdapter, SqlCeDataAdapter)
                         Try
@@ -685,7 +685,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                 If objFuelConstants.ChangesSaved Then
                     _1000HrTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    If My.Application.InstanceType = DatabaseInstanceType.Developer OrElse My.Application.InstanceType = DatabaseInstanceType.Remote Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim sqlDa As SqlDataAdapter =
                             DirectCast(_1000HrTableAdapter.MethodAttributeDataAdapter, SqlDataAdapter)
                         Try
@@ -697,7 +697,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                             ExceptionHandling.LogExceptionInHandler(ex, False)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Local Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim sqlCeDa As SqlCeDataAdapter =
                             DirectCast(_1000HrTableAdapter.MethodAttributeDataAdapter, SqlCeDataAdapter)
                         Try
@@ -731,7 +731,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                 If objFuelConstants.ChangesSaved Then
                     _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
 
-                    If My.Application.InstanceType = DatabaseInstanceType.Developer OrElse My.Application.InstanceType = DatabaseInstanceType.Remote Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim sqlDa As SqlDataAdapter =
                             DirectCast(_DuffLittTableAdapter.MethodAttributeDataAdapter, SqlDataAdapter)
                         Try
@@ -743,7 +743,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                             ExceptionHandling.LogExceptionInHandler(ex, False)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.Local Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim sqlCeDa As SqlCeDataAdapter =
                             DirectCast(_DuffLittTableAdapter.MethodAttributeDataAdapter, SqlCeDataAdapter)
                         Try

@@ -290,7 +290,7 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                     ' sample row exists; with none, the table stays empty. On a query failure the
                     ' select text is logged and the table is left empty.
                     _SurfaceFuelsVegetationTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                    If My.Application.InstanceType = DatabaseInstanceType.SQLServerCompact Or My.Application.InstanceType = DatabaseInstanceType.SQLServerExpress Then
+                    If My.Application.InstanceType = DatabaseInstanceType.SQLServer Or My.Application.InstanceType = DatabaseInstanceType.SQLServerManyTables Then
                         Dim vSqlDataAdapter As SqlDataAdapter = CType(_SurfaceFuelsVegetationTableAdapter.MethodAttributeDataAdapter, SqlDataAdapter)
                         Try
                             If _SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -301,7 +301,7 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                             LogExceptionInHandler(ex)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLiteInstance Then
+                    ElseIf My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                         Dim ceDataAdapter As SqlCeDataAdapter = CType(_SurfaceFuelsVegetationTableAdapter.MethodAttributeDataAdapter, SqlCeDataAdapter)
                         Try
                             If _SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then

@@ -263,10 +263,9 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
 
                     ' After the constants change, the method rows are cleared and read again from
                     ' the database so the grid shows current data. When there is no sample row
-                    ' nothing is refilled, and only SQL Server, SQL Server Express and SQL Server
-                    ' CE instances get a refill.
+                    ' nothing is refilled.
                     Me._SurfaceFuelsVegetationTableAdapter.MethodAttributeDataTable.Rows.Clear()
-                    If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQL_Server OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQL_Server_Express Then
+                    If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServerManyTables Then
                         Dim sqlAdapter As SqlClient.SqlDataAdapter = CType(Me._SurfaceFuelsVegetationTableAdapter.MethodAttributeDataAdapter, SqlClient.SqlDataAdapter)
                         Try
                             If Me._SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
@@ -279,7 +278,7 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
                             ExceptionHandling.LogExceptionInHandler(sqlExcept, False)
                             Exit Sub
                         End Try
-                    ElseIf My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQL_Server_CE Then
+                    ElseIf My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLCE Then
                         Dim ceAdapter As SqlServerCe.SqlCeDataAdapter = CType(Me._SurfaceFuelsVegetationTableAdapter.MethodAttributeDataAdapter, SqlServerCe.SqlCeDataAdapter)
                         Try
                             If Me._SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then

@@ -145,7 +145,7 @@ Partial Class RegistrationUnit_Selector
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnContinue)
         Me.Controls.Add(Me.pnlRegistrationUnitSelection)
-        If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.Survey_Pro OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.Sql_Server Then
+        If My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServer OrElse My.Application.InstanceType = DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLServerManyTables Then
             Me.Icon = My.Resources.PELTALIN_Icon
         Else
             Me.Icon = My.Resources.PELTALIN_Lite_Icon
