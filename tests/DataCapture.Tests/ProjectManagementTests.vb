@@ -68,7 +68,7 @@ Public Class ProjectManagementTests
     ''' Runs body while a user answers the dialogs it opens: answer gets each form on top that is
     ''' not the test's own window; the texts of forms answer leaves open are kept and closed.
     ''' </summary>
-    Private Shared Function AsUser(ByVal own As Form, ByVal answer As Func(Of Form, Boolean), ByVal body As Action) As List(Of String)
+    Friend Shared Function AsUser(ByVal own As Form, ByVal answer As Func(Of Form, Boolean), ByVal body As Action) As List(Of String)
         Dim messages As New List(Of String)
         Using user As New Timer With {.Interval = 300}
             AddHandler user.Tick, Sub()
@@ -86,7 +86,7 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>Clicks the menu item reached through the given item texts on one of the owner's bars.</summary>
-    Private Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
+    Friend Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
         Dim controls As New List(Of Control) From {owner}
         For index As Integer = 0 To Integer.MaxValue
             If index >= controls.Count Then Exit For
@@ -103,7 +103,7 @@ Public Class ProjectManagementTests
     End Sub
 
     ''' <summary>The Project Management pane as the main window places it: master beside its detail.</summary>
-    Private Shared Function ShowPane(ByVal host As Form) As ProjectManagementMaster
+    Friend Shared Function ShowPane(ByVal host As Form) As ProjectManagementMaster
         Dim split As New SplitContainer With {.Dock = DockStyle.Fill}
         Dim master As New ProjectManagementMaster With {.Dock = DockStyle.Fill}
         Dim header As New TD.Eyefinder.HeaderControl With {.Dock = DockStyle.Fill}

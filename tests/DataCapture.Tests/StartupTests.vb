@@ -45,7 +45,7 @@ Public Class StartupTests
         top.BeginInvoke(New MethodInvoker(AddressOf button.PerformClick))
     End Sub
 
-    Private Shared Function RunStartup(ByVal projectFile As String, Optional ByVal cancelDatabase As Boolean = False) As Boolean
+    Friend Shared Function RunStartup(ByVal projectFile As String, Optional ByVal cancelDatabase As Boolean = False) As Boolean
         Using user As New Timer With {.Interval = 300}
             AddHandler user.Tick, Sub() ActAsUser(projectFile, cancelDatabase)
             user.Start()
@@ -57,7 +57,7 @@ Public Class StartupTests
     ''' Runs a test in a fresh folder that is also the user's settings folder, where the database
     ''' dialog keeps its recent-files list.
     ''' </summary>
-    Private Shared Sub InFreshFolder(ByVal test As Action(Of String))
+    Friend Shared Sub InFreshFolder(ByVal test As Action(Of String))
         Dim folder As String = Path.Combine(Path.GetTempPath(), "DataCaptureStart_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim configHome As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
