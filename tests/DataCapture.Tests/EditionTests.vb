@@ -1,4 +1,5 @@
 Imports System.IO
+Imports PELTALIN.DataCapture.SummaryReports
 Imports Xunit
 Imports App = PELTALIN.DataCapture.My.MyApplication
 
@@ -38,6 +39,31 @@ Public Class EditionTests
                 Assert.True(StartupTests.RunStartup(projectFile))
                 Assert.Equal(chosen, App.gbl_SavedQueriesFolder)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SampleEventReport_OnALocalProject_MarksEachVisitAndLeavesOutTheMethodColumns()
+        ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True)
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "SampleEventReport_" & Guid.NewGuid().ToString("N") & ".csv")
+        ' The user types the file name into the save dialog and presses Save; the report window
+        ' writes the file as it opens.
+        Dim saveAs = Function(top As Form) As Boolean
+                         If TypeOf top Is ReportDisplay Then Return True
+                         Dim all = ReportsTests.Descendants(top)
+                         Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                         If name Is Nothing Then Return False
+                         name.Text = csv
+                         all.OfType(Of Button)().First(Function(b) b.Text.Contains("Save")).PerformClick()
+                         Return True
+                     End Function
+        Using host As New Form With {.Size = New Size(1000, 700)}
+            Dim master = ProjectManagementTests.ShowPane(host)
+            Assert.Equal({"File Saved Successfully!"}, ProjectManagementTests.AsUser(host, saveAs, Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Sample Event Report")))
+            Application.OpenForms.OfType(Of ReportDisplay)().Last().Close()
+        End Using
+        Dim lines() As String = File.ReadAllLines(csv)
+        Assert.Equal("RegistrationUnit_Name,MacroPlot_Name,Multi_PU,SampleEvent_Date,SampleEvent_LegacyMonitoringStatus,ProjectUnit_Name,MonitoringStatus_Name,Protocols,Visited", lines(0))
+        Assert.EndsWith(",""N""", lines(1))
     End Sub
 
 End Class

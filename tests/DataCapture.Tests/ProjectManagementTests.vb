@@ -18,7 +18,7 @@ Public Class ProjectManagementTests
     ''' withUnit adds project unit "Burn 7" with the statuses "PreBurn" and "PostBurn", and
     ''' withVisit its plot "Plot 1" visited on 2020-07-01 under "PreBurn", all saved.
     ''' </summary>
-    Private Shared Function NewProject(Optional ByVal withUnit As Boolean = False, Optional ByVal withVisit As Boolean = False) As PELTALINDataSet
+    Friend Shared Function NewProject(Optional ByVal withUnit As Boolean = False, Optional ByVal withVisit As Boolean = False) As PELTALINDataSet
         Dim file As String = Path.Combine(Path.GetTempPath(), "ProjectManagement_" & Guid.NewGuid().ToString("N") & ".sdf")
         Assert.True(SqlCeTools.CreateDatabase(file))
         Dim info As New SqlCEDatabaseInfoObject(file)

@@ -133,7 +133,7 @@ Public Class ReportsTests
         End Using
     End Sub
 
-    Private Shared Function Descendants(ByVal parent As Control) As List(Of Control)
+    Friend Shared Function Descendants(ByVal parent As Control) As List(Of Control)
         Dim all As New List(Of Control)
         For Each child As Control In parent.Controls
             all.Add(child) : all.AddRange(Descendants(child))
