@@ -21,6 +21,7 @@ Public Class EditionTests
                 Dim chooseFolder = Function(top As Form) As Boolean
                                        Dim tree = top.Controls.OfType(Of TreeView).FirstOrDefault()
                                        If tree Is Nothing Then Return False
+                                       ' Mono's folder tree keeps each node's folder in its RealPath.
                                        Dim realPath = Function(n As TreeNode) CStr(n.GetType().GetProperty("RealPath").GetValue(n)).TrimEnd("/"c) & "/"
                                        Dim node As TreeNode = tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "My Computer")
                                        Do
