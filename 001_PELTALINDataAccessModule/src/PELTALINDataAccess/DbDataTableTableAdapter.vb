@@ -167,6 +167,8 @@ Namespace PELTALINDataAccess
                 End Using
                 _SampleAttributeDataTable.AcceptChanges()
                 _MethodAttributeDataTable.AcceptChanges()
+                ' A later fill of the attribute adapter (a refill) also reads the rows of sample rows saved now.
+                _AttributeAdapter = CreateSelectAdapter(_MethodAttributeDataTable.TableName, _DataInstance.AttributeSampleForeignKeyName, GetSampleDataGUIDS(Of Object)())
                 Return True
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
