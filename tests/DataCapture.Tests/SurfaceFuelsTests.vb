@@ -92,7 +92,10 @@ Public Class SurfaceFuelsTests
                 Dim builder = TryCast(f, FuelConstants_FWD_Builder)
                 If builder Is Nothing Then Return False
                 Type(builder.dtgFuelConstants_FWD, builder.dtgFuelConstants_FWD.NewRowIndex, "FWDFuConSt", name)
-                CType(builder.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
+                Dim ok = CType(builder.Controls.Find("btnSaveAndClose", True)(0), Button)
+                ' The click takes the focus from the grid first, which ends the typing there.
+                ok.Select()
+                ok.PerformClick()
                 Return True
             End Function,
             Sub() ProjectManagementTests.ClickMenu(fine, "FUEL CONSTANTS", "FWD CONSTANTS"))
@@ -121,6 +124,21 @@ Public Class SurfaceFuelsTests
         Dim method = data.ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("73012133-bccc-4fec-81c5-c28cb664b39c"))
         Dim rows = data.DataTableFactory.GetDataTableTableAdapter(data.ProtocolDataInstance, method, Reopened(visit), App.CurrentPELTALINDataInstance).MethodAttributeDataTable
         Assert.Equal({"Oak=3", "Oak=4"}, rows.Select("", "Index").Select(Function(r) r("FWDFuConSt").ToString() & "=" & r("Num").ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub FineFuels_SavedRows_AreShownAgainAfterTheFuelConstantsBuilderSaves()
+        Dim fine = OpenVisit(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(VisitWithSampleProtocols("Surface Fuels - Fine"))
+        MakeConstantSet(fine, "Oak")
+        Dim grid = Descendants(fine).OfType(Of DataGridView)().Single()
+        Pick(grid, grid.NewRowIndex, "FWDFuConSt", "Oak")
+        Type(grid, grid.CurrentCell.RowIndex, "Num", "3")
+        Assert.Empty(ProjectManagementTests.AsUser(fine.FindForm(), Function(f) False, Sub() ProjectManagementTests.ClickMenu(fine, "SAVE")))
+
+        ' Once the builder has saved, the control reads its rows again from the project file.
+        MakeConstantSet(fine, "Pine")
+        Assert.Equal({"Oak=3"}, Shown(grid, "FWDFuConSt", "Num"))
+        fine.FindForm().Close()
     End Sub
 
     <Fact>
