@@ -22,11 +22,13 @@ Namespace WinControls
             If records.Count >= Rows.Count Then CurrentCell = Nothing : Return
             Dim column As Integer = CurrentCell.ColumnIndex
             records.AddNew()
+            Dim record As DataRowView = CType(records.Current, DataRowView)
             ShowRecordsOnce()
-            OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Rows(records.Position)))
-            _AddedRecord = CType(records.Current, DataRowView)
-            _AddedValues = _AddedRecord.Row.ItemArray
-            CurrentCell = Rows(records.Position).Cells(column)
+            Dim row As Integer = records.List.IndexOf(record)
+            OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Rows(row)))
+            _AddedRecord = record
+            _AddedValues = record.Row.ItemArray
+            CurrentCell = Rows(row).Cells(column)
         End Sub
 
         ''' <summary>
