@@ -3,6 +3,8 @@ Imports System.IO
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataCapture
 Imports PELTALIN.DataCapture.WinControls.Species
+Imports PELTALIN.DataCapture.WinForms
+Imports PELTALIN.DataCapture.WinControls.BaseControls
 Imports Xunit
 Imports App = PELTALIN.DataCapture.My.MyApplication
 
@@ -68,6 +70,78 @@ Public Class SpeciesTests
         Assert.Equal("PIPO", pine.LocalSpecies_Symbol)
         Assert.Equal("ponderosa pine", pine.LocalSpecies_CommonName)
         Assert.Equal("Tree", pine.LU_LifeFormRow.LU_LifeForm_Name)
+    End Sub
+
+    <Fact>
+    Public Sub LocalSpeciesGrid_ShowsTheFormattedColumnsOnceTheBuilderIsShown()
+        NewProject()
+        AddFromMasterList("PIPO")
+        Using host As New Form, builder As New LocalSpecies_Builder()
+            host.Controls.Add(builder)
+            host.Show()
+            Application.DoEvents()
+            Dim grid As DataGridView = CType(builder.Controls.Find("dtgLocalSpecies", True)(0), DataGridView)
+            Dim shown = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+            Assert.Equal({"Symbol", "ITIS TSN", "Scientific Name", "Common Name", "Preferred Lifeform", "LifeCycle"}, shown.Select(Function(c) c.HeaderText))
+            Assert.Equal("Tree", grid.Rows(0).Cells(shown(4).Index).FormattedValue)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SpeciesPane_IsBuiltAgainAfterSwitchingAreas()
+        NewProject()
+        Using mainWindow As New DataCaptureBase
+            mainWindow.Show()
+            For Each area As TabPage In {mainWindow.nvpSpeciesManagement, mainWindow.nvpProjectManagement, mainWindow.nvpSpeciesManagement}
+                mainWindow.mainNavigationbar.SelectedTab = area
+                Application.DoEvents()
+            Next
+            Dim builder = mainWindow.uctSpeciesManagementDetail.BuilderControl
+            Assert.IsType(Of LocalSpecies_Builder)(builder)
+            Assert.False(builder.IsDisposed)
+            Assert.True(builder.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportedSpeciesFile_ShowsItsPickListInTheTree_WithNoLoggedError()
+        Dim data As PELTALINDataSet = NewProject()
+        AddFromMasterList("PIPO")
+        Dim pickList = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees", Nothing, Nothing, Nothing, Nothing, App.gbl_RegistrationUnitRow)
+        data.MM_LocalSpecies_SpeciesPickList.AddMM_LocalSpecies_SpeciesPickListRow(pickList, data.LocalSpecies.Single())
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Species_" & Guid.NewGuid().ToString("N") & ".xml")
+        ' The error log the error module writes to, as it named it when first used.
+        Dim errorLog As String = GetType(PELTALIN.ErrorModule.ExceptionHandling).Assembly.GetType("PELTALIN.ErrorModule.FileManagement").GetField("ErrorDirectory", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing).ToString & Reflection.Assembly.GetEntryAssembly().GetName().Name & "Log.txt"
+        Dim logged As Long = If(IO.File.Exists(errorLog), New FileInfo(errorLog).Length, 0)
+        Using mainWindow As New DataCaptureBase
+            mainWindow.Show()
+            mainWindow.mainNavigationbar.SelectedTab = mainWindow.nvpSpeciesManagement
+            Application.DoEvents()
+            AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbExport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
+            ' The file's pick list is new to the project once the project's own is renamed.
+            pickList.SpeciesPickList_Name = "Shrubs"
+            AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbImport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
+            Assert.Equal({"Shrubs", "Trees"}, mainWindow.uctSpeciesManagementMaster.trvSpeciesLists.Nodes.Cast(Of TreeNode).Select(Function(node) node.Text).OrderBy(Function(name) name))
+        End Using
+        Assert.DoesNotContain("An error has occurred", If(IO.File.Exists(errorLog), IO.File.ReadAllText(errorLog).Substring(CInt(logged)), ""))
+    End Sub
+
+    ''' <summary>
+    ''' Runs a menu job as the user does: types the file name into the file dialog it opens and
+    ''' answers OK (or Yes) to its messages.
+    ''' </summary>
+    Private Shared Sub AsUser(ByVal window As Form, ByVal file As String, ByVal job As Action)
+        Using user As New Timer With {.Interval = 200}
+            AddHandler user.Tick, Sub()
+                                      Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                      If top Is window Then Return
+                                      Dim name = FindAll(Of ComboBox)(top).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                      If name IsNot Nothing Then name.Text = file
+                                      FindAll(Of Button)(top).First(Function(b) {"OK", "Yes", "Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+                                  End Sub
+            user.Start()
+            job()
+        End Using
     End Sub
 
     <Fact>

@@ -852,7 +852,7 @@ Namespace Utils
                 displayIdx = displayIdx + 1
 
                 'ITIS_TSN
-                Dim columnName As String = "LSparent_ITIS_TSN"
+                Dim columnName As String = "LSParent_ITIS_TSN" ' the name the species query gives it (Mono finds grid columns by exact case)
                 Dim columnManager As Windows.Forms.DataGridViewColumn = Nothing
                 ' The LSparent columns are looked up by literal name and exist only when the bound
                 ' source carries them. Each one is checked for Nothing, unlike the table columns
@@ -922,6 +922,8 @@ Namespace Utils
                     .Frozen = hasFrozenAfter(DataGrid, .DisplayIndex)
                 End With
                 DataGrid.Columns.Add(preferredLifeFormCombo)
+                RemoveHandler DataGrid.CellFormatting, AddressOf ShowLifeFormName ' a grid may be formatted again
+                AddHandler DataGrid.CellFormatting, AddressOf ShowLifeFormName
                 displayIdx = displayIdx + 1
 
                 'LifeCycle
@@ -935,9 +937,24 @@ Namespace Utils
                 End With
                 displayIdx = displayIdx + 1
 
+                ' Mono orders columns of equal DisplayIndex at random: the shown ones go to the end again, in turn (Mono takes Count as last)
+                For Each shownName As String In {specieslist.LocalSpecies_SymbolColumn.ColumnName, "LSParent_ITIS_TSN", "LSparent_ScientificName", specieslist.LocalSpecies_CommonNameColumn.ColumnName, specieslist.LocalSpecies_PreferedLifeForm_GUIDColumn.ColumnName, specieslist.LocalSpecies_LifeCycleColumn.ColumnName}
+                    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso DataGrid.Columns(shownName) IsNot Nothing Then DataGrid.Columns(shownName).DisplayIndex = DataGrid.Columns.Count
+                Next
+
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
             End Try
+        End Sub
+
+        ''' <summary>
+        ''' Mono's combo cells show the stored value: the preferred life form cells show the life
+        ''' form's name, as the combo column's lookup does under .NET.
+        ''' </summary>
+        Private Sub ShowLifeFormName(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+            If CType(sender, DataGridView).Columns(e.ColumnIndex).Name <> My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.LocalSpecies_PreferedLifeForm_GUIDColumn.ColumnName OrElse Not TypeOf e.Value Is Guid Then Return
+            Dim lifeForm As PELTALINDataAccess.PELTALINDataSet.LU_LifeFormRow = My.Application.CurrentPELTALINDataInstance.DataSet.LU_LifeForm.FindByLU_LifeForm_GUID(CType(e.Value, Guid))
+            If lifeForm IsNot Nothing Then e.Value = lifeForm.LU_LifeForm_Name : e.FormattingApplied = True
         End Sub
 
         Private Sub FormatClassifyGrid(ByRef DataGrid As System.Windows.Forms.DataGridView, ByVal ClassifyTable As System.Data.DataTable)

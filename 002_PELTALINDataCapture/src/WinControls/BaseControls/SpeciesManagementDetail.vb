@@ -556,6 +556,7 @@ Public Class SpeciesManagementDetail
 
                 If pickListGUIDs.Count > 0 Then
                     ctl = GetMasterControl()
+                    If ctl IsNot Nothing Then CType(ctl, SpeciesManagementMaster).ReloadSpeciesPickListTree()
                 End If
             Else
                 MyBase.GetBuilderControl.Cancel_Changes()

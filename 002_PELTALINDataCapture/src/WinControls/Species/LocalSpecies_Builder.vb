@@ -42,6 +42,8 @@ Public Class LocalSpecies_Builder
         Try
             ' Determine that this control has loaded
             _IsControlLoaded = True
+            ' Mono generates the grid's columns anew once the builder is shown: format them again
+            DataGridView_Helpers.FormatGrid(Me.dtgLocalSpecies, My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.TableName, Nothing)
 
             ' initialize the properties tab controls that need to respond to the current row
             RespondToRowChanged()

@@ -68,6 +68,12 @@ Public Class SpeciesPickList_Builder
         End Try
     End Sub
 
+    Private Sub SpeciesPickList_Builder_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' Mono generates the grids' columns anew once the builder is shown: format them again
+        FormatGrid(dtgAvailableSpecies, My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.TableName, Nothing)
+        FormatGrid(dtgAssignedSpecies, My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.TableName, Nothing)
+    End Sub
+
 #Region " Variables "
 
     Private _SpeciesPickListRow As SpeciesPickListRow
