@@ -47,7 +47,8 @@ Friend Class FileManagement
            If Not File.Exists(ErrorDirectory & assemblyname & LogExtension) Then
                MsgBox("No Error Log Found")
            Else
-               Process.Start(ErrorDirectory & assemblyname & LogExtension, "")
+               ' Mono cannot start a document itself: where not on Windows the desktop's opener opens it
+               If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & ErrorLog.FullName & """") Else Process.Start(ErrorDirectory & assemblyname & LogExtension, "")
            End If
        Catch ex As Exception
            ExceptionHandling.LogExceptionInFunction(ex, False)

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports PELTALIN.ClassLibrary.WinControls.MasterDetailPanes
+Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataCapture.WinForms
 Imports Xunit
 Imports App = PELTALIN.DataCapture.My.MyApplication
@@ -85,11 +86,9 @@ Public Class StartupTests
                     closer.Start()
                     mainWindow.Show()
                     Dim masters As AbstractBaseMasterPane() = {mainWindow.uctProjectManagementMaster, mainWindow.uctDataCaptureMaster,
-                        mainWindow.uctFieldCoordinationMaster, mainWindow.uctQueryingMaster, mainWindow.uctAnalysisMaster,
-                        mainWindow.uctSpeciesManagementMaster, mainWindow.uctToolboxMaster}
+                        mainWindow.uctQueryingMaster, mainWindow.uctAnalysisMaster, mainWindow.uctSpeciesManagementMaster, mainWindow.uctToolboxMaster}
                     Dim details As AbstractBaseDetailPane() = {mainWindow.uctProjectManagementDetail, mainWindow.uctDataCaptureDetail,
-                        mainWindow.uctFieldCoordinationDetail, mainWindow.uctQueryingDetail, mainWindow.uctAnalysisDetail,
-                        mainWindow.uctSpeciesManagementDetail, mainWindow.uctToolboxDetail}
+                        mainWindow.uctQueryingDetail, mainWindow.uctAnalysisDetail, mainWindow.uctSpeciesManagementDetail, mainWindow.uctToolboxDetail}
                     For index As Integer = 0 To masters.Length - 1
                         Assert.Same(details(index), masters(index).BuddyDetailControl)
                         Assert.Same(mainWindow.mainNavigationbar.TabPages(index), masters(index).Parent)
@@ -98,13 +97,105 @@ Public Class StartupTests
                     Assert.Same(mainWindow.uctQueryingMaster, mainWindow.uctQueryingDetail.getQueryingMaster())
                     ' Only the selected area's detail pane shows; switching areas swaps it.
                     Assert.True(mainWindow.uctProjectManagementDetail.Visible)
-                    mainWindow.mainNavigationbar.SelectedIndex = 3
+                    mainWindow.mainNavigationbar.SelectedTab = mainWindow.nvpQuerying
                     Application.DoEvents()
                     Assert.True(mainWindow.uctQueryingDetail.Visible)
                     Assert.False(mainWindow.uctProjectManagementDetail.Visible)
                     mainWindow.Close()
                 End Using
             End Sub)
+    End Sub
+
+    ''' <summary>Starts on a new local project and runs the test on its main window, shown.</summary>
+    Private Shared Sub OnMainWindow(ByVal test As Action(Of DataCaptureBase, String))
+        InFreshFolder(
+            Sub(folder)
+                Assert.True(RunStartup(Path.Combine(folder, "project.sdf")))
+                Using mainWindow As New DataCaptureBase
+                    mainWindow.Show()
+                    test(mainWindow, folder)
+                    mainWindow.Close()
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowOnALocalProject_HasNoFieldCoordinationArea()
+        OnMainWindow(
+            Sub(mainWindow, folder)
+                Assert.DoesNotContain(mainWindow.nvpFieldCoordination, mainWindow.mainNavigationbar.TabPages.Cast(Of TabPage))
+                Assert.Null(mainWindow.uctFieldCoordinationDetail)
+                Assert.Equal(mainWindow.mainNavigationbar.TabPages.Count, mainWindow.hdcDetail.Controls.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ViewErrorLog_HandsTheLogToTheDesktopsOpener()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        OnMainWindow(
+            Sub(mainWindow, folder)
+                ' Stands in for the desktop's opener (xdg-open): it writes down the file it was given.
+                Dim opened As String = IO.Path.Combine(folder, "opened")
+                File.WriteAllText(IO.Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
+                Process.Start("chmod", "+x " & IO.Path.Combine(folder, "xdg-open")).WaitForExit()
+                Environment.SetEnvironmentVariable("PATH", folder & ":" & path)
+                PELTALIN.ErrorModule.ExceptionHandling.LogWarning("Logged before the log is viewed")
+                mainWindow.mnuErrorLog.PerformClick()
+                For wait As Integer = 1 To 50
+                    If File.Exists(opened) AndAlso File.ReadAllText(opened) <> "" Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+                Assert.Contains("Logged before the log is viewed", File.ReadAllText(File.ReadAllText(opened).Trim()))
+            End Sub)
+        Environment.SetEnvironmentVariable("PATH", path)
+    End Sub
+
+    <Fact>
+    Public Sub DebugWindowItem_ShowsTheWindowTheDebugLinesGoTo()
+        OnMainWindow(
+            Sub(mainWindow, folder)
+                mainWindow.mnuDebugWindow.PerformClick()
+                PELTALIN.ClassLibrary.WinForms.DebugWindow.AddDebugLine("Show Opening Dropdown")
+                Dim debugWindow As Form = PELTALIN.ClassLibrary.WinForms.DebugWindow.frmDebugForm
+                Assert.True(debugWindow.Visible)
+                Assert.StartsWith("Show Opening Dropdown", debugWindow.Controls(0).Text)
+                debugWindow.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseBackupAndDeleteUsers_AreOfferedOnTheServerEditionsOnly()
+        OnMainWindow(
+            Sub(mainWindow, folder)
+                Assert.False(mainWindow.mnuBackupDatabase.Available)
+                Assert.False(mainWindow.mnuDeleteUsers.Available)
+            End Sub)
+        ' A server edition's database, as the start-up makes it from the settings (no server runs here).
+        Dim databases As New DataTable
+        For Each columnName As String In {"name", "db_size", "owner", "created", "status", "compatibility_level"}
+            databases.Columns.Add(columnName)
+        Next
+        App.gbl_SqlDatabaseInfoObject = New SqlDatabaseInfoObject(databases.Rows.Add("Monitoring"), "Data Source=server;Initial Catalog=Monitoring")
+        App.InstanceType = DatabaseInstanceType.SQLServer
+        Try
+            Using mainWindow As New DataCaptureBase, user As New Timer With {.Interval = 300}
+                mainWindow.Show()
+                Dim shown As New List(Of String)
+                AddHandler user.Tick, Sub()
+                                          Dim top As Form = Application.OpenForms.Cast(Of Form).Last()
+                                          If top Is mainWindow Then Return
+                                          Dim name As Control() = top.Controls.Find("txtDatabaseName", True)
+                                          shown.Add(top.Text & ": " & If(name.Length > 0, name(0).Text, CType(top.GetType().GetField("_DatabaseInformation", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(top), IDatabaseInfoObject).DatabaseName))
+                                          top.Close()
+                                      End Sub
+                user.Start()
+                mainWindow.mnuBackupDatabase.PerformClick()
+                mainWindow.mnuDeleteUsers.PerformClick()
+                Assert.Equal({"DatabaseBackup: Monitoring", "Delete Users: Monitoring"}, shown)
+            End Using
+        Finally
+            App.InstanceType = DatabaseInstanceType.SQLCE
+        End Try
     End Sub
 
     <Fact>

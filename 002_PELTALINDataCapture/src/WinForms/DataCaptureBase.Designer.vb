@@ -26,7 +26,10 @@ Partial Class DataCaptureBase
         Me.mnuMain = New System.Windows.Forms.MenuStrip
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuOpenDatabase = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuBackupDatabase = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuDeleteUsers = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuErrorLog = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuDebugWindow = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
@@ -57,7 +60,7 @@ Partial Class DataCaptureBase
         '
         'mnuFile
         '
-        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOpenDatabase, Me.mnuErrorLog, Me.mnuExit})
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOpenDatabase, Me.mnuBackupDatabase, Me.mnuDeleteUsers, Me.mnuErrorLog, Me.mnuDebugWindow, Me.mnuExit})
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Text = "&File"
         '
@@ -66,10 +69,25 @@ Partial Class DataCaptureBase
         Me.mnuOpenDatabase.Name = "mnuOpenDatabase"
         Me.mnuOpenDatabase.Text = "&Open Project Database..."
         '
+        'mnuBackupDatabase
+        '
+        Me.mnuBackupDatabase.Name = "mnuBackupDatabase"
+        Me.mnuBackupDatabase.Text = "&Back Up Database..."
+        '
+        'mnuDeleteUsers
+        '
+        Me.mnuDeleteUsers.Name = "mnuDeleteUsers"
+        Me.mnuDeleteUsers.Text = "&Delete Database Users..."
+        '
         'mnuErrorLog
         '
         Me.mnuErrorLog.Name = "mnuErrorLog"
         Me.mnuErrorLog.Text = "View &Error Log"
+        '
+        'mnuDebugWindow
+        '
+        Me.mnuDebugWindow.Name = "mnuDebugWindow"
+        Me.mnuDebugWindow.Text = "Debug &Window"
         '
         'mnuExit
         '
@@ -186,7 +204,10 @@ Partial Class DataCaptureBase
     Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuOpenDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBackupDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteUsers As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuErrorLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDebugWindow As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem

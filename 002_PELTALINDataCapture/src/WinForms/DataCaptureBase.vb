@@ -20,9 +20,15 @@ Public Class DataCaptureBase
     Public Sub New()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Mono's split container holds Panel2 first; SpeciesManagementDetail.GetMasterControl looks in the first
+        spcMain.Controls.SetChildIndex(spcMain.Panel1, 0)
         Try
             If My.Application.InstanceType = DatabaseInstanceType.SQLCE Then
                 Me.Icon = My.Resources.PELTALIN_Lite_Icon
+                ' Backing up and deleting database users work on a server database only.
+                mnuBackupDatabase.Available = False : mnuDeleteUsers.Available = False
+                ' Field Coordination (004) works on the SQL Server data instance only.
+                mainNavigationbar.TabPages.Remove(nvpFieldCoordination)
             Else
                 Me.Icon = My.Resources.PELTALIN_Icon
             End If
@@ -39,15 +45,15 @@ Public Class DataCaptureBase
     Private Sub CreatePanes()
         uctProjectManagementMaster = New ProjectManagementMaster : uctProjectManagementDetail = New ProjectManagementDetail
         uctDataCaptureMaster = New DataCaptureMaster : uctDataCaptureDetail = New DataCaptureDetail
-        uctFieldCoordinationMaster = New FieldCoordinationMaster : uctFieldCoordinationDetail = New FieldCoordinationDetail
+        If mainNavigationbar.TabPages.Contains(nvpFieldCoordination) Then uctFieldCoordinationMaster = New FieldCoordinationMaster : uctFieldCoordinationDetail = New FieldCoordinationDetail
         uctQueryingMaster = New QueryingMaster : uctQueryingDetail = New QueryingDetail
         uctAnalysisMaster = New AnalysisMaster : uctAnalysisDetail = New AnalysisDetail
         uctSpeciesManagementMaster = New SpeciesManagementMaster : uctSpeciesManagementDetail = New SpeciesManagementDetail
         uctToolboxMaster = New ToolboxMaster : uctToolboxDetail = New ToolboxDetail
         _Masters = New AbstractBaseMasterPane() {uctProjectManagementMaster, uctDataCaptureMaster, uctFieldCoordinationMaster, _
-            uctQueryingMaster, uctAnalysisMaster, uctSpeciesManagementMaster, uctToolboxMaster}
+            uctQueryingMaster, uctAnalysisMaster, uctSpeciesManagementMaster, uctToolboxMaster}.Where(Function(pane) pane IsNot Nothing).ToArray()
         _Details = New AbstractBaseDetailPane() {uctProjectManagementDetail, uctDataCaptureDetail, uctFieldCoordinationDetail, _
-            uctQueryingDetail, uctAnalysisDetail, uctSpeciesManagementDetail, uctToolboxDetail}
+            uctQueryingDetail, uctAnalysisDetail, uctSpeciesManagementDetail, uctToolboxDetail}.Where(Function(pane) pane IsNot Nothing).ToArray()
 
         Me.Text = My.Application.gbl_CurrentSolutionName
         If My.Application.gbl_RegistrationUnitRow IsNot Nothing Then Me.Text &= " | " & My.Application.gbl_RegistrationUnitRow.RegistrationUnit_Name
@@ -99,6 +105,8 @@ Public Class DataCaptureBase
             ShowDetail(mainNavigationbar.SelectedIndex)
             ' The Data Entry tree shows the plots and visits added in the other areas meanwhile.
             If mainNavigationbar.SelectedTab Is nvpDataCapture Then uctDataCaptureMaster.ReloadProjectNavigationTree()
+            ' Leaving the species area disposed its builder (VerifySwitch): the master shows it again.
+            If mainNavigationbar.SelectedTab Is nvpSpeciesManagement AndAlso uctSpeciesManagementDetail.BuilderControl Is Nothing Then uctSpeciesManagementMaster.ReSelect()
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
         End Try
@@ -145,6 +153,27 @@ Public Class DataCaptureBase
 
     Private Sub mnuErrorLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuErrorLog.Click
         ExceptionHandling.OpenLogFileInDefaultViewer(My.Application.Info.AssemblyName)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the window the controls' AddDebugLine calls write to.
+    ''' </summary>
+    Private Sub mnuDebugWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDebugWindow.Click
+        ClassLibrary.WinForms.DebugWindow.initialize()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the server database's backup or delete-users dialog, after the item clicked.
+    ''' </summary>
+    Private Sub mnuDatabaseTool_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBackupDatabase.Click, mnuDeleteUsers.Click
+        Try
+            Using tool As Form = If(sender Is mnuBackupDatabase, CType(New DataAccessModule.WinForms.DatabaseBackup(My.Application.gbl_SqlDatabaseInfoObject), Form), _
+                                    New DataAccessModule.WinForms.DatabaseDeleteUsers(My.Application.gbl_SqlDatabaseInfoObject))
+                tool.ShowDialog(Me)
+            End Using
+        Catch ex As Exception
+            ExceptionHandling.LogExceptionInHandler(ex, False)
+        End Try
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click

@@ -482,7 +482,8 @@ Public Class MetaData_Builder
                 ' Opens the path with the application associated with it. A missing file or one
                 ' with no associated application raises Win32Exception, reported below as not
                 ' found.
-                System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+                ' Mono cannot start a document itself: where not on Windows the desktop's opener opens it
+                If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & e.Link.LinkData.ToString() & """") Else System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
             End If
         Catch Win32Ex As System.ComponentModel.Win32Exception
             MsgBox("File '" & Me.txtHyperlink.Text & "' Not Found.     ", MsgBoxStyle.Exclamation, "Document Hyperlink Error")

@@ -82,7 +82,8 @@ Public Class TextBoxLinkLabelAttributeControl
                 ' Process.Start reads the path from e.Link.LinkData, so it is stored here first.
                 lnklblPhotoID.Links(0).LinkData = txtAttributeText.Text
                 lnklblPhotoID.LinkVisited = True
-                Process.Start(e.Link.LinkData.ToString)
+                ' Mono cannot start a document itself: where not on Windows the desktop's opener opens it
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & e.Link.LinkData.ToString & """") Else Process.Start(e.Link.LinkData.ToString)
             End If
         Catch ex As System.ComponentModel.Win32Exception
             MsgBox("File '" & txtAttributeText.Text & "' Not Found.     ", MsgBoxStyle.Exclamation, "Photo Hyperlink Error")
