@@ -56,6 +56,10 @@ Public Class AttributeDataColumn
 
     Private _AttributeRow As DataRow
 
+    ''' <summary>Used by DataTable copies (Clone, Copy, DataView.ToTable), which create each column by its type.</summary>
+    Public Sub New()
+    End Sub
+
     Public Sub New(ByVal attributeRow As DataRow, ByVal columnName As String, ByVal dataType As Type)
         MyBase.New(columnName, dataType)
         _AttributeRow = attributeRow

@@ -144,4 +144,204 @@ Public Class DataEntryTests
         again.FindForm().Close()
     End Sub
 
+    ''' <summary>
+    ''' Data\sample.pmd (the protocols the dedicated tabs are made for) imported as Project
+    ''' Management, Utilities, Import Protocols imports it: the file named in its dialog, Yes to its
+    ''' question. The visit is given the named protocols.
+    ''' </summary>
+    Private Shared Sub ImportSampleProtocols(ByVal visit As PELTALINDataSet.SampleEventRow, ByVal ParamArray protocols As String())
+        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DataEntryTests).Assembly.Location), "Data", "sample.pmd")
+        Using host As New Form
+            Dim master = ProjectManagementTests.ShowPane(host)
+            ProjectManagementTests.AsUser(host,
+                Function(f)
+                    Dim all = Descendants(f).ToList()
+                    Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                    If name IsNot Nothing Then name.Text = file
+                    Dim button = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = If(name Is Nothing, "Yes", "Open"))
+                    If button IsNot Nothing Then button.PerformClick()
+                    Return button IsNot Nothing
+                End Function,
+                Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Import Protocols"))
+        End Using
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        For Each protocol In App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.Protocol.Where(Function(p) protocols.Contains(p.Protocol_Name))
+            data.MM_SampleEvent_Protocol.AddMM_SampleEvent_ProtocolRow(visit, protocol.Protocol_GUID)
+        Next
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+    End Sub
+
+    ''' <summary>The visit opened in the Data Entry pane, with the tab of the given entry control chosen.</summary>
+    Private Shared Function OpenTab(Of T As Control)(ByVal visit As PELTALINDataSet.SampleEventRow) As T
+        Dim detail As New DataCaptureDetail With {.Dock = DockStyle.Fill}
+        Dim host As New Form With {.Tag = "host"}
+        host.Controls.Add(detail)
+        host.Show()
+        Assert.True(detail.EditElement(App.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(visit.SampleEvent_GUID)))
+        Return ChooseTab(Of T)(host)
+    End Function
+
+    Private Shared Function ChooseTab(Of T As Control)(ByVal host As Form) As T
+        Dim entry = Descendants(host).OfType(Of T)().Single()
+        CType(entry.Parent.Parent, TabControl).SelectedTab = CType(entry.Parent, TabPage)
+        Application.DoEvents()
+        Return entry
+    End Function
+
+    ''' <summary>The project file read again, as the next start of the program reads it.</summary>
+    Private Shared Sub ReopenProject()
+        App.CurrentPELTALINDataInstance = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True)
+    End Sub
+
+    ''' <summary>The box of the attribute with the given field name.</summary>
+    Private Shared Function Box(ByVal entry As Control, ByVal field As String) As Control
+        Return Descendants(entry).OfType(Of PELTALIN.ClassLibrary.WinControls.MethodEntryControls.AttributeControls.AbstractAttributeControl)().Single(Function(b) b.SetFieldName = field).BoundControl
+    End Function
+
+    ''' <summary>Enters the box (which starts the record) and types the text into it.</summary>
+    Private Shared Sub TypeInto(ByVal entry As Control, ByVal field As String, ByVal text As String)
+        Box(entry, field).Focus()
+        Application.DoEvents()
+        ProjectManagementTests.Type(Box(entry, field), text)
+    End Sub
+
+    Private Shared Function GridTable(ByVal panel As Control) As DataTable
+        Return CType(CType(Descendants(panel).OfType(Of DataGridView)().Single().DataSource, BindingSource).DataSource, DataTable)
+    End Function
+
+    ''' <summary>The rows of the grid in the panel, each as its fields' values joined by "=".</summary>
+    Private Shared Function ShownRows(ByVal panel As Control, ByVal ParamArray fields As String()) As IEnumerable(Of String)
+        Return GridTable(panel).DefaultView.Cast(Of DataRowView)().Select(Function(r) String.Join("=", fields.Select(Function(f) r(f).ToString())))
+    End Function
+
+    <Fact>
+    Public Sub TreeDataTab_OfALocalProject_SavesTwoTreesThatShowWhenTheVisitIsOpenedAgain()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Tree Data")
+        AnsweringMessages(
+            Sub()
+                Dim trees = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_TreeDataProtocolMethodEntryControl)(visit)
+                Dim table = GridTable(trees.pnlIndividuals)
+                For Each values In {New Object() {1, "pine"}, New Object() {2, "fir"}}
+                    Dim row As DataRow = table.NewRow()
+                    row("Num") = values(0) : row("Note") = values(1)
+                    table.Rows.Add(row)
+                Next
+                ProjectManagementTests.ClickMenu(trees, "SAVE")
+                Assert.False(trees.HasChanges())
+                trees.FindForm().Close()
+
+                ReopenProject()
+                Dim again = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_TreeDataProtocolMethodEntryControl)(visit)
+                ' Under Mono the grid's pending new-record row is also saved, as an empty row (item 5 of the issue).
+                Assert.Equal({"1=pine", "2=fir"}, ShownRows(again.pnlIndividuals, "Num", "Note").Where(Function(r) r <> "="))
+                again.FindForm().Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PlotDescription_ValuesSaved_ShowWhenTheVisitIsOpenedAgain()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Plot Description")
+        AnsweringMessages(
+            Sub()
+                Dim plot = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PlotDescriptionProtocolEntryControl)(visit)
+                ' A field of the visit (sample attribute) and one of the plot's description (method attribute).
+                TypeInto(plot, "F_76EC7B1F", "North slope")
+                TypeInto(plot, "F_BFD0AC86", "Granite")
+                ProjectManagementTests.ClickMenu(plot, "SAVE")
+                Assert.False(plot.HasChanges())
+                plot.FindForm().Close()
+
+                ReopenProject()
+                Dim again = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PlotDescriptionProtocolEntryControl)(visit)
+                Assert.Equal("North slope", Box(again, "F_76EC7B1F").Text)
+                Assert.Equal("Granite", Box(again, "F_BFD0AC86").Text)
+                Assert.True(again.chkVisited.Checked)
+                again.FindForm().Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PhotosAndFixedAreaLogs_RowsSaved_ShowWhenTheVisitIsOpenedAgain()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Photos", "Fixed Area Logs")
+        ' A CWD fuel constant set and two logs that use it, saved as the fuel constants builder and
+        ' the Fixed Area Logs tab save them.
+        App.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.AddFuelConstants_CWDRow("Default", 0.4, 0.4, 0.4, 0.4, 0.3)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateFuelConstantsCWD())
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
+        Dim logs = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, pm.DataSet.Method.Single(Function(m) m.Method_Name = "Fixed Area Logs"), visit, App.CurrentPELTALINDataInstance)
+        For Each values In {New Object() {1, "charred"}, New Object() {2, "sound"}}
+            Dim row As DataRow = logs.MethodAttributeDataTable.NewRow()
+            row("CWDFuConSt") = "Default" : row("Num") = values(0) : row("Note") = values(1)
+            logs.MethodAttributeDataTable.Rows.Add(row)
+        Next
+        Assert.True(logs.updateDataTables())
+        AnsweringMessages(
+            Sub()
+                Dim photos = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PhotoProtocolEntryControl)(visit)
+                TypeInto(photos, "F_9FCA90A2", "Looking north")
+                ProjectManagementTests.ClickMenu(photos, "SAVE")
+                Assert.False(photos.HasChanges())
+                photos.FindForm().Close()
+
+                ReopenProject()
+                Dim again = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PhotoProtocolEntryControl)(visit)
+                Assert.Equal("Looking north", Box(again, "F_9FCA90A2").Text)
+                Dim logsAgain = ChooseTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_FALogsProtocolEntryControl)(again.FindForm())
+                Assert.Equal({"Default=1=charred", "Default=2=sound"}, ShownRows(logsAgain.pnlSurfaceFuelsVegMethAttr, "CWDFuConSt", "Num", "Note"))
+                again.FindForm().Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CopyFromPreviousVisit_GivesTheNewVisitTheProtocolItsSampleRowAndTrees()
+        Dim data = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True)
+        Dim previous = data.SampleEvent.Single()
+        ImportSampleProtocols(previous, "Tree Data")
+        ' Two trees of the previous visit, saved as its Tree Data tab saves them.
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
+        Dim individuals = pm.DataSet.Method.Single(Function(m) m.Method_Name = "Tree Data - Individual")
+        Dim trees = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, individuals, previous, App.CurrentPELTALINDataInstance)
+        For Each tree As Integer In {1, 2}
+            Dim row As DataRow = trees.MethodAttributeDataTable.NewRow()
+            row("Num") = tree
+            trees.MethodAttributeDataTable.Rows.Add(row)
+        Next
+        Assert.True(trees.updateDataTables())
+
+        Using host As New Form
+            Dim master = ProjectManagementTests.ShowPane(host)
+            Dim unitNode = CType(master.trvProjectNavigation.Nodes(0), PELTALIN.DataCapture.WinControls.TreeNodes.ProjectUnitNode)
+            unitNode.CheckNode()
+            master.trvProjectNavigation.SelectedNode = unitNode.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Plot 1")
+            ProjectManagementTests.ClickMenu(master, "New", "Sample Event")
+            Dim visit = CType(ProjectManagementTests.Detail(master).BuilderControl, PELTALIN.DataCapture.WinControls.SampleEvent.SampleEvents_Builder)
+            visit.cboAssignedMonitoringStatus.SelectedItem = visit.cboAssignedMonitoringStatus.Items.OfType(Of PELTALINDataSet.MonitoringStatusRow).First(Function(i) i.MonitoringStatus_Name = "PostBurn")
+            Dim messages = ProjectManagementTests.AsUser(host,
+                Function(f)
+                    Dim visits = TryCast(f, PELTALIN.DataCapture.PreviousSampleEvents)
+                    If visits IsNot Nothing Then
+                        visits.pnlSampleEvents.Controls.OfType(Of RadioButton)().Single().PerformClick()
+                        visits.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
+                        Return True
+                    End If
+                    Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    If yes IsNot Nothing Then yes.PerformClick()
+                    Return yes IsNot Nothing
+                End Function,
+                Sub() ProjectManagementTests.ClickMenu(visit, "Copy Protocol/Tree Data From Previous Visit"))
+            Assert.Empty(messages)
+        End Using
+
+        ReopenProject()
+        Dim saved As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        Dim copy = saved.SampleEvent.Single(Function(v) v.SampleEvent_GUID <> previous.SampleEvent_GUID)
+        Assert.Equal({"Tree Data"}, saved.MM_SampleEvent_Protocol.Where(Function(l) l.MM_SampleEvent_GUID = copy.SampleEvent_GUID).Select(Function(l) pm.DataSet.Protocol.FindByProtocol_GUID(l.MM_Protocol_GUID).Protocol_Name))
+        Dim copied = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(App.CurrentPELTALINDataInstance.ProtocolDataInstance, individuals, copy, App.CurrentPELTALINDataInstance)
+        Assert.Equal(1, copied.SampleAttributeDataTable.Rows.Count)
+        Assert.Equal({1, 2}, copied.MethodAttributeDataTable.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Num"))).OrderBy(Function(n) n))
+    End Sub
+
 End Class

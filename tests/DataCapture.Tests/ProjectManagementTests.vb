@@ -18,7 +18,7 @@ Public Class ProjectManagementTests
     ''' withUnit adds project unit "Burn 7" with the statuses "PreBurn" and "PostBurn", and
     ''' withVisit its plot "Plot 1" visited on 2020-07-01 under "PreBurn", all saved.
     ''' </summary>
-    Private Shared Function NewProject(Optional ByVal withUnit As Boolean = False, Optional ByVal withVisit As Boolean = False) As PELTALINDataSet
+    Friend Shared Function NewProject(Optional ByVal withUnit As Boolean = False, Optional ByVal withVisit As Boolean = False) As PELTALINDataSet
         Dim file As String = Path.Combine(Path.GetTempPath(), "ProjectManagement_" & Guid.NewGuid().ToString("N") & ".sdf")
         Assert.True(SqlCeTools.CreateDatabase(file))
         Dim info As New SqlCEDatabaseInfoObject(file)
@@ -60,7 +60,7 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>The project as another start of the program reads it from the file.</summary>
-    Private Shared Function Reopened() As PELTALINDataSet
+    Friend Shared Function Reopened() As PELTALINDataSet
         Return DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True).DataSet
     End Function
 
@@ -68,7 +68,7 @@ Public Class ProjectManagementTests
     ''' Runs body while a user answers the dialogs it opens: answer gets each form on top that is
     ''' not the test's own window; the texts of forms answer leaves open are kept and closed.
     ''' </summary>
-    Private Shared Function AsUser(ByVal own As Form, ByVal answer As Func(Of Form, Boolean), ByVal body As Action) As List(Of String)
+    Friend Shared Function AsUser(ByVal own As Form, ByVal answer As Func(Of Form, Boolean), ByVal body As Action) As List(Of String)
         Dim messages As New List(Of String)
         Using user As New Timer With {.Interval = 300}
             AddHandler user.Tick, Sub()
@@ -86,7 +86,7 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>Clicks the menu item reached through the given item texts on one of the owner's bars.</summary>
-    Private Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
+    Friend Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
         Dim controls As New List(Of Control) From {owner}
         For index As Integer = 0 To Integer.MaxValue
             If index >= controls.Count Then Exit For
@@ -103,7 +103,7 @@ Public Class ProjectManagementTests
     End Sub
 
     ''' <summary>The Project Management pane as the main window places it: master beside its detail.</summary>
-    Private Shared Function ShowPane(ByVal host As Form) As ProjectManagementMaster
+    Friend Shared Function ShowPane(ByVal host As Form) As ProjectManagementMaster
         Dim split As New SplitContainer With {.Dock = DockStyle.Fill}
         Dim master As New ProjectManagementMaster With {.Dock = DockStyle.Fill}
         Dim header As New TD.Eyefinder.HeaderControl With {.Dock = DockStyle.Fill}
@@ -120,14 +120,14 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>Types into a bound box and leaves it, so its value reaches the row.</summary>
-    Private Shared Sub Type(ByVal box As Control, ByVal text As String)
+    Friend Shared Sub Type(ByVal box As Control, ByVal text As String)
         box.Text = text
         For Each binding As Binding In box.DataBindings
             binding.WriteValue()
         Next
     End Sub
 
-    Private Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
+    Friend Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
         Return CType(master.BuddyDetailControl, ProjectManagementDetail)
     End Function
 

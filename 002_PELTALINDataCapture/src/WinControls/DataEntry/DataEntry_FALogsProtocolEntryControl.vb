@@ -198,7 +198,8 @@ Public Class DataEntry_FALogsProtocolEntryControl
     Private Sub _FALogsSampleBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles _FALogsSampleBindingSource.ListChanged
 
         'Populate form when a new row has been added to the sample table
-        If TypeOf Me._FALogsSampleBindingSource.Current Is System.Data.DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If Me._FALogsSampleBindingSource.Position >= 0 AndAlso TypeOf Me._FALogsSampleBindingSource.Current Is System.Data.DataRowView Then
 
             ' DBNull shows as Indeterminate, which CheckStateChanged labels "Null". Setting the
             ' check state raises CheckStateChanged, which ends the current edit.

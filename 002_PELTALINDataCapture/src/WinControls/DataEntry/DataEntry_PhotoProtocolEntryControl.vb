@@ -577,7 +577,8 @@ Public Class DataEntry_PhotoProtocolEntryControl
 
         ' When the list is empty, Current is Nothing, and the checkbox keeps whatever state it
         ' had.
-        If TypeOf _PhotoSampleBindingSource.Current Is DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If _PhotoSampleBindingSource.Position >= 0 AndAlso TypeOf _PhotoSampleBindingSource.Current Is DataRowView Then
             If IsDBNull(CType(_PhotoSampleBindingSource.Current, DataRowView).Item("Visited")) Then
                 Me.chkVisited.CheckState = CheckState.Indeterminate
             Else

@@ -23,7 +23,8 @@ Partial Public Class DataEntry_PlotDescriptionProtocolEntryControl
         ' The current item can be Nothing or not a row when the list is empty, so the checkbox is
         ' only synced from a real row. A DBNull value for Visited shows as the indeterminate
         ' state.
-        If TypeOf _PDInfoSampleBindingSource.Current Is DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If _PDInfoSampleBindingSource.Position >= 0 AndAlso TypeOf _PDInfoSampleBindingSource.Current Is DataRowView Then
             If IsDBNull(DirectCast(_PDInfoSampleBindingSource.Current, DataRowView)("Visited")) Then
                 Me.chkVisited.CheckState = CheckState.Indeterminate
             Else

@@ -208,7 +208,8 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
 
         ' set the checked state of the chkVisited checkbox to the value of the "Visited" field
         ' of the _1000HrSampleBindingSource's current item.
-        If Me._1000HrSampleBindingSource.Current Is Nothing = False AndAlso TypeOf Me._1000HrSampleBindingSource.Current Is System.Data.DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If Me._1000HrSampleBindingSource.Position >= 0 AndAlso Me._1000HrSampleBindingSource.Current Is Nothing = False AndAlso TypeOf Me._1000HrSampleBindingSource.Current Is System.Data.DataRowView Then
             ' A DBNull Visited shows as the indeterminate state, which CheckStateChanged labels
             ' "Null". Setting the state here raises CheckStateChanged, which calls EndEdit on the
             ' binding source.

@@ -370,7 +370,8 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
     Private Sub _FinesampleBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles _FineSampleBindingSource.ListChanged
 
         ' A DBNull Visited value shows as Indeterminate, which sets the checkbox text to Null.
-        If Me._FineSampleBindingSource.Current IsNot Nothing AndAlso TypeOf Me._FineSampleBindingSource.Current Is DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If Me._FineSampleBindingSource.Position >= 0 AndAlso Me._FineSampleBindingSource.Current IsNot Nothing AndAlso TypeOf Me._FineSampleBindingSource.Current Is DataRowView Then
             If IsDBNull(CType(Me._FineSampleBindingSource.Current, DataRowView)("Visited")) Then
                 Me.chkVisited.CheckState = CheckState.Indeterminate
             Else

@@ -28,7 +28,7 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
     Private _DiameterMethodRow As PMDataSet.MethodRow
     Private _HeightTableAdapter As DataTableTableAdapter
     Private _HeightMethodRow As PMDataSet.MethodRow
-    Private _Connection As SqlClient.SqlConnection
+    Private _Connection As IDbConnection
 #End Region
 
     ''' <summary>
@@ -36,7 +36,7 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
     ''' Load. InitializeComponent must run before the toolbar items are touched. Exceptions here are
     ''' logged and not rethrown, so construction still returns a control.
     ''' </summary>
-    Public Sub New(ByVal SampleElementRow As PELTALINDataSet.SampleEventRow, ByVal connection As SqlClient.SqlConnection)
+    Public Sub New(ByVal SampleElementRow As PELTALINDataSet.SampleEventRow, ByVal connection As IDbConnection)
         MyBase.New(New DataSet())
 
         ' This call is required by the Windows Form Designer.

@@ -16,9 +16,9 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
     Private _DiameterMethodRow As MethodRow
     Private _HeightTableAdapter As PELTALIN.DataAccessModule.PELTALINDataAccess.DataTableTableAdapter
     Private _HeightMethodRow As MethodRow
-    Private _Connection As System.Data.SqlClient.SqlConnection
+    Private _Connection As IDbConnection
 
-    Public Sub New(ByVal SampleElementRow As PELTALIN.DataAccessModule.PELTALINDataAccess.PELTALINDataSet.SampleEventRow, ByVal connection As System.Data.SqlClient.SqlConnection)
+    Public Sub New(ByVal SampleElementRow As PELTALIN.DataAccessModule.PELTALINDataAccess.PELTALINDataSet.SampleEventRow, ByVal connection As IDbConnection)
         ' The base control gets a new, empty DataSet.
         MyBase.New(New DataSet)
         Me.InitializeComponent()
@@ -294,7 +294,8 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
     ''' Nothing changes when the source has no current DataRowView.
     ''' </summary>
     Private Sub _IndividualSampleBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles _IndividualSampleBindingSource.ListChanged
-        If TypeOf (_IndividualSampleBindingSource.Current) Is DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If _IndividualSampleBindingSource.Position >= 0 AndAlso TypeOf (_IndividualSampleBindingSource.Current) Is DataRowView Then
             If IsDBNull(CType(_IndividualSampleBindingSource.Current(), DataRowView)("Visited")) Then
                 chkVisited.CheckState = CheckState.Indeterminate
             Else
@@ -317,7 +318,8 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
     End Sub
 
     Private Sub _DiameterSampleBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles _DiameterSampleBindingSource.ListChanged
-        If TypeOf (_DiameterSampleBindingSource.Current) Is DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If _DiameterSampleBindingSource.Position >= 0 AndAlso TypeOf (_DiameterSampleBindingSource.Current) Is DataRowView Then
             If IsDBNull(CType(_DiameterSampleBindingSource.Current(), DataRowView)("Visited")) Then
                 chkVisited.CheckState = CheckState.Indeterminate
             Else
@@ -337,7 +339,8 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
     End Sub
 
     Private Sub _HeightSampleBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles _HeightSampleBindingSource.ListChanged
-        If TypeOf (_HeightSampleBindingSource.Current) Is DataRowView Then
+        ' Mono raises ListChanged before the position is set, when Current throws.
+        If _HeightSampleBindingSource.Position >= 0 AndAlso TypeOf (_HeightSampleBindingSource.Current) Is DataRowView Then
             If IsDBNull(CType(_HeightSampleBindingSource.Current(), DataRowView)("Visited")) Then
                 chkVisited.CheckState = CheckState.Indeterminate
             Else
