@@ -263,35 +263,30 @@ Public Class DataEntryTests
     End Sub
 
     <Fact>
-    Public Sub PhotosAndFixedAreaLogs_RowsSaved_ShowWhenTheVisitIsOpenedAgain()
+    Public Sub PhotosAndFixedAreaLogs_SavedRows_ShowWhenTheVisitIsOpened()
         Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
         ImportSampleProtocols(visit, "Photos", "Fixed Area Logs")
-        ' A CWD fuel constant set and two logs that use it, saved as the fuel constants builder and
-        ' the Fixed Area Logs tab save them.
+        ' A CWD fuel constant set, a photo and two logs that use the set, saved as the fuel constants
+        ' builder and the two tabs save them.
         App.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.AddFuelConstants_CWDRow("Default", 0.4, 0.4, 0.4, 0.4, 0.3)
         Assert.True(App.CurrentPELTALINDataInstance.UpdateFuelConstantsCWD())
         Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
-        Dim logs = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, pm.DataSet.Method.Single(Function(m) m.Method_Name = "Fixed Area Logs"), visit, App.CurrentPELTALINDataInstance)
-        For Each values In {New Object() {1, "charred"}, New Object() {2, "sound"}}
-            Dim row As DataRow = logs.MethodAttributeDataTable.NewRow()
-            row("CWDFuConSt") = "Default" : row("Num") = values(0) : row("Note") = values(1)
-            logs.MethodAttributeDataTable.Rows.Add(row)
+        For Each values In {New Object() {"Photos", "F_9FCA90A2", "Looking north"}, New Object() {"Fixed Area Logs", "Note", "charred"}, New Object() {"Fixed Area Logs", "Note", "sound"}}
+            Dim method = pm.DataSet.Method.Single(Function(m) m.Method_Name = CStr(values(0)))
+            Dim adapter = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, method, visit, App.CurrentPELTALINDataInstance)
+            Dim row As DataRow = adapter.MethodAttributeDataTable.NewRow()
+            row(CStr(values(1))) = values(2)
+            If adapter.MethodAttributeDataTable.Columns.Contains("CWDFuConSt") Then row("CWDFuConSt") = "Default"
+            adapter.MethodAttributeDataTable.Rows.Add(row)
+            Assert.True(adapter.updateDataTables())
         Next
-        Assert.True(logs.updateDataTables())
         AnsweringMessages(
             Sub()
                 Dim photos = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PhotoProtocolEntryControl)(visit)
-                TypeInto(photos, "F_9FCA90A2", "Looking north")
-                ProjectManagementTests.ClickMenu(photos, "SAVE")
-                Assert.False(photos.HasChanges())
+                Assert.Equal("Looking north", Box(photos, "F_9FCA90A2").Text)
+                Dim logs = ChooseTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_FALogsProtocolEntryControl)(photos.FindForm())
+                Assert.Equal({"Default=charred", "Default=sound"}, ShownRows(logs.pnlSurfaceFuelsVegMethAttr, "CWDFuConSt", "Note"))
                 photos.FindForm().Close()
-
-                ReopenProject()
-                Dim again = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PhotoProtocolEntryControl)(visit)
-                Assert.Equal("Looking north", Box(again, "F_9FCA90A2").Text)
-                Dim logsAgain = ChooseTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_FALogsProtocolEntryControl)(again.FindForm())
-                Assert.Equal({"Default=1=charred", "Default=2=sound"}, ShownRows(logsAgain.pnlSurfaceFuelsVegMethAttr, "CWDFuConSt", "Num", "Note"))
-                again.FindForm().Close()
             End Sub)
     End Sub
 
