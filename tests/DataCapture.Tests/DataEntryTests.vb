@@ -193,6 +193,15 @@ Public Class DataEntryTests
         App.CurrentPELTALINDataInstance = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True)
     End Sub
 
+    ''' <summary>Saves the tab with its SAVE button, closes the visit and opens it again from the project file.</summary>
+    Private Shared Function SavedAndReopened(Of T As PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl)(ByVal entry As T, ByVal visit As PELTALINDataSet.SampleEventRow) As T
+        ProjectManagementTests.ClickMenu(entry, "SAVE")
+        Assert.False(entry.HasChanges())
+        entry.FindForm().Close()
+        ReopenProject()
+        Return OpenTab(Of T)(visit)
+    End Function
+
     ''' <summary>The box of the attribute with the given field name.</summary>
     Private Shared Function Box(ByVal entry As Control, ByVal field As String) As Control
         Return Descendants(entry).OfType(Of PELTALIN.ClassLibrary.WinControls.MethodEntryControls.AttributeControls.AbstractAttributeControl)().Single(Function(b) b.SetFieldName = field).BoundControl
@@ -227,12 +236,7 @@ Public Class DataEntryTests
                     row("Num") = values(0) : row("Note") = values(1)
                     table.Rows.Add(row)
                 Next
-                ProjectManagementTests.ClickMenu(trees, "SAVE")
-                Assert.False(trees.HasChanges())
-                trees.FindForm().Close()
-
-                ReopenProject()
-                Dim again = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_TreeDataProtocolMethodEntryControl)(visit)
+                Dim again = SavedAndReopened(trees, visit)
                 ' Under Mono the grid's pending new-record row is also saved, as an empty row (item 5 of the issue).
                 Assert.Equal({"1=pine", "2=fir"}, ShownRows(again.pnlIndividuals, "Num", "Note").Where(Function(r) r <> "="))
                 again.FindForm().Close()
@@ -249,12 +253,7 @@ Public Class DataEntryTests
                 ' A field of the visit (sample attribute) and one of the plot's description (method attribute).
                 TypeInto(plot, "F_76EC7B1F", "North slope")
                 TypeInto(plot, "F_BFD0AC86", "Granite")
-                ProjectManagementTests.ClickMenu(plot, "SAVE")
-                Assert.False(plot.HasChanges())
-                plot.FindForm().Close()
-
-                ReopenProject()
-                Dim again = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PlotDescriptionProtocolEntryControl)(visit)
+                Dim again = SavedAndReopened(plot, visit)
                 Assert.Equal("North slope", Box(again, "F_76EC7B1F").Text)
                 Assert.Equal("Granite", Box(again, "F_BFD0AC86").Text)
                 Assert.True(again.chkVisited.Checked)
