@@ -60,7 +60,7 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>The project as another start of the program reads it from the file.</summary>
-    Private Shared Function Reopened() As PELTALINDataSet
+    Friend Shared Function Reopened() As PELTALINDataSet
         Return DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True).DataSet
     End Function
 
@@ -120,14 +120,14 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>Types into a bound box and leaves it, so its value reaches the row.</summary>
-    Private Shared Sub Type(ByVal box As Control, ByVal text As String)
+    Friend Shared Sub Type(ByVal box As Control, ByVal text As String)
         box.Text = text
         For Each binding As Binding In box.DataBindings
             binding.WriteValue()
         Next
     End Sub
 
-    Private Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
+    Friend Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
         Return CType(master.BuddyDetailControl, ProjectManagementDetail)
     End Function
 
