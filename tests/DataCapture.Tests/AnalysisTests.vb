@@ -63,28 +63,42 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub FVSExport_WritesTheStandOfTheVisitIntoANewSQLiteFile()
-        Dim builder = ShowBuilder(NewProject(Nothing))
+    Public Sub FVSExport_WritesTheStandPlotAndTreesOfTheVisitWithItsFuelsIntoANewSQLiteFile()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        AddTwoLiveTrees(visit)
+        AddFineFuels(visit)
+        Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
+            connection.Open()
+            Dim command As New SqlCeCommand("UPDATE [Trees_Attribute] SET Spp_GUID = @g", connection)
+            command.Parameters.AddWithValue("@g", QueryToolboxTests.AddSpecies(App.CurrentPELTALINDataInstance.DataSet, "PIPO"))
+            command.ExecuteNonQuery()
+        End Using
         builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.tabFVS
         Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
         builder.txtFileDirectory.Text = dbFile
         builder.cboVariant.SelectedItem = "KT"
         builder.cboForest.SelectedItem = "103 - Bitterroot"
+        ' KT has no habitat-type list: the user types one.
+        Assert.True(builder.cboHabitatType.Enabled)
         builder.cboHabitatType.Text = "260 - PSME/PHMA"
-        builder.radFVSOnePlotperStand.Checked = True
+        builder.radFVSOneStand.Checked = True
         Assert.False(builder.txtCompartment.Enabled)
 
         AnsweringMessages(builder, AddressOf builder.btnFVSExport.PerformClick)
 
         Using connection As New SQLiteConnection("Data Source=" & dbFile & ";Version=3;")
             connection.Open()
-            Using command As New SQLiteCommand("SELECT STAND_ID, Variant, Inv_Year, Region, Forest FROM FVS_StandInit", connection)
+            Using command As New SQLiteCommand("SELECT s.STAND_ID, s.Variant, s.Inv_Year, s.Region, s.Forest, s.Fuel_0_25_H, p.Fuel_0_25_H, (SELECT COUNT(*) FROM FVS_TreeInit t WHERE t.Stand_ID = s.Stand_ID AND t.Species = 'PIPO') FROM FVS_StandInit s JOIN FVS_PlotInit p ON p.Stand_ID = s.Stand_ID", connection)
                 Using reader = command.ExecuteReader()
                     Assert.True(reader.Read())
-                    Assert.Equal("Plot_1", reader.GetString(0))
+                    Assert.Equal("OneStand", reader.GetString(0))
                     Assert.Equal("KT", reader.GetString(1))
                     Assert.Equal(2020L, reader.GetInt64(2))
                     Assert.Equal({1L, 3L}, {reader.GetInt64(3), reader.GetInt64(4)})
+                    ' 11.64 x 10 pieces x QMD 0.1 x SG 0.5 / 6 ft of transect, in stand and plot.
+                    Assert.Equal({0.97, 0.97}, {reader.GetDouble(5), reader.GetDouble(6)})
+                    Assert.Equal(2L, reader.GetInt64(7))
                     Assert.False(reader.Read())
                 End Using
             End Using
@@ -113,25 +127,7 @@ Public Class AnalysisTests
     Friend Shared Sub AddTwoLiveTrees(ByVal visit As PELTALINDataSet.SampleEventRow)
         ' The tree method of the protocol (its GUID is the one the tree summary reads), with the
         ' fields that summary reads, and its tables in the project file.
-        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet
-        pm.EnforceConstraints = False
-        Dim method = pm.Method.AddMethodRow(New Guid("9e9edf7b-c2cf-4a61-9b81-caf8226a68ea"), Nothing, "Trees", "", 0, False, "English", True, False, 1)
-        Dim float As New Guid("8afa371f-6e79-44e2-aa53-a07d8c4e4bc9"), text As New Guid("575c7c4c-a734-4fb7-bc5b-84344741b9f2")
-        Dim order As Integer = 0
-        For Each field In {"MacroPlotSize", "SnagPlotSize"}
-            Dim sampleField = pm.SampleAttribute.NewSampleAttributeRow()
-            sampleField.SampleAtt_GUID = Guid.NewGuid() : sampleField.SampleAtt_Method_GUID = method.Method_GUID : sampleField.SampleAtt_FieldName = field
-            sampleField.SampleAtt_DataType_GUID = float : order += 1 : sampleField.SampleAtt_Order = order
-            pm.SampleAttribute.AddSampleAttributeRow(sampleField)
-        Next
-        For Each field In {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto", "CKR", "AgeCl", "DamCd1", "DamCd2", "DamCd3"}
-            Dim treeField = pm.MethodAttribute.NewMethodAttributeRow()
-            treeField.MethodAtt_GUID = Guid.NewGuid() : treeField.MethodAtt_Method_GUID = method.Method_GUID : treeField.MethodAtt_FieldName = field
-            treeField.MethodAtt_DataType_GUID = If(field = "Status" OrElse field = "CrwnCl" OrElse field.StartsWith("DamCd"), text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), If(field = "Index", New Guid("6D218207-F099-4061-B051-6E30108F0E70"), float)))
-            order += 1 : treeField.MethodAtt_Order = order
-            pm.MethodAttribute.AddMethodAttributeRow(treeField)
-        Next
-        Assert.Equal(0, App.CurrentPELTALINDataInstance.InitializeDatabaseProtocolStructure())
+        AddMethod("9e9edf7b-c2cf-4a61-9b81-caf8226a68ea", "Trees", {"MacroPlotSize", "SnagPlotSize"}, {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto", "CKR", "AgeCl", "DamCd1", "DamCd2", "DamCd3", "DamSev1", "DamSev2", "DamSev3", "DecayCl", "GrwthRt"}, {"Status", "CrwnCl", "DamCd1", "DamCd2", "DamCd3"})
 
         ' A 0.1 acre plot with two live trees.
         Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
@@ -146,6 +142,45 @@ Public Class AnalysisTests
                 command.ExecuteNonQuery()
             Next
         End Using
+    End Sub
+
+    ''' <summary>The fine fuel method of the protocol, the default fine fuel constants and, on one 6 ft transect of the visit, 10 one-hour pieces.</summary>
+    Private Shared Sub AddFineFuels(ByVal visit As PELTALINDataSet.SampleEventRow)
+        AddMethod("73012133-bccc-4fec-81c5-c28cb664b39c", "FineFuels", {"NumTran", "OneHrTranLen", "TenHrTranLen", "HunHrTranLen"}, {"Index", "Transect", "Azimuth", "Slope", "OneHr", "TenHr", "HunHr", "FWDFuConSt"}, {"FWDFuConSt"})
+        App.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.AddFuelConstants_FWDRow("Default", 0.1, 0.3, 2, 1, 1, 1, 0.5, 0.5, 0.5)
+        Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
+            connection.Open()
+            Dim sampleGuid As Guid = Guid.NewGuid()
+            Dim command As New SqlCeCommand("INSERT INTO [FineFuels_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, NumTran, OneHrTranLen, TenHrTranLen, HunHrTranLen) VALUES (@s, @e, 1, 6, 6, 12)", connection)
+            command.Parameters.AddWithValue("@s", sampleGuid) : command.Parameters.AddWithValue("@e", visit.SampleEvent_GUID)
+            command.ExecuteNonQuery()
+            command = New SqlCeCommand("INSERT INTO [FineFuels_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, Transect, Slope, OneHr, FWDFuConSt) VALUES (@a, @s, 1, 0, 10, 'Default')", connection)
+            command.Parameters.AddWithValue("@a", Guid.NewGuid()) : command.Parameters.AddWithValue("@s", sampleGuid)
+            command.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>A method of the protocol with its sample and attribute fields (numbers, except the texts), and its tables in the project file.</summary>
+    Private Shared Sub AddMethod(ByVal methodGuid As String, ByVal name As String, ByVal sampleFields() As String, ByVal fields() As String, ByVal texts() As String)
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet
+        pm.EnforceConstraints = False
+        Dim method = pm.Method.AddMethodRow(New Guid(methodGuid), Nothing, name, "", 0, False, "English", True, False, pm.Method.Count + 1)
+        Dim float As New Guid("8afa371f-6e79-44e2-aa53-a07d8c4e4bc9"), text As New Guid("575c7c4c-a734-4fb7-bc5b-84344741b9f2")
+        Dim order As Integer = 0
+        For Each field In sampleFields
+            Dim sampleField = pm.SampleAttribute.NewSampleAttributeRow()
+            sampleField.SampleAtt_GUID = Guid.NewGuid() : sampleField.SampleAtt_Method_GUID = method.Method_GUID : sampleField.SampleAtt_FieldName = field
+            sampleField.SampleAtt_DataType_GUID = float : order += 1 : sampleField.SampleAtt_Order = order
+            pm.SampleAttribute.AddSampleAttributeRow(sampleField)
+        Next
+        For Each field In fields
+            Dim methodField = pm.MethodAttribute.NewMethodAttributeRow()
+            methodField.MethodAtt_GUID = Guid.NewGuid() : methodField.MethodAtt_Method_GUID = method.Method_GUID : methodField.MethodAtt_FieldName = field
+            methodField.MethodAtt_DataType_GUID = If(texts.Contains(field), text, If(field = "Spp_GUID", New Guid("5a0dc27b-59d1-4488-9d34-04d52c158c9a"), If(field = "Index", New Guid("6D218207-F099-4061-B051-6E30108F0E70"), float)))
+            order += 1 : methodField.MethodAtt_Order = order
+            pm.MethodAttribute.AddMethodAttributeRow(methodField)
+        Next
+        Assert.Equal(0, App.CurrentPELTALINDataInstance.InitializeDatabaseProtocolStructure())
     End Sub
 
 End Class

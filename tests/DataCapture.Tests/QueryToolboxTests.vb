@@ -104,7 +104,7 @@ Public Class QueryToolboxTests
     End Function
 
     ''' <summary>Adds a local species of the unit with the given symbol.</summary>
-    Private Shared Function AddSpecies(ByVal data As PELTALINDataSet, ByVal symbol As String) As Guid
+    Friend Shared Function AddSpecies(ByVal data As PELTALINDataSet, ByVal symbol As String) As Guid
         Dim species = data.LocalSpecies.NewLocalSpeciesRow()
         For Each column As DataColumn In data.LocalSpecies.Columns
             If column.DataType Is GetType(Boolean) Then species(column) = False

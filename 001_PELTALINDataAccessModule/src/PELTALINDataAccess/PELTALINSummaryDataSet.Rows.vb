@@ -33612,10 +33612,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property Slope() As Double
+        Public Property Slope() As Integer
             Get
                 Try 
-                    Return CType(Me(Me.tableFVS_Tree_Strata.SlopeColumn),Double)
+                    Return CType(Me(Me.tableFVS_Tree_Strata.SlopeColumn),Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'Slope' in table 'FVS_Tree_Strata' is DBNull.", e)
                 End Try
@@ -33703,10 +33703,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property Aspect() As Double
+        Public Property Aspect() As Integer
             Get
                 Try 
-                    Return CType(Me(Me.tableFVS_Tree_Strata.AspectColumn),Double)
+                    Return CType(Me(Me.tableFVS_Tree_Strata.AspectColumn),Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'Aspect' in table 'FVS_Tree_Strata' is DBNull.", e)
                 End Try
@@ -33794,10 +33794,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property Age() As Integer
+        Public Property Age() As Double
             Get
                 Try 
-                    Return CType(Me(Me.tableFVS_Tree_Strata.AgeColumn),Integer)
+                    Return CType(Me(Me.tableFVS_Tree_Strata.AgeColumn),Double)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'Age' in table 'FVS_Tree_Strata' is DBNull.", e)
                 End Try
@@ -33807,10 +33807,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property PV_Code() As String
+        Public Property PV_Code() As Integer
             Get
                 Try 
-                    Return CType(Me(Me.tableFVS_Tree_Strata.PV_CodeColumn),String)
+                    Return CType(Me(Me.tableFVS_Tree_Strata.PV_CodeColumn),Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'PV_Code' in table 'FVS_Tree_Strata' is DBNull.", e)
                 End Try

@@ -315,8 +315,8 @@ Namespace WinControls.Analysis
                     MsgBox("Select the SQLite database name and directory for the FVS files.     ", 48, "FVS Input Error")
                     Exit Sub
                 End If
-                If cboVariant.SelectedItem Is Nothing OrElse (radFVS.Checked AndAlso cboForest.Text.IndexOf("-") < 1) Then
-                    MsgBox("Select a variant and a forest / district.     ", 48, "FVS Input Error")
+                If cboVariant.SelectedItem Is Nothing OrElse (radFVS.Checked AndAlso (cboForest.Text.IndexOf("-") < 1 OrElse cboHabitatType.Text.IndexOf("-") < 1)) Then
+                    MsgBox("Select a variant, a forest / district and a habitat type (code - name).     ", 48, "FVS Input Error")
                     Exit Sub
                 End If
                 Cursor = Cursors.WaitCursor
@@ -344,7 +344,8 @@ Namespace WinControls.Analysis
                 If _VariantLocation.ContainsKey(variantName) Then cboForest.Items.AddRange(_VariantLocation(variantName).ToArray)
                 If _VariantHT.ContainsKey(variantName) Then cboHabitatType.Items.AddRange(_VariantHT(variantName).ToArray)
                 cboForest.Enabled = cboForest.Items.Count > 0
-                cboHabitatType.Enabled = cboHabitatType.Items.Count > 0
+                ' A variant without a list takes the habitat type typed as "code - name".
+                cboHabitatType.Enabled = True
                 cboForest_SelectedIndexChanged(sender, e)
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInHandler(ex, False)
