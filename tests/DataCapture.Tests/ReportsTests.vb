@@ -168,4 +168,26 @@ Public Class ReportsTests
         builder.ParentForm.Close()
     End Sub
 
+    <Fact>
+    Public Sub SizeClassFile_SavedAndImportedAgain_GivesBackEveryCellOfTheThreeGrids()
+        Dim builder = TreeProject()
+        builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.SizeClassReport
+        builder.SCW_Load_Species()
+        builder.SCW_Load_Controls()
+        Dim rows As New Dictionary(Of DataGridView, Object()) From {{builder.dgv_SizeClass, {"DBH", "0", "10", "Small", "V - All Live", "A - All", True}}, {builder.dgv_Sapling, {"0", "1", "S", "A - All", True}}, {builder.dgv_Seedling, {"0", "1", "S", "x", "A - All", True}}}
+        For Each grid In rows.Keys
+            grid.CurrentCell = Nothing
+            For i = 0 To rows(grid).Length - 1 : grid.Rows(0).Cells(i).Value = rows(grid)(i) : Next
+        Next
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "SizeClass_" & Guid.NewGuid().ToString("N"))
+        AnsweringFileDialog(builder, file & ".scf", AddressOf builder.mndProjExport_Activate)
+        ' The user is in each grid's first cell when importing the file.
+        For Each grid In rows.Keys : grid.CurrentCell = grid.Rows(0).Cells(0) : Next
+
+        AnsweringFileDialog(builder, file & ".scf", AddressOf builder.mndProjImport_Activate)
+        AnsweringFileDialog(builder, file & "_again.scf", AddressOf builder.mndProjExport_Activate)
+        Assert.Equal(IO.File.ReadAllLines(file & ".scf"), IO.File.ReadAllLines(file & "_again.scf"))
+        builder.ParentForm.Close()
+    End Sub
+
 End Class

@@ -445,6 +445,7 @@ Partial Public Class Analysis_Builder
 
                     ElseIf currentLine(0) = "Sapling" Then
                         dgv_Sapling.Rows.Add()
+                        dgv_Sapling.CurrentCell = Nothing ' Mono: the open editor of the new row's first cell writes its empty text back over the value set below
                         ' Each counter holds the index of the row just added to its grid, starting
                         ' from -1 after the clears above.
                         ColControl_Saplings += 1
@@ -460,6 +461,7 @@ Partial Public Class Analysis_Builder
                         End If
                     ElseIf currentLine(0) = "Seedling" Then
                         dgv_Seedling.Rows.Add()
+                        dgv_Seedling.CurrentCell = Nothing ' Mono: the open editor of the new row's first cell writes its empty text back over the value set below
                         ColControl_Seedlings += 1
                         Dim SeedlingItem As DataGridViewRow = dgv_Seedling.Rows(ColControl_Seedlings)
                         SeedlingItem.Cells(0).Value = currentLine(1)
@@ -474,6 +476,7 @@ Partial Public Class Analysis_Builder
                         End If
                     Else
                         dgv_SizeClass.Rows.Add()
+                        dgv_SizeClass.CurrentCell = Nothing ' Mono: the open editor of the new row's first cell writes its empty text back over the value set below
                         ColControl += 1
                         Dim SCItem As DataGridViewRow = dgv_SizeClass.Rows(ColControl)
                         SCItem.Cells(0).Value = currentLine(0)
