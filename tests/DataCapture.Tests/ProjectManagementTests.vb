@@ -164,6 +164,21 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub HelpAbout_AfterASave_ShowsTheDateTheDatabaseWasLastModified()
+        NewProject()
+        Using host As New Form
+            Dim master = ShowPane(host)
+            ClickMenu(master, "New", "Project Unit")
+            Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
+            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+        End Using
+        Using about As New WinControls.About.About
+            about.Show()
+            Assert.Equal(Date.Today, CDate(about.lblLastMod.Text.Replace("DB Last Modified:", "")).Date)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewMacroPlotAndSampleEvent_FromTheNewMenu_AreSavedUnderTheSelectedUnit()
         NewProject(withUnit:=True)
         Using host As New Form

@@ -19,6 +19,11 @@ Namespace My
     Partial Friend Class MyApplication
 
         Public Shared Property CurrentPELTALINDataInstance As IDataInstance
+
+        Shared Sub New()
+            ' Each save a builder completes is recorded as the database's last modification.
+            PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl.AfterSave = Sub() CurrentPELTALINDataInstance.UpdateLastModified()
+        End Sub
         Public Shared Property InstanceType As DatabaseInstanceType = DatabaseInstanceType.SQLCE
         Public Shared Property gbl_SqlDatabaseInfoObject As IDatabaseInfoObject
         Public Shared Property gbl_RegistrationUnitRow As PELTALINDataSet.RegistrationUnitRow

@@ -32,6 +32,12 @@ Public Class AbstractBuilderControl
     Private _Key As StateKey
 
     ''' <summary>
+    ''' Run once after each save a builder (pane or dialog) completes; the program records there
+    ''' when the database was last modified.
+    ''' </summary>
+    Public Shared Property AfterSave As Action
+
+    ''' <summary>
     ''' The name of the edited element in the prompts ("Project Unit", "Sample Event", ...).
     ''' </summary>
     Protected _ElementTypeName As String = "record"
@@ -125,7 +131,9 @@ Public Class AbstractBuilderControl
             Select Case MessageBox.Show("Would you like to save changes to this " & _ElementTypeName & "?", _
                     "Unsaved Changes", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
                 Case DialogResult.Yes
-                    Return Save_Changes()
+                    If Not Save_Changes() Then Return False
+                    AfterSave?.Invoke()
+                    Return True
                 Case DialogResult.No
                     Cancel_Changes_Without_Dialog()
                     Return True

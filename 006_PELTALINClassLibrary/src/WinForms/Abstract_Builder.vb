@@ -107,6 +107,7 @@ Public Class Abstract_Builder
             EndEdit()
             ' If the save fails, the form stays open and the result is unchanged.
             If Save_Records() Then
+                WinControls.AbstractBuilderControl.AfterSave?.Invoke()
                 ' Set before Close, because FormClosing passes this value on as the form's
                 ' DialogResult.
                 _DialogResult = Windows.Forms.DialogResult.OK
@@ -129,6 +130,7 @@ Public Class Abstract_Builder
         Try
             EndEdit()
             If Save_Records() Then
+                WinControls.AbstractBuilderControl.AfterSave?.Invoke()
                 _DialogResult = Windows.Forms.DialogResult.OK
                 _Transaction.RemoveSavePoint(_Key)
                 ' A fresh save point makes later change checks and undo measure from the state
@@ -279,6 +281,7 @@ Public Class Abstract_Builder
                     MessageBoxIcon.Warning)
                 Case Windows.Forms.DialogResult.Yes
                     If Save_Records() Then
+                        WinControls.AbstractBuilderControl.AfterSave?.Invoke()
                         Return True
                     Else
                         Return False

@@ -145,6 +145,7 @@ Public Class AbstractBaseDetailPane
                 MsgBox("You must finish editing the current field before you save")
             Else
                 If _BuilderControl.Save_Changes() Then
+                    AbstractBuilderControl.AfterSave?.Invoke()
                     ' A saved record can now be deleted.
                     DeleteMenuButtonEnabled = True
                     RaiseEvent FinishedModify(Me, New FinishedModifyEventArgs(ModificationActions.Saved))
