@@ -51,7 +51,9 @@ namespace TD.Eyefinder
             set { _headerStyle = value; Invalidate(); }
         }
 
-        private int HeaderHeight => HeaderFont.Height + 8;
+        // The designers leave the header font's height for the band (19 px for their 12 pt Tahoma)
+        // and place the children below it, so the band takes no more than that.
+        private int HeaderHeight => HeaderFont.Height;
 
         /// <summary>The children are laid out in the area below the header.</summary>
         public override Rectangle DisplayRectangle

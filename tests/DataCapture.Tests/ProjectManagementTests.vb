@@ -151,6 +151,19 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub AdministrativeUnitBuilder_ShowsTheWholeNameBoxUnderItsIdentityHeader()
+        NewProject()
+        Dim units As New PELTALINDataSet
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
+        Using builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+            builder.Show()
+            ' The Name box lies within the header it belongs to, above the next header's band.
+            Dim box As Rectangle = builder.hdcIdentity.RectangleToClient(builder.txtName.Parent.RectangleToScreen(builder.txtName.Bounds))
+            Assert.True(builder.hdcIdentity.ClientRectangle.Contains(box), box.ToString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewProjectUnit_FromTheNewMenu_IsSavedAndShownInTheTree()
         NewProject()
         Using host As New Form
