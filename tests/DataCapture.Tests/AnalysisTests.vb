@@ -68,12 +68,7 @@ Public Class AnalysisTests
         Dim builder = ShowBuilder(NewProject(visit))
         AddTwoLiveTrees(visit)
         AddFineFuels(visit)
-        Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
-            connection.Open()
-            Dim command As New SqlCeCommand("UPDATE [Trees_Attribute] SET Spp_GUID = @g", connection)
-            command.Parameters.AddWithValue("@g", QueryToolboxTests.AddSpecies(App.CurrentPELTALINDataInstance.DataSet, "PIPO"))
-            command.ExecuteNonQuery()
-        End Using
+        Execute("UPDATE [Trees_Attribute] SET Spp_GUID = @0", QueryToolboxTests.AddSpecies(App.CurrentPELTALINDataInstance.DataSet, "PIPO"))
         builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.tabFVS
         Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
         builder.txtFileDirectory.Text = dbFile
@@ -130,32 +125,30 @@ Public Class AnalysisTests
         AddMethod("9e9edf7b-c2cf-4a61-9b81-caf8226a68ea", "Trees", {"MacroPlotSize", "SnagPlotSize"}, {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH", "DRC", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "CrwnRto", "CKR", "AgeCl", "DamCd1", "DamCd2", "DamCd3", "DamSev1", "DamSev2", "DamSev3", "DecayCl", "GrwthRt"}, {"Status", "CrwnCl", "DamCd1", "DamCd2", "DamCd3"})
 
         ' A 0.1 acre plot with two live trees.
-        Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
-            connection.Open()
-            Dim sampleGuid As Guid = Guid.NewGuid()
-            Dim command As New SqlCeCommand("INSERT INTO [Trees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, MacroPlotSize, SnagPlotSize) VALUES (@s, @e, 0.1, 0.1)", connection)
-            command.Parameters.AddWithValue("@s", sampleGuid) : command.Parameters.AddWithValue("@e", visit.SampleEvent_GUID)
-            command.ExecuteNonQuery()
-            For tag As Integer = 1 To 2
-                command = New SqlCeCommand("INSERT INTO [Trees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, SubFrac, DBH) VALUES (@a, @s, @t, 'L', 1, 10)", connection)
-                command.Parameters.AddWithValue("@a", Guid.NewGuid()) : command.Parameters.AddWithValue("@s", sampleGuid) : command.Parameters.AddWithValue("@t", tag)
-                command.ExecuteNonQuery()
-            Next
-        End Using
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [Trees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, MacroPlotSize, SnagPlotSize) VALUES (@0, @1, 0.1, 0.1)", sampleGuid, visit.SampleEvent_GUID)
+        For tag As Integer = 1 To 2
+            Execute("INSERT INTO [Trees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, SubFrac, DBH) VALUES (@0, @1, @2, 'L', 1, 10)", Guid.NewGuid(), sampleGuid, tag)
+        Next
     End Sub
 
     ''' <summary>The fine fuel method of the protocol, the default fine fuel constants and, on one 6 ft transect of the visit, 10 one-hour pieces.</summary>
     Private Shared Sub AddFineFuels(ByVal visit As PELTALINDataSet.SampleEventRow)
         AddMethod("73012133-bccc-4fec-81c5-c28cb664b39c", "FineFuels", {"NumTran", "OneHrTranLen", "TenHrTranLen", "HunHrTranLen"}, {"Index", "Transect", "Azimuth", "Slope", "OneHr", "TenHr", "HunHr", "FWDFuConSt"}, {"FWDFuConSt"})
         App.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.AddFuelConstants_FWDRow("Default", 0.1, 0.3, 2, 1, 1, 1, 0.5, 0.5, 0.5)
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [FineFuels_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, NumTran, OneHrTranLen, TenHrTranLen, HunHrTranLen) VALUES (@0, @1, 1, 6, 6, 12)", sampleGuid, visit.SampleEvent_GUID)
+        Execute("INSERT INTO [FineFuels_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, Transect, Slope, OneHr, FWDFuConSt) VALUES (@0, @1, 1, 0, 10, 'Default')", Guid.NewGuid(), sampleGuid)
+    End Sub
+
+    ''' <summary>Runs a statement on the project file, with the values as @0, @1, ...</summary>
+    Private Shared Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
         Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
             connection.Open()
-            Dim sampleGuid As Guid = Guid.NewGuid()
-            Dim command As New SqlCeCommand("INSERT INTO [FineFuels_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, NumTran, OneHrTranLen, TenHrTranLen, HunHrTranLen) VALUES (@s, @e, 1, 6, 6, 12)", connection)
-            command.Parameters.AddWithValue("@s", sampleGuid) : command.Parameters.AddWithValue("@e", visit.SampleEvent_GUID)
-            command.ExecuteNonQuery()
-            command = New SqlCeCommand("INSERT INTO [FineFuels_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, Transect, Slope, OneHr, FWDFuConSt) VALUES (@a, @s, 1, 0, 10, 'Default')", connection)
-            command.Parameters.AddWithValue("@a", Guid.NewGuid()) : command.Parameters.AddWithValue("@s", sampleGuid)
+            Dim command As New SqlCeCommand(sql, connection)
+            For index As Integer = 0 To values.Length - 1
+                command.Parameters.AddWithValue("@" & index, values(index))
+            Next
             command.ExecuteNonQuery()
         End Using
     End Sub

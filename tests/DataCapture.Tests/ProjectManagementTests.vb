@@ -131,14 +131,29 @@ Public Class ProjectManagementTests
         Return CType(master.BuddyDetailControl, ProjectManagementDetail)
     End Function
 
-    <Fact>
-    Public Sub NewAdministrativeUnit_ShowsItsOwnRow_AndSaveAndCloseSavesWithoutAskingAgain()
+    ''' <summary>The administrative-unit dialog shown on a new project, with the units of the file.</summary>
+    Private Shared Function ShowAdministrativeUnitBuilder() As WinControls.RegistrationUnit.RegistrationUnit_Builder
         NewProject()
         Dim units As New PELTALINDataSet
         App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
-        Using builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+        Dim builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+        builder.Show()
+        Return builder
+    End Function
+
+    ''' <summary>Shows the pane and adds project unit "Burn 7" with its New menu and Save button.</summary>
+    Private Shared Function SaveNewProjectUnit(ByVal host As Form) As ProjectManagementMaster
+        Dim master = ShowPane(host)
+        ClickMenu(master, "New", "Project Unit")
+        Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
+        Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+        Return master
+    End Function
+
+    <Fact>
+    Public Sub NewAdministrativeUnit_ShowsItsOwnRow_AndSaveAndCloseSavesWithoutAskingAgain()
+        Using builder = ShowAdministrativeUnitBuilder()
             ' The form edits the new row, not the unit already there.
-            builder.Show()
             Assert.Equal("AdministrativeUnit2", builder.txtName.Text)
             Type(builder.txtName, "North")
             Dim messages = AsUser(builder, Function(f) False, Sub() CType(builder.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick())
@@ -152,11 +167,7 @@ Public Class ProjectManagementTests
 
     <Fact>
     Public Sub AdministrativeUnitBuilder_ShowsTheWholeNameBoxUnderItsIdentityHeader()
-        NewProject()
-        Dim units As New PELTALINDataSet
-        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
-        Using builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
-            builder.Show()
+        Using builder = ShowAdministrativeUnitBuilder()
             ' The Name box lies within the header it belongs to, above the next header's band.
             Dim box As Rectangle = builder.hdcIdentity.RectangleToClient(builder.txtName.Parent.RectangleToScreen(builder.txtName.Bounds))
             Assert.True(builder.hdcIdentity.ClientRectangle.Contains(box), box.ToString())
@@ -167,10 +178,7 @@ Public Class ProjectManagementTests
     Public Sub NewProjectUnit_FromTheNewMenu_IsSavedAndShownInTheTree()
         NewProject()
         Using host As New Form
-            Dim master = ShowPane(host)
-            ClickMenu(master, "New", "Project Unit")
-            Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
-            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+            Dim master = SaveNewProjectUnit(host)
             Assert.Equal("Burn 7", master.trvProjectNavigation.Nodes.Cast(Of TreeNode).Single().Text)
         End Using
         Assert.Equal("Burn 7", Reopened().ProjectUnit.Single().ProjectUnit_Name)
@@ -180,10 +188,7 @@ Public Class ProjectManagementTests
     Public Sub HelpAbout_AfterASave_ShowsTheDateTheDatabaseWasLastModified()
         NewProject()
         Using host As New Form
-            Dim master = ShowPane(host)
-            ClickMenu(master, "New", "Project Unit")
-            Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
-            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+            SaveNewProjectUnit(host)
         End Using
         Using about As New WinControls.About.About
             about.Show()
