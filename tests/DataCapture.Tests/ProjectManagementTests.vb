@@ -85,6 +85,15 @@ Public Class ProjectManagementTests
         Return messages
     End Function
 
+    ''' <summary>An answer for AsUser: presses the button of the given text on a message box.</summary>
+    Private Shared Function Pressing(ByVal text As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = text)
+                   If button IsNot Nothing Then button.PerformClick()
+                   Return button IsNot Nothing
+               End Function
+    End Function
+
     ''' <summary>Clicks the menu item reached through the given item texts on one of the owner's bars.</summary>
     Friend Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
         Dim controls As New List(Of Control) From {owner}
@@ -308,18 +317,47 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub CandidatePlot_AddedOnTheUnitsPage_KeepsItsName_AndIsPromotedToAMacroPlot()
+        NewProject(withUnit:=True)
+        Using mainWindow As New WinForms.DataCaptureBase
+            mainWindow.Show()
+            Dim master = mainWindow.uctProjectManagementMaster
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim unit = CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder)
+            Assert.Contains(unit.tabCandidatePlots, unit.tabcProjectUnit.TabPages.Cast(Of TabPage))
+            unit.tabcProjectUnit.SelectedTab = unit.tabCandidatePlots
+            Dim messages = AsUser(mainWindow,
+                Function(f)
+                    Dim candidate = TryCast(f, WinControls.CandidatePlot.CandidatePlot_Builder)
+                    If candidate Is Nothing Then Return False
+                    Type(candidate.txtName, "CP-1")
+                    CType(candidate.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
+                    Return True
+                End Function,
+                Sub() ClickMenu(unit.tabCandidatePlots, "Add"))
+            unit.lstvCandidatePlots.Items(0).Selected = True
+            ' Promoting first saves the unit, once the user agrees.
+            messages.AddRange(AsUser(mainWindow, Pressing("OK"),
+                Sub()
+                    ClickMenu(unit.tabCandidatePlots, "Promote ")
+                    ClickMenu(Detail(master), "Save")
+                End Sub))
+            Assert.Empty(messages)
+        End Using
+        Dim saved = Reopened()
+        Assert.Equal("CP-1", saved.CandidatePlot.Single().CandidatePlot_Name)
+        Assert.Equal("CP-1", saved.MacroPlot.Single().MacroPlot_Name)
+        Assert.Equal(saved.ProjectUnit.Single().ProjectUnit_GUID, saved.MM_ProjectUnit_MacroPlot.Single().MM_ProjectUnit_GUID)
+    End Sub
+
+    <Fact>
     Public Sub CancelOnANewProjectUnit_DiscardsIt_OnceTheUserAgrees()
         Dim data = NewProject()
         Using host As New Form
             Dim master = ShowPane(host)
             ClickMenu(master, "New", "Project Unit")
             Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 8")
-            Dim agree = Function(f As Form) As Boolean
-                            Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                            If yes IsNot Nothing Then yes.PerformClick()
-                            Return yes IsNot Nothing
-                        End Function
-            Assert.Empty(AsUser(host, agree, Sub() ClickMenu(Detail(master), "Cancel")))
+            Assert.Empty(AsUser(host, Pressing("Yes"), Sub() ClickMenu(Detail(master), "Cancel")))
         End Using
         Assert.Empty(data.ProjectUnit.Where(Function(u) u.RowState <> DataRowState.Detached))
     End Sub

@@ -44,6 +44,7 @@ Public Class CandidatePlot_Builder
             ' The filter matches on this row's GUID, so the binding source shows only this one
             ' plot.
             Me.CandidatePlotBindingSource.Filter = Utilities.DataViewTools.GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.CandidatePlot.CandidatePlot_GUIDColumn.ColumnName, _CandidatePlotRow.CandidatePlot_GUID)
+            Me.CandidatePlotBindingSource.EndEdit() ' Mono binds the new row in edit, and a name typed into it is then shown and stored blank
 
             Call ShowErrors()
 

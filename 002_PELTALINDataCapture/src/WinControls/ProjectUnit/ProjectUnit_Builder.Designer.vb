@@ -163,6 +163,7 @@ Partial Class ProjectUnit_Builder
         Me.tabcProjectUnit.Controls.Add(Me.tabComment)
         Me.tabcProjectUnit.Controls.Add(Me.tabMacroPlots)
         Me.tabcProjectUnit.Controls.Add(Me.tabMonitoringStatus)
+        Me.tabcProjectUnit.Controls.Add(Me.tabCandidatePlots)
         Me.tabcProjectUnit.Controls.Add(Me.tabMetadata)
         Me.tabcProjectUnit.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tabcProjectUnit.ImageList = Me.TabImageList
