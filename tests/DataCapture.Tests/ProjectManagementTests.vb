@@ -272,7 +272,7 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
-    Public Sub ChangeMonitoringStatuses_MovesAVisitToTheTickedStatus()
+    Public Sub ChangeMonitoringStatuses_MovesAVisitToTheTickedStatus_AndLeavesTheUnitUnchanged()
         NewProject(withUnit:=True, withVisit:=True)
         Using host As New Form
             Dim master = ShowPane(host)
@@ -288,6 +288,8 @@ Public Class ProjectManagementTests
                 End Function,
                 Sub() ClickMenu(master, "Utilities", "Change Monitoring Statuses"))
             Assert.Empty(messages)
+            ' Leaving the unit asks nothing: the links the dialog saved are not the unit's changes.
+            Assert.False(Detail(master).BuilderControl.HasChanges())
         End Using
         Dim saved = Reopened()
         Assert.Equal("PostBurn", saved.MonitoringStatus.FindByMonitoringStatus_GUID(saved.MM_MonitoringStatus_SampleEvent.Single().MM_MonitoringStatus_GUID).MonitoringStatus_Name)

@@ -1281,6 +1281,7 @@ Partial Public Class ProjectManagementMaster
             If TypeOf trvProjectNavigation.SelectedNode Is ProjectUnitNode Then
                 Dim f As New MonitoringStatus_Changer(CType(trvProjectNavigation.SelectedNode, DataRowTreeNode), CType(trvProjectNavigation.SelectedNode, ProjectUnitNode), Me)
                 f.ShowDialog()
+                setSavePoint()
             End If
 
             If TypeOf trvProjectNavigation.SelectedNode Is MacroPlotNode Then
@@ -1288,6 +1289,7 @@ Partial Public Class ProjectManagementMaster
                 ' macro plot sits directly under a ProjectUnitNode.
                 Dim f As New MonitoringStatus_Changer(CType(trvProjectNavigation.SelectedNode, DataRowTreeNode), CType(trvProjectNavigation.SelectedNode.Parent, ProjectUnitNode), Me)
                 f.ShowDialog()
+                setSavePoint()
             End If
             If TypeOf trvProjectNavigation.SelectedNode Is SampleEventNode Then
                 'shouldn't need since the menu item shouldnt be available...
