@@ -94,6 +94,18 @@ Public Class ProjectManagementTests
                End Function
     End Function
 
+    ''' <summary>An answer for AsUser: types the file name into a file dialog and presses its Save or Open button.</summary>
+    Friend Shared Function ChoosingFile(ByVal file As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim all = ReportsTests.Descendants(f)
+                   Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If name Is Nothing Then Return False
+                   name.Text = file
+                   all.OfType(Of Button)().First(Function(b) b.Text.Contains("Save") OrElse b.Text.Contains("Open")).PerformClick()
+                   Return True
+               End Function
+    End Function
+
     ''' <summary>Clicks the menu item reached through the given item texts on one of the owner's bars.</summary>
     Friend Shared Sub ClickMenu(ByVal owner As Control, ByVal ParamArray texts As String())
         Dim controls As New List(Of Control) From {owner}
@@ -293,6 +305,21 @@ Public Class ProjectManagementTests
         End Using
         Dim saved = Reopened()
         Assert.Equal("PostBurn", saved.MonitoringStatus.FindByMonitoringStatus_GUID(saved.MM_MonitoringStatus_SampleEvent.Single().MM_MonitoringStatus_GUID).MonitoringStatus_Name)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectUnitAssignmentReport_WritesEachPlotWithItsUnitToTheChosenCsv()
+        NewProject(withUnit:=True, withVisit:=True)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Assignment_" & Guid.NewGuid().ToString("N") & ".csv")
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim messages = AsUser(host, ChoosingFile(file), Sub() ClickMenu(master, "Utilities", "Project Unit Assignment Report"))
+            Assert.Equal({"File Saved Successfully!"}, messages)
+        End Using
+        Dim lines As String() = IO.File.ReadAllLines(file)
+        Assert.StartsWith("Macroplot,ProjectUnit,Multi_PU,", lines(0))
+        ' The plot is in one unit only.
+        Assert.StartsWith("""Plot 1"",""Burn 7"",""N"",", lines.Skip(1).Single())
     End Sub
 
     <Fact>

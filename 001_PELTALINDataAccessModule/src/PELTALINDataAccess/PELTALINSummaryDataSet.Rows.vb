@@ -40050,10 +40050,10 @@ Partial Public Class PELTALINSummaryDataSet
             End Set
         End Property
         
-        Public Property Multi_PU() As Double
+        Public Property Multi_PU() As String
             Get
                 Try 
-                    Return CType(Me(Me.tableProjectUnitAssignment_Report.Multi_PUColumn),Double)
+                    Return CType(Me(Me.tableProjectUnitAssignment_Report.Multi_PUColumn),String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("The value for column 'Multi_PU' in table 'ProjectUnitAssignment_Report' is DBNull.", e)
                 End Try
