@@ -109,15 +109,20 @@ Public Class ExportImportTests
     End Sub
 
     <Fact>
-    Public Sub SampleEventCsv_ListsTheVisitsOfTheUnitBeingEdited()
+    Public Sub SampleEventCsv_ListsTheVisitsOfTheUnitBeingEdited_WithOrWithoutAStatus()
         Dim data As PELTALINDataSet = NewProject(Guid.NewGuid(), True)
+        ' A second visit of the plot, given no monitoring status.
+        Dim visit = data.SampleEvent.NewSampleEventRow()
+        visit.SampleEvent_GUID = Guid.NewGuid() : visit.SampleEvent_Plot_GUID = data.MacroPlot(0).MacroPlot_GUID : visit.SampleEvent_Date = New Date(2021, 7, 1)
+        data.SampleEvent.AddSampleEventRow(visit)
         Dim file As String = Path.Combine(Path.GetTempPath(), "SampleEvents_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim count As Integer = SampleEvent_Export_CSV.WriteSampleEvents(data, New List(Of Guid) From {data.ProjectUnit(0).ProjectUnit_GUID}, file)
 
-        Assert.Equal(1, count)
+        Assert.Equal(2, count)
         Dim lines As String() = IO.File.ReadAllLines(file)
         Assert.Equal("ProjectUnit,MacroPlot,SampleEventDate,MonitoringStatus,Protocols,Who,TreatmentUnit,Comment", lines(0))
         Assert.StartsWith("Burn 7,Plot 1,2020/07/01," & data.MonitoringStatus(0).MonitoringStatus_Name & ",", lines(1))
+        Assert.StartsWith("Burn 7,Plot 1,2021/07/01,,", lines(2))
     End Sub
 
     <Fact>

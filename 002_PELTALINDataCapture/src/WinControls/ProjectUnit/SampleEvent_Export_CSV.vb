@@ -36,35 +36,36 @@ Public Class SampleEvent_Export_CSV
     End Sub
 
     ''' <summary>
-    ''' Writes the sample events of the given project units, as linked through their monitoring
-    ''' statuses, to a CSV file; returns the number of lines written below the header.
+    ''' Writes the sample events of the given project units' macro plots, with their monitoring
+    ''' status in that unit (empty where there is none), to a CSV file; returns the number of lines
+    ''' written below the header.
     ''' </summary>
     Friend Shared Function WriteSampleEvents(ByVal dataSet As PELTALINDataSet, ByVal projectUnitGuids As List(Of Guid), ByVal fileName As String) As Integer
         Dim count As Integer = 0
         Dim csv As New PELTALIN.Utilities.GenericParsing.ExportUtilities
         Using writer As New IO.StreamWriter(fileName)
             writer.WriteLine("ProjectUnit,MacroPlot,SampleEventDate,MonitoringStatus,Protocols,Who,TreatmentUnit,Comment")
-            For Each link As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In dataSet.MM_MonitoringStatus_SampleEvent.Select("", "")
-                If Not projectUnitGuids.Contains(link.MM_ProjectUnit_GUID) Then Continue For
-                Dim sampleEvent As PELTALINDataSet.SampleEventRow = dataSet.SampleEvent.FindBySampleEvent_GUID(link.MM_SampleEvent_GUID)
-                Dim status As PELTALINDataSet.MonitoringStatusRow = dataSet.MonitoringStatus.FindByMonitoringStatus_GUID(link.MM_MonitoringStatus_GUID)
-                If sampleEvent Is Nothing OrElse status Is Nothing Then Continue For
-                Dim plot As PELTALINDataSet.MacroPlotRow = dataSet.MacroPlot.FindByMacroPlot_GUID(sampleEvent.SampleEvent_Plot_GUID)
-                Dim protocols As New List(Of String)
-                For Each protocolLink As PELTALINDataSet.MM_SampleEvent_ProtocolRow In sampleEvent.GetMM_SampleEvent_ProtocolRows
-                    Dim protocol As DataAccessModule.ProtocolManagerDataAccess.PMDataSet.ProtocolRow = My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.Protocol.FindByProtocol_GUID(protocolLink.MM_Protocol_GUID)
-                    If protocol IsNot Nothing Then protocols.Add(protocol.Protocol_Name)
+            For Each plotLink As PELTALINDataSet.MM_ProjectUnit_MacroPlotRow In dataSet.MM_ProjectUnit_MacroPlot.Select("", "")
+                If Not projectUnitGuids.Contains(plotLink.MM_ProjectUnit_GUID) Then Continue For
+                Dim plot As PELTALINDataSet.MacroPlotRow = plotLink.MacroPlotRow
+                For Each sampleEvent As PELTALINDataSet.SampleEventRow In plot.GetSampleEventRows
+                    Dim status As PELTALINDataSet.MonitoringStatusRow = sampleEvent.GetMM_MonitoringStatus_SampleEventRows.Select(Function(link) link.MonitoringStatusRow).FirstOrDefault(Function(s) s IsNot Nothing AndAlso s.MonitoringStatus_ProjectUnit_GUID = plotLink.MM_ProjectUnit_GUID)
+                    Dim protocols As New List(Of String)
+                    For Each protocolLink As PELTALINDataSet.MM_SampleEvent_ProtocolRow In sampleEvent.GetMM_SampleEvent_ProtocolRows
+                        Dim protocol As DataAccessModule.ProtocolManagerDataAccess.PMDataSet.ProtocolRow = My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.Protocol.FindByProtocol_GUID(protocolLink.MM_Protocol_GUID)
+                        If protocol IsNot Nothing Then protocols.Add(protocol.Protocol_Name)
+                    Next
+                    writer.WriteLine(String.Join(",", New String() {
+                        csv.ValueToCsv(dataSet.ProjectUnit.FindByProjectUnit_GUID(plotLink.MM_ProjectUnit_GUID).ProjectUnit_Name),
+                        csv.ValueToCsv(plot.MacroPlot_Name),
+                        csv.ValueToCsv(Format(sampleEvent.SampleEvent_Date, "yyyy/MM/dd")),
+                        csv.ValueToCsv(If(status Is Nothing, Nothing, status.MonitoringStatus_Name)),
+                        csv.ValueToCsv(String.Join("; ", protocols.ToArray)),
+                        csv.ValueToCsv(sampleEvent("SampleEvent_Who")),
+                        csv.ValueToCsv(sampleEvent("SampleEvent_TreatmentUnit")),
+                        csv.ValueToCsv(sampleEvent("SampleEvent_Comment"))}))
+                    count += 1
                 Next
-                writer.WriteLine(String.Join(",", New String() {
-                    csv.ValueToCsv(dataSet.ProjectUnit.FindByProjectUnit_GUID(link.MM_ProjectUnit_GUID).ProjectUnit_Name),
-                    csv.ValueToCsv(If(plot Is Nothing, Nothing, plot.MacroPlot_Name)),
-                    csv.ValueToCsv(Format(sampleEvent.SampleEvent_Date, "yyyy/MM/dd")),
-                    csv.ValueToCsv(status.MonitoringStatus_Name),
-                    csv.ValueToCsv(String.Join("; ", protocols.ToArray)),
-                    csv.ValueToCsv(sampleEvent("SampleEvent_Who")),
-                    csv.ValueToCsv(sampleEvent("SampleEvent_TreatmentUnit")),
-                    csv.ValueToCsv(sampleEvent("SampleEvent_Comment"))}))
-                count += 1
             Next
         End Using
         Return count
