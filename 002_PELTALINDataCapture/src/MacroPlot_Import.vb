@@ -328,6 +328,7 @@ Partial Public Class MacroPlot_Import
     Private Sub ImportWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ImportWorker.RunWorkerCompleted
         ' Clearing the flag ends the progress thread's loop within one 250 ms sleep.
         _LoadingList = False
+        Me.Enabled = True ' Mono's Close() does nothing on a disabled form
         Me.Close()
         If Not String.IsNullOrEmpty(_notImported) Then
             ' The not-imported list opens as its own non-modal window after this form has closed.

@@ -8,8 +8,9 @@ Imports App = PELTALIN.DataCapture.My.MyApplication
 
 ''' <summary>
 ''' The project-unit jobs of the Project Management pane on small local projects: the navigation
-''' tree, the export of a project unit to an XML file and its import into another project, the
-''' sample-event CSV export, and the rejection of a candidate plot.
+''' tree, the export of a project unit to an XML file and its import into another project (a whole
+''' unit, or a macro plot into a chosen unit), the sample-event CSV export, and the rejection of a
+''' candidate plot.
 ''' </summary>
 Public Class ExportImportTests
 
@@ -34,6 +35,7 @@ Public Class ExportImportTests
         If withVisit Then
             Dim projectUnit = data.ProjectUnit.NewProjectUnitRow()
             projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = unitGuid : projectUnit.ProjectUnit_Name = "Burn 7"
+            projectUnit.ProjectUnit_DateIn = New Date(2020, 1, 1)
             data.ProjectUnit.AddProjectUnitRow(projectUnit)
             Dim status = data.MonitoringStatus.NewMonitoringStatusRow()
             status.MonitoringStatus_GUID = Guid.NewGuid() : status.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID
@@ -73,7 +75,7 @@ Public Class ExportImportTests
     End Sub
 
     <Fact>
-    Public Sub ExportedProjectUnit_IsImportedIntoAnotherProject()
+    Public Sub ExportedProjectUnit_IsImportedIntoAnotherProject_AndShownInItsTree()
         Dim unitGuid As Guid = Guid.NewGuid()
         NewProject(unitGuid, True)
         Dim file As String = Path.Combine(Path.GetTempPath(), "Export_" & Guid.NewGuid().ToString("N") & ".xml")
@@ -82,30 +84,72 @@ Public Class ExportImportTests
 
         ' The other project is of the same administrative unit, with nothing in it yet.
         NewProject(unitGuid, False)
-        Dim messages As New List(Of String)
-        Using dialog As New ProjectUnit_Import(file), user As New Timer With {.Interval = 300}
-            ' The user reads and closes any message the import shows.
-            AddHandler user.Tick, Sub()
-                                      Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                                      If top IsNot dialog Then messages.Add(String.Join(" ", top.Controls.Cast(Of Control).Select(Function(c) c.Text))) : top.Close()
-                                  End Sub
-            user.Start()
-            dialog.Show()
-            Application.DoEvents()
-            Dim tree As TreeView = CType(dialog.Controls.Find("trvImport", True)(0), TreeView)
-            Dim unitNode As TreeNode = tree.Nodes.Cast(Of TreeNode).Single()
-            ' Ticking the unit ticks what is below it.
-            For Each node As TreeNode In {unitNode, unitNode.Nodes(0), unitNode.Nodes(0).Nodes(0)}
-                node.Checked = True
-            Next
-            CType(dialog.Controls.Find("btnImport", True)(0), Button).PerformClick()
+        Using host As New Form
+            Dim master = ProjectManagementTests.ShowPane(host)
+            Dim chooseFile = ProjectManagementTests.ChoosingFile(file)
+            Dim messages = ProjectManagementTests.AsUser(host,
+                Function(f)
+                    Dim dialog = TryCast(f, ProjectUnit_Import)
+                    If dialog Is Nothing Then Return chooseFile(f)
+                    ' A dialog left open and disabled after its import is reported, and closed so that the test ends.
+                    If Not dialog.Enabled Then dialog.Enabled = True : Return False
+                    Dim tree As TreeView = CType(dialog.Controls.Find("trvImport", True)(0), TreeView)
+                    If tree.Nodes.Count = 0 OrElse tree.Nodes(0).Checked Then Return True
+                    Dim unitNode As TreeNode = tree.Nodes.Cast(Of TreeNode).Single()
+                    ' Ticking the unit ticks what is below it.
+                    For Each node As TreeNode In {unitNode, unitNode.Nodes(0), unitNode.Nodes(0).Nodes(0)}
+                        node.Checked = True
+                    Next
+                    dialog.BeginInvoke(New MethodInvoker(AddressOf CType(dialog.Controls.Find("btnImport", True)(0), Button).PerformClick))
+                    Return True
+                End Function,
+                Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Import Project Units/Macro Plots"))
+            Assert.Empty(messages)
+            Assert.Equal("Burn 7", master.trvProjectNavigation.Nodes.Cast(Of TreeNode).Single().Text)
         End Using
-        Assert.Empty(messages)
 
         Dim reopened = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True)
         Assert.Equal("Burn 7", reopened.DataSet.ProjectUnit.FindByProjectUnit_GUID(projectUnitGuid).ProjectUnit_Name)
         Assert.Equal("Plot 1", reopened.DataSet.MacroPlot.Single().MacroPlot_Name)
         Assert.Equal(New Date(2020, 7, 1), reopened.DataSet.SampleEvent.Single().SampleEvent_Date)
+    End Sub
+
+    <Fact>
+    Public Sub ExportedMacroPlot_IsImportedIntoTheSelectedUnit()
+        Dim unitGuid As Guid = Guid.NewGuid()
+        NewProject(unitGuid, True)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Export_" & Guid.NewGuid().ToString("N") & ".xml")
+        Assert.True(ProjectUnit_Export.WriteExport(file, New List(Of Guid) From {App.CurrentPELTALINDataInstance.DataSet.ProjectUnit(0).ProjectUnit_GUID}, New List(Of Guid)))
+
+        Dim data = NewProject(unitGuid, False)
+        Dim projectUnit = data.ProjectUnit.NewProjectUnitRow()
+        projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = unitGuid : projectUnit.ProjectUnit_Name = "Burn 8" : projectUnit.ProjectUnit_DateIn = New Date(2020, 1, 1)
+        data.ProjectUnit.AddProjectUnitRow(projectUnit)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        Using host As New Form
+            Dim master = ProjectManagementTests.ShowPane(host)
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim chooseFile = ProjectManagementTests.ChoosingFile(file)
+            Dim messages = ProjectManagementTests.AsUser(host,
+                Function(f)
+                    ' The import's progress window closes by itself.
+                    If TypeOf f Is PELTALIN.Utilities.ProgressBar Then Return True
+                    Dim dialog = TryCast(f, MacroPlot_Import)
+                    If dialog Is Nothing Then Return chooseFile(f)
+                    ' Left open and disabled after its import: reported, and closed so that the test ends.
+                    If Not dialog.Enabled Then dialog.Enabled = True : Return False
+                    Dim plot = ReportsTests.Descendants(dialog.pnlImportMacroPlots).OfType(Of CheckBox).FirstOrDefault(Function(c) TypeOf c.Tag Is PELTALIN.DataAccessModule.PELTALINExportImport.MacroPlotRow)
+                    If plot Is Nothing OrElse plot.Checked Then Return True
+                    plot.Checked = True
+                    dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.btnImport.PerformClick))
+                    Return True
+                End Function,
+                Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Import Macro Plot(s)"))
+            Assert.Empty(messages)
+            Dim unitNode = CType(master.trvProjectNavigation.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Burn 8"), ProjectUnitNode)
+            unitNode.CheckNode()
+            Assert.Equal("Plot 1", unitNode.Nodes.Cast(Of TreeNode).Single().Text)
+        End Using
     End Sub
 
     <Fact>

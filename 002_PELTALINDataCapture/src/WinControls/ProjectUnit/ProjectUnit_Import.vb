@@ -144,6 +144,7 @@ Public Class ProjectUnit_Import
                                                              chkImportSettings.Checked, My.Application.gbl_AuditingEnabled)
             Cursor.Current = Cursors.Default
             Dim notImported As String = importer.NotImportedStr
+            Me.Enabled = True ' Mono's Close() does nothing on a disabled form
             Me.Close()
             If Not String.IsNullOrEmpty(notImported) Then
                 Dim notImportedDialog As New MacroPlotsNotImported(notImported)
