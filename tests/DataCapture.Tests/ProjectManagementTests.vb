@@ -94,6 +94,16 @@ Public Class ProjectManagementTests
                End Function
     End Function
 
+    ''' <summary>An answer for AsUser: types the name into a builder dialog of type T and presses OK &amp; Close.</summary>
+    Private Shared Function Naming(Of T As Form)(ByVal name As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   Type(f.Controls.Find("txtName", True)(0), name)
+                   CType(f.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
+                   Return True
+               End Function
+    End Function
+
     ''' <summary>An answer for AsUser: types the file name into a file dialog and presses its Save or Open button.</summary>
     Friend Shared Function ChoosingFile(ByVal file As String) As Func(Of Form, Boolean)
         Return Function(f)
@@ -328,14 +338,7 @@ Public Class ProjectManagementTests
         Using host As New Form
             Dim master = ShowPane(host)
             master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
-            Dim messages = AsUser(host,
-                Function(f)
-                    Dim metadata = TryCast(f, WinControls.MetaData.MetaData_Builder)
-                    If metadata Is Nothing Then Return False
-                    Type(metadata.txtName, "Plan 2020")
-                    CType(metadata.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
-                    Return True
-                End Function,
+            Dim messages = AsUser(host, Naming(Of WinControls.MetaData.MetaData_Builder)("Plan 2020"),
                 Sub()
                     ClickMenu(Detail(master).BuilderControl, "New")
                     ClickMenu(Detail(master), "Save")
@@ -355,15 +358,7 @@ Public Class ProjectManagementTests
             Dim unit = CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder)
             Assert.Contains(unit.tabCandidatePlots, unit.tabcProjectUnit.TabPages.Cast(Of TabPage))
             unit.tabcProjectUnit.SelectedTab = unit.tabCandidatePlots
-            Dim messages = AsUser(mainWindow,
-                Function(f)
-                    Dim candidate = TryCast(f, WinControls.CandidatePlot.CandidatePlot_Builder)
-                    If candidate Is Nothing Then Return False
-                    Type(candidate.txtName, "CP-1")
-                    CType(candidate.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
-                    Return True
-                End Function,
-                Sub() ClickMenu(unit.tabCandidatePlots, "Add"))
+            Dim messages = AsUser(mainWindow, Naming(Of WinControls.CandidatePlot.CandidatePlot_Builder)("CP-1"), Sub() ClickMenu(unit.tabCandidatePlots, "Add"))
             unit.lstvCandidatePlots.Items(0).Selected = True
             ' Promoting first saves the unit, once the user agrees.
             messages.AddRange(AsUser(mainWindow, Pressing("OK"),
