@@ -326,6 +326,8 @@ Public Class ProjectManagementTests
             Dim messages = AsUser(host, ChoosingFile(file), Sub() ClickMenu(master, "Utilities", "Project Unit Assignment Report"))
             Assert.Equal({"File Saved Successfully!"}, messages)
         End Using
+        ' The hidden report window that wrote the file stays open under Mono (it closes itself while loading).
+        Application.OpenForms.OfType(Of SummaryReports.ReportDisplay)().ToList().ForEach(Sub(hidden) hidden.Dispose())
         Dim lines As String() = IO.File.ReadAllLines(file)
         Assert.StartsWith("Macroplot,ProjectUnit,Multi_PU,", lines(0))
         ' The plot is in one unit only.
