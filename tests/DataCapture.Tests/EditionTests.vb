@@ -60,7 +60,7 @@ Public Class EditionTests
         Using host As New Form With {.Size = New Size(1000, 700)}
             Dim master = ProjectManagementTests.ShowPane(host)
             Assert.Equal({"File Saved Successfully!"}, ProjectManagementTests.AsUser(host, saveAs, Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Sample Event Report")))
-            Application.OpenForms.OfType(Of ReportDisplay)().Last().Close()
+            Application.OpenForms.OfType(Of ReportDisplay)().ToList().ForEach(Sub(hidden) hidden.Dispose())
         End Using
         Dim lines() As String = File.ReadAllLines(csv)
         Assert.Equal("RegistrationUnit_Name,MacroPlot_Name,Multi_PU,SampleEvent_Date,SampleEvent_LegacyMonitoringStatus,ProjectUnit_Name,MonitoringStatus_Name,Protocols,Visited", lines(0))
