@@ -60,7 +60,7 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>The project as another start of the program reads it from the file.</summary>
-    Private Shared Function Reopened() As PELTALINDataSet
+    Friend Shared Function Reopened() As PELTALINDataSet
         Return DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True).DataSet
     End Function
 
@@ -83,6 +83,37 @@ Public Class ProjectManagementTests
             body()
         End Using
         Return messages
+    End Function
+
+    ''' <summary>An answer for AsUser: presses the button of the given text on a message box.</summary>
+    Private Shared Function Pressing(ByVal text As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = text)
+                   If button IsNot Nothing Then button.PerformClick()
+                   Return button IsNot Nothing
+               End Function
+    End Function
+
+    ''' <summary>An answer for AsUser: types the name into a builder dialog of type T and presses OK &amp; Close.</summary>
+    Private Shared Function Naming(Of T As Form)(ByVal name As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   Type(f.Controls.Find("txtName", True)(0), name)
+                   CType(f.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>An answer for AsUser: types the file name into a file dialog and presses its Save or Open button.</summary>
+    Friend Shared Function ChoosingFile(ByVal file As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim all = ReportsTests.Descendants(f)
+                   Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If name Is Nothing Then Return False
+                   name.Text = file
+                   all.OfType(Of Button)().First(Function(b) b.Text.Contains("Save") OrElse b.Text.Contains("Open")).PerformClick()
+                   Return True
+               End Function
     End Function
 
     ''' <summary>Clicks the menu item reached through the given item texts on one of the owner's bars.</summary>
@@ -120,25 +151,40 @@ Public Class ProjectManagementTests
     End Function
 
     ''' <summary>Types into a bound box and leaves it, so its value reaches the row.</summary>
-    Private Shared Sub Type(ByVal box As Control, ByVal text As String)
+    Friend Shared Sub Type(ByVal box As Control, ByVal text As String)
         box.Text = text
         For Each binding As Binding In box.DataBindings
             binding.WriteValue()
         Next
     End Sub
 
-    Private Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
+    Friend Shared Function Detail(ByVal master As ProjectManagementMaster) As ProjectManagementDetail
         Return CType(master.BuddyDetailControl, ProjectManagementDetail)
+    End Function
+
+    ''' <summary>The administrative-unit dialog shown on a new project, with the units of the file.</summary>
+    Private Shared Function ShowAdministrativeUnitBuilder() As WinControls.RegistrationUnit.RegistrationUnit_Builder
+        NewProject()
+        Dim units As New PELTALINDataSet
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
+        Dim builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+        builder.Show()
+        Return builder
+    End Function
+
+    ''' <summary>Shows the pane and adds project unit "Burn 7" with its New menu and Save button.</summary>
+    Private Shared Function SaveNewProjectUnit(ByVal host As Form) As ProjectManagementMaster
+        Dim master = ShowPane(host)
+        ClickMenu(master, "New", "Project Unit")
+        Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
+        Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+        Return master
     End Function
 
     <Fact>
     Public Sub NewAdministrativeUnit_ShowsItsOwnRow_AndSaveAndCloseSavesWithoutAskingAgain()
-        NewProject()
-        Dim units As New PELTALINDataSet
-        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
-        Using builder As New WinControls.RegistrationUnit.RegistrationUnit_Builder(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+        Using builder = ShowAdministrativeUnitBuilder()
             ' The form edits the new row, not the unit already there.
-            builder.Show()
             Assert.Equal("AdministrativeUnit2", builder.txtName.Text)
             Type(builder.txtName, "North")
             Dim messages = AsUser(builder, Function(f) False, Sub() CType(builder.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick())
@@ -151,16 +197,34 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub AdministrativeUnitBuilder_ShowsTheWholeNameBoxUnderItsIdentityHeader()
+        Using builder = ShowAdministrativeUnitBuilder()
+            ' The Name box lies within the header it belongs to, above the next header's band.
+            Dim box As Rectangle = builder.hdcIdentity.RectangleToClient(builder.txtName.Parent.RectangleToScreen(builder.txtName.Bounds))
+            Assert.True(builder.hdcIdentity.ClientRectangle.Contains(box), box.ToString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewProjectUnit_FromTheNewMenu_IsSavedAndShownInTheTree()
         NewProject()
         Using host As New Form
-            Dim master = ShowPane(host)
-            ClickMenu(master, "New", "Project Unit")
-            Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 7")
-            Assert.Empty(AsUser(host, Function(f) False, Sub() ClickMenu(Detail(master), "Save")))
+            Dim master = SaveNewProjectUnit(host)
             Assert.Equal("Burn 7", master.trvProjectNavigation.Nodes.Cast(Of TreeNode).Single().Text)
         End Using
         Assert.Equal("Burn 7", Reopened().ProjectUnit.Single().ProjectUnit_Name)
+    End Sub
+
+    <Fact>
+    Public Sub HelpAbout_AfterASave_ShowsTheDateTheDatabaseWasLastModified()
+        NewProject()
+        Using host As New Form
+            SaveNewProjectUnit(host)
+        End Using
+        Using about As New WinControls.About.About
+            about.Show()
+            Assert.Equal(Date.Today, CDate(about.lblLastMod.Text.Replace("DB Last Modified:", "")).Date)
+        End Using
     End Sub
 
     <Fact>
@@ -230,7 +294,7 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
-    Public Sub ChangeMonitoringStatuses_MovesAVisitToTheTickedStatus()
+    Public Sub ChangeMonitoringStatuses_MovesAVisitToTheTickedStatus_AndLeavesTheUnitUnchanged()
         NewProject(withUnit:=True, withVisit:=True)
         Using host As New Form
             Dim master = ShowPane(host)
@@ -246,9 +310,28 @@ Public Class ProjectManagementTests
                 End Function,
                 Sub() ClickMenu(master, "Utilities", "Change Monitoring Statuses"))
             Assert.Empty(messages)
+            ' Leaving the unit asks nothing: the links the dialog saved are not the unit's changes.
+            Assert.False(Detail(master).BuilderControl.HasChanges())
         End Using
         Dim saved = Reopened()
         Assert.Equal("PostBurn", saved.MonitoringStatus.FindByMonitoringStatus_GUID(saved.MM_MonitoringStatus_SampleEvent.Single().MM_MonitoringStatus_GUID).MonitoringStatus_Name)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectUnitAssignmentReport_WritesEachPlotWithItsUnitToTheChosenCsv()
+        NewProject(withUnit:=True, withVisit:=True)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Assignment_" & Guid.NewGuid().ToString("N") & ".csv")
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim messages = AsUser(host, ChoosingFile(file), Sub() ClickMenu(master, "Utilities", "Project Unit Assignment Report"))
+            Assert.Equal({"File Saved Successfully!"}, messages)
+        End Using
+        ' The hidden report window that wrote the file stays open under Mono (it closes itself while loading).
+        Application.OpenForms.OfType(Of SummaryReports.ReportDisplay)().ToList().ForEach(Sub(hidden) hidden.Dispose())
+        Dim lines As String() = IO.File.ReadAllLines(file)
+        Assert.StartsWith("Macroplot,ProjectUnit,Multi_PU,", lines(0))
+        ' The plot is in one unit only.
+        Assert.StartsWith("""Plot 1"",""Burn 7"",""N"",", lines.Skip(1).Single())
     End Sub
 
     <Fact>
@@ -257,14 +340,7 @@ Public Class ProjectManagementTests
         Using host As New Form
             Dim master = ShowPane(host)
             master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
-            Dim messages = AsUser(host,
-                Function(f)
-                    Dim metadata = TryCast(f, WinControls.MetaData.MetaData_Builder)
-                    If metadata Is Nothing Then Return False
-                    Type(metadata.txtName, "Plan 2020")
-                    CType(metadata.Controls.Find("btnSaveAndClose", True)(0), Button).PerformClick()
-                    Return True
-                End Function,
+            Dim messages = AsUser(host, Naming(Of WinControls.MetaData.MetaData_Builder)("Plan 2020"),
                 Sub()
                     ClickMenu(Detail(master).BuilderControl, "New")
                     ClickMenu(Detail(master), "Save")
@@ -275,18 +351,39 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub CandidatePlot_AddedOnTheUnitsPage_KeepsItsName_AndIsPromotedToAMacroPlot()
+        NewProject(withUnit:=True)
+        Using mainWindow As New WinForms.DataCaptureBase
+            mainWindow.Show()
+            Dim master = mainWindow.uctProjectManagementMaster
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim unit = CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder)
+            Assert.Contains(unit.tabCandidatePlots, unit.tabcProjectUnit.TabPages.Cast(Of TabPage))
+            unit.tabcProjectUnit.SelectedTab = unit.tabCandidatePlots
+            Dim messages = AsUser(mainWindow, Naming(Of WinControls.CandidatePlot.CandidatePlot_Builder)("CP-1"), Sub() ClickMenu(unit.tabCandidatePlots, "Add"))
+            unit.lstvCandidatePlots.Items(0).Selected = True
+            ' Promoting first saves the unit, once the user agrees.
+            messages.AddRange(AsUser(mainWindow, Pressing("OK"),
+                Sub()
+                    ClickMenu(unit.tabCandidatePlots, "Promote ")
+                    ClickMenu(Detail(master), "Save")
+                End Sub))
+            Assert.Empty(messages)
+        End Using
+        Dim saved = Reopened()
+        Assert.Equal("CP-1", saved.CandidatePlot.Single().CandidatePlot_Name)
+        Assert.Equal("CP-1", saved.MacroPlot.Single().MacroPlot_Name)
+        Assert.Equal(saved.ProjectUnit.Single().ProjectUnit_GUID, saved.MM_ProjectUnit_MacroPlot.Single().MM_ProjectUnit_GUID)
+    End Sub
+
+    <Fact>
     Public Sub CancelOnANewProjectUnit_DiscardsIt_OnceTheUserAgrees()
         Dim data = NewProject()
         Using host As New Form
             Dim master = ShowPane(host)
             ClickMenu(master, "New", "Project Unit")
             Type(CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder).txtName, "Burn 8")
-            Dim agree = Function(f As Form) As Boolean
-                            Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                            If yes IsNot Nothing Then yes.PerformClick()
-                            Return yes IsNot Nothing
-                        End Function
-            Assert.Empty(AsUser(host, agree, Sub() ClickMenu(Detail(master), "Cancel")))
+            Assert.Empty(AsUser(host, Pressing("Yes"), Sub() ClickMenu(Detail(master), "Cancel")))
         End Using
         Assert.Empty(data.ProjectUnit.Where(Function(u) u.RowState <> DataRowState.Detached))
     End Sub

@@ -31036,7 +31036,7 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnCrwnCl)
             Me.columnLiCrBHt = New Global.System.Data.DataColumn("LiCrBHt", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnLiCrBHt)
-            Me.columnSlope = New Global.System.Data.DataColumn("Slope", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSlope = New Global.System.Data.DataColumn("Slope", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSlope)
             Me.columnDamage1 = New Global.System.Data.DataColumn("Damage1", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDamage1)
@@ -31050,7 +31050,7 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnDamage3)
             Me.columnSeverity3 = New Global.System.Data.DataColumn("Severity3", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSeverity3)
-            Me.columnAspect = New Global.System.Data.DataColumn("Aspect", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnAspect = New Global.System.Data.DataColumn("Aspect", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnAspect)
             Me.columnSampleEventDate = New Global.System.Data.DataColumn("SampleEventDate", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSampleEventDate)
@@ -31064,9 +31064,9 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnTreeValue)
             Me.columnPrescription = New Global.System.Data.DataColumn("Prescription", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPrescription)
-            Me.columnAge = New Global.System.Data.DataColumn("Age", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnAge = New Global.System.Data.DataColumn("Age", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnAge)
-            Me.columnPV_Code = New Global.System.Data.DataColumn("PV_Code", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPV_Code = New Global.System.Data.DataColumn("PV_Code", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPV_Code)
             Me.columnTopoCode = New Global.System.Data.DataColumn("TopoCode", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTopoCode)
@@ -36423,7 +36423,7 @@ Partial Public Class PELTALINSummaryDataSet
             Me.Rows.Add(row)
         End Sub
         
-        Public Overloads Function AddProjectUnitAssignment_ReportRow(ByVal Macroplot As String, ByVal ProjectUnit As String, ByVal Multi_PU As Double, ByVal Purpose As String, ByVal LocatedBy As String, ByVal Type As String, ByVal Latitude As Double, ByVal Longitude As Double, ByVal UTM_X As Double, ByVal UTM_Y As Double, ByVal UTM_Zone As String, ByVal Datum As String, ByVal PDOP As Double, ByVal Precision As Double, ByVal DateIn As Date, ByVal DateOut As Date, ByVal Elevation As String, ByVal ElevationUnits As String, ByVal Azimuth As Double, ByVal Aspect As Double, ByVal SlopeHill As Double, ByVal SlopeTransect As Double, ByVal StartPoint As String, ByVal Directions As String, ByVal FutureVisit As Date, ByVal Comments As String, ByVal MetaData As String, ByVal UV1 As String, ByVal UV2 As String, ByVal UV3 As String, ByVal UV4 As String, ByVal UV5 As String, ByVal UV6 As String, ByVal UV7 As String, ByVal UV8 As String, ByVal SampleEventDate As Date, ByVal DefaultMonStatus As String, ByVal SampleEventComment As String, ByVal SampleEventTeam As String, ByVal MonStatus As String, ByVal MonStatusOrd As Integer) As ProjectUnitAssignment_ReportRow
+        Public Overloads Function AddProjectUnitAssignment_ReportRow(ByVal Macroplot As String, ByVal ProjectUnit As String, ByVal Multi_PU As String, ByVal Purpose As String, ByVal LocatedBy As String, ByVal Type As String, ByVal Latitude As Double, ByVal Longitude As Double, ByVal UTM_X As Double, ByVal UTM_Y As Double, ByVal UTM_Zone As String, ByVal Datum As String, ByVal PDOP As Double, ByVal Precision As Double, ByVal DateIn As Date, ByVal DateOut As Date, ByVal Elevation As String, ByVal ElevationUnits As String, ByVal Azimuth As Double, ByVal Aspect As Double, ByVal SlopeHill As Double, ByVal SlopeTransect As Double, ByVal StartPoint As String, ByVal Directions As String, ByVal FutureVisit As Date, ByVal Comments As String, ByVal MetaData As String, ByVal UV1 As String, ByVal UV2 As String, ByVal UV3 As String, ByVal UV4 As String, ByVal UV5 As String, ByVal UV6 As String, ByVal UV7 As String, ByVal UV8 As String, ByVal SampleEventDate As Date, ByVal DefaultMonStatus As String, ByVal SampleEventComment As String, ByVal SampleEventTeam As String, ByVal MonStatus As String, ByVal MonStatusOrd As Integer) As ProjectUnitAssignment_ReportRow
             Dim rowProjectUnitAssignment_ReportRow As ProjectUnitAssignment_ReportRow = CType(Me.NewRow,ProjectUnitAssignment_ReportRow)
             Dim columnValuesArray() As Object = New Object() {Macroplot, ProjectUnit, Multi_PU, Purpose, LocatedBy, Type, Latitude, Longitude, UTM_X, UTM_Y, UTM_Zone, Datum, PDOP, Precision, DateIn, DateOut, Elevation, ElevationUnits, Azimuth, Aspect, SlopeHill, SlopeTransect, StartPoint, Directions, FutureVisit, Comments, MetaData, UV1, UV2, UV3, UV4, UV5, UV6, UV7, UV8, SampleEventDate, DefaultMonStatus, SampleEventComment, SampleEventTeam, MonStatus, MonStatusOrd}
             rowProjectUnitAssignment_ReportRow.ItemArray = columnValuesArray
@@ -36490,7 +36490,7 @@ Partial Public Class PELTALINSummaryDataSet
             MyBase.Columns.Add(Me.columnMacroplot)
             Me.columnProjectUnit = New Global.System.Data.DataColumn("ProjectUnit", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnProjectUnit)
-            Me.columnMulti_PU = New Global.System.Data.DataColumn("Multi_PU", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnMulti_PU = New Global.System.Data.DataColumn("Multi_PU", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnMulti_PU)
             Me.columnPurpose = New Global.System.Data.DataColumn("Purpose", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPurpose)
