@@ -69,7 +69,7 @@ Public Class DataEntryTests
         Return Descendants(detail).OfType(Of DataEntry_SingleMethodEntryControl)().Single()
     End Function
 
-    Private Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
+    Friend Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(Descendants(child)))
     End Function
 
@@ -149,7 +149,7 @@ Public Class DataEntryTests
     ''' Management, Utilities, Import Protocols imports it: the file named in its dialog, Yes to its
     ''' question. The visit is given the named protocols.
     ''' </summary>
-    Private Shared Sub ImportSampleProtocols(ByVal visit As PELTALINDataSet.SampleEventRow, ByVal ParamArray protocols As String())
+    Friend Shared Sub ImportSampleProtocols(ByVal visit As PELTALINDataSet.SampleEventRow, ByVal ParamArray protocols As String())
         Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DataEntryTests).Assembly.Location), "Data", "sample.pmd")
         Using host As New Form
             Dim master = ProjectManagementTests.ShowPane(host)
@@ -172,7 +172,7 @@ Public Class DataEntryTests
     End Sub
 
     ''' <summary>The visit opened in the Data Entry pane, with the tab of the given entry control chosen.</summary>
-    Private Shared Function OpenTab(Of T As Control)(ByVal visit As PELTALINDataSet.SampleEventRow) As T
+    Friend Shared Function OpenTab(Of T As Control)(ByVal visit As PELTALINDataSet.SampleEventRow) As T
         Dim detail As New DataCaptureDetail With {.Dock = DockStyle.Fill}
         Dim host As New Form With {.Tag = "host"}
         host.Controls.Add(detail)
@@ -189,7 +189,7 @@ Public Class DataEntryTests
     End Function
 
     ''' <summary>The project file read again, as the next start of the program reads it.</summary>
-    Private Shared Sub ReopenProject()
+    Friend Shared Sub ReopenProject()
         App.CurrentPELTALINDataInstance = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True)
     End Sub
 
@@ -237,8 +237,7 @@ Public Class DataEntryTests
                     table.Rows.Add(row)
                 Next
                 Dim again = SavedAndReopened(trees, visit)
-                ' Under Mono the grid's pending new-record row is also saved, as an empty row (item 5 of the issue).
-                Assert.Equal({"1=pine", "2=fir"}, ShownRows(again.pnlIndividuals, "Num", "Note").Where(Function(r) r <> "="))
+                Assert.Equal({"1=pine", "2=fir"}, ShownRows(again.pnlIndividuals, "Num", "Note"))
                 again.FindForm().Close()
             End Sub)
     End Sub

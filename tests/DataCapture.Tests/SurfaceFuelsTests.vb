@@ -1,65 +1,21 @@
+Imports PELTALIN.ClassLibrary.WinControls.MethodEntryControls
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataCapture.FuelConstants
-Imports PELTALIN.DataCapture.WinControls.BaseControls
 Imports PELTALIN.DataCapture.WinControls.DataEntry
 Imports Xunit
-Imports App = PELTALIN.DataCapture.My.MyApplication
 
 ''' <summary>
-''' Data entry with the protocols of Data/sample.pmd on a new local project: rows are entered in a
-''' method grid as the user enters them (the row for new records, typed and picked values), saved
-''' with the SAVE button and read back from the project file.
+''' Rows entered in method grids as the user enters them (the row for new records, typed and
+''' picked values) on a new local project with the protocols of Data/sample.pmd, saved with the
+''' SAVE button and shown again; fine fuels with constant sets made in the fuel constants builder.
 ''' </summary>
 Public Class SurfaceFuelsTests
 
-    ''' <summary>
-    ''' A new local project whose visit holds the named protocols of Data/sample.pmd, imported
-    ''' through Project Management → Utilities → Import Protocols as the user imports it.
-    ''' </summary>
-    Friend Shared Function VisitWithSampleProtocols(ByVal ParamArray protocols As String()) As PELTALINDataSet.SampleEventRow
-        Dim data = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True)
-        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SurfaceFuelsTests).Assembly.Location), "Data", "sample.pmd")
-        Using host As New Form
-            Dim master = ProjectManagementTests.ShowPane(host)
-            Dim messages = ProjectManagementTests.AsUser(host,
-                Function(f)
-                    ' The file dialog gets the file name and Open; the question before the import, Yes.
-                    Dim name = Descendants(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                    If name IsNot Nothing Then name.Text = file
-                    Dim button = Descendants(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = If(name Is Nothing, "Yes", "Open"))
-                    If button IsNot Nothing Then button.PerformClick()
-                    Return button IsNot Nothing
-                End Function,
-                Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Import Protocols"))
-            Assert.StartsWith("Import Successful", messages.Last())
-        End Using
-        Dim visit = data.SampleEvent.Single()
-        For Each protocol In App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.Protocol.Where(Function(p) protocols.Contains(p.Protocol_Name))
-            data.MM_SampleEvent_Protocol.AddMM_SampleEvent_ProtocolRow(visit, protocol.Protocol_GUID)
-        Next
-        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+    ''' <summary>A new local project whose visit holds the named protocols of Data/sample.pmd.</summary>
+    Private Shared Function VisitWithSampleProtocols(ByVal ParamArray protocols As String()) As PELTALINDataSet.SampleEventRow
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        DataEntryTests.ImportSampleProtocols(visit, protocols)
         Return visit
-    End Function
-
-    ''' <summary>The visit opened in the Data Entry pane as a click on its tree node opens it, and its control of type T.</summary>
-    Private Shared Function OpenVisit(Of T As Control)(ByVal visit As PELTALINDataSet.SampleEventRow) As T
-        Dim detail As New DataCaptureDetail With {.Dock = DockStyle.Fill}
-        Dim host As New Form
-        host.Controls.Add(detail)
-        host.Show()
-        Assert.True(detail.EditElement(visit))
-        Application.DoEvents()
-        Return Descendants(detail).OfType(Of T)().Single()
-    End Function
-
-    ''' <summary>The visit again, from a new instance of the project file.</summary>
-    Private Shared Function Reopened(ByVal visit As PELTALINDataSet.SampleEventRow) As PELTALINDataSet.SampleEventRow
-        App.CurrentPELTALINDataInstance = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True)
-        Return App.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(visit.SampleEvent_GUID)
-    End Function
-
-    Friend Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(Descendants(child)))
     End Function
 
     ''' <summary>Enters the cell as the user's click does and types the text into it.</summary>
@@ -73,13 +29,31 @@ Public Class SurfaceFuelsTests
     Private Shared Sub Pick(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal item As String)
         grid.CurrentCell = grid.Rows(row).Cells(column)
         grid.BeginEdit(True)
-        Dim list = {grid.EditingControl}.Concat(Descendants(grid.EditingControl)).OfType(Of ComboBox)().First()
+        Dim list = {grid.EditingControl}.Concat(DataEntryTests.Descendants(grid.EditingControl)).OfType(Of ComboBox)().First()
         list.SelectedIndex = list.FindStringExact(item)
     End Sub
+
+    Private Shared Function Grid(ByVal entry As Control) As DataGridView
+        Return DataEntryTests.Descendants(entry).OfType(Of DataGridView)().Single()
+    End Function
 
     ''' <summary>The rows the grid's list holds, as "column1=column2".</summary>
     Private Shared Function Shown(ByVal grid As DataGridView, ByVal column1 As String, ByVal column2 As String) As IEnumerable(Of String)
         Return CType(grid.DataSource, BindingSource).List.Cast(Of DataRowView)().Select(Function(r) r(column1).ToString() & "=" & r(column2).ToString()).ToList()
+    End Function
+
+    ''' <summary>The visit closed, the project file read again and the visit opened: the rows its grid shows.</summary>
+    Private Shared Function ShownAgain(Of T As Control)(ByVal entry As T, ByVal visit As PELTALINDataSet.SampleEventRow, ByVal column1 As String, ByVal column2 As String) As IEnumerable(Of String)
+        entry.FindForm().Close()
+        DataEntryTests.ReopenProject()
+        Dim again = DataEntryTests.OpenTab(Of T)(visit)
+        ShownAgain = Shown(Grid(again), column1, column2)
+        again.FindForm().Close()
+    End Function
+
+    ''' <summary>Clicks the entry control's SAVE as the user does; the messages it shows.</summary>
+    Private Shared Function Saving(ByVal entry As Control) As List(Of String)
+        Return ProjectManagementTests.AsUser(entry.FindForm(), Function(f) False, Sub() ProjectManagementTests.ClickMenu(entry, "SAVE"))
     End Function
 
     ''' <summary>
@@ -103,61 +77,47 @@ Public Class SurfaceFuelsTests
     End Sub
 
     <Fact>
-    Public Sub FineFuels_RowsWithAConstantSetMadeInTheBuilder_AreSavedAfterARefusedRow()
+    Public Sub FineFuels_RowsWithAConstantSetMadeInTheBuilder_AreSavedAfterARefusedRow_AndShownAgain()
         Dim visit = VisitWithSampleProtocols("Surface Fuels - Fine")
-        Dim fine = OpenVisit(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(visit)
-        Dim host = fine.FindForm()
+        Dim fine = DataEntryTests.OpenTab(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(visit)
         MakeConstantSet(fine, "Oak")
 
         ' A transect row without a constant set is refused; once it has one, it saves with a second row.
-        Dim grid = Descendants(fine).OfType(Of DataGridView)().Single()
-        Type(grid, grid.NewRowIndex, "Num", "3")
-        Assert.StartsWith("The form has errors.", ProjectManagementTests.AsUser(host, Function(f) False, Sub() ProjectManagementTests.ClickMenu(fine, "SAVE")).Single())
-        Pick(grid, 0, "FWDFuConSt", "Oak")
-        Pick(grid, grid.NewRowIndex, "FWDFuConSt", "Oak")
-        Type(grid, grid.CurrentCell.RowIndex, "Num", "4")
-        Assert.Empty(ProjectManagementTests.AsUser(host, Function(f) False, Sub() ProjectManagementTests.ClickMenu(fine, "SAVE")))
-        host.Close()
-
-        ' The visit's fine woody debris rows as the control reads them from the project file.
-        Dim data = App.CurrentPELTALINDataInstance
-        Dim method = data.ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("73012133-bccc-4fec-81c5-c28cb664b39c"))
-        Dim rows = data.DataTableFactory.GetDataTableTableAdapter(data.ProtocolDataInstance, method, Reopened(visit), App.CurrentPELTALINDataInstance).MethodAttributeDataTable
-        Assert.Equal({"Oak=3", "Oak=4"}, rows.Select("", "Index").Select(Function(r) r("FWDFuConSt").ToString() & "=" & r("Num").ToString()))
+        Type(Grid(fine), Grid(fine).NewRowIndex, "Num", "3")
+        Assert.StartsWith("The form has errors.", Saving(fine).Single())
+        Pick(Grid(fine), 0, "FWDFuConSt", "Oak")
+        Pick(Grid(fine), Grid(fine).NewRowIndex, "FWDFuConSt", "Oak")
+        Type(Grid(fine), Grid(fine).CurrentCell.RowIndex, "Num", "4")
+        Assert.Empty(Saving(fine))
+        Assert.Equal({"Oak=3", "Oak=4"}, ShownAgain(fine, visit, "FWDFuConSt", "Num"))
     End Sub
 
     <Fact>
     Public Sub FineFuels_SavedRows_AreShownAgainAfterTheFuelConstantsBuilderSaves()
-        Dim fine = OpenVisit(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(VisitWithSampleProtocols("Surface Fuels - Fine"))
+        Dim fine = DataEntryTests.OpenTab(Of DataEntry_SurfaceFuelsFineProtocolEntryControl)(VisitWithSampleProtocols("Surface Fuels - Fine"))
         MakeConstantSet(fine, "Oak")
-        Dim grid = Descendants(fine).OfType(Of DataGridView)().Single()
-        Pick(grid, grid.NewRowIndex, "FWDFuConSt", "Oak")
-        Type(grid, grid.CurrentCell.RowIndex, "Num", "3")
-        Assert.Empty(ProjectManagementTests.AsUser(fine.FindForm(), Function(f) False, Sub() ProjectManagementTests.ClickMenu(fine, "SAVE")))
+        Pick(Grid(fine), Grid(fine).NewRowIndex, "FWDFuConSt", "Oak")
+        Type(Grid(fine), Grid(fine).CurrentCell.RowIndex, "Num", "3")
+        Assert.Empty(Saving(fine))
 
         ' Once the builder has saved, the control reads its rows again from the project file.
         MakeConstantSet(fine, "Pine")
-        Assert.Equal({"Oak=3"}, Shown(grid, "FWDFuConSt", "Num"))
+        Assert.Equal({"Oak=3"}, Shown(Grid(fine), "FWDFuConSt", "Num"))
         fine.FindForm().Close()
     End Sub
 
     <Fact>
     Public Sub CodeListGrid_RowsPickedFromTheList_AreSavedWithoutAnEmptyRow()
         Dim visit = VisitWithSampleProtocols("Bird Count")
-        Dim entry = OpenVisit(Of PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntry_SingleMethodEntryControl)(visit)
-        Dim grid = Descendants(entry).OfType(Of DataGridView)().Single()
+        Dim birds = DataEntryTests.OpenTab(Of DataEntry_SingleMethodEntryControl)(visit)
         For Each bird In {"American Robin|3", "Steller Jay|2"}
-            Pick(grid, grid.NewRowIndex, "Code", bird.Split("|"c)(0))
-            Type(grid, grid.CurrentCell.RowIndex, "BirdCount", bird.Split("|"c)(1))
+            Pick(Grid(birds), Grid(birds).NewRowIndex, "Code", bird.Split("|"c)(0))
+            Type(Grid(birds), Grid(birds).CurrentCell.RowIndex, "BirdCount", bird.Split("|"c)(1))
         Next
         ' The user's next row is started, then left for SAVE.
-        grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("Code")
-        Assert.Empty(ProjectManagementTests.AsUser(entry.FindForm(), Function(f) False, Sub() ProjectManagementTests.ClickMenu(entry, "SAVE")))
-        entry.FindForm().Close()
-
-        Dim again = OpenVisit(Of PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntry_SingleMethodEntryControl)(Reopened(visit))
-        Assert.Equal({"AMRO=3", "STJA=2"}, Shown(Descendants(again).OfType(Of DataGridView)().Single(), "Code", "BirdCount"))
-        again.FindForm().Close()
+        Grid(birds).CurrentCell = Grid(birds).Rows(Grid(birds).NewRowIndex).Cells("Code")
+        Assert.Empty(Saving(birds))
+        Assert.Equal({"AMRO=3", "STJA=2"}, ShownAgain(birds, visit, "Code", "BirdCount"))
     End Sub
 
 End Class
