@@ -18,6 +18,7 @@ Namespace WinControls
         ''' list position moves onto a record the grid has not shown yet (then nothing is added).
         ''' </summary>
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.OnUserAddedRow(e) : Return ' .NET's grid adds the record itself
             Dim records As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
             If records.Count >= Rows.Count Then CurrentCell = Nothing : Return
             Dim column As Integer = CurrentCell.ColumnIndex
