@@ -559,6 +559,7 @@ Namespace WinControls.DataEntry
                             ' Closing goes on only if every page saved. A save that fails or is
                             ' blocked keeps the control open.
                             If Save_Changes() Then
+                                PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl.AfterSave?.Invoke()
                                 Return True
                             Else
                                 Return False
