@@ -243,9 +243,10 @@ Public Class DataEntryTests
     End Sub
 
     <Fact>
-    Public Sub PlotDescription_ValuesSaved_ShowWhenTheVisitIsOpenedAgain()
+    Public Sub PlotDescription_ValuesSaved_ShowWhenTheVisitIsOpenedAgain_AndItClosesWithoutErrors()
         Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
-        ImportSampleProtocols(visit, "Plot Description")
+        ' The visit also holds Fixed Area Logs, whose tab is never shown.
+        ImportSampleProtocols(visit, "Plot Description", "Fixed Area Logs")
         AnsweringMessages(
             Sub()
                 Dim plot = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PlotDescriptionProtocolEntryControl)(visit)
@@ -256,7 +257,10 @@ Public Class DataEntryTests
                 Assert.Equal("North slope", Box(again, "F_76EC7B1F").Text)
                 Assert.Equal("Granite", Box(again, "F_BFD0AC86").Text)
                 Assert.True(again.chkVisited.Checked)
+                Assert.Equal("Yes", again.chkVisited.Text)
+                Dim logged As String = SpeciesTests.LoggedErrors()
                 again.FindForm().Close()
+                Assert.DoesNotContain("An error has occurred", SpeciesTests.LoggedErrors().Substring(logged.Length))
             End Sub)
     End Sub
 

@@ -10,12 +10,12 @@ Imports App = PELTALIN.DataCapture.My.MyApplication
 Public Class EditionTests
 
     <Fact>
-    Public Sub SavedQueriesFolder_ChosenInProjectManagement_IsReadBackWhenTheProjectIsReopened()
+    Public Sub SavedQueriesFolder_ChosenTwiceInProjectManagement_TheLastIsReadBackWhenTheProjectIsReopened()
         StartupTests.InFreshFolder(
             Sub(folder)
                 Dim projectFile As String = Path.Combine(folder, "project.sdf")
                 Assert.True(StartupTests.RunStartup(projectFile))
-                Dim chosen As String = Directory.CreateDirectory(Path.Combine(folder, "Queries")).FullName
+                Dim chosen As String = Nothing
                 ' The user opens My Computer in the folder dialog's tree, down to the folder, and
                 ' presses OK.
                 Dim chooseFolder = Function(top As Form) As Boolean
@@ -32,10 +32,14 @@ Public Class EditionTests
                                        CType(top.AcceptButton, Button).PerformClick()
                                        Return True
                                    End Function
-                Using host As New Form With {.Size = New Size(1000, 700)}
-                    Dim master = ProjectManagementTests.ShowPane(host)
-                    Assert.Empty(ProjectManagementTests.AsUser(host, chooseFolder, Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Set Saved Queries Folder")))
-                End Using
+                ' Chosen twice: the folder chosen last stands.
+                For Each name As String In {"Queries", "Queries2"}
+                    chosen = Directory.CreateDirectory(Path.Combine(folder, name)).FullName
+                    Using host As New Form With {.Size = New Size(1000, 700)}
+                        Dim master = ProjectManagementTests.ShowPane(host)
+                        Assert.Empty(ProjectManagementTests.AsUser(host, chooseFolder, Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Set Saved Queries Folder")))
+                    End Using
+                Next
 
                 Assert.True(StartupTests.RunStartup(projectFile))
                 Assert.Equal(chosen, App.gbl_SavedQueriesFolder)

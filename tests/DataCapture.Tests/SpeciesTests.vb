@@ -110,9 +110,7 @@ Public Class SpeciesTests
         Dim pickList = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees", Nothing, Nothing, Nothing, Nothing, App.gbl_RegistrationUnitRow)
         data.MM_LocalSpecies_SpeciesPickList.AddMM_LocalSpecies_SpeciesPickListRow(pickList, data.LocalSpecies.Single())
         Dim file As String = Path.Combine(Path.GetTempPath(), "Species_" & Guid.NewGuid().ToString("N") & ".xml")
-        ' The error log the error module writes to, as it named it when first used.
-        Dim errorLog As String = GetType(PELTALIN.ErrorModule.ExceptionHandling).Assembly.GetType("PELTALIN.ErrorModule.FileManagement").GetField("ErrorDirectory", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing).ToString & Reflection.Assembly.GetEntryAssembly().GetName().Name & "Log.txt"
-        Dim logged As Long = If(IO.File.Exists(errorLog), New FileInfo(errorLog).Length, 0)
+        Dim logged As String = LoggedErrors()
         Using mainWindow As New DataCaptureBase
             mainWindow.Show()
             mainWindow.mainNavigationbar.SelectedTab = mainWindow.nvpSpeciesManagement
@@ -123,8 +121,14 @@ Public Class SpeciesTests
             AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbImport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
             Assert.Equal({"Shrubs", "Trees"}, mainWindow.uctSpeciesManagementMaster.trvSpeciesLists.Nodes.Cast(Of TreeNode).Select(Function(node) node.Text).OrderBy(Function(name) name))
         End Using
-        Assert.DoesNotContain("An error has occurred", If(IO.File.Exists(errorLog), IO.File.ReadAllText(errorLog).Substring(CInt(logged)), ""))
+        Assert.DoesNotContain("An error has occurred", LoggedErrors().Substring(logged.Length))
     End Sub
+
+    ''' <summary>What the error module has written to its error log, as it named the log when first used.</summary>
+    Friend Shared Function LoggedErrors() As String
+        Dim errorLog As String = GetType(PELTALIN.ErrorModule.ExceptionHandling).Assembly.GetType("PELTALIN.ErrorModule.FileManagement").GetField("ErrorDirectory", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing).ToString & Reflection.Assembly.GetEntryAssembly().GetName().Name & "Log.txt"
+        Return If(IO.File.Exists(errorLog), IO.File.ReadAllText(errorLog), "")
+    End Function
 
     ''' <summary>
     ''' Runs a menu job as the user does: types the file name into the file dialog it opens and

@@ -3,6 +3,7 @@ Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataCapture.FuelConstants
 Imports PELTALIN.DataCapture.WinControls.DataEntry
 Imports Xunit
+Imports App = PELTALIN.DataCapture.My.MyApplication
 
 ''' <summary>
 ''' Rows entered in method grids as the user enters them (the row for new records, typed and
@@ -53,7 +54,12 @@ Public Class SurfaceFuelsTests
 
     ''' <summary>Clicks the entry control's SAVE as the user does; the messages it shows.</summary>
     Private Shared Function Saving(ByVal entry As Control) As List(Of String)
-        Return ProjectManagementTests.AsUser(entry.FindForm(), Function(f) False, Sub() ProjectManagementTests.ClickMenu(entry, "SAVE"))
+        Return Pressing(entry, "SAVE")
+    End Function
+
+    ''' <summary>Clicks the entry control's button of the given text as the user does; the messages it shows.</summary>
+    Private Shared Function Pressing(ByVal entry As Control, ByVal button As String) As List(Of String)
+        Return ProjectManagementTests.AsUser(entry.FindForm(), Function(f) False, Sub() ProjectManagementTests.ClickMenu(entry, button))
     End Function
 
     ''' <summary>
@@ -118,6 +124,38 @@ Public Class SurfaceFuelsTests
         Grid(birds).CurrentCell = Grid(birds).Rows(Grid(birds).NewRowIndex).Cells("Code")
         Assert.Empty(Saving(birds))
         Assert.Equal({"AMRO=3", "STJA=2"}, ShownAgain(birds, visit, "Code", "BirdCount"))
+    End Sub
+
+    <Fact>
+    Public Sub CodeListGrid_RowDeleted_IsDeletedFromTheProjectFile_AndTheOtherRowKeepsItsValues()
+        Dim visit = VisitWithSampleProtocols("Bird Count")
+        Dim birds = DataEntryTests.OpenTab(Of DataEntry_SingleMethodEntryControl)(visit)
+        For Each bird In {"American Robin|3", "Steller Jay|2"}
+            Pick(Grid(birds), Grid(birds).NewRowIndex, "Code", bird.Split("|"c)(0))
+            Type(Grid(birds), Grid(birds).CurrentCell.RowIndex, "BirdCount", bird.Split("|"c)(1))
+        Next
+        Assert.Empty(Saving(birds))
+        Grid(birds).CurrentCell = Grid(birds).Rows(0).Cells("BirdCount")
+        Assert.Empty(Pressing(birds, "DELETE"))
+        Assert.Empty(Saving(birds))
+        Assert.Equal({"STJA=2"}, ShownAgain(birds, visit, "Code", "BirdCount"))
+    End Sub
+
+    <Fact>
+    Public Sub FixedAreaLogs_RefusedRowDeleted_LetsTheNextRowSave()
+        Dim visit = VisitWithSampleProtocols("Fixed Area Logs")
+        App.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.AddFuelConstants_CWDRow("Default", 0.4, 0.4, 0.4, 0.4, 0.3)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateFuelConstantsCWD())
+        Dim logs = DataEntryTests.OpenTab(Of DataEntry_FALogsProtocolEntryControl)(visit)
+        ' A log without a fuel constant set is refused; DELETE takes it out.
+        Type(Grid(logs), Grid(logs).NewRowIndex, "Note", "log-1")
+        Assert.StartsWith("The form has errors.", Saving(logs).Single())
+        Grid(logs).CurrentCell = Grid(logs).Rows(0).Cells("Note")
+        Assert.Empty(Pressing(logs, "DELETE"))
+        Pick(Grid(logs), Grid(logs).NewRowIndex, "CWDFuConSt", "Default")
+        Type(Grid(logs), Grid(logs).CurrentCell.RowIndex, "Note", "log-2")
+        Assert.Empty(Saving(logs))
+        Assert.Equal({"Default=log-2"}, ShownAgain(logs, visit, "CWDFuConSt", "Note"))
     End Sub
 
 End Class

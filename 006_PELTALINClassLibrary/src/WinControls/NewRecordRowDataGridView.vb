@@ -38,6 +38,9 @@ Namespace WinControls
         ''' </summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             If _Refreshing Then Return False
+            ' While binding, Mono moves the current cell onto a record whose row is not shown yet (the
+            ' row there is still the row for new records) and begins an edit that commits no value.
+            If rowIndex >= 0 AndAlso rowIndex < Rows.Count AndAlso Rows(rowIndex).IsNewRow AndAlso CType(BindingContext(DataSource, DataMember), CurrencyManager).Count > rowIndex Then Return False
             ' The row for new records below the added record moves up when that record is dropped.
             If _AddedRecord IsNot Nothing AndAlso CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex Then
                 Dim row As Integer = CurrentCell.RowIndex
@@ -85,6 +88,33 @@ Namespace WinControls
                 _Refreshing = False
             End Try
         End Sub
+
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New RecordRows(Me)
+        End Function
+
+        ''' <summary>
+        ''' Rows whose Remove takes the bound record out of the list. Mono's takes the row out of the
+        ''' grid only, so the record stays and the rows below show the values of the next records.
+        ''' </summary>
+        Private Class RecordRows
+            Inherits DataGridViewRowCollection
+
+            Public Sub New(ByVal grid As DataGridView)
+                MyBase.New(grid)
+            End Sub
+
+            Public Overrides Sub Remove(ByVal dataGridViewRow As DataGridViewRow)
+                Dim grid As NewRecordRowDataGridView = CType(DataGridView, NewRecordRowDataGridView)
+                If Type.GetType("Mono.Runtime") Is Nothing OrElse grid.DataSource Is Nothing OrElse dataGridViewRow.IsNewRow Then MyBase.Remove(dataGridViewRow) : Return
+                Dim record As Object = dataGridViewRow.DataBoundItem
+                If record Is grid._AddedRecord Then grid._AddedRecord = Nothing
+                grid.LeaveCurrentCell()
+                Dim records As CurrencyManager = CType(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
+                records.RemoveAt(records.List.IndexOf(record))
+                grid.ShowRecordsOnce()
+            End Sub
+        End Class
 
         ' An empty text, which a cell left without typing writes, counts as no value.
         Private Shared Function Blank(ByVal value As Object) As Object

@@ -1653,8 +1653,10 @@ Partial Public Class ProjectManagementMaster
 
                         End Using
                     End If
-                    ' The database and the global are updated, while the DataSet's Settings rows
-                    ' stay as they were loaded.
+                    ' The database, the DataSet's Settings row (replaced, as val1 is read-only; a
+                    ' second choice then takes the UPDATE branch) and the global are updated.
+                    For Each row As DataRow In existingSQFolder : row.Table.Rows.Remove(row) : Next
+                    My.Application.CurrentPELTALINDataInstance.DataSet.Settings.AddSettingsRow("SAVED_QUERIES_FOLDER", Nothing, Nothing, savedFolderBrowser.SelectedPath, Nothing, Nothing).AcceptChanges()
                     My.Application.gbl_SavedQueriesFolder = savedFolderBrowser.SelectedPath
                 End If
             End If

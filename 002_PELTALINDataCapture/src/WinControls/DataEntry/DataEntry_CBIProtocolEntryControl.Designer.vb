@@ -55,7 +55,7 @@ Partial Class DataEntry_CBIProtocolEntryControl
         Me._CBIeSampleBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me._CBIfSampleBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.pnlVisited = New System.Windows.Forms.Panel
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label
         Me._CBIInfoSampleBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me._CBIInfoMethodBindingSource = New System.Windows.Forms.BindingSource(Me.components)

@@ -517,6 +517,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
     End Sub
 
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
+        If Me._FALogsTableAdapter Is Nothing Then Return ' Mono validates the box of a tab never shown (never loaded) when its window closes
         If Me._FALogsSampleBindingSource.Current IsNot Nothing Then
             ' The value written is the CheckState enum, whose numbers are Unchecked 0, Checked 1
             ' and Indeterminate 2. The column's type decides how that is stored.

@@ -41,7 +41,7 @@ Partial Class DataEntry_FALogsProtocolEntryControl
         Me.mnbDelete = New TD.SandBar.ButtonItem
         Me.btnClearMethod = New TD.SandBar.ButtonItem
         Me.lblVisited = New System.Windows.Forms.Label
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.pnlVisited = New System.Windows.Forms.Panel
         Me.gbxSurfaceFuelsVegetation = New System.Windows.Forms.GroupBox
         Me.spltHorizontalSampAttrMethAttr = New System.Windows.Forms.SplitContainer

@@ -524,6 +524,7 @@ Public Class DataEntry_FALogsProtocolEntryControl
     ''' leaves even when errors are shown.
     ''' </summary>
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
+        If Me._FALogsTableAdapter Is Nothing Then Return ' Mono validates the box of a tab never shown (never loaded) when its window closes
         If Not Me._FALogsSampleBindingSource.Current Is Nothing Then
             CType(Me._FALogsSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.CheckState
         End If

@@ -58,7 +58,7 @@ Partial Class DataEntry_FireBehaviorMetricProtocolEntryControl
         Me.lblMainToolBarSeparator4 = New TD.SandBar.LabelItem
         Me.mnbSave = New TD.SandBar.ButtonItem
         Me.mnbCancel = New TD.SandBar.ButtonItem
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label
         Me.btnBeginCollection = New TD.SandBar.ButtonItem
         Me.mnbDelete = New TD.SandBar.ButtonItem

@@ -64,7 +64,7 @@ Namespace WinControls.DataEntry
             Me.btnClearMethod = New TD.SandBar.ButtonItem
             Me.btnBeginCollection = New TD.SandBar.ButtonItem
             Me.pnlVisited = New System.Windows.Forms.Panel
-            Me.chkVisited = New System.Windows.Forms.CheckBox
+            Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
             Me.lblVisited = New System.Windows.Forms.Label
             Me.pnlFireId = New System.Windows.Forms.Panel
             Me.spltVertSampAttr = New System.Windows.Forms.SplitContainer

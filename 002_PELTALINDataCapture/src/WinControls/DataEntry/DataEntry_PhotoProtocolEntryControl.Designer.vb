@@ -35,7 +35,7 @@ Partial Class DataEntry_PhotoProtocolEntryControl
         Me.btnClearMethod = New TD.SandBar.ButtonItem
         Me.btnBeginCollection = New TD.SandBar.ButtonItem
         Me.pnlVisited = New System.Windows.Forms.Panel
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label
         Me.ErrorProvider = New System.Windows.Forms.ErrorProvider(Me.components)
         Me._PhotoSampleBindingSource = New System.Windows.Forms.BindingSource(Me.components)

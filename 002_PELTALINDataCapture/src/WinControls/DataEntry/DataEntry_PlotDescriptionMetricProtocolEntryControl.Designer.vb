@@ -20,7 +20,7 @@ Partial Class DataEntry_PlotDescriptionMetricProtocolEntryControl
         Me.mnbDelete = New TD.SandBar.ButtonItem()
         Me.btnClearMethod = New TD.SandBar.ButtonItem()
         Me.pnlVisited = New System.Windows.Forms.Panel()
-        Me.chkVisited = New System.Windows.Forms.CheckBox()
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label()
         Me.pnlSampAttr = New System.Windows.Forms.Panel()
         Me.spltVertSampAttr = New System.Windows.Forms.SplitContainer()

@@ -33,7 +33,7 @@ Partial Class DataEntry_PlotDescriptionProtocolEntryControl
         Me.spltVertMethAttr2 = New System.Windows.Forms.SplitContainer
         Me.pnlMethAtrr2 = New System.Windows.Forms.Panel
         Me.pnlVisited = New System.Windows.Forms.Panel
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label
         Me._PDInfoMethodBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me._PDInfoSampleBindingSource = New System.Windows.Forms.BindingSource(Me.components)

@@ -47,7 +47,7 @@ Partial Class DataEntry_SurfaceFuelsExpDuffLittMetricProtocolEntryControl
         Me.pnlSampAttr = New System.Windows.Forms.Panel
         Me.pnlSampAttr1 = New System.Windows.Forms.Panel
         Me.pnlSurfaceFuelsExpDuffLittMethAttr = New System.Windows.Forms.Panel
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label
         Me.ErrorProvider = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.pnlVisited = New System.Windows.Forms.Panel

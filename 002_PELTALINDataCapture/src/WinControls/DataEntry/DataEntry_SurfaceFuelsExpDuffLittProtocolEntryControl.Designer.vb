@@ -25,7 +25,7 @@ Partial Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.gbxSurfaceFuelsExpDuffLitt = New System.Windows.Forms.GroupBox
         Me.spltHorizontalSampAttrMethAttr = New System.Windows.Forms.SplitContainer
         Me.spltVertSampAttr = New System.Windows.Forms.SplitContainer

@@ -26,7 +26,7 @@ Partial Class DataEntry_SurfaceFuelsFineProtocolEntryControl
         Me.components = New System.ComponentModel.Container
         Me._FineSampleBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.pnlMacroPlotSize = New System.Windows.Forms.Panel
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblMainToolBarSeparator1 = New TD.SandBar.LabelItem
         Me.lblMainToolBarSeparator2 = New TD.SandBar.LabelItem
         Me.lblMainToolBarSeparator3 = New TD.SandBar.LabelItem

@@ -37,7 +37,7 @@ Partial Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
         Me.mnbFuelContstantsCWD_Edit = New TD.SandBar.MenuButtonItem
         Me.mnbFuelConstantsDL_Edit = New TD.SandBar.MenuButtonItem
         Me.pnlVisited = New System.Windows.Forms.Panel
-        Me.chkVisited = New System.Windows.Forms.CheckBox
+        Me.chkVisited = New PELTALIN.ClassLibrary.WinControls.CheckStateCheckBox ' Mono: its Checked setter raises no CheckStateChanged, which sets the caption
         Me.lblVisited = New System.Windows.Forms.Label
         Me.mnbCancel = New TD.SandBar.ButtonItem
         Me.ErrorProvider = New System.Windows.Forms.ErrorProvider(Me.components)
