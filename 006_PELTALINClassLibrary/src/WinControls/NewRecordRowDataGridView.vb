@@ -40,7 +40,7 @@ Namespace WinControls
             If _Refreshing Then Return False
             ' While binding, Mono moves the current cell onto a record whose row is not shown yet (the
             ' row there is still the row for new records) and begins an edit that commits no value.
-            If rowIndex >= 0 AndAlso rowIndex < Rows.Count AndAlso Rows(rowIndex).IsNewRow AndAlso CType(BindingContext(DataSource, DataMember), CurrencyManager).Count > rowIndex Then Return False
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso DataSource IsNot Nothing AndAlso rowIndex >= 0 AndAlso rowIndex < Rows.Count AndAlso Rows(rowIndex).IsNewRow AndAlso CType(BindingContext(DataSource, DataMember), CurrencyManager).Count > rowIndex Then Return False
             ' The row for new records below the added record moves up when that record is dropped.
             If _AddedRecord IsNot Nothing AndAlso CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex Then
                 Dim row As Integer = CurrentCell.RowIndex
