@@ -112,14 +112,20 @@ Public Class SurfaceFuelsTests
         fine.FindForm().Close()
     End Sub
 
-    <Fact>
-    Public Sub CodeListGrid_RowsPickedFromTheList_AreSavedWithoutAnEmptyRow()
-        Dim visit = VisitWithSampleProtocols("Bird Count")
+    ''' <summary>The Bird Count tab of the visit, with two birds picked from the code list and counted.</summary>
+    Private Shared Function TwoBirdsPicked(ByVal visit As PELTALINDataSet.SampleEventRow) As DataEntry_SingleMethodEntryControl
         Dim birds = DataEntryTests.OpenTab(Of DataEntry_SingleMethodEntryControl)(visit)
         For Each bird In {"American Robin|3", "Steller Jay|2"}
             Pick(Grid(birds), Grid(birds).NewRowIndex, "Code", bird.Split("|"c)(0))
             Type(Grid(birds), Grid(birds).CurrentCell.RowIndex, "BirdCount", bird.Split("|"c)(1))
         Next
+        Return birds
+    End Function
+
+    <Fact>
+    Public Sub CodeListGrid_RowsPickedFromTheList_AreSavedWithoutAnEmptyRow()
+        Dim visit = VisitWithSampleProtocols("Bird Count")
+        Dim birds = TwoBirdsPicked(visit)
         ' The user's next row is started, then left for SAVE.
         Grid(birds).CurrentCell = Grid(birds).Rows(Grid(birds).NewRowIndex).Cells("Code")
         Assert.Empty(Saving(birds))
@@ -129,11 +135,7 @@ Public Class SurfaceFuelsTests
     <Fact>
     Public Sub CodeListGrid_RowDeleted_IsDeletedFromTheProjectFile_AndTheOtherRowKeepsItsValues()
         Dim visit = VisitWithSampleProtocols("Bird Count")
-        Dim birds = DataEntryTests.OpenTab(Of DataEntry_SingleMethodEntryControl)(visit)
-        For Each bird In {"American Robin|3", "Steller Jay|2"}
-            Pick(Grid(birds), Grid(birds).NewRowIndex, "Code", bird.Split("|"c)(0))
-            Type(Grid(birds), Grid(birds).CurrentCell.RowIndex, "BirdCount", bird.Split("|"c)(1))
-        Next
+        Dim birds = TwoBirdsPicked(visit)
         Assert.Empty(Saving(birds))
         Grid(birds).CurrentCell = Grid(birds).Rows(0).Cells("BirdCount")
         Assert.Empty(Pressing(birds, "DELETE"))
