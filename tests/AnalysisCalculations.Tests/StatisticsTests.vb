@@ -33,4 +33,25 @@ Public Class StatisticsTests
         Assert.Equal(0.0455003, p, 6)
         Assert.Equal("p =  0.0455", pText)
     End Sub
+
+    <Fact>
+    Public Sub Friedman_FourVisitsThirteenPlots_BracketsBetweenTheTabled05And02Values()
+        ' 8.5 lies between the exact critical values for p = .05 (7.985) and p = .02 (9.369).
+        Dim pText As String = Nothing
+        Dim p As Double
+        Call New NonParametricStats().FriedmanPvalue(13, 4, 8.5, pText, p)
+        Assert.Equal(0.05, p, 9)
+        Assert.Equal(" 0.0200 < p <  0.0500", pText)
+    End Sub
+
+    <Fact>
+    Public Sub Dunnetts_SixPlots_QBetweenThe95And99ValuesIsSignificantAt05Only()
+        ' ErrMS 3 over 6 plots gives a common factor of 1, so visit 4 has Q = 4, above the 95%
+        ' value 3.25 and below the 99% value 4.51.
+        Dim q(3), qSig(3) As Double
+        Dim qStr(3) As String
+        Call New ParametricStats().Dunnetts(6, 4, {"V1", "V2", "V3", "V4"}, 3, {10, 10, 10, 14}, q, qStr, qSig)
+        Assert.Equal(1.0, qSig(3))
+        Assert.Equal("V1 to V4: .01 < p <= .05" & vbLf, qStr(3))
+    End Sub
 End Class
