@@ -7,7 +7,7 @@ Namespace PELTALINDataAccess
 Partial Public Class FFIMTDataInstance
     Implements IDataInstance
 
-    'This is a partial definition.  The rest of this class can be found in files named PELTALINDataAccess#.vb
+    'This is a partial definition.  The rest of this class can be found in the other FFIMTDataInstance files.
 
 #Region "Property Variables"
 
