@@ -32,8 +32,6 @@ Public Module CalculationTools
             End If
             l_regex = New System.Text.RegularExpressions.Regex("^" & _TableField & "$")
             If l_regex.IsMatch(Text) Then 'Single Calculation then we are done.
-                Dim l_match As System.Text.RegularExpressions.Match = l_regex.Match(Text)
-
                 Return GetCalculatedColumnValue(Text, f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter)
             End If
             ' An empty piece comes from adjacent operators, an operator at either end, or

@@ -543,7 +543,7 @@ Public Module DatabaseTools
     Public Sub ClearExportImport(ByVal SqlInfo As SqlDatabaseInfoObject)
         Dim connection As String = SqlInfo.ConnectionString.Replace(SqlInfo.DatabaseName, "PELTALIN_ExportImport")
         Dim sql As String = "EXEC sp_ClearDB"
-        Dim ErrorMessage As String = ExecuteSQLAgainstDatabaseReturnErrors(sql, connection)
+        ExecuteSQLAgainstDatabaseReturnErrors(sql, connection)
     End Sub
 
     ''' <summary>
@@ -1035,8 +1035,7 @@ Public Module DatabaseTools
         Try
             Using cn As New SqlConnection(ConnectionString)
                 cn.Open()
-                Dim selectStatement As String = SQL
-                Dim cmd As New SqlCommand(selectStatement, cn)
+                Dim cmd As New SqlCommand(SQL, cn)
                 cmd.CommandTimeout = 600
                 Dim TempInt As Integer = cmd.ExecuteNonQuery()
 
@@ -1067,8 +1066,7 @@ Public Module DatabaseTools
         Try
             Using cn As New SqlConnection(ConnectionString)
                 cn.Open()
-                Dim selectStatement As String = SQL
-                Dim cmd As New SqlCommand(selectStatement, cn)
+                Dim cmd As New SqlCommand(SQL, cn)
                 cmd.CommandTimeout = 600
                 Dim TempInt As Integer = cmd.ExecuteNonQuery()
 
@@ -1097,8 +1095,7 @@ Public Module DatabaseTools
         Try
             Using cn As New SqlConnection(ConnectionString)
                 cn.Open()
-                Dim selectStatement As String = SQL
-                Dim cmd As New SqlCommand(selectStatement, cn)
+                Dim cmd As New SqlCommand(SQL, cn)
                 cmd.CommandTimeout = 600
 
                 Return cmd.ExecuteScalar()
@@ -1169,8 +1166,7 @@ Public Module DatabaseTools
             Using cn As New SqlConnection(ConnectionString)
                 cn.Open()
 
-                Dim selectStatement As String = SQL
-                Dim cmd As New SqlCommand(selectStatement, cn)
+                Dim cmd As New SqlCommand(SQL, cn)
                 cmd.CommandTimeout = 600
                 dt.Load(cmd.ExecuteReader)
                 Return dt
@@ -1200,7 +1196,7 @@ Public Module DatabaseTools
                 Dim Cmd As New SqlCommand(SQL, sqlc)
                 Cmd.CommandTimeout = 600
                 sqlc.Open()
-                Dim i As Integer = Cmd.ExecuteNonQuery()
+                Cmd.ExecuteNonQuery()
                 sqlc.Close()
             End Using
 

@@ -22,8 +22,6 @@ Partial Public Class ImportData
                             ) As Integer
 
         Try
-            Dim tr As Date = Date.UtcNow
-
             Dim currentUser As String
             currentUser = System.Environment.UserDomainName & "\" & System.Environment.UserName
 

@@ -44,7 +44,6 @@ Partial Public Class ImportData
             ExceptionHandling.LogPerformanceTrace("Begin importing.")
             Me.prjUnitImport = prjUnitImport
             _tmpImportDatabaseInfo = GetTempImportDatabaseInfotabaseInfo()
-            Dim isFirstImport As Integer = 0
             ClearTempDataSet()
 
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''

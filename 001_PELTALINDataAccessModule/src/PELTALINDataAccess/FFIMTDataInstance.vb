@@ -108,7 +108,7 @@ Namespace PELTALINDataAccess
                                                 "LocalSpecies_MasterSpeciesGUID IS NOT NULL AND LocalSpecies_MasterSpeciesGUID NOT IN " &
                                                 "(SELECT MasterSpecies_GUID FROM MasterSpecies)"
                                             ' Execute your command
-                                            Dim iUpdate As Integer = command.ExecuteNonQuery()
+                                            command.ExecuteNonQuery()
                                         End With
                                     End Using
                                     ' When FillDataset calls this, LocalSpecies has not been
@@ -116,7 +116,6 @@ Namespace PELTALINDataAccess
                                     ' _dataset.LocalSpecies.
                                     For Each live As PELTALINDataSet.LocalSpeciesRow In _dataset.LocalSpecies
                                         If Not live.IsLocalSpecies_MasterSpeciesGUIDNull Then
-                                            Dim test_guid As String = live.LocalSpecies_MasterSpeciesGUID.ToString
                                             Dim mslr() As DataRow = _dataset.MasterSpecies.Select("MasterSpecies_Guid = " & GuidToSQL_String(live.LocalSpecies_MasterSpeciesGUID))
                                             For Each ms As DataRow In mslr
                                                 ' This count runs through the public overload on its
@@ -184,7 +183,7 @@ Namespace PELTALINDataAccess
                                     "DELETE FROM MasterSpecies WHERE MasterSpecies_GUID NOT IN (" &
                                     "SELECT LocalSpecies_MasterSpeciesGUID FROM LocalSpecies WHERE LocalSpecies_MasterSpeciesGUID IS NOT NULL)"
                     ' Execute your command
-                    Dim iDelete As Integer = command.ExecuteNonQuery()
+                    command.ExecuteNonQuery()
                 End With
             End Using
         End Sub

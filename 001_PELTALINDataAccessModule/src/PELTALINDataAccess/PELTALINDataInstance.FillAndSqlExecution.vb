@@ -86,12 +86,11 @@ Namespace PELTALINDataAccess
                                                 "AND LocalSpecies_MasterSpeciesGUID NOT IN " & _
                                                 "(SELECT MasterSpecies_GUID FROM MasterSpecies)"
                                         End With
-                                        Dim RecordCount As Integer = sqlAdapterUpdate.ExecuteNonQuery
+                                        sqlAdapterUpdate.ExecuteNonQuery()
                                     End Using
 
                                     For Each lsRow As PELTALINDataSet.LocalSpeciesRow In _dataset.LocalSpecies
                                         If Not lsRow.IsLocalSpecies_MasterSpeciesGUIDNull Then
-                                            Dim masterSpeciesGUID As String = lsRow.LocalSpecies_MasterSpeciesGUID.ToString
                                             ' Select returns every in-memory master row with this
                                             ' GUID. When the local species file has none, the
                                             ' array is empty and the Update below writes nothing.
@@ -180,7 +179,7 @@ Namespace PELTALINDataAccess
                         "(SELECT LocalSpecies_MasterSpeciesGUID FROM LocalSpecies " & _
                         "WHERE LocalSpecies_MasterSpeciesGUID IS NOT NULL)"
                 End With
-                Dim RecordCount As Integer = SQLCommand.ExecuteNonQuery
+                SQLCommand.ExecuteNonQuery()
             End Using
 
         End Sub

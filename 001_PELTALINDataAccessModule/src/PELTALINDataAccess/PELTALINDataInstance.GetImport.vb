@@ -713,8 +713,6 @@ Partial Public Class PELTALINDataInstance
                 '==================================================================================================
                 'export/import sampledata and attributedata.
 
-                Dim sampleDataCount As Integer = 0
-                Dim attributeDataCount As Integer = 0
                 ' Skipped when no sample events are left, either because the chosen macroplots
                 ' have none or because all of them were excluded.
                 If sampleEventGuids.Count > 0 Then

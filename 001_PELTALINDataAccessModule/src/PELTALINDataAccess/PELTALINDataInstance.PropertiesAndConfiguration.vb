@@ -535,7 +535,6 @@ Namespace PELTALINDataAccess
                 ' The method is looked up again by GUID in ProtocolDataInstance, so the given row
                 ' must exist there. Otherwise the lookup gives Nothing and the call on it throws.
                 Dim listOfSampleAttributessInMethod As New List(Of PMDataSet.SampleAttributeRow)(ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(methodRow.Method_GUID).GetSampleAttributeRows())
-                Dim bHasData As Boolean = False
 
                 For Each sampleAttributeRow As PMDataSet.SampleAttributeRow In listOfSampleAttributessInMethod
                     ' Counts sample data rows whose sample row carries this attribute's GUID. The

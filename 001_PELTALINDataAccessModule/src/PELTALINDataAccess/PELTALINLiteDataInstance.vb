@@ -81,7 +81,6 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                                 ' Update the MasterSpecies rows used by LocalSpecies
                                 For Each localspeciesrow As PELTALINDataSet.LocalSpeciesRow In _dataset.LocalSpecies
                                     If Not localspeciesrow.IsLocalSpecies_MasterSpeciesGUIDNull Then
-                                        Dim masterspeciesguid As String = localspeciesrow.LocalSpecies_MasterSpeciesGUID.ToString
                                         Dim dr() As DataRow = _dataset.MasterSpecies.Select("MasterSpecies_Guid = " & guidtosql_string(localspeciesrow.LocalSpecies_MasterSpeciesGUID))
                                         For Each mcrow As DataRow In dr
                                             ' This count runs on its own connection from
