@@ -85,7 +85,7 @@ Namespace PELTALINDataAccess
                     DataSet.MasterSpecies.EndInit()
                     'This section was added because primary keys in the Master Species file had changed.
                     'This left orphaned records in the local species table.  Therefore this updating was added.
-                    If _sqlDatabaseInformation.GetPermissions < 3 Then
+                    If _sqlDatabaseInformation.GetPermissions < Utilities.UserAccessLevel.dbReader Then
                         Dim ta As New MasterSpeciesTableAdapter
                         Using conn As SqlConnection = New SqlConnection(ConnectionString)
                             ta.Connection = conn

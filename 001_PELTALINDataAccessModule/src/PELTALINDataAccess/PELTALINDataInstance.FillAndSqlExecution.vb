@@ -52,10 +52,10 @@ Namespace PELTALINDataAccess
                     DataSet.MasterSpecies.EndInit()
 
                     'copy over the guid's to the SQL table
-                    If _sqlDatabaseInformation.GetPermissions() < 3 Then
+                    If _sqlDatabaseInformation.GetPermissions() < Utilities.UserAccessLevel.dbReader Then
 
-                        ' The copy to SQL Server runs only when GetPermissions returns less than
-                        ' 3. Otherwise only the in-memory MasterSpecies table is filled.
+                        ' The copy to SQL Server runs only when GetPermissions returns a level below
+                        ' dbReader (3). Otherwise only the in-memory MasterSpecies table is filled.
                         Dim SQLMasterSpeciesAdapter As New PELTALINDataSetTableAdapters.MasterSpeciesTableAdapter
 
                         Using sqlConnection As New SqlConnection(ConnectionString)
