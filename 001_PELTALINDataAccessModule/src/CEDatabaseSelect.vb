@@ -402,8 +402,7 @@ Public Class CEDatabaseSelect
 	Public ReadOnly Property SelectedDatabaseInformation As PELTALINDataAccess.SqlCEDatabaseInfoObject
         Get
             Try
-                Dim x As New PELTALINDataAccess.SqlCEDatabaseInfoObject(_DatabaseFile)
-                Return x
+                Return New PELTALINDataAccess.SqlCEDatabaseInfoObject(_DatabaseFile)
             Catch ex As Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
             End Try

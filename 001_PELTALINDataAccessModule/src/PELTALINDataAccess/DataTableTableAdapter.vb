@@ -295,8 +295,7 @@ Public MustInherit Class DataTableTableAdapter
         Try
 
             ' Deleted event rows are skipped, since reading a field of a deleted row throws.
-            Dim results As List(Of Guid) = (From s In Me._SampleEventRows Where s.RowState <> DataRowState.Deleted Select s.SampleEvent_GUID).ToList
-            Return results
+            Return (From s In Me._SampleEventRows Where s.RowState <> DataRowState.Deleted Select s.SampleEvent_GUID).ToList
 
         Catch ex As Exception
             LogExceptionInFunction(ex, False)

@@ -43,8 +43,7 @@ Namespace PELTALINDataAccess
                 Dim audit_date_time As DateTime = If(Not auditDate.HasValue, DateTime.UtcNow, auditDate.Value)
                 If auditingEnabled Then
                     ' The audit log receives this instance through the IDataInstance interface.
-                    Dim processingDataInstance As IDataInstance = Me
-                    userAuditLog = New SqlAuditLog(processingDataInstance)
+                    userAuditLog = New SqlAuditLog(Me)
                 End If
 
                 Dim userName As String = Environment.UserDomainName & "\" & Environment.UserName

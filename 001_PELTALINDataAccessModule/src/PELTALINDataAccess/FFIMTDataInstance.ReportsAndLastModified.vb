@@ -118,8 +118,7 @@ Namespace PELTALINDataAccess
             ' the path so the export database can be created there.
             Dim TempDBFileName As String = Path.GetTempFileName
             File.Delete(TempDBFileName)
-            Dim createResult As Boolean = SqlCeTools.CreateExportDatabase(TempDBFileName)
-            If createResult Then
+            If SqlCeTools.CreateExportDatabase(TempDBFileName) Then
                 Return New SqlCEDatabaseInfoObject(TempDBFileName)
             Else
                 Throw New Exception("Unable to create temp database")

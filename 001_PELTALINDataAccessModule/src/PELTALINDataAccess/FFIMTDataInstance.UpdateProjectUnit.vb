@@ -480,13 +480,11 @@ Namespace PELTALINDataAccess
                             _dataset.MM_MonitoringStatus_SampleEvent.AcceptChanges()
                             _dataset.MM_ProjectUnit_MacroPlot.AcceptChanges()
                         Catch ex As DBConcurrencyException
-                            Dim row As DBConcurrencyException = ex
-
                             Dim msg As String = "Concurrency violation" & vbNewLine
                             ' The message shows the first column of the row that failed, e.g.
                             ' "Concurrency violation" followed by that row's key value on the next
                             ' line.
-                            msg += row.Row.Item(0).ToString
+                            msg += ex.Row.Item(0).ToString
 
                             MsgBox(msg)
 

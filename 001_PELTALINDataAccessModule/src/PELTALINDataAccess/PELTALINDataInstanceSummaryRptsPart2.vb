@@ -108,8 +108,7 @@ Partial Public Class PELTALINDataInstance
         Dim FileName As String = System.IO.Path.GetTempFileName
         File.Delete(FileName)
         If SqlCeTools.CreateExportDatabase(FileName) = True Then
-            Dim TempDatabaseInfo As New SqlCEDatabaseInfoObject(FileName)
-            Return TempDatabaseInfo
+            Return New SqlCEDatabaseInfoObject(FileName)
 
         End If
 

@@ -295,10 +295,9 @@ Namespace PELTALINDataAccess
                     Dim FuelConstantsCWDDa As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.FuelConstants_CWD, con)
                     con.Open()
                     Using trans As SqlCeTransaction = con.BeginTransaction
-                        Dim passedTransaction As SqlCeTransaction = trans
                         ' The adapter's insert, update and delete commands are given the same
                         ' transaction, so the constant rows are written inside it as well.
-                        SqlCeTools.SetAdapterTransactions(FuelConstantsCWDDa, passedTransaction)
+                        SqlCeTools.SetAdapterTransactions(FuelConstantsCWDDa, trans)
                         Try
                             ' Only rows in the ModifiedCurrent state are taken, because only they
                             ' have both an Original and a Current version of the name; added rows
@@ -390,8 +389,7 @@ Namespace PELTALINDataAccess
                     Dim FuelConstantsDLDa As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.FuelConstants_DL, con)
                     con.Open()
                     Using trans As SqlCeTransaction = con.BeginTransaction
-                        Dim passedTransaction As SqlCeTransaction = trans
-                        SqlCeTools.SetAdapterTransactions(FuelConstantsDLDa, passedTransaction)
+                        SqlCeTools.SetAdapterTransactions(FuelConstantsDLDa, trans)
                         Try
                             ' Modified rows only, captured before any Update call, for the same
                             ' reason as in UpdateFuelConstantsCWD.

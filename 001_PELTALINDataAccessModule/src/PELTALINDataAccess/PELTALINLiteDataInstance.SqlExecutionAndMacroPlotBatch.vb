@@ -10,8 +10,7 @@ Namespace PELTALINDataAccess
             Try
                 Using Conn As New SqlCeConnection(ConnectionString)
                     Conn.Open()
-                    Dim strSQL As String = SQL
-                    Dim sqlCommand As New SqlCeCommand(strSQL, Conn)
+                    Dim sqlCommand As New SqlCeCommand(SQL, Conn)
                     sqlCommand.CommandTimeout = 600
                     sqlCommand.ExecuteNonQuery()
                     If Conn.State <> ConnectionState.Closed Then
@@ -32,8 +31,7 @@ Namespace PELTALINDataAccess
             Try
                 Using Conn As New SqlCeConnection(ConnectionString)
                     Conn.Open()
-                    Dim strSQL As String = SQL
-                    Dim sqlCommand As New SqlCeCommand(strSQL, Conn)
+                    Dim sqlCommand As New SqlCeCommand(SQL, Conn)
                     If sqlCommand.ExecuteNonQuery() > 0 Then
                         ' Something went wrong.
                         Return False
@@ -79,8 +77,7 @@ Namespace PELTALINDataAccess
         Public Function ExecuteSQLAgainstDatabaseGetDataTableCE(ByVal SQL As String, ByVal Conn As SqlCeConnection) As DataTable
             Dim dt As New DataTable
             Try
-                Dim strSQL As String = SQL
-                Dim sqlCommand As New SqlCeCommand(strSQL, Conn)
+                Dim sqlCommand As New SqlCeCommand(SQL, Conn)
                 Dim sqlReader As SqlCeDataReader = sqlCommand.ExecuteReader()
                 dt.Load(sqlReader)
                 Return dt

@@ -124,8 +124,7 @@ Namespace PELTALINDataAccess
 
         Public Function TestConnection() As Boolean
             Try
-                Dim temp As String = ConnectionString
-                If ValidateConnection(temp) = True Then
+                If ValidateConnection(ConnectionString) = True Then
                     Return True
                 Else
                     Return False

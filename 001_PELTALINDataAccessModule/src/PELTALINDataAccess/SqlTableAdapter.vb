@@ -66,8 +66,7 @@ Namespace PELTALINDataAccess
         End Function
 
         Protected Function NewCommand(ByVal sql As String) As SqlCommand
-            Dim command As New SqlCommand(sql, _connection, _transaction)
-            Return command
+            Return New SqlCommand(sql, _connection, _transaction)
         End Function
 
         Public Overridable Function Update(ByVal dataTable As DataTable) As Integer
