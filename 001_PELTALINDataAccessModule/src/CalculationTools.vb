@@ -191,16 +191,16 @@ Public Module CalculationTools
                 ' The table part must parse as a Guid. Because _TableName admits no hyphens or
                 ' braces, only the 32-hex-digit form can both match the pattern and parse. Any
                 ' other text throws here and ends as a logged warning with an empty result.
-                Dim l_child_tableadapter As PELTALINDataAccess.DataTableTableAdapter = myTableAdapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value.ToString))
+                Dim l_child_tableadapter As PELTALINDataAccess.DataTableTableAdapter = myTableAdapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value))
                 If Not l_child_tableadapter Is Nothing Then
                     'It is the Data Table
                     If Not Data_Row.Table.Columns(l_match.Groups("FieldName").Value) Is Nothing Then
                         If Not Data_Row.IsNull(l_match.Groups("FieldName").Value) Then
                             Dim l_value As Decimal
-                            If Decimal.TryParse(Data_Row(l_match.Groups("FieldName").Value.ToString).ToString, l_value) Then
+                            If Decimal.TryParse(Data_Row(l_match.Groups("FieldName").Value).ToString, l_value) Then
                                 Return l_value
                             Else
-                                f_stringbuilder.Append("This is not a legal number: " & Text.ToString)
+                                f_stringbuilder.Append("This is not a legal number: " & Text)
                                 Return 0
                             End If
 
@@ -213,28 +213,28 @@ Public Module CalculationTools
                         If Decimal.TryParse(l_child_tableadapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value)).MethodAttributeDataTable.Rows(0).Item(l_match.Groups("FieldName").Value).ToString, l_value) Then
                             Return l_value
                         Else
-                            f_stringbuilder.Append("This is not a legal number: " & Text.ToString)
+                            f_stringbuilder.Append("This is not a legal number: " & Text)
                             Return 0
                         End If
 
                     ElseIf l_child_tableadapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value)).SampleAttributeDataTable.Rows.Count = 1 AndAlso Not l_child_tableadapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value)).SampleAttributeDataTable.Columns(l_match.Groups("FieldName").Value) Is Nothing AndAlso Not l_child_tableadapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value)).SampleAttributeDataTable.Rows(0).IsNull(l_match.Groups("FieldName").Value) Then
                         Dim l_value As Decimal
-                        If Decimal.TryParse(l_child_tableadapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value)).SampleAttributeDataTable.Rows(0).Item(l_match.Groups("FieldName").Value.ToString).ToString, l_value) Then
+                        If Decimal.TryParse(l_child_tableadapter.GetRelatedDataTableTableAdapters(New Guid(l_match.Groups("TableName").Value)).SampleAttributeDataTable.Rows(0).Item(l_match.Groups("FieldName").Value).ToString, l_value) Then
                             Return l_value
                         Else
-                            f_stringbuilder.Append("This is not a legal number: " & Text.ToString)
+                            f_stringbuilder.Append("This is not a legal number: " & Text)
                             Return 0
                         End If
                     Else
-                        f_stringbuilder.Append("No Source Row: " & Text.ToString)
+                        f_stringbuilder.Append("No Source Row: " & Text)
                         Return 0
                     End If
                 Else
-                    f_stringbuilder.Append("No Source Table Defined: " & Text.ToString)
+                    f_stringbuilder.Append("No Source Table Defined: " & Text)
                     Return 0
                 End If
             Else
-                f_stringbuilder.Append("This isn't a legal Calculated Column: " & Text.ToString)
+                f_stringbuilder.Append("This isn't a legal Calculated Column: " & Text)
                 Return 0
             End If
         Catch ex As Exception

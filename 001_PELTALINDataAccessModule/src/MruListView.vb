@@ -181,7 +181,7 @@ Public Class MruListView
          If myItem IsNot Nothing Then
             ' The handler gets the entry number, which is the list index minus StartIndex, plus
             ' the full file name.
-            m_clickedHandler.Invoke(ListViewItems.IndexOf(myItem) - StartIndex, CStr(myItem.Filename))
+            m_clickedHandler.Invoke(ListViewItems.IndexOf(myItem) - StartIndex, myItem.Filename)
          End If
       End If ' one selected
 

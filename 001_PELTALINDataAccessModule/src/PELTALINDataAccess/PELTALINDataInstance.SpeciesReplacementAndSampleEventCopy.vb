@@ -266,7 +266,7 @@ Namespace PELTALINDataAccess
                             End If
                             ' auditLog stays Nothing when auditing is off. Every use below sits
                             ' under the same auditingEnabled check.
-                            auditLog = New SqlAuditLog(CType(Me, IDataInstance))
+                            auditLog = New SqlAuditLog(Me)
                         End If
 
                         For Each protocolRowView As DataRowView In protocolView
