@@ -405,7 +405,7 @@ Public MustInherit Class DataTableTableAdapter
                     ' new row starts at Integer.MinValue, and the next one gets MinValue + 1. With
                     ' existing indexes 0, 1 and 4, the last view row holds 4 and the new row gets
                     ' 5.
-                    e.Row("Index") = -2147483648
+                    e.Row("Index") = Integer.MinValue
                 End If
             End If
 

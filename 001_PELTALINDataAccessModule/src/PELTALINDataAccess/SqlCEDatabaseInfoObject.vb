@@ -107,8 +107,8 @@ Namespace PELTALINDataAccess
 
         Public Function GetPermissions() As UserAccessLevel Implements IDatabaseInfoObject.GetPermissions
             Try
-                ' Converts to the UserAccessLevel member with value 0.
-                Return 0
+                ' Every user of a local database file gets the highest level (0).
+                Return UserAccessLevel.Administrator
             Catch exc As Exception
                 LogExceptionInFunction(exc, False)
             End Try

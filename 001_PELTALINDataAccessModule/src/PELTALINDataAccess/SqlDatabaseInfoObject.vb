@@ -398,13 +398,13 @@ Namespace PELTALINDataAccess
         For Each s As String In groupnames_db
           ' Role names must match exactly, including case. Any other role adds nothing.
           If s = "db_owner" Then
-            groupIds.Add(1)
+            groupIds.Add(Utilities.UserAccessLevel.dbOwner)
           ElseIf s = "db_manager" Then
-            groupIds.Add(1)
+            groupIds.Add(Utilities.UserAccessLevel.dbOwner)
           ElseIf s = "db_writer" Then
-            groupIds.Add(2)
+            groupIds.Add(Utilities.UserAccessLevel.dbWriter)
           ElseIf s = "db_reader" Then
-            groupIds.Add(3)
+            groupIds.Add(Utilities.UserAccessLevel.dbReader)
           End If
         Next
         ' If we didn't find anything, then not set up with access.  
@@ -414,9 +414,9 @@ Namespace PELTALINDataAccess
           ' Return the highest access level found.
           groupIds.Sort()
           Select Case groupIds(0)
-            Case 1
+            Case Utilities.UserAccessLevel.dbOwner
               Return Utilities.UserAccessLevel.Admin
-            Case 3
+            Case Utilities.UserAccessLevel.dbReader
               Return Utilities.UserAccessLevel.ReadOnly
             Case Else
               Return Utilities.UserAccessLevel.NotSet

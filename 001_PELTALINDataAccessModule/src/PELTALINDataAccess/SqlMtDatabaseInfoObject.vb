@@ -389,7 +389,7 @@ Public Class SqlMtDatabaseInfoObject
                 If Not row.IsNull("MemberName") Then
                     ' Logins are compared without regard to case.
                     If Me.UserID.ToUpper() = row.Item("MemberName").ToString().ToUpper() Then
-                        Return 0
+                        Return UserAccessLevel.sysAdmin
                     End If
                 End If
             Next
@@ -437,7 +437,7 @@ Public Class SqlMtDatabaseInfoObject
                 If Not row.IsNull("MemberName") Then
                     For Each group As String In _groups
                         If group.ToUpper() = row("MemberName").ToString().ToUpper() Then
-                            Return 0
+                            Return UserAccessLevel.sysAdmin
                         End If
                     Next
                 End If
@@ -507,13 +507,13 @@ Public Class SqlMtDatabaseInfoObject
             For Each role As String In _roles
                 Select Case role
                     Case "db_owner"
-                        _cases.Add(1)
+                        _cases.Add(UserAccessLevel.dbOwner)
                     Case "db_manager"
-                        _cases.Add(1)
+                        _cases.Add(UserAccessLevel.dbOwner)
                     Case "db_writer"
-                        _cases.Add(2)
+                        _cases.Add(UserAccessLevel.dbWriter)
                     Case "db_reader"
-                        _cases.Add(3)
+                        _cases.Add(UserAccessLevel.dbReader)
                     Case Else
                         'do nothing
                 End Select
@@ -521,7 +521,7 @@ Public Class SqlMtDatabaseInfoObject
 
             ' No roles means land here, with no access.
             If _cases.Count = 0 Then
-                Return 4
+                Return UserAccessLevel.unauthorized
             End If
 
 
@@ -533,15 +533,15 @@ Public Class SqlMtDatabaseInfoObject
             ' Associating enumerated values with simple integer levels.
 
             Select Case _cases(0)
-                Case 1
+                Case UserAccessLevel.dbOwner
                     'return 1 to indicate user is at owner/manager level.
-                    Return 1
-                Case 3
+                    Return UserAccessLevel.dbOwner
+                Case UserAccessLevel.dbReader
                     'return 3 to indicate user is at reader
-                    Return 3
+                    Return UserAccessLevel.dbReader
                 Case Else
                     'return 4 to indicate user is at no access
-                    Return 4
+                    Return UserAccessLevel.unauthorized
             End Select
 
         Catch ex As Exception
@@ -549,7 +549,7 @@ Public Class SqlMtDatabaseInfoObject
         End Try
 
         ' Reached only after an exception was logged in the Catch above.
-        Return 4
+        Return UserAccessLevel.unauthorized
 
     End Function
 
