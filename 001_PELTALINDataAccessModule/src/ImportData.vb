@@ -43,7 +43,7 @@ Partial Public Class ImportData
             _dataInstance = dataInstance
             ExceptionHandling.LogPerformanceTrace("Begin importing.")
             Me.prjUnitImport = prjUnitImport
-            _tmpImportDatabaseInfo = GetTempImportDatabaseInfotabaseInfo()
+            _tmpImportDatabaseInfo = GetTempImportDatabaseInfo()
             ClearTempDataSet()
 
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -121,7 +121,7 @@ Partial Public Class ImportData
 
     End Sub
 
-    Private Shared Function GetTempImportDatabaseInfotabaseInfo() As SqlCEDatabaseInfoObject
+    Private Shared Function GetTempImportDatabaseInfo() As SqlCEDatabaseInfoObject
 
         Dim _tmpFileName As String = Path.GetTempFileName
 

@@ -112,7 +112,7 @@ Namespace PELTALINDataAccess
 #End Region
 
 #Region "Incremental Sync Functions"
-        Private Function GetTempImportDatabaseInfotabaseInfo() As SqlCEDatabaseInfoObject
+        Private Function GetTempImportDatabaseInfo() As SqlCEDatabaseInfoObject
 
             ' GetTempFileName creates an empty file to reserve a unique name. Deleting it frees
             ' the path so the export database can be created there.

@@ -102,7 +102,7 @@ Partial Public Class PELTALINDataInstance
         End If
     End Sub
 
-    Private Function GetTempImportDatabaseInfotabaseInfo() As SqlCEDatabaseInfoObject
+    Private Function GetTempImportDatabaseInfo() As SqlCEDatabaseInfoObject
         ' GetTempFileName creates an empty file at the path, so it is deleted here to let
         ' CreateExportDatabase create the database at that same path.
         Dim FileName As String = System.IO.Path.GetTempFileName
