@@ -338,12 +338,12 @@ Partial Public Class FFIMTDataInstance
                         'deletes
                         Dim deleted_rows = _dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.Deleted)
                         If auditingEnabled = True Then
-                            For Each mmmssheRow As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In deleted_rows
+                            For Each mmMsSeRow As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In deleted_rows
                                 For Each col As DataColumn In _dataset.MM_MonitoringStatus_SampleEvent.Columns
                                     Dim colName = col.ColumnName
-                                    Dim originalvalue = mmmssheRow(col, DataRowVersion.Original)
+                                    Dim originalvalue = mmMsSeRow(col, DataRowVersion.Original)
 
-                                    sal.LogMonitoringStatusSampleEvent(tran, mmmssheRow, colName, updateTime, originalvalue, Nothing)
+                                    sal.LogMonitoringStatusSampleEvent(tran, mmMsSeRow, colName, updateTime, originalvalue, Nothing)
                                 Next
                             Next
                         End If
@@ -355,12 +355,12 @@ Partial Public Class FFIMTDataInstance
                         ' UpdateMacroPlot.
                         mm_monitoringstatus_sampleeventtableadapter.Update(add_rows)
                         If auditingEnabled = True Then
-                            For Each mmmssheRow As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In add_rows
+                            For Each mmMsSeRow As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In add_rows
                                 For Each col As DataColumn In _dataset.MM_MonitoringStatus_SampleEvent.Columns
                                     Dim colName = col.ColumnName
-                                    Dim currentvalue = mmmssheRow(col)
+                                    Dim currentvalue = mmMsSeRow(col)
 
-                                    sal.LogMonitoringStatusSampleEvent(tran, mmmssheRow, colName, updateTime, Nothing, currentvalue)
+                                    sal.LogMonitoringStatusSampleEvent(tran, mmMsSeRow, colName, updateTime, Nothing, currentvalue)
                                 Next
                             Next
                         End If
@@ -370,14 +370,14 @@ Partial Public Class FFIMTDataInstance
                         ' Audited before Update, which accepts the rows and would make Original
                         ' equal the current value.
                         If auditingEnabled = True Then
-                            For Each mmmssheRow As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In update_rows
+                            For Each mmMsSeRow As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In update_rows
                                 For Each col As DataColumn In _dataset.MM_MonitoringStatus_SampleEvent.Columns
                                     Dim colName = col.ColumnName
-                                    Dim originalvalue = mmmssheRow(col, DataRowVersion.Original)
-                                    Dim currentvalue = mmmssheRow(col)
+                                    Dim originalvalue = mmMsSeRow(col, DataRowVersion.Original)
+                                    Dim currentvalue = mmMsSeRow(col)
 
                                     If sal.ValueChanged(originalvalue, currentvalue) Then
-                                        sal.LogMonitoringStatusSampleEvent(tran, mmmssheRow, colName, updateTime, originalvalue, currentvalue)
+                                        sal.LogMonitoringStatusSampleEvent(tran, mmMsSeRow, colName, updateTime, originalvalue, currentvalue)
                                     End If
                                 Next
                             Next

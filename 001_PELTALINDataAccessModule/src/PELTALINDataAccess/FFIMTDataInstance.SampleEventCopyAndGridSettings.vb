@@ -42,8 +42,8 @@ Namespace PELTALINDataAccess
                         ' copied row.
                         Dim UserName As String = (System.Environment.UserDomainName & "\" & System.Environment.UserName)
 
-                        Dim sampleDataCoreProperryNamess As New HashSet(Of String)({"SampleData_CreatedBy", "SampleData_CreatedDate", "SampleData_ModifiedBy", "SampleData_ModifiedDate"})
-                        Dim attributeDataCoreProperryNamess As New HashSet(Of String)({"AttributeData_CreatedBy", "AttributeData_CreatedDate", "AttributeData_ModifiedBy", "AttributeData_ModifiedDate"})
+                        Dim sampleDataCorePropertyNames As New HashSet(Of String)({"SampleData_CreatedBy", "SampleData_CreatedDate", "SampleData_ModifiedBy", "SampleData_ModifiedDate"})
+                        Dim attributeDataCorePropertyNames As New HashSet(Of String)({"AttributeData_CreatedBy", "AttributeData_CreatedDate", "AttributeData_ModifiedBy", "AttributeData_ModifiedDate"})
                         For Each RowIn As DataRowView In _pmDataView
                             Dim _instancePMRow As PMDataSet.MethodRow = RowIn.Row
 
@@ -108,7 +108,7 @@ Namespace PELTALINDataAccess
                                             ' The created and modified columns are left out of the
                                             ' audit. Each logged value has Nothing as its previous
                                             ' value, because the row is new.
-                                            If Not sampleDataCoreProperryNamess.Contains(propName) Then
+                                            If Not sampleDataCorePropertyNames.Contains(propName) Then
                                                 sqlAudit.LogSampleAttribute(sqlAuditConnect, newSampleEventRow, _instancePMRow, propName, auditDateToPass, Nothing, RowOfData(col))
                                             End If
                                         Next
@@ -162,7 +162,7 @@ Namespace PELTALINDataAccess
                                             Dim attributeValue As String = RowOfData(AttributeRowGuidField).ToString
                                             For Each col As DataColumn In methodAttributeDataTable.Columns
                                                 Dim propName As String = col.ColumnName
-                                                If Not attributeDataCoreProperryNamess.Contains(propName) Then
+                                                If Not attributeDataCorePropertyNames.Contains(propName) Then
                                                     sqlAudit.LogMethodAttribute(sqlAuditConnect, newSampleEventRow, _instancePMRow, attributeValue, propName, auditDateToPass, Nothing, RowOfData(col))
                                                 End If
                                             Next

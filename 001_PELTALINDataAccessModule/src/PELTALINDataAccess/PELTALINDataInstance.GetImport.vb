@@ -611,13 +611,13 @@ Partial Public Class PELTALINDataInstance
                 'we need to the candidate methods in the protocol
                 'work those candidates and populate our protocol tables
                 'The candidate protocols need to be a member of the regunit chain
-                Dim methodStringParDotCom As New List(Of Guid)
+                Dim methodGuidsInRegUnit As New List(Of Guid)
                 ' Only method links whose protocol is in the list count. Each method guid is kept
                 ' once, so each method's tables are filled once below.
                 For Each protoMethodItem As ProtocolManagerDataAccess.PMDataSet.MM_Protocol_MethodRow In _ProtocolDataInstance.DataSet.MM_Protocol_Method
                     If protocolGuidsInRegUnit.Contains(protoMethodItem.MM_Protocol_GUID) Then
-                        If Not methodStringParDotCom.Contains(protoMethodItem.MM_Method_GUID) Then
-                            methodStringParDotCom.Add(protoMethodItem.MM_Method_GUID)
+                        If Not methodGuidsInRegUnit.Contains(protoMethodItem.MM_Method_GUID) Then
+                            methodGuidsInRegUnit.Add(protoMethodItem.MM_Method_GUID)
                         End If
                     End If
                 Next
@@ -627,7 +627,7 @@ Partial Public Class PELTALINDataInstance
                 'We get things like attributes, the method, the methodversion, the metho reference,
                 'more importantly the mm_protocol_method information, this is how we actually connect
                 ' the various methods to the various protocols. 
-                For Each method In methodStringParDotCom
+                For Each method In methodGuidsInRegUnit
                     Dim methodParametGuid As String = "@MethodGuid"
                     SetAdapterGuidParameterCE(sampleAttributeExportAdapter, methodParametGuid, method)
                     SetAdapterGuidParameterCE(methodAttributeExportAdapter, methodParametGuid, method)

@@ -90,27 +90,27 @@ Namespace PELTALINDataAccess
         Public Function UpdateDataGridViewSettings() As Boolean Implements IDataInstance.UpdateDataGridViewSettings
             Try
                 Using Conn As New SqlCeConnection(_databaseInformation.ConnectionString)
-                    Dim SpatialDa As SqlCeDataAdapter = CreateDataAdapter(SqlCeDataAdapters.AdapterType.DataGridViewSettings, Conn)
+                    Dim dataGridViewSettingsAdapter As SqlCeDataAdapter = CreateDataAdapter(SqlCeDataAdapters.AdapterType.DataGridViewSettings, Conn)
                     Conn.Open()
                     Using tnx As SqlCeTransaction = Conn.BeginTransaction()
                         ' Every adapter command must run inside tnx before any Update.
-                        SqlCeTools.SetAdapterTransactions(SpatialDa, tnx)
+                        SqlCeTools.SetAdapterTransactions(dataGridViewSettingsAdapter, tnx)
                         Try
                             ' Update in order of Delete, Insert, and then Update
                             Try
                                 ' Deleted rows go first, so an insert that reuses a key does not
                                 ' collide with a row still pending deletion.
-                                SpatialDa.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                dataGridViewSettingsAdapter.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             Catch dbccD As DBConcurrencyException
                                 ExceptionHandling.LogSilentExceptionInFunction(dbccD)
                             End Try
                             Try
-                                SpatialDa.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.Added))
+                                dataGridViewSettingsAdapter.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.Added))
                             Catch dbccI As DBConcurrencyException
                                 ExceptionHandling.LogSilentExceptionInFunction(dbccI)
                             End Try
                             Try
-                                SpatialDa.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
+                                dataGridViewSettingsAdapter.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             Catch dbccU As DBConcurrencyException
                                 ExceptionHandling.LogSilentExceptionInFunction(dbccU)
                             End Try
