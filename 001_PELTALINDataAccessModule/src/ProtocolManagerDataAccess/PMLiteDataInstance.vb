@@ -349,8 +349,8 @@ Namespace ProtocolManagerDataAccess
                         methodVersionAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MethodVersion, myConnection)
                         Dim protocolVersionAdapter As SqlCeDataAdapter
                         protocolVersionAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.ProtocolVersion, myConnection)
-                        Dim mmMtjRefAdapter As SqlCeDataAdapter
-                        mmMtjRefAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Method_Reference, myConnection)
+                        Dim mmMethodRefAdapter As SqlCeDataAdapter
+                        mmMethodRefAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Method_Reference, myConnection)
                         Dim mmOrgMethodAdapter As SqlCeDataAdapter
                         mmOrgMethodAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Organization_Method, myConnection)
                         Dim mmProjectProtocolAdapter As SqlCeDataAdapter
@@ -384,7 +384,7 @@ Namespace ProtocolManagerDataAccess
                             SqlCeTools.SetAdapterTransactions(refWebAdapter, myTransaction)
                             SqlCeTools.SetAdapterTransactions(methodVersionAdapter, myTransaction)
                             SqlCeTools.SetAdapterTransactions(protocolVersionAdapter, myTransaction)
-                            SqlCeTools.SetAdapterTransactions(mmMtjRefAdapter, myTransaction)
+                            SqlCeTools.SetAdapterTransactions(mmMethodRefAdapter, myTransaction)
                             SqlCeTools.SetAdapterTransactions(mmOrgMethodAdapter, myTransaction)
                             SqlCeTools.SetAdapterTransactions(mmProjectProtocolAdapter, myTransaction)
                             SqlCeTools.SetAdapterTransactions(mmProtocolMethodAdapter, myTransaction)
@@ -500,7 +500,7 @@ Namespace ProtocolManagerDataAccess
                                 refWebAdapter.Update(_dataset.Reference_WebSite)
                                 methodVersionAdapter.Update(_dataset.MethodVersion)
                                 protocolVersionAdapter.Update(_dataset.ProtocolVersion)
-                                mmMtjRefAdapter.Update(_dataset.MM_Method_Reference)
+                                mmMethodRefAdapter.Update(_dataset.MM_Method_Reference)
                                 mmOrgMethodAdapter.Update(_dataset.MM_Organization_Method)
                                 mmProjectProtocolAdapter.Update(_dataset.MM_Project_Protocol)
                                 mmProtocolMethodAdapter.Update(_dataset.MM_Protocol_Method)
@@ -547,8 +547,8 @@ Namespace ProtocolManagerDataAccess
 
                     Dim methodAdapter As SqlCeDataAdapter
                     methodAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.Method, myConnection)
-                    Dim mmMtjRefAdapter As SqlCeDataAdapter
-                    mmMtjRefAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Method_Reference, myConnection)
+                    Dim mmMethodRefAdapter As SqlCeDataAdapter
+                    mmMethodRefAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Method_Reference, myConnection)
                     Dim mmOrgMethodAdapter As SqlCeDataAdapter
                     mmOrgMethodAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Organization_Method, myConnection)
                     Dim mmProtocolMethodAdapter As SqlCeDataAdapter
@@ -572,7 +572,7 @@ Namespace ProtocolManagerDataAccess
                         ' Every adapter used below carries the transaction, so its writes commit
                         ' or roll back with the others.
                         SqlCeTools.SetAdapterTransactions(methodAdapter, myTransaction)
-                        SqlCeTools.SetAdapterTransactions(mmMtjRefAdapter, myTransaction)
+                        SqlCeTools.SetAdapterTransactions(mmMethodRefAdapter, myTransaction)
                         SqlCeTools.SetAdapterTransactions(mmOrgMethodAdapter, myTransaction)
                         SqlCeTools.SetAdapterTransactions(mmProtocolMethodAdapter, myTransaction)
                         SqlCeTools.SetAdapterTransactions(sampleAttributeAdapter, myTransaction)
@@ -588,9 +588,9 @@ Namespace ProtocolManagerDataAccess
                         Try
                             'Deleted (order is important)
                             'Delete From Method_Ref, samples, attributes
-                            mmMtjRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            mmMethodRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
-                            mmMtjRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            mmMethodRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             methodVersionAdapter.Update(DataSet.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             mmOrgMethodAdapter.Update(DataSet.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             mmProtocolMethodAdapter.Update(DataSet.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
@@ -609,7 +609,7 @@ Namespace ProtocolManagerDataAccess
                             sampleAttributeCodeAdapter.Update(DataSet.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             methodAttributeAdapter.Update(DataSet.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             methodAttributeCodeAdapter.Update(DataSet.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
-                            mmMtjRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
+                            mmMethodRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             methodVersionAdapter.Update(DataSet.MethodVersion.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             mmOrgMethodAdapter.Update(DataSet.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             mmProtocolMethodAdapter.Update(DataSet.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
@@ -621,7 +621,7 @@ Namespace ProtocolManagerDataAccess
                             sampleAttributeCodeAdapter.Update(DataSet.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.Added))
                             methodAttributeAdapter.Update(DataSet.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.Added))
                             methodAttributeCodeAdapter.Update(DataSet.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.Added))
-                            mmMtjRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Added))
+                            mmMethodRefAdapter.Update(DataSet.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Added))
                             methodVersionAdapter.Update(DataSet.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Added))
                             mmOrgMethodAdapter.Update(DataSet.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Added))
                             mmProtocolMethodAdapter.Update(DataSet.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Added))

@@ -395,7 +395,7 @@ Namespace ProtocolManagerDataAccess
                 Dim MethodVersionTableAdapter As New PMDataSetTableAdapters.MethodVersionTableAdapter
                 Dim ProtocolVersionTableAdapter As New PMDataSetTableAdapters.ProtocolVersionTableAdapter
 
-                Dim MM_Method_ReferenceTableAdagoter As New PMDataSetTableAdapters.MM_Method_ReferenceTableAdapter
+                Dim MM_Method_ReferenceTableAdapter As New PMDataSetTableAdapters.MM_Method_ReferenceTableAdapter
                 Dim MM_Organization_MethodTableAdapter As New PMDataSetTableAdapters.MM_Organization_MethodTableAdapter
                 Dim MM_Project_ProtocolTableAdapter As New PMDataSetTableAdapters.MM_Project_ProtocolTableAdapter
                 Dim MM_Protocol_MethodTableAdapter As New PMDataSetTableAdapters.MM_Protocol_MethodTableAdapter
@@ -429,7 +429,7 @@ Namespace ProtocolManagerDataAccess
                         MethodVersionTableAdapter.Connection = myconnection
                         ProtocolVersionTableAdapter.Connection = myconnection
 
-                        MM_Method_ReferenceTableAdagoter.Connection = myconnection
+                        MM_Method_ReferenceTableAdapter.Connection = myconnection
                         MM_Organization_MethodTableAdapter.Connection = myconnection
                         MM_Project_ProtocolTableAdapter.Connection = myconnection
                         MM_Protocol_MethodTableAdapter.Connection = myconnection
@@ -464,7 +464,7 @@ Namespace ProtocolManagerDataAccess
                             Reference_WebSiteTableAdapter.SetTransaction(mytransaction)
                             MethodVersionTableAdapter.SetTransaction(mytransaction)
                             ProtocolVersionTableAdapter.SetTransaction(mytransaction)
-                            MM_Method_ReferenceTableAdagoter.SetTransaction(mytransaction)
+                            MM_Method_ReferenceTableAdapter.SetTransaction(mytransaction)
                             MM_Organization_MethodTableAdapter.SetTransaction(mytransaction)
                             MM_Project_ProtocolTableAdapter.SetTransaction(mytransaction)
                             MM_Protocol_MethodTableAdapter.SetTransaction(mytransaction)
@@ -534,11 +534,11 @@ Namespace ProtocolManagerDataAccess
                                                 MM_Organization_MethodRow.MM_Method_ID =
                                                     methodRow.Method_ID
                                         Next
-                                        For Each MM_MethodVersionRow As MethodVersionRow In _dataset.MethodVersion
+                                        For Each methodVersionRow As MethodVersionRow In _dataset.MethodVersion
                                             If _
-                                           MM_MethodVersionRow.MethodVersion_Method_GUID =
+                                           methodVersionRow.MethodVersion_Method_GUID =
                                            methodRow.Method_GUID Then _
-                                                MM_MethodVersionRow.MethodVersion_Method_ID =
+                                                methodVersionRow.MethodVersion_Method_ID =
                                                     methodRow.Method_ID
                                         Next
                                     Next
@@ -598,7 +598,7 @@ Namespace ProtocolManagerDataAccess
                                 ' Method_ID copied at the top of this block.
                                 MethodVersionTableAdapter.Update(_dataset.MethodVersion)
                                 ProtocolVersionTableAdapter.Update(_dataset.ProtocolVersion)
-                                MM_Method_ReferenceTableAdagoter.Update(_dataset.MM_Method_Reference)
+                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference)
                                 MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method)
                                 MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol)
                                 MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method)
@@ -636,7 +636,7 @@ Namespace ProtocolManagerDataAccess
         Public Function UpdateMethod() As Boolean Implements IPMDataInstance.UpdateMethod
 
             Dim MethodTableAdapter As New PMDataSetTableAdapters.MethodTableAdapter
-            Dim MM_Method_ReferenceTableAdagoter As New PMDataSetTableAdapters.MM_Method_ReferenceTableAdapter
+            Dim MM_Method_ReferenceTableAdapter As New PMDataSetTableAdapters.MM_Method_ReferenceTableAdapter
             Dim MM_Organization_MethodTableAdapter As New PMDataSetTableAdapters.MM_Organization_MethodTableAdapter
             Dim MM_Protocol_MethodTableAdapter As New PMDataSetTableAdapters.MM_Protocol_MethodTableAdapter
 
@@ -653,7 +653,7 @@ Namespace ProtocolManagerDataAccess
 
 
                     MethodTableAdapter.Connection = myconnection
-                    MM_Method_ReferenceTableAdagoter.Connection = myconnection
+                    MM_Method_ReferenceTableAdapter.Connection = myconnection
                     MM_Organization_MethodTableAdapter.Connection = myconnection
                     MM_Protocol_MethodTableAdapter.Connection = myconnection
                     SampleAttributeTableAdapter.Connection = myconnection
@@ -668,7 +668,7 @@ Namespace ProtocolManagerDataAccess
                     Using mytransaction As SqlTransaction = myconnection.BeginTransaction("UpdateProgram")
 
                         MethodTableAdapter.SetTransaction(mytransaction)
-                        MM_Method_ReferenceTableAdagoter.SetTransaction(mytransaction)
+                        MM_Method_ReferenceTableAdapter.SetTransaction(mytransaction)
                         MM_Organization_MethodTableAdapter.SetTransaction(mytransaction)
                         MM_Protocol_MethodTableAdapter.SetTransaction(mytransaction)
                         SampleAttributeTableAdapter.SetTransaction(mytransaction)
@@ -685,7 +685,7 @@ Namespace ProtocolManagerDataAccess
                             ' state, so each Update call sends only that kind of change. Deletions
                             ' start with the rows that refer to a method or to its attributes, and
                             ' Method itself is deleted last in this pass.
-                            MM_Method_ReferenceTableAdagoter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
@@ -703,7 +703,7 @@ Namespace ProtocolManagerDataAccess
                             SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
-                            MM_Method_ReferenceTableAdagoter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
+                            MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
@@ -716,7 +716,7 @@ Namespace ProtocolManagerDataAccess
                             SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.Added))
                             MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.Added))
                             MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.Added))
-                            MM_Method_ReferenceTableAdagoter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Added))
+                            MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Added))
                             MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Added))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Added))
                             MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Added))
@@ -900,7 +900,7 @@ Namespace ProtocolManagerDataAccess
         ''' </summary>
         Public Function UpdateOrganization() As Boolean
             Dim OrganizationTableAdapter As New PMDataSetTableAdapters.OrganizationTableAdapter
-            Dim OrganizationTableAdapterGroup As New PMDataSetTableAdapters.OrganizationGroupTableAdapter
+            Dim OrganizationGroupTableAdapter As New PMDataSetTableAdapters.OrganizationGroupTableAdapter
             Dim MM_Organization_MethodTableAdapter As New PMDataSetTableAdapters.MM_Organization_MethodTableAdapter
 
 
@@ -910,7 +910,7 @@ Namespace ProtocolManagerDataAccess
 
 
                     OrganizationTableAdapter.Connection = myconnection
-                    OrganizationTableAdapterGroup.Connection = myconnection
+                    OrganizationGroupTableAdapter.Connection = myconnection
                     MM_Organization_MethodTableAdapter.Connection = myconnection
 
 
@@ -921,20 +921,20 @@ Namespace ProtocolManagerDataAccess
                     Using mytransaction As SqlTransaction = myconnection.BeginTransaction("UpdateProtocol")
 
                         OrganizationTableAdapter.SetTransaction(mytransaction)
-                        OrganizationTableAdapterGroup.SetTransaction(mytransaction)
+                        OrganizationGroupTableAdapter.SetTransaction(mytransaction)
                         MM_Organization_MethodTableAdapter.SetTransaction(mytransaction)
 
                         Try
 
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             OrganizationTableAdapter.Update(_dataset.Organization.Select(Nothing, Nothing, DataViewRowState.Deleted))
-                            OrganizationTableAdapterGroup.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
-                            OrganizationTableAdapterGroup.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
+                            OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             OrganizationTableAdapter.Update(_dataset.Organization.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
 
-                            OrganizationTableAdapterGroup.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Added))
+                            OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Added))
                             OrganizationTableAdapter.Update(_dataset.Organization.Select(Nothing, Nothing, DataViewRowState.Added))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Added))
 
@@ -966,7 +966,7 @@ Namespace ProtocolManagerDataAccess
         ''' </summary>
         Public Function UpdateOrganizationGroup() As Boolean
             Dim OrganizationTableAdapter As New PMDataSetTableAdapters.OrganizationTableAdapter
-            Dim OrganizationTableAdapterGroup As New PMDataSetTableAdapters.OrganizationGroupTableAdapter
+            Dim OrganizationGroupTableAdapter As New PMDataSetTableAdapters.OrganizationGroupTableAdapter
             Dim MM_Organization_MethodTableAdapter As New PMDataSetTableAdapters.MM_Organization_MethodTableAdapter
 
 
@@ -976,7 +976,7 @@ Namespace ProtocolManagerDataAccess
 
 
                     OrganizationTableAdapter.Connection = myconnection
-                    OrganizationTableAdapterGroup.Connection = myconnection
+                    OrganizationGroupTableAdapter.Connection = myconnection
                     MM_Organization_MethodTableAdapter.Connection = myconnection
 
 
@@ -985,20 +985,20 @@ Namespace ProtocolManagerDataAccess
                     Using mytransaction As SqlTransaction = myconnection.BeginTransaction("UpdateProtocol")
 
                         OrganizationTableAdapter.SetTransaction(mytransaction)
-                        OrganizationTableAdapterGroup.SetTransaction(mytransaction)
+                        OrganizationGroupTableAdapter.SetTransaction(mytransaction)
                         MM_Organization_MethodTableAdapter.SetTransaction(mytransaction)
 
                         Try
 
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             OrganizationTableAdapter.Update(_dataset.Organization.Select(Nothing, Nothing, DataViewRowState.Deleted))
-                            OrganizationTableAdapterGroup.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
-                            OrganizationTableAdapterGroup.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
+                            OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             OrganizationTableAdapter.Update(_dataset.Organization.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
 
-                            OrganizationTableAdapterGroup.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Added))
+                            OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup.Select(Nothing, Nothing, DataViewRowState.Added))
                             OrganizationTableAdapter.Update(_dataset.Organization.Select(Nothing, Nothing, DataViewRowState.Added))
                             MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Added))
 
