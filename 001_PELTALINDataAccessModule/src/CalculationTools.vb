@@ -69,7 +69,7 @@ Public Module CalculationTools
             ' Two-character comparisons are split out first because _Operator tries ">" and
             ' "<" before ">=", "<=" and "<>". This also gives them the lowest precedence: each
             ' side is evaluated whole, so "1+1>=2" compares 2 with 2 and yields 1.
-            l_regex = New System.Text.RegularExpressions.Regex(_TwoDigitOperator)
+            l_regex = New System.Text.RegularExpressions.Regex(_TwoCharacterOperator)
             l_split = l_regex.Split(Text)
             Dim l_matchcollection = l_regex.Matches(Text)
             If l_split.Length = 1 And l_matchcollection.Count = 0 Then
@@ -335,7 +335,7 @@ Public Module CalculationTools
     ''' </summary>
     Dim _TableName As String = "(?:[a-zA-Z0-9][a-z A-Z_0-9]*)"
     Dim _Operator As String = "(?:\*|\/|\+|\-|\>|\<|\>\=|\<\=|\=|\<\>)"
-    Dim _TwoDigitOperator As String = "(?:\>\=|\<\=|\<\>)"
+    Dim _TwoCharacterOperator As String = "(?:\>\=|\<\=|\<\>)"
     Dim _TableField As String = "(?:\[(?<TableName>" & _TableName & ")\.(?<FieldName>" & _TableName & ")\])"
     Dim _NonOperator As String = "(?:" & _TableField & "|" & _Calculation & "|\(.*\))"
     Private Function CheckNumbers(ByVal Text As String, ByVal f_stringbuilder As StringBuilder) As String()
