@@ -11,7 +11,7 @@ Partial Public Class ImportData
     ''' Signature for running an import. Original and macro plot GUIDs come in separate append and
     ''' replace lists, with flags for settings and auditing.
     ''' </summary>
-    Delegate Sub MyDelegate(ByVal dsImport As PELTALINExportImport, ByVal dataInstance As DataAccessModule.PELTALINDataAccess.IDataInstance, ByVal appendOriginalGuidList As List(Of Guid), ByVal replaceOriginalGuidList As List(Of Guid), ByVal appendMacroPlotGuidList As List(Of Guid), ByVal replaceMacroPlotGuidList As List(Of Guid), ByVal importSettings As Boolean, ByVal auditingEnabled as Boolean)
+    Delegate Sub UpdatePELTALINDatabaseDelegate(ByVal dsImport As PELTALINExportImport, ByVal dataInstance As DataAccessModule.PELTALINDataAccess.IDataInstance, ByVal appendOriginalGuidList As List(Of Guid), ByVal replaceOriginalGuidList As List(Of Guid), ByVal appendMacroPlotGuidList As List(Of Guid), ByVal replaceMacroPlotGuidList As List(Of Guid), ByVal importSettings As Boolean, ByVal auditingEnabled as Boolean)
 
     ''' <summary>
     ''' True for sample data of a sample event the database already holds: only such data can

@@ -616,7 +616,7 @@ Partial Public Class ImportData
             ' Invoke runs the update on the thread of the first open form and blocks until it
             ' ends. An exception thrown there is rethrown here and caught below. At least one form
             ' must be open.
-            Application.OpenForms(0).Invoke(New MyDelegate(AddressOf UpdatePELTALINDatabase), dsImport, dataInstance, listAppendGuids, listReplaceGuids, listAppendMacroPlotGuids, listReplaceMacroPlotGuids, importSettings, auditingEnabled)
+            Application.OpenForms(0).Invoke(New UpdatePELTALINDatabaseDelegate(AddressOf UpdatePELTALINDatabase), dsImport, dataInstance, listAppendGuids, listReplaceGuids, listAppendMacroPlotGuids, listReplaceMacroPlotGuids, importSettings, auditingEnabled)
             Return 1
 
         Catch ex As Exception
