@@ -104,11 +104,11 @@ Namespace PELTALINDataAccess
 
         ''' <summary>
         ''' Every numeric, date and GUID argument is nullable, so omitted values arrive as Nothing.
-        ''' The protocol GUIDs arrive together as one string in mrotocol_GUIDS.
+        ''' The protocol GUIDs arrive together as one string in protocol_GUIDS.
         ''' </summary>
         Function CreateMacroPlotBatch(ByVal registrationUnit_GUID As Guid?, ByVal projectUnit_GUID As Guid?, ByVal num_plots As Integer?, ByVal sampleEvent_Date As Date?, ByVal monitoringStatus_GUID As Guid?, ByVal start_number As Integer?,
                                 ByVal increment_by As Integer?, ByVal macroPlot_Name As String, ByVal prefixSuffix As String, ByVal macroPlot_Type As String, ByVal macroPlot_Purpose As String,
-                                       ByVal mrotocol_GUIDS As String, Optional ByVal auditingEnabled As Boolean = False, Optional ByVal auditDate As Date? = Nothing) As Integer
+                                       ByVal protocol_GUIDS As String, Optional ByVal auditingEnabled As Boolean = False, Optional ByVal auditDate As Date? = Nothing) As Integer
 
         'Approved Import functionality
         Function GetImport(ByVal connectionString As String, ByVal registrationUnitGuids As String, ByVal projectUnitGuids As String, ByVal macroPlotGuids As String, ByVal excludeSampleEventGuids As String) As PELTALINExportImport
