@@ -101,11 +101,11 @@ Namespace WinControls.Analysis
                                         cfDataRow.Item = "None"
                                     Else
                                         cfDataRow.Spp_GUID = CType(canopyCovInt_AtData0("Spp_GUID"), Guid)
-                                        Dim local_speciesal_speciesRow As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.LocalSpeciesRow = My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.FindByLocalSpecies_GUID(CType(canopyCovInt_AtData0("Spp_GUID"), Guid))
-                                        If local_speciesal_speciesRow Is Nothing Then
+                                        Dim localSpeciesRow As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.LocalSpeciesRow = My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.FindByLocalSpecies_GUID(CType(canopyCovInt_AtData0("Spp_GUID"), Guid))
+                                        If localSpeciesRow Is Nothing Then
                                             cfDataRow.Item = "None"
                                         Else
-                                            cfDataRow.Item = local_speciesal_speciesRow.LocalSpecies_Symbol
+                                            cfDataRow.Item = localSpeciesRow.LocalSpecies_Symbol
                                         End If
                                     End If
 
@@ -210,11 +210,11 @@ Namespace WinControls.Analysis
                                         cfDataRow.Item = "None"
                                     Else
                                         cfDataRow.Spp_GUID = CType(canopyCovInt_AtData0("Spp_GUID"), Guid)
-                                        Dim local_speciesal_speciesRow As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.LocalSpeciesRow = My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.FindByLocalSpecies_GUID(CType(canopyCovInt_AtData0("Spp_GUID"), Guid))
-                                        If local_speciesal_speciesRow Is Nothing Then
+                                        Dim localSpeciesRow As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.LocalSpeciesRow = My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.FindByLocalSpecies_GUID(CType(canopyCovInt_AtData0("Spp_GUID"), Guid))
+                                        If localSpeciesRow Is Nothing Then
                                             cfDataRow.Item = "None"
                                         Else
-                                            cfDataRow.Item = local_speciesal_speciesRow.LocalSpecies_Symbol
+                                            cfDataRow.Item = localSpeciesRow.LocalSpecies_Symbol
                                         End If
                                     End If
 

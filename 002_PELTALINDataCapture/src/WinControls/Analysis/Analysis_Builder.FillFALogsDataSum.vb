@@ -60,9 +60,9 @@ Inherits ClassLibrary.WinControls.AbstractBuilderControl
             Dim ThHr, ThSound, ThRotten As Double
             Dim Vol, VolSound, VolRotten As Double
             Dim cnt, cntSound, cntRotten As Double
-            ' zz holds PlotCount from the group's first row. It is copied to the summary as is,
+            ' groupPlotCount holds PlotCount from the group's first row. It is copied to the summary as is,
             ' not divided by plot size.
-            Dim zz As Integer
+            Dim groupPlotCount As Integer
             '******************************************'
             '* Thousand Cubic Feet Per Hectare by      '
             '* Decay Class and Size Class              '
@@ -189,7 +189,7 @@ Inherits ClassLibrary.WinControls.AbstractBuilderControl
 
                             ' PlotCount is stored undivided, unlike every other field in this
                             ' block.
-                            r.PlotCount = zz
+                            r.PlotCount = groupPlotCount
 
                         End If
 
@@ -288,13 +288,13 @@ Inherits ClassLibrary.WinControls.AbstractBuilderControl
 
                     If dvr.IsNull("PlotCount") Then
                         ' A null PlotCount is written as 0 in the summary.
-                        zz = 0
+                        groupPlotCount = 0
 
                     Else
 
                         ' This is an implicit conversion to Integer, so a fractional value would
                         ' be rounded.
-                        zz = dvr("PlotCount")
+                        groupPlotCount = dvr("PlotCount")
 
 
                     End If
@@ -1797,7 +1797,7 @@ Inherits ClassLibrary.WinControls.AbstractBuilderControl
 
 
                     ' As in the loop, PlotCount is copied undivided.
-                    r.PlotCount = zz
+                    r.PlotCount = groupPlotCount
 
                 End If
 

@@ -28,18 +28,18 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
     Dim i_InNum As Integer
     Dim da_DataCSeedlingTh3 As DataView
 
-    Dim t_ata_DataC_Seedling As DataTable
+    Dim Seedling_Data As DataTable
 
     If rb_GroupMacroplots.Checked Then
         ' Sorting by the grouping column, then MonStatusOrd, then Species keeps every group's rows
         ' together. The break logic below depends on that order.
         WorkingDataset.TDSeedling_Data.DefaultView.Sort = "Strata ASC, MonStatusOrd ASC, Species ASC"
         da_DataCSeedlingTh3 = WorkingDataset.TDSeedling_Data.DefaultView
-        t_ata_DataC_Seedling = da_DataCSeedlingTh3.ToTable
+        Seedling_Data = da_DataCSeedlingTh3.ToTable
     Else
         WorkingDataset.TDSeedling_Data.DefaultView.Sort = "Macroplot ASC, MonStatusOrd ASC, Species ASC"
         da_DataCSeedlingTh3 = WorkingDataset.TDSeedling_Data.DefaultView
-        t_ata_DataC_Seedling = da_DataCSeedlingTh3.ToTable
+        Seedling_Data = da_DataCSeedlingTh3.ToTable
     End If
 
     Dim d_SizeClassArea As Double
@@ -103,7 +103,7 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
     'Thus we use the datatable/dataset loop
     i_BegRecord = 0
 
-    For Each i_Row As DataRow In t_ata_DataC_Seedling.Rows
+    For Each i_Row As DataRow In Seedling_Data.Rows
         kk_Row = i_Row
 
         If rb_GroupMacroplots.Checked Then
