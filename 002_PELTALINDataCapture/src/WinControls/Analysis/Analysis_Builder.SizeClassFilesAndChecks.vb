@@ -284,11 +284,11 @@ Partial Public Class Analysis_Builder
         End If
 
         Dim ColControl, RecCount As Integer
-        Dim str_Crown_Class As String
-        Dim str_Age_Class As String
-        Dim str_Tree_State As String
-        Dim str_Min, str_Max, str_Status As String
-        Dim str_Crown_Trimmed As String
+        Dim str_Max As String
+        Dim str_Min As String
+        Dim str_DDH As String
+        Dim str_ClassName, str_StatusLD, str_CrownClass As String
+        Dim str_Include As String
 
         '************************************************************************************************
         '* 4.5.4 on have variable order of rows in input file, so reading does not automatically
@@ -304,26 +304,26 @@ Partial Public Class Analysis_Builder
                 If ColControl = RecCount Then Exit For
 
                 Dim dgvControl As DataGridViewRow = dgv_SizeClass.Rows(ColControl)
-                str_Tree_State = dgvControl.Cells(0).FormattedValue.ToString
-                str_Age_Class = dgvControl.Cells(1).FormattedValue.ToString
-                str_Crown_Class = dgvControl.Cells(2).FormattedValue.ToString
-                str_Min = dgvControl.Cells(3).FormattedValue.ToString
-                str_Max = dgvControl.Cells(4).FormattedValue.ToString
-                str_Status = dgvControl.Cells(5).FormattedValue.ToString
-                str_Crown_Trimmed = dgvControl.Cells(6).FormattedValue.ToString
+                str_DDH = dgvControl.Cells(0).FormattedValue.ToString
+                str_Min = dgvControl.Cells(1).FormattedValue.ToString
+                str_Max = dgvControl.Cells(2).FormattedValue.ToString
+                str_ClassName = dgvControl.Cells(3).FormattedValue.ToString
+                str_StatusLD = dgvControl.Cells(4).FormattedValue.ToString
+                str_CrownClass = dgvControl.Cells(5).FormattedValue.ToString
+                str_Include = dgvControl.Cells(6).FormattedValue.ToString
                 ' Any formatted value other than "True", including an empty cell, is written as N.
                 ' The reader maps only "Y" back to True.
-                If str_Crown_Trimmed = "True" Then
-                    str_Crown_Trimmed = "Y"
+                If str_Include = "True" Then
+                    str_Include = "Y"
                 Else
-                    str_Crown_Trimmed = "N"
+                    str_Include = "N"
                 End If
-                ' Mature lines carry no tag; the first field is the tree state from column 0. The
+                ' Mature lines carry no tag; the first field is the DDH value from column 0. The
                 ' reader treats every line that is not a unit marker and not "Sapling" or
                 ' "Seedling" as a mature row, so column 0 must never hold those words. Fields are
                 ' joined by ", ", and the reader drops the space through TextFieldParser's default
                 ' trimming. A comma inside a value would shift every later field.
-                SizeClassInput.WriteLine(str_Tree_State & ", " & str_Age_Class & ", " & str_Crown_Class & ", " & str_Min & ", " & str_Max & ", " & str_Status & ", " & str_Crown_Trimmed)
+                SizeClassInput.WriteLine(str_DDH & ", " & str_Min & ", " & str_Max & ", " & str_ClassName & ", " & str_StatusLD & ", " & str_CrownClass & ", " & str_Include)
             Next
         End If
 
@@ -337,17 +337,17 @@ Partial Public Class Analysis_Builder
                 If ColControl = RecCount Then Exit For
 
                 Dim dgvControl As DataGridViewRow = dgv_Sapling.Rows(ColControl)
-                str_Age_Class = dgvControl.Cells(0).FormattedValue.ToString
-                str_Crown_Class = dgvControl.Cells(1).FormattedValue.ToString
-                str_Min = dgvControl.Cells(2).FormattedValue.ToString
-                str_Max = dgvControl.Cells(3).FormattedValue.ToString
-                str_Crown_Trimmed = dgvControl.Cells(4).FormattedValue.ToString
-                If str_Crown_Trimmed = "True" Then
-                    str_Crown_Trimmed = "Y"
+                str_Min = dgvControl.Cells(0).FormattedValue.ToString
+                str_Max = dgvControl.Cells(1).FormattedValue.ToString
+                str_ClassName = dgvControl.Cells(2).FormattedValue.ToString
+                str_StatusLD = dgvControl.Cells(3).FormattedValue.ToString
+                str_Include = dgvControl.Cells(4).FormattedValue.ToString
+                If str_Include = "True" Then
+                    str_Include = "Y"
                 Else
-                    str_Crown_Trimmed = "N"
+                    str_Include = "N"
                 End If
-                SizeClassInput.WriteLine("Sapling, " & str_Age_Class & ", " & str_Crown_Class & ", " & str_Min & ", " & str_Max & ", " & str_Crown_Trimmed)
+                SizeClassInput.WriteLine("Sapling, " & str_Min & ", " & str_Max & ", " & str_ClassName & ", " & str_StatusLD & ", " & str_Include)
             Next
         End If
 
@@ -360,20 +360,20 @@ Partial Public Class Analysis_Builder
                 If ColControl = RecCount Then Exit For
 
                 Dim dgvControl As DataGridViewRow = dgv_Seedling.Rows(ColControl)
-                str_Age_Class = dgvControl.Cells(0).FormattedValue.ToString
-                str_Crown_Class = dgvControl.Cells(1).FormattedValue.ToString
-                str_Min = dgvControl.Cells(2).FormattedValue.ToString
-                str_Max = dgvControl.Cells(3).FormattedValue.ToString
-                Dim str_Width = dgvControl.Cells(4).FormattedValue.ToString
-                str_Crown_Trimmed = dgvControl.Cells(5).FormattedValue.ToString
-                If str_Crown_Trimmed = "True" Then
-                    str_Crown_Trimmed = "Y"
+                str_Min = dgvControl.Cells(0).FormattedValue.ToString
+                str_Max = dgvControl.Cells(1).FormattedValue.ToString
+                str_ClassName = dgvControl.Cells(2).FormattedValue.ToString
+                str_StatusLD = dgvControl.Cells(3).FormattedValue.ToString
+                Dim str_AgeClass = dgvControl.Cells(4).FormattedValue.ToString
+                str_Include = dgvControl.Cells(5).FormattedValue.ToString
+                If str_Include = "True" Then
+                    str_Include = "Y"
                 Else
-                    str_Crown_Trimmed = "N"
+                    str_Include = "N"
                 End If
-                ' Seedling lines have seven fields, with width before the trimmed flag; sapling
+                ' Seedling lines have seven fields, with the age class before the include flag; sapling
                 ' lines have six. The reader reads fields by these positions.
-                SizeClassInput.WriteLine("Seedling, " & str_Age_Class & ", " & str_Crown_Class & ", " & str_Min & ", " & str_Max & ", " & str_Width & ", " & str_Crown_Trimmed)
+                SizeClassInput.WriteLine("Seedling, " & str_Min & ", " & str_Max & ", " & str_ClassName & ", " & str_StatusLD & ", " & str_AgeClass & ", " & str_Include)
 
             Next
         End If
