@@ -402,7 +402,7 @@ Partial Public Class Analysis_Builder
                 ' scaling is linear, the means match those computed from scaled values. Running it
                 ' again would scale twice. For example, 10 becomes 10 * 0.22417 = 2.2417.
                 If radMetric.Checked = True Then
-                    For Each row As PELTALINSummaryDataSet.DataSumPhotoLoadRow In CType(WorkingDataset.DataSumPhotoLoad, DataTable).Rows
+                    For Each row As PELTALINSummaryDataSet.DataSumPhotoLoadRow In WorkingDataset.DataSumPhotoLoad.Rows
                         ' Null fields are skipped, since the typed property cannot be read while
                         ' the value is null.
                         If Not row.IsDuffNull Then row.Duff *= 0.22417
@@ -420,7 +420,7 @@ Partial Public Class Analysis_Builder
                 ' In the strata report only the strata table is scaled. DataSumPhotoLoad keeps its
                 ' original units there.
                 If radMetric.Checked = True Then
-                    For Each row As PELTALINSummaryDataSet.DataSumPhotoLoad_StrataRow In CType(WorkingDataset.DataSumPhotoLoad_Strata, DataTable).Rows
+                    For Each row As PELTALINSummaryDataSet.DataSumPhotoLoad_StrataRow In WorkingDataset.DataSumPhotoLoad_Strata.Rows
                         If Not row.IsDuffNull Then row.Duff *= 0.22417
                         If Not row.IsLitterNull Then row.Litter *= 0.22417
                         If Not row.IsOneHrNull Then row.OneHr *= 0.22417

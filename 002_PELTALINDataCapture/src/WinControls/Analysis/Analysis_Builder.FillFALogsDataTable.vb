@@ -34,7 +34,7 @@ Namespace WinControls.Analysis
                 ' The sample events are gathered once and passed to both table adapters, so each
                 ' method reads the same set of events.
                 Dim tmpSampleEventList As New List(Of PELTALINDataSet.SampleEventRow)
-                For Each row As DataDefinitionRow In DirectCast(WorkingDataset.DataDefinition, DataTable).Rows
+                For Each row As DataDefinitionRow In WorkingDataset.DataDefinition.Rows
                     tmpSampleEventList.Add(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(row.SampleEvent_GUID))
                 Next
 
@@ -48,7 +48,7 @@ Namespace WinControls.Analysis
                 If tmpMethodRow IsNot Nothing Then
                     tmpTableAdapter = My.Application.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance, tmpMethodRow, tmpSampleEventList, My.Application.CurrentPELTALINDataInstance)
 
-                    For Each TopRow As DataDefinitionRow In DirectCast(WorkingDataset.DataDefinition, DataTable).Rows
+                    For Each TopRow As DataDefinitionRow In WorkingDataset.DataDefinition.Rows
                         For Each DataTableRow As System.Data.DataRow In tmpTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(TopRow.SampleEvent_GUID))
                             ' A sample with no log attribute rows still gets one row, holding only
                             ' plot details, so the plot is counted with zero logs.
@@ -116,7 +116,7 @@ Namespace WinControls.Analysis
                 If tmpMethodRow IsNot Nothing Then
                     tmpTableAdapter = My.Application.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance, tmpMethodRow, tmpSampleEventList, My.Application.CurrentPELTALINDataInstance)
 
-                    For Each TopRow As DataDefinitionRow In DirectCast(WorkingDataset.DataDefinition, DataTable).Rows
+                    For Each TopRow As DataDefinitionRow In WorkingDataset.DataDefinition.Rows
                         For Each DataTableRow As System.Data.DataRow In tmpTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(TopRow.SampleEvent_GUID))
                             If tmpTableAdapter.GetAttributeDataGivenSampleData(DataTableRow).Length = 0 Then
                                 Dim NewRow As PELTALINSummaryDataSet.FA_Logs_DataRow = WorkingDataset.FA_Logs_Data.NewFA_Logs_DataRow
@@ -176,7 +176,7 @@ Namespace WinControls.Analysis
                 End If
 
                 'Fill the CWDFuelConstants_FA_Logs table
-                For Each fuelRow As PELTALINDataSet.FuelConstants_CWDRow In DirectCast(My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD, DataTable).Rows
+                For Each fuelRow As PELTALINDataSet.FuelConstants_CWDRow In My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.Rows
                     ' The constants are copied into WorkingDataset before the log loop below,
                     ' because GetCWDFuelConstants_FA_LogsRows only finds rows that are already in
                     ' this dataset.
@@ -192,7 +192,7 @@ Namespace WinControls.Analysis
 
                 ' Runs after both methods have added their rows, so every log row from either
                 ' method gets matched to its constants.
-                For Each logRow As PELTALINSummaryDataSet.FA_Logs_DataRow In DirectCast(WorkingDataset.FA_Logs_Data, DataTable).Rows
+                For Each logRow As PELTALINSummaryDataSet.FA_Logs_DataRow In WorkingDataset.FA_Logs_Data.Rows
 
                     ' A log with no matching constants row keeps its SGTh fields unset and raises
                     ' FuelConstErr instead.

@@ -144,7 +144,7 @@ Partial Public Class Analysis_Builder
                                     ' "None".
                                     If localSpecies Is Nothing Then
                                         itemRow.Item = "None"
-                                    Else : itemRow.Item = CStr(localSpecies.LocalSpecies_Symbol)
+                                    Else : itemRow.Item = localSpecies.LocalSpecies_Symbol
                                     End If
                                 End If
                                 If Not (IsDBNull(attributeRow("Status"))) Then itemRow.Status = CStr(attributeRow("Status"))
@@ -207,7 +207,7 @@ Partial Public Class Analysis_Builder
                                     localSpecies = My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.FindByLocalSpecies_GUID(CType(attributeRow("Spp_GUID"), Guid))
                                     If localSpecies Is Nothing Then
                                         itemRow.Item = "None"
-                                    Else : itemRow.Item = CStr(localSpecies.LocalSpecies_Symbol)
+                                    Else : itemRow.Item = localSpecies.LocalSpecies_Symbol
                                     End If
                                 End If
                                 If Not (IsDBNull(attributeRow("Status"))) Then itemRow.Status = CStr(attributeRow("Status"))

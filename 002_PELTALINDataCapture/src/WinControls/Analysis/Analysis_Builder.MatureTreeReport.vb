@@ -669,8 +669,8 @@ Partial Public Class Analysis_Builder
 
         'use the instance of the PELTALINSummaryDataSet containing data to iterate through the table and its rows
         'Create a view of the table by retrieving it's default sort or view
-        CType(WorkingDataset.DataSum_CTR, DataTable).DefaultView.Sort = "Macroplot ASC, MonStatus ASC"
-        Dim view As DataView = CType(WorkingDataset.DataSum_CTR, DataTable).DefaultView
+        WorkingDataset.DataSum_CTR.DefaultView.Sort = "Macroplot ASC, MonStatus ASC"
+        Dim view As DataView = WorkingDataset.DataSum_CTR.DefaultView
         'From the sorted view, create an instance of the table in temporary memory
         Dim sortedTable As DataTable =
             view.ToTable
@@ -742,8 +742,7 @@ Partial Public Class Analysis_Builder
             Return ""
         End If
 
-        Dim s_Val As String = CStr(iDataRow.Item(s_Fld))
-        Return s_Val
+        Return CStr(iDataRow.Item(s_Fld))
     End Function
 
 End Class

@@ -26,7 +26,6 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
     Dim i_BegRecord As Integer
     Dim i_Cnt As Integer
     Dim i_InNum As Integer
-    Dim da_DataCSeedlingTh3 As DataView
 
     Dim Seedling_Data As DataTable
 
@@ -34,12 +33,10 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
         ' Sorting by the grouping column, then MonStatusOrd, then Species keeps every group's rows
         ' together. The break logic below depends on that order.
         WorkingDataset.TDSeedling_Data.DefaultView.Sort = "Strata ASC, MonStatusOrd ASC, Species ASC"
-        da_DataCSeedlingTh3 = WorkingDataset.TDSeedling_Data.DefaultView
-        Seedling_Data = da_DataCSeedlingTh3.ToTable
+        Seedling_Data = WorkingDataset.TDSeedling_Data.DefaultView.ToTable
     Else
         WorkingDataset.TDSeedling_Data.DefaultView.Sort = "Macroplot ASC, MonStatusOrd ASC, Species ASC"
-        da_DataCSeedlingTh3 = WorkingDataset.TDSeedling_Data.DefaultView
-        Seedling_Data = da_DataCSeedlingTh3.ToTable
+        Seedling_Data = WorkingDataset.TDSeedling_Data.DefaultView.ToTable
     End If
 
     Dim d_SizeClassArea As Double

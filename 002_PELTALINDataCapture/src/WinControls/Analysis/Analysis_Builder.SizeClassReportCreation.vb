@@ -354,7 +354,6 @@ Namespace WinControls.Analysis
 
          Dim drow_SC As DataRow
          Dim i_NoSP As Int32
-         Dim sfffs As String
 
          ' Without tree records there is nothing to list, and 0 is returned with both list boxes
          ' left as they were.
@@ -366,8 +365,7 @@ Namespace WinControls.Analysis
          'Get a dataset containing a datatable containing all available species
          '*********************************************************************
          ds_SC = New PELTALINSummaryDataSet
-         sfffs = "LoadOnly"
-         Report_Creator(ds_SC, sfffs)
+         Report_Creator(ds_SC, "LoadOnly")
 
          '**********************************************************************
          'Load the Species list box
