@@ -385,7 +385,7 @@ Partial Public Class Analysis_Builder
         ' and no classes are read. With an empty grid Reply keeps the empty string from the check
         ' above, and the row-count test below returns 0.
         For I = 0 To a_Rows.Count - 1
-            Reply = dgv_SizeClass.Rows(I).Cells(6).FormattedValue.ToString()
+            Reply = dgv_SizeClass.Rows(I).Cells(em_Inc).FormattedValue.ToString()
             If Reply = "True" Then
                 Exit For
             End If
@@ -405,14 +405,14 @@ Partial Public Class Analysis_Builder
             'FormattedValue seems to be safer than GridView.Item(row, 1).Value.ToString() for DataGridViewTextBoxColumn
             If I = I_Max Then Exit For
 
-            Reply = dgv_SizeClass.Rows(I).Cells(6).FormattedValue.ToString()
+            Reply = dgv_SizeClass.Rows(I).Cells(em_Inc).FormattedValue.ToString()
             If Reply = "False" Then Continue For
 
             ' Grid columns are: 0 the measure (DBH, DRC or HT), 1 minimum, 2 maximum, 3 class
             ' name, 4 live/dead status, 5 crown class, 6 Include.
-            sr_DDH(I_To) = dgv_SizeClass.Rows(I).Cells(0).FormattedValue.ToString
-            s_Min = dgv_SizeClass.Rows(I).Cells(1).FormattedValue.ToString()
-            s_Max = dgv_SizeClass.Rows(I).Cells(2).FormattedValue.ToString()
+            sr_DDH(I_To) = dgv_SizeClass.Rows(I).Cells(em_DDH).FormattedValue.ToString
+            s_Min = dgv_SizeClass.Rows(I).Cells(em_Min).FormattedValue.ToString()
+            s_Max = dgv_SizeClass.Rows(I).Cells(em_Max).FormattedValue.ToString()
 
             ' When the units box is not "English", diameters are scaled by 0.3937 (25 cm becomes
             ' 9.84 in) and heights by 3.2808 (10 m becomes 32.8 ft).
@@ -434,9 +434,9 @@ Partial Public Class Analysis_Builder
                 End If
             End If
 
-            sr_ClassName(I_To) = dgv_SizeClass.Rows(I).Cells(3).FormattedValue.ToString()
-            s_StatusLD = dgv_SizeClass.Rows(I).Cells(4).FormattedValue.ToString()
-            s_CrownClass = dgv_SizeClass.Rows(I).Cells(5).FormattedValue.ToString()
+            sr_ClassName(I_To) = dgv_SizeClass.Rows(I).Cells(em_CN).FormattedValue.ToString()
+            s_StatusLD = dgv_SizeClass.Rows(I).Cells(em_LD).FormattedValue.ToString()
+            s_CrownClass = dgv_SizeClass.Rows(I).Cells(em_CC).FormattedValue.ToString()
             sr_StatusLD(I_To) = s_StatusLD
             sr_CrownClass(I_To) = s_CrownClass
             '*** Convert if in metric

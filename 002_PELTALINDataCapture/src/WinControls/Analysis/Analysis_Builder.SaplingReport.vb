@@ -480,15 +480,15 @@ Partial Public Class Analysis_Builder
             If irow = i_nRows Then Exit For
             drow = rws.Item(irow)
             ' Min, max, class name and status are all required. Min must be strictly below max.
-            If drow.Cells(0).FormattedValue.ToString = "" Or _
-            drow.Cells(1).FormattedValue.ToString = "" Or _
-             drow.Cells(2).FormattedValue.ToString = "" Or _
-              drow.Cells(3).FormattedValue.ToString = "" Then
+            If drow.Cells(esp_Min).FormattedValue.ToString = "" Or _
+            drow.Cells(esp_Max).FormattedValue.ToString = "" Or _
+             drow.Cells(esp_CN).FormattedValue.ToString = "" Or _
+              drow.Cells(esp_LD).FormattedValue.ToString = "" Then
                 s_Classname = "Missing Sapling Input Field in Row " & CStr(irow + 1)
                 Return s_Classname
             End If
-            d_SzClMn = CDbl(drow.Cells(0).FormattedValue.ToString)
-            d_SzClMx = CDbl(drow.Cells(1).FormattedValue.ToString)
+            d_SzClMn = CDbl(drow.Cells(esp_Min).FormattedValue.ToString)
+            d_SzClMx = CDbl(drow.Cells(esp_Max).FormattedValue.ToString)
             If d_SzClMn >= d_SzClMx Then
                 s_Classname = "Invalid Sapling min max in row " & CStr(irow + 1)
                 Return s_Classname
@@ -520,7 +520,7 @@ Partial Public Class Analysis_Builder
 
         ' Stops at the first checked Include cell. A result of "False" means no row is to be used.
         For irow = 0 To dgv_Sapling.RowCount - 1
-            s_Incl = rws.Item(irow).Cells(4).FormattedValue.ToString
+            s_Incl = rws.Item(irow).Cells(esp_Inc).FormattedValue.ToString
             If s_Incl = "True" Then Exit For
         Next
 
@@ -530,13 +530,13 @@ Partial Public Class Analysis_Builder
         For irow = 0 To i_nRows
             ' The last grid row is never read, matching Sapling_CheckGUI.
             If irow = i_nRows Then Exit For
-            s_Incl = rws.Item(irow).Cells(4).FormattedValue.ToString
+            s_Incl = rws.Item(irow).Cells(esp_Inc).FormattedValue.ToString
             If s_Incl = "False" Then
                 Continue For
             End If
 
-            sr_Min = rws.Item(irow).Cells(0).FormattedValue.ToString
-            sr_Max = rws.Item(irow).Cells(1).FormattedValue.ToString
+            sr_Min = rws.Item(irow).Cells(esp_Min).FormattedValue.ToString
+            sr_Max = rws.Item(irow).Cells(esp_Max).FormattedValue.ToString
             If cb_UnitsSapling.Text = "English" Then
                 Sap.dr_Min(index) = CDbl(sr_Min)
                 Sap.dr_Max(index) = CDbl(sr_Max)
@@ -547,9 +547,9 @@ Partial Public Class Analysis_Builder
                 Sap.dr_Max(index) = CDbl(sr_Max) * 0.3937
             End If
 
-            Sap.sr_ClassName(index) = rws.Item(irow).Cells(2).FormattedValue.ToString
+            Sap.sr_ClassName(index) = rws.Item(irow).Cells(esp_CN).FormattedValue.ToString
             Sap.sr_ClassName(index + 1) = "$End"
-            Sap.sr_StatusLD(index) = rws.Item(irow).Cells(3).FormattedValue.ToString
+            Sap.sr_StatusLD(index) = rws.Item(irow).Cells(esp_LD).FormattedValue.ToString
             If GUI_SaplingMetric() = True Then
                 Centimeter_to_Inch(Sap.dr_Min(index))
                 Centimeter_to_Inch(Sap.dr_Max(index))

@@ -496,7 +496,7 @@ Public Function Seedling_GetGUI(ByVal Seed As Seed) As Integer
     For i_Row = 0 To dgv_Seedling.RowCount - 1
         ' Cell 5 is the Include checkbox. Its formatted value is compared as the text "True" or
         ' "False".
-        s_Include = dgv_Seedling.Rows.Item(i_Row).Cells.Item(5).FormattedValue.ToString
+        s_Include = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_Inc).FormattedValue.ToString
         If s_Include = "True" Then Exit For
     Next
 
@@ -511,7 +511,7 @@ Public Function Seedling_GetGUI(ByVal Seed As Seed) As Integer
         'End of rows
         If i_Row = i_Num Then Exit For
 
-        s_Include = dgv_Seedling.Rows.Item(i_Row).Cells.Item(5).FormattedValue.ToString
+        s_Include = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_Inc).FormattedValue.ToString
 
         'Row not selected, so skip it
         If s_Include = "False" Then
@@ -524,8 +524,8 @@ Public Function Seedling_GetGUI(ByVal Seed As Seed) As Integer
         Dim s_Min As String
         Dim s_Max As String
         ' Cells 0 to 4 hold min, max, class name, status and age class, in that order.
-        s_Min = dgv_Seedling.Rows.Item(i_Row).Cells.Item(0).FormattedValue.ToString
-        s_Max = dgv_Seedling.Rows.Item(i_Row).Cells.Item(1).FormattedValue.ToString
+        s_Min = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_Min).FormattedValue.ToString
+        s_Max = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_Max).FormattedValue.ToString
 
         If cb_UnitsSeedling.Text = "English" Then
             Seed.dr_Min(i_Cnt) = CDbl(s_Min)
@@ -535,11 +535,11 @@ Public Function Seedling_GetGUI(ByVal Seed As Seed) As Integer
             Seed.dr_Max(i_Cnt) = CDbl(s_Max) * 3.2808
         End If
 
-        Seed.sr_ClassName(i_Cnt) = dgv_Seedling.Rows.Item(i_Row).Cells.Item(2).FormattedValue.ToString
+        Seed.sr_ClassName(i_Cnt) = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_CN).FormattedValue.ToString
         Seed.sr_ClassName(i_Cnt + 1) = "$End"
 
-        Seed.sr_StatusLD(i_Cnt) = dgv_Seedling.Rows.Item(i_Row).Cells.Item(3).FormattedValue.ToString
-        Seed.sr_AgeClass(i_Cnt) = dgv_Seedling.Rows.Item(i_Row).Cells.Item(4).FormattedValue.ToString
+        Seed.sr_StatusLD(i_Cnt) = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_LD).FormattedValue.ToString
+        Seed.sr_AgeClass(i_Cnt) = dgv_Seedling.Rows.Item(i_Row).Cells.Item(esd_AC).FormattedValue.ToString
 
         If GUI_SeedlingMetric() Then
             Meter_to_Feet(Seed.dr_Min(i_Cnt))
@@ -571,18 +571,18 @@ Public Function Seedling_CheckGUI() As String
         With dgv_Seedling.Rows.Item(i_Row)
 
             'Data input check
-            If (.Cells.Item(0).FormattedValue.ToString = "" Or
-                    .Cells.Item(1).FormattedValue.ToString = "" Or
-                    .Cells.Item(2).FormattedValue.ToString = "" Or
-                    .Cells.Item(4).FormattedValue.ToString = "" Or
-                    .Cells.Item(3).FormattedValue.ToString = "") Then
+            If (.Cells.Item(esd_Min).FormattedValue.ToString = "" Or
+                    .Cells.Item(esd_Max).FormattedValue.ToString = "" Or
+                    .Cells.Item(esd_CN).FormattedValue.ToString = "" Or
+                    .Cells.Item(esd_AC).FormattedValue.ToString = "" Or
+                    .Cells.Item(esd_LD).FormattedValue.ToString = "") Then
                 ' Row numbers in messages are 1-based, as shown to the user.
                 Dim errorMessage = "Missing Seedling Input Field in Row " & (i_Row + 1).ToString
                 Return errorMessage
             End If
 
-            Dim r_Min As Double = .Cells.Item(0).FormattedValue.ToString
-            Dim r_Max As Double = .Cells.Item(1).FormattedValue.ToString
+            Dim r_Min As Double = .Cells.Item(esd_Min).FormattedValue.ToString
+            Dim r_Max As Double = .Cells.Item(esd_Max).FormattedValue.ToString
             ' The min must be strictly below the max, so an equal pair is rejected.
             If r_Min >= r_Max Then
                 Dim errorMessage = "Invalid Seedling min max in row " & (i_Row + 1).ToString

@@ -304,13 +304,13 @@ Partial Public Class Analysis_Builder
                 If ColControl = RecCount Then Exit For
 
                 Dim dgvControl As DataGridViewRow = dgv_SizeClass.Rows(ColControl)
-                str_DDH = dgvControl.Cells(0).FormattedValue.ToString
-                str_Min = dgvControl.Cells(1).FormattedValue.ToString
-                str_Max = dgvControl.Cells(2).FormattedValue.ToString
-                str_ClassName = dgvControl.Cells(3).FormattedValue.ToString
-                str_StatusLD = dgvControl.Cells(4).FormattedValue.ToString
-                str_CrownClass = dgvControl.Cells(5).FormattedValue.ToString
-                str_Include = dgvControl.Cells(6).FormattedValue.ToString
+                str_DDH = dgvControl.Cells(em_DDH).FormattedValue.ToString
+                str_Min = dgvControl.Cells(em_Min).FormattedValue.ToString
+                str_Max = dgvControl.Cells(em_Max).FormattedValue.ToString
+                str_ClassName = dgvControl.Cells(em_CN).FormattedValue.ToString
+                str_StatusLD = dgvControl.Cells(em_LD).FormattedValue.ToString
+                str_CrownClass = dgvControl.Cells(em_CC).FormattedValue.ToString
+                str_Include = dgvControl.Cells(em_Inc).FormattedValue.ToString
                 ' Any formatted value other than "True", including an empty cell, is written as N.
                 ' The reader maps only "Y" back to True.
                 If str_Include = "True" Then
@@ -337,11 +337,11 @@ Partial Public Class Analysis_Builder
                 If ColControl = RecCount Then Exit For
 
                 Dim dgvControl As DataGridViewRow = dgv_Sapling.Rows(ColControl)
-                str_Min = dgvControl.Cells(0).FormattedValue.ToString
-                str_Max = dgvControl.Cells(1).FormattedValue.ToString
-                str_ClassName = dgvControl.Cells(2).FormattedValue.ToString
-                str_StatusLD = dgvControl.Cells(3).FormattedValue.ToString
-                str_Include = dgvControl.Cells(4).FormattedValue.ToString
+                str_Min = dgvControl.Cells(esp_Min).FormattedValue.ToString
+                str_Max = dgvControl.Cells(esp_Max).FormattedValue.ToString
+                str_ClassName = dgvControl.Cells(esp_CN).FormattedValue.ToString
+                str_StatusLD = dgvControl.Cells(esp_LD).FormattedValue.ToString
+                str_Include = dgvControl.Cells(esp_Inc).FormattedValue.ToString
                 If str_Include = "True" Then
                     str_Include = "Y"
                 Else
@@ -360,12 +360,12 @@ Partial Public Class Analysis_Builder
                 If ColControl = RecCount Then Exit For
 
                 Dim dgvControl As DataGridViewRow = dgv_Seedling.Rows(ColControl)
-                str_Min = dgvControl.Cells(0).FormattedValue.ToString
-                str_Max = dgvControl.Cells(1).FormattedValue.ToString
-                str_ClassName = dgvControl.Cells(2).FormattedValue.ToString
-                str_StatusLD = dgvControl.Cells(3).FormattedValue.ToString
-                Dim str_AgeClass = dgvControl.Cells(4).FormattedValue.ToString
-                str_Include = dgvControl.Cells(5).FormattedValue.ToString
+                str_Min = dgvControl.Cells(esd_Min).FormattedValue.ToString
+                str_Max = dgvControl.Cells(esd_Max).FormattedValue.ToString
+                str_ClassName = dgvControl.Cells(esd_CN).FormattedValue.ToString
+                str_StatusLD = dgvControl.Cells(esd_LD).FormattedValue.ToString
+                Dim str_AgeClass = dgvControl.Cells(esd_AC).FormattedValue.ToString
+                str_Include = dgvControl.Cells(esd_Inc).FormattedValue.ToString
                 If str_Include = "True" Then
                     str_Include = "Y"
                 Else
@@ -450,45 +450,45 @@ Partial Public Class Analysis_Builder
                         ' from -1 after the clears above.
                         ColControl_Saplings += 1
                         Dim SaplingItem As DataGridViewRow = dgv_Sapling.Rows(ColControl_Saplings)
-                        SaplingItem.Cells(0).Value = currentLine(1)
-                        SaplingItem.Cells(1).Value = currentLine(2)
-                        SaplingItem.Cells(2).Value = currentLine(3)
-                        SaplingItem.Cells(3).Value = currentLine(4)
+                        SaplingItem.Cells(esp_Min).Value = currentLine(1)
+                        SaplingItem.Cells(esp_Max).Value = currentLine(2)
+                        SaplingItem.Cells(esp_CN).Value = currentLine(3)
+                        SaplingItem.Cells(esp_LD).Value = currentLine(4)
                         If currentLine(5) = "Y" Then
-                            SaplingItem.Cells(4).Value = True
+                            SaplingItem.Cells(esp_Inc).Value = True
                         Else
-                            SaplingItem.Cells(4).Value = False
+                            SaplingItem.Cells(esp_Inc).Value = False
                         End If
                     ElseIf currentLine(0) = "Seedling" Then
                         dgv_Seedling.Rows.Add()
                         dgv_Seedling.CurrentCell = Nothing ' Mono: the open editor of the new row's first cell writes its empty text back over the value set below
                         ColControl_Seedlings += 1
                         Dim SeedlingItem As DataGridViewRow = dgv_Seedling.Rows(ColControl_Seedlings)
-                        SeedlingItem.Cells(0).Value = currentLine(1)
-                        SeedlingItem.Cells(1).Value = currentLine(2)
-                        SeedlingItem.Cells(2).Value = currentLine(3)
-                        SeedlingItem.Cells(3).Value = currentLine(4)
-                        SeedlingItem.Cells(4).Value = currentLine(5)
+                        SeedlingItem.Cells(esd_Min).Value = currentLine(1)
+                        SeedlingItem.Cells(esd_Max).Value = currentLine(2)
+                        SeedlingItem.Cells(esd_CN).Value = currentLine(3)
+                        SeedlingItem.Cells(esd_LD).Value = currentLine(4)
+                        SeedlingItem.Cells(esd_AC).Value = currentLine(5)
                         If currentLine(6) = "Y" Then
-                            SeedlingItem.Cells(5).Value = True
+                            SeedlingItem.Cells(esd_Inc).Value = True
                         Else
-                            SeedlingItem.Cells(5).Value = False
+                            SeedlingItem.Cells(esd_Inc).Value = False
                         End If
                     Else
                         dgv_SizeClass.Rows.Add()
                         dgv_SizeClass.CurrentCell = Nothing ' Mono: the open editor of the new row's first cell writes its empty text back over the value set below
                         ColControl += 1
                         Dim SCItem As DataGridViewRow = dgv_SizeClass.Rows(ColControl)
-                        SCItem.Cells(0).Value = currentLine(0)
-                        SCItem.Cells(1).Value = currentLine(1)
-                        SCItem.Cells(2).Value = currentLine(2)
-                        SCItem.Cells(3).Value = currentLine(3)
-                        SCItem.Cells(4).Value = currentLine(4)
-                        SCItem.Cells(5).Value = currentLine(5)
+                        SCItem.Cells(em_DDH).Value = currentLine(0)
+                        SCItem.Cells(em_Min).Value = currentLine(1)
+                        SCItem.Cells(em_Max).Value = currentLine(2)
+                        SCItem.Cells(em_CN).Value = currentLine(3)
+                        SCItem.Cells(em_LD).Value = currentLine(4)
+                        SCItem.Cells(em_CC).Value = currentLine(5)
                         If currentLine(6) = "Y" Then
-                            SCItem.Cells(6).Value = True
+                            SCItem.Cells(em_Inc).Value = True
                         Else
-                            SCItem.Cells(6).Value = False
+                            SCItem.Cells(em_Inc).Value = False
                         End If
 
                     End If
@@ -636,7 +636,7 @@ Partial Public Class Analysis_Builder
     ''' </summary>
     Public Sub DDH_LoadComboBox()
         'loads validvalues
-        Dim ColumnComboBox As DataGridViewComboBoxColumn = dgv_SizeClass.Columns(0)
+        Dim ColumnComboBox As DataGridViewComboBoxColumn = dgv_SizeClass.Columns(em_DDH)
         'check if combobox has been OK
         If ColumnComboBox.Items.Contains(e_DBH) Then
             Exit Sub

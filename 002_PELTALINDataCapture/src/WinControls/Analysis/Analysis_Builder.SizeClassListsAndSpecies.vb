@@ -39,7 +39,7 @@ Namespace WinControls.Analysis
 
             ' Column indices are positional. The "A - All" check keeps a repeat call from adding
             ' the list twice.
-            list_box = CType(dgv_SizeClass.Columns(5), DataGridViewComboBoxColumn)
+            list_box = CType(dgv_SizeClass.Columns(em_CC), DataGridViewComboBoxColumn)
 
             If list_box.Items.Contains("A - All") Then Exit Sub
             list_box.Items.Add("A - All")
@@ -66,7 +66,7 @@ Namespace WinControls.Analysis
             ' This loads the combo box widget dgv_SizeClass column four (StatusLD column).
             Dim list_box As DataGridViewComboBoxColumn
 
-            list_box = CType(dgv_SizeClass.Columns(4), DataGridViewComboBoxColumn)
+            list_box = CType(dgv_SizeClass.Columns(em_LD), DataGridViewComboBoxColumn)
 
             ' If the first value is already in the list, this has been filled already.
             If list_box.Items.Contains("A - All") Then Exit Sub
@@ -83,7 +83,7 @@ Namespace WinControls.Analysis
 
             Dim list_box_s As DataGridViewComboBoxColumn
 
-            list_box_s = CType(dgv_Sapling.Columns(3), DataGridViewComboBoxColumn)
+            list_box_s = CType(dgv_Sapling.Columns(esp_LD), DataGridViewComboBoxColumn)
 
             list_box_s.Items.Add("A - All")
             list_box_s.Items.Add(e_All_Live)
@@ -97,7 +97,7 @@ Namespace WinControls.Analysis
 
             Dim list_box_d As DataGridViewComboBoxColumn
 
-            list_box_d = CType(dgv_Seedling.Columns(3), DataGridViewComboBoxColumn)
+            list_box_d = CType(dgv_Seedling.Columns(esd_LD), DataGridViewComboBoxColumn)
 
             list_box_d.Items.Add("A - All")
             list_box_d.Items.Add(e_All_Live)
@@ -118,7 +118,7 @@ Namespace WinControls.Analysis
             ' Compare to a 1 when selected in Else
             Dim list_box As DataGridViewComboBoxColumn
 
-            list_box = CType(dgv_Seedling.Columns(4), DataGridViewComboBoxColumn)
+            list_box = CType(dgv_Seedling.Columns(esd_AC), DataGridViewComboBoxColumn)
 
             If list_box.Items.Contains("A - All") Then Exit Sub
             list_box.Items.Add("A - All")
@@ -371,72 +371,72 @@ Namespace WinControls.Analysis
             With Me.dgv_SizeClass
 
                 .Rows.Add()
-                .Rows(0).Cells(0).Value = e_DBH
-                .Rows(0).Cells(1).Value = "3.0"
-                .Rows(0).Cells(2).Value = "6.0"
-                .Rows(0).Cells(3).Value = "Small"
-                .Rows(0).Cells(4).Value = "A - All"
+                .Rows(0).Cells(em_DDH).Value = e_DBH
+                .Rows(0).Cells(em_Min).Value = "3.0"
+                .Rows(0).Cells(em_Max).Value = "6.0"
+                .Rows(0).Cells(em_CN).Value = "Small"
+                .Rows(0).Cells(em_LD).Value = "A - All"
                 ' Default cell values must already be in the matching combo column's Items, or the
                 ' DataGridView raises DataError when it shows the cell. The LoadComboBox routines
                 ' must run first.
-                .Rows(0).Cells(5).Value = "A - All"
-                .Rows(0).Cells(6).Value = True
+                .Rows(0).Cells(em_CC).Value = "A - All"
+                .Rows(0).Cells(em_Inc).Value = True
 
                 .Rows.Add()
-                .Rows(1).Cells(0).Value = e_DBH
-                .Rows(1).Cells(1).Value = "6.0"
-                .Rows(1).Cells(2).Value = "9.0"
-                .Rows(1).Cells(3).Value = "Medium"
-                .Rows(1).Cells(4).Value = "A - All"
-                .Rows(1).Cells(5).Value = "A - All"
-                .Rows(1).Cells(6).Value = True
+                .Rows(1).Cells(em_DDH).Value = e_DBH
+                .Rows(1).Cells(em_Min).Value = "6.0"
+                .Rows(1).Cells(em_Max).Value = "9.0"
+                .Rows(1).Cells(em_CN).Value = "Medium"
+                .Rows(1).Cells(em_LD).Value = "A - All"
+                .Rows(1).Cells(em_CC).Value = "A - All"
+                .Rows(1).Cells(em_Inc).Value = True
 
                 .Rows.Add()
-                .Rows(2).Cells(0).Value = e_DBH
-                .Rows(2).Cells(1).Value = "9.0"
-                .Rows(2).Cells(2).Value = "12.0"
-                .Rows(2).Cells(3).Value = "Large"
-                .Rows(2).Cells(4).Value = e_Live
-                .Rows(2).Cells(5).Value = "A - All"
-                .Rows(2).Cells(6).Value = True
+                .Rows(2).Cells(em_DDH).Value = e_DBH
+                .Rows(2).Cells(em_Min).Value = "9.0"
+                .Rows(2).Cells(em_Max).Value = "12.0"
+                .Rows(2).Cells(em_CN).Value = "Large"
+                .Rows(2).Cells(em_LD).Value = e_Live
+                .Rows(2).Cells(em_CC).Value = "A - All"
+                .Rows(2).Cells(em_Inc).Value = True
 
             End With
 
             dgv_Sapling.Rows.Clear()
             With Me.dgv_Sapling
                 .Rows.Add()
-                .Rows(0).Cells(0).Value = "2"
-                .Rows(0).Cells(1).Value = "3.0"
-                .Rows(0).Cells(2).Value = "Sappy-2"
-                .Rows(0).Cells(3).Value = "A - All"
-                .Rows(0).Cells(4).Value = True
+                .Rows(0).Cells(esp_Min).Value = "2"
+                .Rows(0).Cells(esp_Max).Value = "3.0"
+                .Rows(0).Cells(esp_CN).Value = "Sappy-2"
+                .Rows(0).Cells(esp_LD).Value = "A - All"
+                .Rows(0).Cells(esp_Inc).Value = True
 
                 .Rows.Add()
-                .Rows(1).Cells(0).Value = "3"
-                .Rows(1).Cells(1).Value = "4.0"
-                .Rows(1).Cells(2).Value = "Sappy-3"
-                .Rows(1).Cells(3).Value = "A - All"
-                .Rows(1).Cells(4).Value = True
+                .Rows(1).Cells(esp_Min).Value = "3"
+                .Rows(1).Cells(esp_Max).Value = "4.0"
+                .Rows(1).Cells(esp_CN).Value = "Sappy-3"
+                .Rows(1).Cells(esp_LD).Value = "A - All"
+                .Rows(1).Cells(esp_Inc).Value = True
 
             End With
 
             dgv_Seedling.Rows.Clear()
             With Me.dgv_Seedling
                 .Rows.Add()
-                .Rows(0).Cells(0).Value = "1.0"
-                .Rows(0).Cells(1).Value = "3.0"
-                .Rows(0).Cells(2).Value = "Seed 1->3"
-                .Rows(0).Cells(3).Value = "A - All"
-                .Rows(0).Cells(4).Value = "A - All"
-                .Rows(0).Cells(5).Value = True
+                .Rows(0).Cells(esd_Min).Value = "1.0"
+                .Rows(0).Cells(esd_Max).Value = "3.0"
+                .Rows(0).Cells(esd_CN).Value = "Seed 1->3"
+                .Rows(0).Cells(esd_LD).Value = "A - All"
+                .Rows(0).Cells(esd_AC).Value = "A - All"
+                .Rows(0).Cells(esd_Inc).Value = True
 
                 .Rows.Add()
-                .Rows(1).Cells(0).Value = "3.0"
-                .Rows(1).Cells(1).Value = "5.0"
-                .Rows(1).Cells(2).Value = "Seed 3->5"
-                .Rows(1).Cells(3).Value = "A - All"
-                .Rows(1).Cells(4).Value = "A - All"
-                .Rows(1).Cells(5).Value = True
+                .Rows(1).Cells(esd_Min).Value = "3.0"
+                .Rows(1).Cells(esd_Max).Value = "5.0"
+                .Rows(1).Cells(esd_CN).Value = "Seed 3->5"
+                .Rows(1).Cells(esd_LD).Value = "A - All"
+                .Rows(1).Cells(esd_AC).Value = "A - All"
+                .Rows(1).Cells(esd_Inc).Value = True
 
             End With
         End Sub

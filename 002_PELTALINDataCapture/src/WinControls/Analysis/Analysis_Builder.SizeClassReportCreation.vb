@@ -446,20 +446,20 @@ Namespace WinControls.Analysis
                Exit For
             End If
             DGVRow = Me.dgv_SizeClass.Rows(i)
-            If DGVRow.Cells(0).FormattedValue.ToString = "" Or _
-               DGVRow.Cells(1).FormattedValue.ToString = "" Or _
-               DGVRow.Cells(2).FormattedValue.ToString = "" Or _
-               DGVRow.Cells(3).FormattedValue.ToString = "" Or _
-               DGVRow.Cells(4).FormattedValue.ToString = "" Or _
-               DGVRow.Cells(5).FormattedValue.ToString = "" Then
+            If DGVRow.Cells(em_DDH).FormattedValue.ToString = "" Or _
+               DGVRow.Cells(em_Min).FormattedValue.ToString = "" Or _
+               DGVRow.Cells(em_Max).FormattedValue.ToString = "" Or _
+               DGVRow.Cells(em_CN).FormattedValue.ToString = "" Or _
+               DGVRow.Cells(em_LD).FormattedValue.ToString = "" Or _
+               DGVRow.Cells(em_CC).FormattedValue.ToString = "" Then
                s_Missing = "Missing Mature Tree Input Field in Row " & i + 1
                Return s_Missing
             End If
             '**************************************************************
             'This will check to make sure that Min is less than Max
             '**************************************************************
-            i_Min = CType(DGVRow.Cells(1).FormattedValue.ToString, Double)
-            i_Max = CType(DGVRow.Cells(2).FormattedValue.ToString, Double)
+            i_Min = CType(DGVRow.Cells(em_Min).FormattedValue.ToString, Double)
+            i_Max = CType(DGVRow.Cells(em_Max).FormattedValue.ToString, Double)
             ' Equal min and max are rejected as well, so each class must have a non-zero width.
             If i_Min >= i_Max Then
                s_Missing = "Invalid Mature Tree min max in row " & i + 1
