@@ -21,24 +21,24 @@ Partial Public Class QueryBuilder
 
             'error checking: the selected fields must be in the table
             For Each ctrl As Control In gbxBasalArea.Controls
-                ' Despite its name, columnexists stays True when the selected field is missing. It
-                ' turns False once a column name matches, and True aborts the calculation.
-                Dim columnexists As Boolean = True
+                ' fieldMissing stays True when the selected field is missing. It turns False once a
+                ' column name matches, and True aborts the calculation.
+                Dim fieldMissing As Boolean = True
                 If ctrl.Name = "cboBasalAreaSA1" Or ctrl.Name = "cboBasalAreaMA1" Or ctrl.Name = "cboBasalAreaField" Then
                     For Each dc As DataColumn In tempTable.Columns
                         ' A blank selection sets the flag False on every column, so an unselected
                         ' combo box passes the check as long as the table has columns.
                         If ctrl.Text = "" Then
-                            columnexists = False
+                            fieldMissing = False
                         ElseIf ctrl.Text <> "" Then
                             If ctrl.Text = dc.ColumnName Then
-                                columnexists = False
+                                fieldMissing = False
                                 Exit For
                             End If
                         End If
                     Next
 
-                    If columnexists = True Then
+                    If fieldMissing = True Then
                         MsgBox("Field '" & ctrl.Text & "' is not in the query builder table.     ", MsgBoxStyle.Exclamation, "Query Builder Error")
                         ' The table goes back unchanged, with no basal area column added.
                         Return tempTable
