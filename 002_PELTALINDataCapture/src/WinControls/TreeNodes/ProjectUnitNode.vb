@@ -136,7 +136,7 @@ Namespace WinControls.TreeNodes
 
         Public Overrides Function GetElementRow() As System.Data.DataRow
             ' This returns Nothing when the node has no row.
-            Return DirectCast(_DataRow, DataRow)
+            Return _DataRow
         End Function
 #End Region
 
@@ -147,8 +147,8 @@ Namespace WinControls.TreeNodes
                 ' fixed label instead.
                 If _DataRow.RowState <> DataRowState.Deleted AndAlso _DataRow.RowState <> DataRowState.Detached Then
                     ' Text is assigned only when the name has changed.
-                    If MyBase.Text <> DirectCast(_DataRow, PELTALINDataAccess.PELTALINDataSet.ProjectUnitRow).ProjectUnit_Name Then
-                        MyBase.Text = DirectCast(_DataRow, PELTALINDataAccess.PELTALINDataSet.ProjectUnitRow).ProjectUnit_Name
+                    If MyBase.Text <> _DataRow.ProjectUnit_Name Then
+                        MyBase.Text = _DataRow.ProjectUnit_Name
                     End If
                 Else
                     MyBase.Text = "Deleted Project Unit"

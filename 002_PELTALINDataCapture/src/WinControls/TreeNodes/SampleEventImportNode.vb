@@ -133,7 +133,7 @@ Namespace WinControls.TreeNodes
                     Return Guid.Empty
 
                 ElseIf Me._PKGuid = _DataRow.SampleEvent_GUID Then
-                    Return CType(Me._PKGuid, Guid)
+                    Return Me._PKGuid
                 Else
                     Return Guid.Empty
                 End If

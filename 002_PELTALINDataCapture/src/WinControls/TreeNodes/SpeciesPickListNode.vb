@@ -110,7 +110,7 @@ Namespace WinControls.TreeNodes
                     Return Guid.Empty
 
                 Else
-                    Return CType(Me._PKGuid, Guid)
+                    Return Me._PKGuid
 
                 End If
             Catch ex As Exception
