@@ -336,8 +336,8 @@ Partial Public Class BarChartStrataMedian
                 g.TranslateTransform(CShort(-XminAxis), CShort(YmaxAxis - 100))
                 ' Underlines the stratum's bars just below the baseline, from the first bar's left
                 ' edge across all its bars and gaps.
-                g.DrawLine(axisPen, BarXCenter(i), CInt(101), BarXCenter(i) + (ThisBar.Width * _StrataMonStatusHeaders(_StrataHeaders(i)).Length) + ((_StrataMonStatusHeaders(_StrataHeaders(i)).Length - 1) * 1), _
-                                CInt(101))
+                g.DrawLine(axisPen, BarXCenter(i), 101, BarXCenter(i) + (ThisBar.Width * _StrataMonStatusHeaders(_StrataHeaders(i)).Length) + ((_StrataMonStatusHeaders(_StrataHeaders(i)).Length - 1) * 1), _
+                                101)
                 If StratumXOutOfBounds Then
                     g.ResetTransform()
                     'Scale from X and Y coordinated to make chart.
@@ -381,9 +381,9 @@ Partial Public Class BarChartStrataMedian
                 g.DrawRectangle(axisPen, LegendBar)
                 If Left(MonStatOrder(i), 1) = "*" Then
                     ' Shows only the text after the first "-". A name without "-" throws.
-                    g.DrawString("* " & Split(MonStatOrder(i), "-")(1), MonStatusMedianFont, b, CInt(LegendBar.X + 3), i * 6 + 1)
+                    g.DrawString("* " & Split(MonStatOrder(i), "-")(1), MonStatusMedianFont, b, LegendBar.X + 3, i * 6 + 1)
                 Else
-                    g.DrawString(Split(MonStatOrder(i), "-")(1), MonStatusMedianFont, b, CInt(LegendBar.X + 3), i * 6 + 1)
+                    g.DrawString(Split(MonStatOrder(i), "-")(1), MonStatusMedianFont, b, LegendBar.X + 3, i * 6 + 1)
                 End If
             Next
 

@@ -63,13 +63,13 @@ Public Class AnalysisReportDisplay
                 ' The lookups below are keyed by the same stratum name. _ReportData is indexed
                 ' (plot, status), with _MaxPlots rows and one column per monitoring status header.
                 ' _Plots holds one plot count per status.
-                _MonitoringStatusHeaders = CType(_StrataMonitoringStatusHeaders(StrataHeaders(intHeaderCnt)), String())
-                _PlotHeaders = CType(_StrataPlotHeaders(StrataHeaders(intHeaderCnt)), String())
-                _MaxPlots = CType(_StrataMaxPlots(StrataHeaders(intHeaderCnt)), Integer)
-                _Plots = CType(_StrataPlots(StrataHeaders(intHeaderCnt)), Integer())
-                _MissData = CType(_StrataMissData(StrataHeaders(intHeaderCnt)), Boolean)
+                _MonitoringStatusHeaders = _StrataMonitoringStatusHeaders(StrataHeaders(intHeaderCnt))
+                _PlotHeaders = _StrataPlotHeaders(StrataHeaders(intHeaderCnt))
+                _MaxPlots = _StrataMaxPlots(StrataHeaders(intHeaderCnt))
+                _Plots = _StrataPlots(StrataHeaders(intHeaderCnt))
+                _MissData = _StrataMissData(StrataHeaders(intHeaderCnt))
 
-                _ReportData = CType(_StrataReportData(StrataHeaders(intHeaderCnt)), Double(,))
+                _ReportData = _StrataReportData(StrataHeaders(intHeaderCnt))
 
                 ' Per-stratum state is reset here so that results from the previous stratum never
                 ' leak into this one.
