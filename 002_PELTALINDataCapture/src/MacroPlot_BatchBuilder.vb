@@ -492,10 +492,10 @@ Public Class MacroPlot_BatchBuilder
                     'find the dropdown value the same as the GUID of the one just created.. and set the selected index to that
                     For Each msj As DataRowView In cbMonitoringStatus.Items
                         If Not IsDBNull(msj.Item("GUID")) Then
-                            If CStr(msj.Item("GUID").ToString) = "00000000-0000-0000-0000-000000000000" Then
+                            If msj.Item("GUID").ToString = "00000000-0000-0000-0000-000000000000" Then
                                 Continue For
                             End If
-                            If CStr(msj.Item("GUID").ToString) = msb.MonitoringStatusRow.MonitoringStatus_GUID.ToString Then
+                            If msj.Item("GUID").ToString = msb.MonitoringStatusRow.MonitoringStatus_GUID.ToString Then
                                 cbMonitoringStatus.SelectedItem = msj
                                 Exit For
                             End If

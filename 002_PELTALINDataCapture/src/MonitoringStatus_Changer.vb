@@ -107,7 +107,7 @@ Public Class MonitoringStatus_Changer
                 End If
                 Dim row As New DataGridViewRow
                 ' SaveData reads this tag back to find the sample event.
-                row.HeaderCell.Tag = CType(sampEventRow.SampleEvent_GUID, Guid)
+                row.HeaderCell.Tag = sampEventRow.SampleEvent_GUID
                 row.CreateCells(Me.dgvMonitoringStatus)
                 row.Cells(0).Value = macroplotRow.MacroPlot_Name
                 ' yyyy/MM/dd makes the text sort in date order, e.g. 2019/03/05 before 2019/11/01.
@@ -155,7 +155,7 @@ Public Class MonitoringStatus_Changer
                     monStatus_Guid = CType(monStatusSampleEventRows.GetValue(0), DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MM_MonitoringStatus_SampleEventRow).MM_MonitoringStatus_GUID
                 End If
                 Dim row As New DataGridViewRow
-                row.HeaderCell.Tag = CType(sampEventRow.SampleEvent_GUID, Guid)
+                row.HeaderCell.Tag = sampEventRow.SampleEvent_GUID
                 row.CreateCells(Me.dgvMonitoringStatus)
                 row.Cells(0).Value = mpRow.MacroPlot_Name
                 row.Cells(1).Value = Format(sampEventRow.SampleEvent_Date, "yyyy/MM/dd")
@@ -209,7 +209,7 @@ Public Class MonitoringStatus_Changer
             monColumn.SortMode = DataGridViewColumnSortMode.Automatic
             monColumn.HeaderText = row.MonitoringStatus_Prefix + row.MonitoringStatus_Base + row.MonitoringStatus_Suffix
             monColumn.Name = row.MonitoringStatus_Prefix + row.MonitoringStatus_Base + row.MonitoringStatus_Suffix
-            monColumn.HeaderCell.Tag = CType(row.MonitoringStatus_GUID, Guid)
+            monColumn.HeaderCell.Tag = row.MonitoringStatus_GUID
             Me.dgvMonitoringStatus.Columns.Add(monColumn)
         Next
         Me.dgvMonitoringStatus.Refresh()
