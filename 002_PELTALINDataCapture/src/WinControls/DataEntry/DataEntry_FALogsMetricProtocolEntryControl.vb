@@ -443,7 +443,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
 
             'Set Form Level Errors
             For Each x As DataRowView In Me._FALogsSampleBindingSource
-                For Each column As DataColumn In CType(x.Row, DataRow).Table.Columns
+                For Each column As DataColumn In x.Row.Table.Columns
                     Select Case column.ColumnName
                         Case "Visited"
                             ' Visited is not shown through a normal binding, so its column error
@@ -521,7 +521,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
         If Me._FALogsSampleBindingSource.Current IsNot Nothing Then
             ' The value written is the CheckState enum, whose numbers are Unchecked 0, Checked 1
             ' and Indeterminate 2. The column's type decides how that is stored.
-            CType(Me._FALogsSampleBindingSource.Current, DataRowView)("Visited") = CType(Me.chkVisited.CheckState, CheckState)
+            CType(Me._FALogsSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.CheckState
         End If
         ShowErrors()
     End Sub

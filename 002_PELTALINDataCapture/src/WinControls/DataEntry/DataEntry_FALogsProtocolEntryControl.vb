@@ -580,7 +580,7 @@ Public Class DataEntry_FALogsProtocolEntryControl
 
             For Each col As DataGridViewColumn In dv.Columns
                 If col.Name = "CWDFuConSt" Then
-                    fuelConstantColumn = CType(col, DataGridViewColumn)
+                    fuelConstantColumn = col
                 End If
             Next
 
