@@ -2320,7 +2320,7 @@ Namespace Utils
                 End If
                 For Each item As Control In InputControl.Controls
                     ' The recursion goes as deep as the control nesting.
-                    Dim returnvalue As Control = GetDataGridViewInControl(CType(item, Control))
+                    Dim returnvalue As Control = GetDataGridViewInControl(item)
                     If returnvalue IsNot Nothing Then
                         If TypeOf (returnvalue) Is DataGridView Then
                             Result = CType(returnvalue, DataGridView)

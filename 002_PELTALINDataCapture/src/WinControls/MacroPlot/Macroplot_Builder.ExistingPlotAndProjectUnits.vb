@@ -36,7 +36,7 @@ Namespace WinControls.MacroPlot
 
       ' The base control is given the application's current dataset, the same one the bindings
       ' below use.
-      MyBase.New(CType(My.Application.CurrentPELTALINDataInstance.DataSet, DataSet))
+      MyBase.New(My.Application.CurrentPELTALINDataInstance.DataSet)
 
       ' This call is required by the Windows Form Designer.
       InitializeComponent()
@@ -102,7 +102,7 @@ Namespace WinControls.MacroPlot
     ''' <remarks></remarks>
     Public Sub New(ByRef MacroPlotRow As MacroPlotRow, Optional ByVal prjUnitRow As ProjectUnitRow = Nothing)
 
-      MyBase.New(CType(My.Application.CurrentPELTALINDataInstance.DataSet, DataSet))
+      MyBase.New(My.Application.CurrentPELTALINDataInstance.DataSet)
 
       ' This call is required by the Windows Form Designer.
       InitializeComponent()

@@ -487,7 +487,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
                                 ' The deleted status is still in the ListView until the refill
                                 ' below, so deleted and detached rows must be skipped here or they
                                 ' would take a number.
-                                If CType(monitoringStatusRow, System.Data.DataRow).RowState <> DataRowState.Deleted AndAlso CType(monitoringStatusRow, System.Data.DataRow).RowState <> DataRowState.Detached Then
+                                If monitoringStatusRow.RowState <> DataRowState.Deleted AndAlso monitoringStatusRow.RowState <> DataRowState.Detached Then
                                     If monitoringStatusRow.MonitoringStatus_Order <> intReorderedRow Then
                                         monitoringStatusRow.MonitoringStatus_Order = intReorderedRow
                                     End If
@@ -782,7 +782,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
             Dim row_CurrentItem As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.CandidatePlotRow = CType(Me.lstvCandidatePlots.SelectedItems(0).Tag, DataAccessModule.PELTALINDataAccess.PELTALINDataSet.CandidatePlotRow)
 
             ' Deleted, detached and rejected candidate plots are never promoted.
-            If CType(row_CurrentItem, DataRow).RowState <> DataRowState.Deleted AndAlso CType(row_CurrentItem, DataRow).RowState <> DataRowState.Detached Then
+            If row_CurrentItem.RowState <> DataRowState.Deleted AndAlso row_CurrentItem.RowState <> DataRowState.Detached Then
                 If Not row_CurrentItem.CandidatePlot_Reject Then
                     ' This reaches the promoting control through ParentForm. It requires a
                     ' DataCaptureBase whose nvpProjectManagement holds a ProjectManagementMaster

@@ -38,7 +38,7 @@ Partial Public Class QueryBuilder
         Try
             If _ProjectUnitRow Is Nothing Then
 
-                For Each mrow As MacroPlotRow In CType(My.Application.CurrentPELTALINDataInstance.DataSet.MacroPlot, DataTable).Rows
+                For Each mrow As MacroPlotRow In My.Application.CurrentPELTALINDataInstance.DataSet.MacroPlot.Rows
                     If Not mrow.IsMacroPlot_TypeNull Then
                         ' List.Contains compares strings case-sensitively, so "Plot" and "plot"
                         ' would both be listed.

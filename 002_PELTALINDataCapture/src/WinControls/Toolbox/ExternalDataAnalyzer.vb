@@ -34,7 +34,7 @@ Namespace WinControls.BaseControls
             Dim inputs() As Control = {btnOpen, cboStrata, cboMonStatusOrd, cboMonStatus, cboMacroPlot, cboData,
                                        cboReportType, cboAnalysisType, cboAlpha, cboPrecision, chkFillZero, btnReport}
             For i As Integer = 0 To inputs.Length - 1
-                layout.Controls.Add(If(i = 0, CType(lblFile, Control), New Label With {.Text = captions(i), .AutoSize = True}), 0, i)
+                layout.Controls.Add(If(i = 0, lblFile, New Label With {.Text = captions(i), .AutoSize = True}), 0, i)
                 layout.Controls.Add(inputs(i), 1, i)
             Next
             Me.Controls.Add(layout)
