@@ -62,7 +62,7 @@ Public Class MacroPlot_BatchBuilder
 
         ' Levels above 1 can only pick an existing project unit. Only levels 0 and 1 can type a
         ' new unit name.
-        If My.Application.gbl_UserAccessLevel > 1 Then
+        If My.Application.gbl_UserAccessLevel > PELTALIN.Utilities.UserAccessLevel.Manager Then
             cbProjectUnits.DropDownStyle = ComboBoxStyle.DropDownList
         End If
 
@@ -249,7 +249,7 @@ Public Class MacroPlot_BatchBuilder
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Levels 3 and above are Reader.
-        If My.Application.gbl_UserAccessLevel >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

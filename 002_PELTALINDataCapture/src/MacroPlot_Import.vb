@@ -62,7 +62,7 @@ Partial Public Class MacroPlot_Import
         Me.InitializeComponent()
         ' Above access level 1 the combo accepts only listed project units. Those users cannot
         ' reach the branch in btnImport_Click that creates a project unit from typed text.
-        If My.Application.gbl_UserAccessLevel > 1 Then
+        If My.Application.gbl_UserAccessLevel > PELTALIN.Utilities.UserAccessLevel.Manager Then
             Me.cbProjectUnit.DropDownStyle = ComboBoxStyle.DropDownList
         End If
         ' Add any initialization after the InitializeComponent() call.

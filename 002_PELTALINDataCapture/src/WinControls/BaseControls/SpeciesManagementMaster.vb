@@ -78,7 +78,7 @@ Public Class SpeciesManagementMaster
             _LoadingList = False
             ' Users at access level 3 or above cannot create, duplicate, edit or delete picklists.
             ' The two report items stay visible.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 Me.BuddyDetailControl.DeleteMenuButtonEnabled = False
 
                 Me.mnbDelete.Visible = False

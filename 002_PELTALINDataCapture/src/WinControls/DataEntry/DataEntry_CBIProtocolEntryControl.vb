@@ -1203,7 +1203,7 @@ Public Class DataEntry_CBIProtocolEntryControl
     Public Overrides Function Save_Changes() As Boolean
         Try
             ' An access level of 3 or higher is treated as the Reader role, and saving is refused.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
@@ -1422,7 +1422,7 @@ Public Class DataEntry_CBIProtocolEntryControl
 
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         ' The Reader check runs before anything is cleared or the confirmation is shown.
-        If My.Application.gbl_UserAccessLevel >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If

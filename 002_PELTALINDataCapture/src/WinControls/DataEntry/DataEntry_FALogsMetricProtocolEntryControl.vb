@@ -632,7 +632,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
         Try
 
             'First let's check to see if this user has rights to save the form.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
 
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
@@ -783,7 +783,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
         Dim currentCursor As Windows.Forms.Cursor
 
         'First let's check to see if this user has rights to delete the form.
-        If My.Application.gbl_UserAccessLevel >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
 
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub

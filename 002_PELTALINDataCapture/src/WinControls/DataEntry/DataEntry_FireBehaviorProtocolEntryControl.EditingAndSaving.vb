@@ -265,7 +265,7 @@ Partial Public Class DataEntry_FireBehaviorProtocolEntryControl
     Public Overrides Function Save_Changes() As Boolean
         Try
             ' Reader cannot save, so exit this sub immediately
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             ElseIf HasErrors() Then
@@ -387,7 +387,7 @@ Partial Public Class DataEntry_FireBehaviorProtocolEntryControl
     Private Sub btnClearMethod_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
 
         ' The clear form option should not be accessible to user with a READER role, exit this sub immediately
-        If My.Application.gbl_UserAccessLevel >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If

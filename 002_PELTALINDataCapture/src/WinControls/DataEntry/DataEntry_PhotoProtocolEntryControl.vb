@@ -952,7 +952,7 @@ Public Class DataEntry_PhotoProtocolEntryControl
     Public Overrides Function Save_Changes() As Boolean
         Try
             'Check the current UserAccessLevel
-            If My.Application.gbl_UserAccessLevel < 3 Then
+            If My.Application.gbl_UserAccessLevel < PELTALINUserRole.Reader Then
                 'if the form is valid then submit the changes
                 If HasErrors() Then
                     ' Uses _ProtocolRow.Protocol_Name. If Load did not find the protocol row, this
@@ -1116,7 +1116,7 @@ Public Class DataEntry_PhotoProtocolEntryControl
     ''' </summary>
     Private Sub btnClearMethod_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         'Check the current UserAccessLevel
-        If My.Application.gbl_UserAccessLevel >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         Else

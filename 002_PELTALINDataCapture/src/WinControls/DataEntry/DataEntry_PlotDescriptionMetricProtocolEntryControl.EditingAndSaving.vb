@@ -278,7 +278,7 @@ Namespace WinControls.DataEntry
             Try
                 ' Access level 3 and above is the Reader role, and the save is refused before any
                 ' edits are committed or checked.
-                If My.Application.gbl_UserAccessLevel >= 3 Then
+                If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                     MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
                 End If
@@ -398,7 +398,7 @@ Namespace WinControls.DataEntry
         Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
             ' The Reader check runs before the prompt so a Reader is never asked to confirm a
             ' deletion that could not be saved.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             End If

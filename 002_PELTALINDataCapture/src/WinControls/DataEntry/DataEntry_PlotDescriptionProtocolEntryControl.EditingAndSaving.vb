@@ -258,7 +258,7 @@ Partial Public Class DataEntry_PlotDescriptionProtocolEntryControl
         Try
             ' An access level of 3 or higher is the read-only Reader role and is blocked from
             ' saving.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
@@ -379,7 +379,7 @@ Partial Public Class DataEntry_PlotDescriptionProtocolEntryControl
     End Sub
 
     Private Sub btnClearMethod_Activate(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnClearMethod.Activate
-        If My.Application.gbl_UserAccessLevel >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
 

@@ -19,7 +19,7 @@ Partial Public Class Macroplot_Builder
         Try
             ' An access level of 3 or more is the Reader role. The check runs before EndEdit, so a
             ' reader's typing is never pushed into the row.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
@@ -148,7 +148,7 @@ Partial Public Class Macroplot_Builder
     ''' </summary>
     Public Overrides Function Delete_Records() As Boolean
         Try
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If

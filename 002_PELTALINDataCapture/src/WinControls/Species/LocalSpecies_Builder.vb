@@ -728,7 +728,7 @@ Public Class LocalSpecies_Builder
     Public Overrides Function Delete_Records() As Boolean
         Try
             ' Access levels of 3 and above get the Reader message and nothing is deleted.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.",
                                 "User Assigned Reader Role",
                                 MessageBoxButtons.OK,
@@ -837,7 +837,7 @@ Public Class LocalSpecies_Builder
     Public Overrides Function Save_Changes() As Boolean
         Try
             ' Access levels of 3 and above get the Reader message and nothing is saved.
-            If My.Application.gbl_UserAccessLevel >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALINUserRole.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.",
                                 "User Assigned Reader Role",
                                 MessageBoxButtons.OK,
