@@ -44,9 +44,9 @@ Namespace WinControls.DataEntry
         Private Sub DataEntry_Buider_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Dim _SaveControlCursor As Cursor
             Dim tempConn As IDbConnection
-            ' An InstanceType of 1 opens a SQL Server Compact connection, and any other value uses
+            ' InstanceType SQLCE opens a SQL Server Compact connection, and any other value uses
             ' SQL Server. The same connection object goes to every entry control built below.
-            If My.Application.InstanceType = 1 Then
+            If My.Application.InstanceType = PELTALIN.DataAccessModule.PELTALINDataAccess.DatabaseInstanceType.SQLCE Then
                 tempConn = New SqlServerCe.SqlCeConnection(My.Application.CurrentPELTALINDataInstance.ConnectionString)
             Else
                 tempConn = New SqlClient.SqlConnection(My.Application.CurrentPELTALINDataInstance.ConnectionString)
