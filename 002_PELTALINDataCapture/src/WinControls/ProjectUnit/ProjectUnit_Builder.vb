@@ -578,9 +578,9 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
                     Dim row_CurrentItem As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow = CType(Me.lstvMonitoringStatus.SelectedItems(0).Tag, DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow)
 
                     ' OrderTable.Move reorders within the rows matched by the unit's GUID filter.
-                    ' 0 is passed for the upward move here and 1 for the downward move in
+                    ' Up is passed for the upward move here and Down for the downward move in
                     ' MoveDown_Activate.
-                    orderTable.Move(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus, (Utilities.DataViewTools.GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_ProjectUnit_GUIDColumn.ColumnName, Me._ProjectUnitRow.ProjectUnit_GUID)), row_CurrentItem.MonitoringStatus_GUID, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_GUIDColumn.ColumnName, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_OrderColumn.ColumnName, 0)
+                    orderTable.Move(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus, (Utilities.DataViewTools.GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_ProjectUnit_GUIDColumn.ColumnName, Me._ProjectUnitRow.ProjectUnit_GUID)), row_CurrentItem.MonitoringStatus_GUID, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_GUIDColumn.ColumnName, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_OrderColumn.ColumnName, Utilities.DataTableTools.OrderTable(Of DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusDataTable).UpOrDown.Up)
                     FillMonitoringStatusList()
                     Me.lstvMonitoringStatus.SelectedItems.Clear()
                     ' The list is rebuilt by the refill, so the moved item is reselected by its
@@ -607,7 +607,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
                 If lstvMonitoringStatus.SelectedItems(0).Index + 1 <= lstvMonitoringStatus.Items.Count - 1 Then
                     nonNegativeSelectedIndex = lstvMonitoringStatus.SelectedItems(0).Index
                     row_CurrentItem = CType(Me.lstvMonitoringStatus.SelectedItems(0).Tag, DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow)
-                    orderTable.Move(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus, (Utilities.DataViewTools.GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_ProjectUnit_GUIDColumn.ColumnName, Me._ProjectUnitRow.ProjectUnit_GUID)), row_CurrentItem.MonitoringStatus_GUID, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_GUIDColumn.ColumnName, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_OrderColumn.ColumnName, 1)
+                    orderTable.Move(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus, (Utilities.DataViewTools.GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_ProjectUnit_GUIDColumn.ColumnName, Me._ProjectUnitRow.ProjectUnit_GUID)), row_CurrentItem.MonitoringStatus_GUID, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_GUIDColumn.ColumnName, My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_OrderColumn.ColumnName, Utilities.DataTableTools.OrderTable(Of DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusDataTable).UpOrDown.Down)
                     FillMonitoringStatusList()
                     Me.lstvMonitoringStatus.SelectedItems.Clear()
                     ' The new index is checked against the refilled list before selecting, so a
