@@ -91,10 +91,10 @@ Public Class SpeciesAddUnknowns
         Try
             ' Reset on every key so a flag never carries over to the next keystroke.
             _StartNonNumberEntered = False
-            ' 48 to 57 are the top-row digit keys and 96 to 105 the keypad digits; any other key
-            ' except Backspace is flagged.
-            If e.KeyCode < 48 OrElse e.KeyCode > 57 Then
-                If e.KeyCode < 96 OrElse e.KeyCode > 105 Then
+            ' D0 to D9 are the top-row digit keys and NumPad0 to NumPad9 the keypad digits; any
+            ' other key except Backspace is flagged.
+            If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+                If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                     If e.KeyCode <> Keys.Back Then
                         _StartNonNumberEntered = True
                     End If
@@ -124,8 +124,8 @@ Public Class SpeciesAddUnknowns
     Private Sub txtCount_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCount.KeyDown
         Try
             _CountNonNumberEntered = False
-            If e.KeyCode < 48 OrElse e.KeyCode > 57 Then
-                If e.KeyCode < 96 OrElse e.KeyCode > 105 Then
+            If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+                If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                     If e.KeyCode <> Keys.Back Then
                         _CountNonNumberEntered = True
                     End If
