@@ -33,7 +33,7 @@ Public Class ComboGridAttributeDropDown
     ''' Wired to MouseUp, not MouseClick, so the value is picked when the button is released inside
     ''' the popup.
     ''' </summary>
-    Private Sub dgvDropDownGrid_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvDropDownGrid.MouseUp
+    Private Sub dgvDropDownGrid_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvDropDownGrid.MouseUp
         'Use the mouse click progress as to help prevent loss of focus on the combo control from an underlying grid before clicking.
         Try
             ' Before Load has run, the stored value has not yet been applied to the grid, so

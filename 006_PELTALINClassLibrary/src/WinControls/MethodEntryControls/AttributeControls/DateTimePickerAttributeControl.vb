@@ -48,7 +48,7 @@ Public Class DateTimePickerAttributeControl
     End Sub
 
 
-    Private Sub txtAttributeText_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dtpAttributeText.Enter
+    Private Sub dtpAttributeText_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dtpAttributeText.Enter
 
         Try
             ' When the source holds no rows, a new one is added so the value typed next has a
