@@ -205,7 +205,7 @@ Public Class DataGridViewExtender
       RemoveHandler mCheckedListBox.ItemCheck, AddressOf mCheckedListBox_ItemCheck
       mCheckedListBox.Items.Clear()
       Dim method_id As String = Nothing
-      Dim hasFalse As Boolean = False
+      Dim notNullable As Boolean = False
       If mTableName.StartsWith("DataView_") Then
         method_id = mTableName.Replace("DataView_", "").Replace("_Attribute", "").Replace("_Sample", "").Replace("_", "-")
       Else
@@ -217,21 +217,21 @@ Public Class DataGridViewExtender
         If method_id IsNot Nothing Then
           Dim m_att() As PMDataSet.MethodAttributeRow = CType(ProtocolInstance.DataSet.MethodAttribute.Select("CONVERT(MethodAtt_Method_GUID, 'System.String') = '" & method_id & "' AND MethodAtt_FieldName = '" & c.Name & "'"), PMDataSet.MethodAttributeRow())
           'Must be allow null
-          If m_att.Length > 0 Then If Not m_att(0).MethodAtt_AllowNull Then hasFalse = True
+          If m_att.Length > 0 Then If Not m_att(0).MethodAtt_AllowNull Then notNullable = True
         End If
 
         ' Checklist items are added in Columns order, so item index equals column index.
         ' mCheckedListBox_ItemCheck relies on this through e.Index. A column hidden at
         ' construction or not allowing null shows as Indeterminate, except Index when
         ' mAllowIndexColumn is set.
-        If Not (Array.IndexOf(Me.HiddenColumnName, c.HeaderText) >= 0 OrElse hasFalse) _
+        If Not (Array.IndexOf(Me.HiddenColumnName, c.HeaderText) >= 0 OrElse notNullable) _
             OrElse (c.HeaderText = "Index" AndAlso mAllowIndexColumn) Then
           mCheckedListBox.Items.Add(c.HeaderText, c.Visible)
         Else
           mCheckedListBox.Items.Add(c.HeaderText, CheckState.Indeterminate)
         End If
-        ' hasFalse is reset per column so one non-nullable column does not lock the ones after it.
-        hasFalse = False
+        ' notNullable is reset per column so one non-nullable column does not lock the ones after it.
+        notNullable = False
       Next
       ' Uses 16 pixels per item plus 7. For example, 10 items give 167, while 20 items would give
       ' 327 and are capped at MaxHeight (300).
