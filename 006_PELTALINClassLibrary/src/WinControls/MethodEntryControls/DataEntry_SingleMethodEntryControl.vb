@@ -629,7 +629,7 @@ Partial Public Class DataEntry_SingleMethodEntryControl
 
         ' check to see if verified column has been made visible.  If for some reason the method attribute doesn't have a column, then checking
         ' visibility in the datagridcolumn loop will throw an error.
-        Dim truth As Boolean = False
+        Dim verifiedColumnWasHidden As Boolean = False
 
         ' The search reaches exactly four levels below this control, the same depth as
         ' Delete_Records. A DataEntryControl nested shallower or deeper is not updated.
@@ -652,12 +652,13 @@ Partial Public Class DataEntry_SingleMethodEntryControl
                                     For Each datagridViewCell As DataGridViewCell In datagridViewRow.Cells
                                         If datagridViewCell.OwningColumn.HeaderText = "Is Verified" Then
                                             ' A hidden Is Verified column is shown only while its
-                                            ' cell is set and selected, then hidden again. truth
-                                            ' is never reset, so once one row has shown the
-                                            ' column, every later row hides it again.
+                                            ' cell is set and selected, then hidden again.
+                                            ' verifiedColumnWasHidden is never reset, so once one
+                                            ' row has shown the column, every later row hides it
+                                            ' again.
                                             If datagridViewCell.OwningColumn.Visible = False Then
                                                 datagridViewCell.OwningColumn.Visible = True
-                                                truth = True
+                                                verifiedColumnWasHidden = True
                                             End If
                                             ' The Is Verified column must hold
                                             ' DataGridViewComboBoxCell cells. Any other cell type
@@ -666,7 +667,7 @@ Partial Public Class DataEntry_SingleMethodEntryControl
                                             DirectCast(datagridViewCell, DataGridViewComboBoxCell).Value = True
                                             DirectCast(datagridViewCell, DataGridViewComboBoxCell).Selected = True
 
-                                            If truth Then
+                                            If verifiedColumnWasHidden Then
                                                 datagridViewCell.OwningColumn.Visible = False
                                             End If
                                             Exit For
