@@ -216,7 +216,7 @@ Public Class ProjectNavigationTreeView
     ''' </summary>
     Private Sub trvProjectNavigation_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles Me.AfterCheck
         'AfterExpand Triggers this event as well!
-        If CInt(e.Action) <> 0 Then
+        If e.Action <> TreeViewAction.Unknown Then
             Try
                 Me.Cursor = Cursors.WaitCursor
                 Me.BeginUpdate()
