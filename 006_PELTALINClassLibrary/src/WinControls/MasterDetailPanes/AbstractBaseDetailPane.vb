@@ -278,9 +278,9 @@ Public Class AbstractBaseDetailPane
     Public ReadOnly Property UserCanWrite() As Boolean
         Get
             Try
-                ' Below 3 means Administrator (0) or Manager (1). Reader (3) and None (4) can
-                ' write only through UserCanWriteOverride.
-                Return (_UserAccessLevel < 3 OrElse UserCanWriteOverride)
+                ' Below Reader means Administrator (0) or Manager (1). Reader (3) and None (4)
+                ' can write only through UserCanWriteOverride.
+                Return (_UserAccessLevel < UserAccessLevel.Reader OrElse UserCanWriteOverride)
             Catch ex As Exception
 
                 LogExceptionInFunction(ex, False)
