@@ -22,11 +22,10 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
 
             Try
                 Me._default = New Decimal
-                ' All 96 mantissa bits set with scale 0 gives the full Decimal range. These equal
-                ' Decimal.MinValue and Decimal.MaxValue, ±79,228,162,514,264,337,593,543,950,335,
-                ' so the column has no bounds until limits are set.
-                Me._minimum = New Decimal(-1, -1, -1, True, 0)
-                Me._maximum = New Decimal(-1, -1, -1, False, 0)
+                ' The full Decimal range, ±79,228,162,514,264,337,593,543,950,335, so the column
+                ' has no bounds until limits are set.
+                Me._minimum = Decimal.MinValue
+                Me._maximum = Decimal.MaxValue
                 ' The default step is 1 with whole numbers, so each click moves 0 to 1 to 2.
                 Me._increment = Decimal.One
                 Me._DecimalPlaces = 0
