@@ -410,7 +410,7 @@ Partial Public Class ComboGridAttributeControl
                             Dim GuidList As New List(Of Guid)
 
 
-                            If myPickList.PickListGuid.ToString = "00000000-0000-0000-0000-000000000000" Then
+                            If myPickList.PickListGuid = Guid.Empty Then
                                 Return ""
                             End If
                             ' The pick list row comes from the "SpeciesPickList" table of the same
