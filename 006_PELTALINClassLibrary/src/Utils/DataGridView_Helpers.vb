@@ -239,11 +239,9 @@ Namespace Utils
                     For Each ctrl As Control In InputControl.Controls
                         ' The recursive call logs its own exceptions and returns Nothing, so one
                         ' failing branch does not stop the search of its siblings.
-                        Dim dgv As Control = GetDataGridViewInControl(ctrl)
+                        Dim dgv As DataGridView = GetDataGridViewInControl(ctrl)
                         If Not dgv Is Nothing Then
-                            If TypeOf dgv Is DataGridView Then
-                                Return DirectCast(dgv, DataGridView)
-                            End If
+                            Return dgv
                         End If
                     Next
                     Return Nothing
