@@ -93,9 +93,9 @@ Namespace WinControls.MethodEntryControls
                 End If
 
                 ' Reached only when both controls have children.
-                Dim NewContainer As Control = New SplitContainer
+                Dim NewContainer As New SplitContainer
 
-                With DirectCast(NewContainer, SplitContainer)
+                With NewContainer
                     ' The height is set before the splitter distance so that the distance is
                     ' placed within a 500-pixel container rather than the default size.
                     .Height = 500
