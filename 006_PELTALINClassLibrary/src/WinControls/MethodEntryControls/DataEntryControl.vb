@@ -1051,7 +1051,7 @@ Public Class DataEntryControl
             mysplit.TabStop = False
             mysplit.Height = 1
             For Each arow As DataRowView In f_dataview
-                Dim MyControl As Control = Me.GetAttributeBox(DirectCast(arow.Row, PMDataSet.SampleAttributeRow), _TableAdapter)
+                Dim MyControl As Control = Me.GetAttributeBox(arow.Row, _TableAdapter)
                 mysplit.Panel2.Controls.Add(MyControl)
 
                 If Not MyControl Is Nothing Then
