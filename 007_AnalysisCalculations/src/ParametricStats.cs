@@ -145,7 +145,7 @@ namespace AnalysisCalculations
 
                         // With one plot the mean is that single value; no spread can be estimated,
                         // so SD and CI stay at -999.0.
-                        Mean[i - 1] = ssum / (double)Plots[i - 1];
+                        Mean[i - 1] = ssum / Plots[i - 1];
                         SDev[i - 1] = -999.0;
                         CIlow[i - 1] = -999.0;
                         CIup[i - 1] = -999.0;
@@ -163,7 +163,7 @@ namespace AnalysisCalculations
 
                         // Divides by Plots, not by the number of values summed, so the two counts
                         // must agree.
-                        Mean[i - 1] = ssum / (double)Plots[i - 1];
+                        Mean[i - 1] = ssum / Plots[i - 1];
 
                         // sum the data for variance
                         double ssumsq = 0;
