@@ -599,7 +599,6 @@ namespace System.Data.SqlServerCe
     public sealed class SqlCeCommandBuilder : DbCommandBuilder
     {
         public SqlCeCommandBuilder() { QuotePrefix = "["; QuoteSuffix = "]"; }
-        public SqlCeCommandBuilder(SqlCeDataAdapter adapter) : this() { DataAdapter = adapter; }
 
         public new SqlCeDataAdapter DataAdapter { get { return (SqlCeDataAdapter)base.DataAdapter; } set { base.DataAdapter = value; } }
         public new SqlCeCommand GetInsertCommand() { return (SqlCeCommand)base.GetInsertCommand(); }
