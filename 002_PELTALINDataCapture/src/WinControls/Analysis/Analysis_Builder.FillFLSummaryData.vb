@@ -27,7 +27,6 @@ Partial Public Class Analysis_Builder
             ' key list.
             GroupingCols.Add(WorkingDataset.FLFine_Data.StrataColumn.ColumnName)
             GroupingCols.Add(WorkingDataset.FLFine_Data.RegUnitColumn.ColumnName)
-            'TFS1030
             GroupingCols.Add(WorkingDataset.FLFine_Data.ProjUnitColumn.ColumnName)
 
             GroupingCols.Add(WorkingDataset.FLFine_Data.MacroplotColumn.ColumnName)

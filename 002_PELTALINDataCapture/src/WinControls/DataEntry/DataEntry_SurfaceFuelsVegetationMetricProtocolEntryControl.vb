@@ -403,7 +403,6 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
 
 #Region "Error Validation / CheckBox Event Handlers"
 
-    'BOF: 09/19/2011 - Changes to address TFS #399, Error Validation
     Private Sub ShowErrors()
 
         ' Pending edits are committed first, so the errors reflect what the user has typed and not
@@ -431,7 +430,6 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                 Next 'column
             Next 'row 
 
-            'BOF: 09/22/2011 - Changes to address TFS #479, Make fuels constants required for surface fuels - vegetation data entry
             Dim vDGV As DataGridView = GetDataGridViewInControl(Me.pnlSurfaceFuelsVegMethAttr)
             Dim vDataGridViewRow As DataGridViewRow
             Dim vDataRow As DataRowView
@@ -455,7 +453,6 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                     End If
                 Next
             End If
-            'EOF: 09/22/2011 - Changes to address TFS #479, Make fuels constants required for surface fuels - vegetation data entry
 
         Catch ex As Exception
             LogExceptionInFunction(ex)
@@ -515,7 +512,6 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
         Me._SurfaceFuelsVegetationSampleBindingSource.EndEdit()
     End Sub
 
-    'EOF: 09/19/2011 - Changes to address TFS #399, Error Validation
 
 #End Region
 
@@ -628,7 +624,6 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
 
             ' One UTC time stamp is taken for the whole update call.
             Dim vUpdateUTCDate As Date = System.DateTime.UtcNow
-            'BOF: 09/02/2011 - Change to fix TFS #519, Set visisted to True automatically if they begin collection
             'If the sample attribute was added automatically through the begin colleciton process then set the
             'visited flag to true automatically.
             Dim vSampAttrDT As DataTable = _SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable
@@ -639,7 +634,6 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
             If vSampAttrDT.Rows.Count = 1 AndAlso vSampAttrDT.Rows(0).RowState <> DataRowState.Deleted AndAlso CType(vSampAttrDT.Rows(0)("Visited"), Boolean) = False Then
                 vSampAttrDT.Rows(0)("Visited") = True
             End If
-            'EOF: 09/02/2011 - Change to fix TFS #519, Set visisted to True automatically if they begin collection
             If _SurfaceFuelsVegetationTableAdapter.updateDataTables(False, My.Application.gbl_AuditingEnabled, vUpdateUTCDate) Then
                 ' Only a successful update moves the save point.
                 Me.SetNewSavePoint()
