@@ -166,8 +166,12 @@ Public Class CEDatabaseSelect
 
 	Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 		If OpenProjectType.CreateNew.Equals(ProjectType) Then
-			' VerifyDatabase runs next whatever CreateDatabase returned.
+			' VerifyDatabase runs next only when CreateDatabase succeeded.
 			OpenNewProject()
+			If Not _success Then
+				MessageBox.Show(Me, "The database could not be created.", "Create failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				Return
+			End If
 		Else
 			OpenExistingDatabase()
 		End If
@@ -366,7 +370,7 @@ Public Class CEDatabaseSelect
     End Function
 
     Private Function HasInvalidPathChars(ByVal value As String) As Boolean
-        Return (value.IndexOf(New String(Path.GetInvalidFileNameChars())) > 0)
+        Return (Path.GetFileName(value).IndexOfAny(Path.GetInvalidFileNameChars()) >= 0)
     End Function
 
     Private Function IsValidFile(ByVal filename As String) As Boolean
@@ -376,6 +380,8 @@ Public Class CEDatabaseSelect
         ' string.
         If IsEmpty(filename) Then
             errorMessage = "Enter a database filename"
+        ElseIf filename.IndexOfAny(Path.GetInvalidPathChars()) >= 0 Then
+            errorMessage = "Invalid characters in name"
         ElseIf Not Directory.Exists(Path.GetDirectoryName(filename)) Then
             errorMessage = "Please select an existing folder!"
         ElseIf Directory.Exists(filename) Then
