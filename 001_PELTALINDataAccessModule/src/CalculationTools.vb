@@ -2,6 +2,7 @@ Imports System.Text
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
 Imports System.Data.SqlServerCe
+Imports System.Globalization
 
 
 ''' <summary>
@@ -24,10 +25,10 @@ Public Module CalculationTools
         Dim l_regex As System.Text.RegularExpressions.Regex
         Dim l_split() As String = {""}
         Try
-            l_regex = New System.Text.RegularExpressions.Regex("^" & _Calculation & "$")
+            l_regex = New System.Text.RegularExpressions.Regex("^-?" & _Calculation & "$")
             If l_regex.IsMatch(Text) Then
-                If Decimal.TryParse(Text, 0) Then
-                    Return Decimal.Parse(Text)  'Single Calculation then we are done.
+                If Decimal.TryParse(Text, NumberStyles.Number, CultureInfo.InvariantCulture, 0) Then
+                    Return Decimal.Parse(Text, NumberStyles.Number, CultureInfo.InvariantCulture)  'Single Calculation then we are done.
                 End If
             End If
             l_regex = New System.Text.RegularExpressions.Regex("^" & _TableField & "$")
@@ -35,7 +36,8 @@ Public Module CalculationTools
                 Return GetCalculatedColumnValue(Text, f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter)
             End If
             ' An empty piece comes from adjacent operators, an operator at either end, or
-            ' empty parentheses. Numbers carry no sign, so "2*-3" and "-3" both end here.
+            ' empty parentheses. A minus at the start or right after an operator is the sign
+            ' of the number that follows.
             If Text.Length = 0 Then
                 If f_stringbuilder.Length > 0 Then
                     f_stringbuilder.Append(vbNewLine)
@@ -59,7 +61,7 @@ Public Module CalculationTools
                             ' Inserting first keeps both indexes valid. Scanning from the
                             ' right means these edits never shift characters left of i. For
                             ' example, "2*(3+4)" becomes "2*(3+4)7", then "2*7".
-                            Text = Text.Insert(l_startingparenthesis + 1, CheckEverything(Text.Substring(i + 1, l_startingparenthesis - i - 1), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter).ToString)
+                            Text = Text.Insert(l_startingparenthesis + 1, CheckEverything(Text.Substring(i + 1, l_startingparenthesis - i - 1), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter).ToString(CultureInfo.InvariantCulture))
                             Text = Text.Remove(i, l_startingparenthesis - i + 1)
                         End If
                     End If
@@ -109,9 +111,10 @@ Public Module CalculationTools
                         Case "*"
                             l_total = CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) * l_total
                         Case "/"
-                            ' A zero divisor ends this level with 0 and adds no message, so a
-                            ' result is still reported; "5+6/0" returns 0.
+                            ' A zero divisor ends this level with 0 and adds a message, so no
+                            ' result is reported.
                             If l_total = 0 Then
+                                f_stringbuilder.Append("Division by zero in calculation")
                                 Return 0
                             Else
                                 l_total = CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) / l_total
@@ -121,14 +124,13 @@ Public Module CalculationTools
                         Case "-"
                             l_total = CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) - l_total
                         Case ">"
-                            ' Assigning a Boolean to a Decimal turns True into -1 and False
-                            ' into 0, whereas the two-character comparisons below assign 1 or
-                            ' 0.
-                            l_total = CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) > l_total
+                            ' Each comparison assigns 1 or 0, as the two-character comparisons
+                            ' below do.
+                            l_total = If(CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) > l_total, 1, 0)
                         Case "<"
-                            l_total = CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) < l_total
+                            l_total = If(CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) < l_total, 1, 0)
                         Case "="
-                            l_total = CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) = l_total
+                            l_total = If(CheckEverything(l_split(j), f_stringbuilder, table, Method_Row, Data_Row, Method_GUID, myTableAdapter) = l_total, 1, 0)
                         Case Else
                             f_stringbuilder.Append("Unhandled Operator in calculation")
                             Return 0
@@ -334,7 +336,7 @@ Public Module CalculationTools
     ''' used for both the table and the field part of [Table.Field].
     ''' </summary>
     Dim _TableName As String = "(?:[a-zA-Z0-9][a-z A-Z_0-9]*)"
-    Dim _Operator As String = "(?:\*|\/|\+|\-|\>|\<|\>\=|\<\=|\=|\<\>)"
+    Dim _Operator As String = "(?:\*|\/|\+|(?<=[0-9.\]])\-|\>|\<|\>\=|\<\=|\=|\<\>)"
     Dim _TwoCharacterOperator As String = "(?:\>\=|\<\=|\<\>)"
     Dim _TableField As String = "(?:\[(?<TableName>" & _TableName & ")\.(?<FieldName>" & _TableName & ")\])"
     Dim _NonOperator As String = "(?:" & _TableField & "|" & _Calculation & "|\(.*\))"
