@@ -120,11 +120,11 @@ Public Module DatabaseTools
             ' arguments. A named instance is passed as server\instance.
             If String.IsNullOrEmpty(serverInformation.InstanceName) Then
                 RunProcess(fileName, SqlScriptsDirectory & databaseType.ToString() & "\", _
-                           serverInformation.ServerName & " " & newDatabaseName & " " & """" & _
+                           serverInformation.ServerName & " " & """" & newDatabaseName & """" & " " & """" & _
                            serverInformation.UserID & """" & " " & """" & serverInformation.Password & """")
             Else
                 RunProcess(fileName, SqlScriptsDirectory & databaseType.ToString() & "\", _
-                           serverInformation.ServerName & "\" & serverInformation.InstanceName & " " & newDatabaseName & " " & """" & _
+                           serverInformation.ServerName & "\" & serverInformation.InstanceName & " " & """" & newDatabaseName & """" & " " & """" & _
                            serverInformation.UserID & """" & " " & """" & serverInformation.Password & """")
             End If
 
@@ -184,11 +184,11 @@ Public Module DatabaseTools
                                                                      "wasn't found.  This is likely due to an improper installation, or a permissions problem")
             If String.IsNullOrEmpty(serverInformation.InstanceName) Then
                 RunProcess(fileName, SqlMtScriptsDirectory & "PELTALIN\", _
-                           serverInformation.ServerName & " " & newDatabaseName & " " & """" & _
+                           serverInformation.ServerName & " " & """" & newDatabaseName & """" & " " & """" & _
                            serverInformation.UserID & """" & " " & """" & serverInformation.Password & """")
             Else
                 RunProcess(fileName, SqlMtScriptsDirectory & "PELTALIN\", _
-                           serverInformation.ServerName & "\" & serverInformation.InstanceName & " " & newDatabaseName & " " & """" & _
+                           serverInformation.ServerName & "\" & serverInformation.InstanceName & " " & """" & newDatabaseName & """" & " " & """" & _
                            serverInformation.UserID & """" & " " & """" & serverInformation.Password & """")
             End If
 
@@ -848,7 +848,7 @@ Public Module DatabaseTools
         ''' </summary>
         Public Function CompareTo(ByVal other As PatchFile) As Integer Implements System.IComparable(Of PatchFile).CompareTo
             Try
-                Return FromVersion.CompareTo(other.FromVersion)
+                Return New Version(FromVersion).CompareTo(New Version(other.FromVersion))
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
             End Try
@@ -883,8 +883,8 @@ Public Module DatabaseTools
             For Each FileName As String In files
                 Dim p As New PatchFile()
                 p.Load(FileName)
-                ' Versions are compared as text here and in CompareTo, not as numbers.
-                If p.FromVersion >= databaseInformation.SchemaVersion Then
+                ' Versions are compared as numbers here and in CompareTo, not as text.
+                If p.FromVersion IsNot Nothing AndAlso New Version(p.FromVersion) >= New Version(databaseInformation.SchemaVersion) Then
                     PatchFiles.Add(p)
                 End If
             Next
@@ -942,7 +942,7 @@ Public Module DatabaseTools
             For Each FileName As String In files
                 Dim p As New PatchFile()
                 p.Load(FileName)
-                If p.FromVersion >= fromVersion Then
+                If p.FromVersion IsNot Nothing AndAlso New Version(p.FromVersion) >= New Version(fromVersion) Then
                     PatchFiles.Add(p)
                 End If
             Next
@@ -1071,7 +1071,7 @@ Public Module DatabaseTools
                 Dim TempInt As Integer = cmd.ExecuteNonQuery()
 
                 If TempInt > 0 Then
-                    Return "Failed"
+                    Return Nothing
                 Else
                     Return Nothing
                 End If
