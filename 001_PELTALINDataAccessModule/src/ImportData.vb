@@ -116,6 +116,7 @@ Partial Public Class ImportData
         Catch ex As Exception
             MsgBox(ex.Message)
             ExceptionHandling.LogExceptionInFormNew(ex, False)
+            Throw
 
         End Try
 
@@ -132,8 +133,8 @@ Partial Public Class ImportData
         If SqlCeTools.CreateExportDatabase(_tmpFileName) Then
             Return New SqlCEDatabaseInfoObject(_tmpFileName)
         Else
-            ' This exception is caught by the constructor, which shows and logs it; nothing is
-            ' imported.
+            ' This exception is caught by the constructor, which shows, logs and rethrows it;
+            ' nothing is imported.
             Throw New Exception("Unable to create temp database")
         End If
 

@@ -204,6 +204,7 @@ Public Class RegistrationUnit_Import
             Me.Close()
 
         Catch ex As Exception
+            _LoadingList = False
             ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
             Me.Close()
         End Try
