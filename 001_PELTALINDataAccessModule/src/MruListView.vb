@@ -321,10 +321,10 @@ Public Class MruListView
          Throw New ArgumentOutOfRangeException("number")
       End If
 
-      If ListViewItems.Count > 1 Then
-         If ListViewItems.Count > 1 + number Then
-            ' Reads at 1 + number, not at StartIndex + number.
-            Return CType(ListViewItems.Item(1 + number), MruListViewItem).Filename
+      If ListViewItems.Count > 0 Then
+         If ListViewItems.Count > Me.StartIndex + number Then
+            ' Reads at StartIndex + number.
+            Return CType(ListViewItems.Item(Me.StartIndex + number), MruListViewItem).Filename
          Else
             Return ""
          End If
@@ -396,8 +396,7 @@ Public Class MruListView
 
             ' m_numEntries is incremented before the branch. FixupPrefixes starts at 1 because the
             ' new item takes position 0.
-            If Math.Max(Interlocked.Increment(m_numEntries), _
-                m_numEntries - 1) = 0 Then
+            If Interlocked.Increment(m_numEntries) = 1 Then
 
                ' Add file implicitly to an empty list is adding the first file,
                ' so Enable ourselves.
