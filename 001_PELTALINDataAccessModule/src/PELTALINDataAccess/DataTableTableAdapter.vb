@@ -565,7 +565,7 @@ Public MustInherit Class DataTableTableAdapter
 
                                         If IsDBNull(row(r.MethodAtt_FieldName)) OrElse CStr(row(r.MethodAtt_FieldName)) <> CalculationResult.Substring(0, CalculationResult.IndexOf("."c) + CInt(r("MethodAtt_DecimalPlaces")) + 1) Then
                                             If IsDBNull(row(r.MethodAtt_FieldName)) Then
-                                                row(r.MethodAtt_FieldName) = CalculationResult
+                                                row(r.MethodAtt_FieldName) = CalculationResult.Substring(0, CalculationResult.IndexOf("."c) + CInt(r("MethodAtt_DecimalPlaces")) + 1)
                                             Else
                                                 Dim existing As Double
                                                 Dim calculated As Double
@@ -649,7 +649,7 @@ Public MustInherit Class DataTableTableAdapter
                 If Not r.IsSampleAtt_CalculationNull Then
 
                     For Each row As DataRow In Me.SampleAttributeDataTable.Rows
-                        Dim CalculationResult As String = CalculationTools.Calculations(Me.SampleAttributeDataTable, r.SampleAtt_Calculation, Me._MethodRow, e.Row, Me)
+                        Dim CalculationResult As String = CalculationTools.Calculations(Me.SampleAttributeDataTable, r.SampleAtt_Calculation, Me._MethodRow, row, Me)
                         ' An empty result clears the field to DBNull rather than storing an empty
                         ' string.
                         If CalculationResult.Length > 0 Then
