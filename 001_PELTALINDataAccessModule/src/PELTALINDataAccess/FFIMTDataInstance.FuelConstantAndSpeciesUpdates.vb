@@ -113,6 +113,7 @@ Namespace PELTALINDataAccess
             Catch ex As Exception
               transaction.Rollback()
               ExceptionHandling.LogExceptionInFunction(ex, False)
+              Return False
             End Try
           End Using
         End Using
@@ -182,6 +183,7 @@ Namespace PELTALINDataAccess
             Catch ex As Exception
               transaction.Rollback()
               ExceptionHandling.LogExceptionInFunction(ex, False)
+              Return False
             End Try
           End Using
         End Using
@@ -248,6 +250,7 @@ Namespace PELTALINDataAccess
             Catch ex As Exception
               transaction.Rollback()
               ExceptionHandling.LogExceptionInFunction(ex, False)
+              Return False
             End Try
           End Using
         End Using
@@ -314,6 +317,7 @@ Namespace PELTALINDataAccess
             Catch ex As Exception
               transaction.Rollback()
               ExceptionHandling.LogExceptionInFunction(ex, False)
+              Return False
             End Try
           End Using
         End Using
@@ -381,6 +385,7 @@ Namespace PELTALINDataAccess
             Catch ex As Exception
               transaction.Rollback()
               ExceptionHandling.LogExceptionInFunction(ex, False)
+              Return False
             End Try
           End Using
         End Using
@@ -454,13 +459,14 @@ Namespace PELTALINDataAccess
                     Dim MatchingRows = _dataset.MasterSpecies.Select("MasterSpecies_Guid = " & GUIDTools.GuidToSQL_String(row.LocalSpecies_MasterSpeciesGUID))
                     If MatchingRows.Length > 0 Then
                       For Each matchRow As DataRow In MatchingRows
-                        ' This count is given the connection string rather than the open
-                        ' connection and transaction.
-                        Dim dt = ExecuteSQLAgainstDatabaseGetDataTable("SELECT COUNT(*) AS RecordCount FROM MasterSpecies WHERE MasterSpecies_Guid = '" & row.LocalSpecies_MasterSpeciesGUID.ToString & "'", ConnectionString)
+                        ' This count runs on the open connection inside the same transaction.
+                        Dim countCommand As New SqlClient.SqlCommand("SELECT COUNT(*) AS RecordCount FROM MasterSpecies WHERE MasterSpecies_Guid = '" & row.LocalSpecies_MasterSpeciesGUID.ToString & "'", sqlConnection1, transaction)
+                        Dim recordCount As Integer = CInt(countCommand.ExecuteScalar())
+                        countCommand.Dispose()
                         ' Only master rows missing from the database are marked for insert; rows
                         ' already stored keep their state. SetAdded works only on an Unchanged row
                         ' and throws otherwise, which rolls back the save.
-                        If DirectCast(dt.Rows(0)!RecordCount, Integer) = 0 Then matchRow.SetAdded()
+                        If recordCount = 0 Then matchRow.SetAdded()
                       Next
                       MasterSpeciesTable.Update(MatchingRows)
                     Else
@@ -501,6 +507,7 @@ Namespace PELTALINDataAccess
               ' On failure the master rows marked for insert here are undone as well; the other
               ' species tables keep their pending edits.
               _dataset.MasterSpecies.RejectChanges()
+              Return False
             End Try
           End Using
           sqlConnection1.Close()
