@@ -33,6 +33,7 @@ Partial Public Class FFIMTDataInstance
                     Catch ex As Exception
                         tran.Rollback()
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -65,6 +66,7 @@ Partial Public Class FFIMTDataInstance
                     Catch ex As Exception
                         tran.Rollback()
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -95,6 +97,7 @@ Partial Public Class FFIMTDataInstance
                     Catch ex As Exception
                         tran.Rollback()
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -294,6 +297,7 @@ Partial Public Class FFIMTDataInstance
                     Catch ex As Exception
                         sqlTran.Rollback()
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -385,14 +389,16 @@ Partial Public Class FFIMTDataInstance
 
                         ' A concurrency conflict on the update rows (a row changed or removed
                         ' elsewhere since it was loaded) is logged quietly, and the deletes and
-                        ' adds still commit. By default Update stops at the conflicting row, so
-                        ' later rows in update_rows are not sent. Any other error rolls everything
-                        ' back.
-                        Try
-                            mm_monitoringstatus_sampleeventtableadapter.Update(update_rows)
-                        Catch ex As DBConcurrencyException
-                            ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                        End Try
+                        ' adds still commit. Each row is sent on its own, so a conflict skips only
+                        ' that row and the later rows in update_rows are still sent. Any other
+                        ' error rolls everything back.
+                        For Each update_row As DataRow In update_rows
+                            Try
+                                mm_monitoringstatus_sampleeventtableadapter.Update(update_row)
+                            Catch ex As DBConcurrencyException
+                                ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                            End Try
+                        Next
 
 
                         sqlTran.Commit()
@@ -401,6 +407,7 @@ Partial Public Class FFIMTDataInstance
                     Catch ex As Exception
                         sqlTran.Rollback()
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
                 End Using
             End Using
