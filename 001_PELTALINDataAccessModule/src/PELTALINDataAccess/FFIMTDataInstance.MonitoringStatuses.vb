@@ -141,6 +141,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             transaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
