@@ -51,6 +51,7 @@ Partial Public Class FFIMTDataInstance
                         transaction.Rollback()
 
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Return False
 
                     End Try
 
@@ -146,9 +147,11 @@ Partial Public Class FFIMTDataInstance
                             .ExecuteNonQuery()
 
                             ' Plot link rows are removed before MacroPlot, which they reference.
-                            .CommandText = "DELETE FROM MM_ProjectUnit_MacroPlot WHERE MM_MacroPlot_GUID IN (SELECT MacroPlot_GUID FROM MacroPlot WHERE MacroPlot_RegistrationUnit_GUID = @RegistrationUnit_GUID) OR MM_MacroPlot_GUID IN (SELECT MM_MacroPlot_GUID AS MacroPlot_GUID FROM MM_ProjectUnit_MacroPlot WHERE MM_ProjectUnit_GUID IN (SELECT ProjectUnit_GUID FROM ProjectUnit WHERE ProjectUnit_RegistrationUnitGUID = @RegistrationUnit_GUID))"
-                            .ExecuteNonQuery()
-                            .CommandText = "DELETE FROM MacroPlot WHERE MacroPlot_GUID IN (SELECT MacroPlot_GUID FROM MacroPlot WHERE MacroPlot_RegistrationUnit_GUID = @RegistrationUnit_GUID) OR MacroPlot_GUID IN (SELECT MM_MacroPlot_GUID AS MacroPlot_GUID FROM MM_ProjectUnit_MacroPlot WHERE MM_ProjectUnit_GUID IN (SELECT ProjectUnit_GUID FROM ProjectUnit WHERE ProjectUnit_RegistrationUnitGUID = @RegistrationUnit_GUID))"
+                            ' The plots are listed first, in the same batch: a parameterized batch
+                            ' runs through sp_executesql, which drops the temporary table at its end.
+                            .CommandText = "SELECT MacroPlot_GUID INTO #RegistrationUnitMacroPlot FROM MacroPlot WHERE MacroPlot_RegistrationUnit_GUID = @RegistrationUnit_GUID OR MacroPlot_GUID IN (SELECT MM_MacroPlot_GUID AS MacroPlot_GUID FROM MM_ProjectUnit_MacroPlot WHERE MM_ProjectUnit_GUID IN (SELECT ProjectUnit_GUID FROM ProjectUnit WHERE ProjectUnit_RegistrationUnitGUID = @RegistrationUnit_GUID)); " _
+                            & "DELETE FROM MM_ProjectUnit_MacroPlot WHERE MM_MacroPlot_GUID IN (SELECT MacroPlot_GUID FROM #RegistrationUnitMacroPlot); " _
+                            & "DELETE FROM MacroPlot WHERE MacroPlot_GUID IN (SELECT MacroPlot_GUID FROM #RegistrationUnitMacroPlot); DROP TABLE #RegistrationUnitMacroPlot"
                             .ExecuteNonQuery()
                             ' Clears any link rows still keyed by the unit's project units before
                             ' ProjectUnit is removed.
@@ -446,6 +449,7 @@ Partial Public Class FFIMTDataInstance
                     ' Errors are rolled back and logged here, not rethrown to the caller.
                     transaction.Rollback()
                     ExceptionHandling.LogExceptionInFunction(ex, False)
+                    Return False
                 End Try
 
 
