@@ -722,11 +722,11 @@ Namespace PELTALINDataAccess
 
                 End Using
             Catch ex As Exception
-                ' Exceptions are logged and not rethrown. The caller always gets dSet back, filled
-                ' up to the point of failure, so a partial export is possible and looks like a
-                ' normal return.
+                ' Exceptions are logged and then rethrown, so a dataset filled only up to the
+                ' point of failure is never returned as a normal result.
                 Import_Helpers.PrintAllErrs(dSet)
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
 
             Return dSet
