@@ -267,29 +267,31 @@ Namespace PELTALINDataAccess
 
 
                         'get sums
+                        emplUSSum = 0 : emplUSNum = 0 : emplOSSum = 0 : emplOSNum = 0 : fttUSSum = 0 : fttUSNum = 0
+                        ugrUSSum = 0 : ugrUSNum = 0 : ugrOSSum = 0 : ugrOSNum = 0
 
-                        If employeeTA.MethodAttributeDataTable.Rows.Count > 0 Then
+                        If employeeTA?.MethodAttributeDataTable.Rows.Count > 0 Then
 
                             If sampleEventAttrTA.SampleAttributeDataTable.Rows.Count > 0 Then
 
-                                If employeeTA.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If employeeTA?.MethodAttributeDataTable.Rows.Count > 0 Then
                                     emplUSSum = Convert.ToDecimal(employeeTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("Sum"))
                                     emplUSNum = Convert.ToInt16(employeeTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("NRated"))
                                 End If
-                                If labTechTA.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If labTechTA?.MethodAttributeDataTable.Rows.Count > 0 Then
                                     emplOSSum = Convert.ToDecimal(labTechTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("Sum"))
                                     emplOSNum = Convert.ToInt16(labTechTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("NRated"))
                                 End If
 
-                                If graduatedTA.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If graduatedTA?.MethodAttributeDataTable.Rows.Count > 0 Then
                                     fttUSSum = Convert.ToDecimal(graduatedTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("Sum"))
                                     fttUSNum = Convert.ToInt16(graduatedTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("NRated"))
                                 End If
-                                If ftTraineeTA.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If ftTraineeTA?.MethodAttributeDataTable.Rows.Count > 0 Then
                                     ugrUSSum = Convert.ToDecimal(ftTraineeTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("Sum"))
                                     ugrUSNum = Convert.ToInt16(ftTraineeTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("NRated"))
                                 End If
-                                If undergradTA.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If undergradTA?.MethodAttributeDataTable.Rows.Count > 0 Then
                                     ugrOSSum = Convert.ToDecimal(undergradTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("Sum"))
                                     ugrOSNum = Convert.ToInt16(undergradTA.MethodAttributeDataTable.ElementAtOrDefault(0).Item("NRated"))
                                 End If
@@ -315,6 +317,8 @@ Namespace PELTALINDataAccess
                                     cpMeans = ptSum / ptNum
                                     ospMeans = OSSumOfAll / OSNumOfAll
                                     uspMeans = USSumOfAll / USNumOfAll
+                                Else
+                                    cpMeans = 0 : ospMeans = 0 : uspMeans = 0
                                 End If
 
                                 Dim attributeRow As DataRow
