@@ -339,8 +339,8 @@ Namespace PELTALINDataAccess
 
 
         ''' <summary>
-        ''' Returns the number of rows updated. If an exception is caught, the rows counted before
-        ''' it are still returned even though the transaction was rolled back.
+        ''' Returns the number of rows updated. If an exception is caught, the transaction is
+        ''' rolled back and no rows are counted.
         ''' </summary>
         Private Function ReplaceGuidInMethodTables(oldSpeciesGuid As Guid, newSpeciesGuid As Guid, speciesTypeGUID As Guid,
                                                    sampleEventFilter As String, filterGuid As Guid, Optional methodGuid As Guid? = Nothing) As Integer
@@ -393,6 +393,7 @@ Namespace PELTALINDataAccess
                             sqlTransaction.Commit()
                         Catch sqlCommandEx As Exception
                             sqlTransaction.Rollback()
+                            tablesChanged = 0
 
                             LogExceptionInFunction(sqlCommandEx, False)
                         End Try
