@@ -198,6 +198,7 @@ Namespace PELTALINDataAccess
                     Catch ex As Exception
                         _sqlTrans.Rollback()
                         LogExceptionInFunction(ex, False)
+                        Throw
                     End Try
                 End Using
 
@@ -246,11 +247,12 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             _sqlTrans.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
-                ' True is returned even when the inner block rolled back. False is returned only
-                ' when an exception escapes to the outer handler.
+                ' False is returned when the inner block rolled back or when an exception
+                ' escapes to the outer handler.
                 Return True
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
