@@ -244,7 +244,7 @@ Namespace PELTALINDataAccess
                             mm_ProjectUnit_MacroPlotTableAdapter.Update(local_dataset.MM_ProjectUnit_MacroPlot)
                             If auditingEnabled Then
                                 For Each mmProjectUnitMacroPlotRow As PELTALINDataSet.MM_ProjectUnit_MacroPlotRow In local_dataset.MM_ProjectUnit_MacroPlot
-                                    For Each col As DataColumn In _dataset.MM_ProjectUnit_MacroPlot.Columns
+                                    For Each col As DataColumn In local_dataset.MM_ProjectUnit_MacroPlot.Columns
                                         Dim columnName As String = col.ColumnName
 
                                         userAuditLog.LogProjectUnitMacroPlot(userAuditTransaction, mmProjectUnitMacroPlotRow,
@@ -309,6 +309,7 @@ Namespace PELTALINDataAccess
                             ' Commit only after every table and every audit entry has been
                             ' written. Any exception before this point reaches the rollback.
                             sqlTransaction.Commit()
+                            count = 1
                         Catch exception As Exception
                             ' The exception is logged and swallowed here, so nothing from the
                             ' batch persists and the caller gets no exception.
@@ -318,7 +319,6 @@ Namespace PELTALINDataAccess
                     End Using
 
                 End Using
-                count = 1
             Catch ex As Exception
                 ' Catches failures outside the inner block, such as opening the connection or
                 ' beginning the transaction. These too are logged and not rethrown.
