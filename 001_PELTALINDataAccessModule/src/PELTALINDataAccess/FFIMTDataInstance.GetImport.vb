@@ -32,6 +32,7 @@ Partial Public Class FFIMTDataInstance
                               ByVal excludeSampleEventGuids As String) As PELTALINExportImport
         Dim masterspeciesfile As String = FileSystemTools.GetSpeciesFilePath
         Dim _ExportData As PELTALINExportImport = New PELTALINExportImport
+        Dim CreatedAdapters As New List(Of SqlCeDataAdapter)
         Try
             ' myConnection is the connection string, and every adapter created below shares this
             ' one open connection.
@@ -89,6 +90,18 @@ Partial Public Class FFIMTDataInstance
                 Dim LUShapeAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.LU_ShapeByMethod, SqlCEConnection)
                 Dim MSLMAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MasterSpecies_LastModified, SqlCEConnection)
                 Dim PELTALINVersionAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.Settings, SqlCEConnection)
+                CreatedAdapters.AddRange({Schema_VersionDataAdapter, RegistrationUnitDataAdapter, ProjectUnitDataAdapter, LocalSpeciesAdapter,
+                                          AuxSpeciesAdapter, LifeFormByMSDataAdapter, LifeFormByIdDataAdapter, MMLocalSpeciesPickListDataAdapter,
+                                          SpeciesPickListAdapter, CandidatePlotAdapter, CandidatePlotProjUnitAdapter, MMProjUnitMacroPlotAdapter,
+                                          MacroPlotAdapter, MetaDataByProjUnit, MonitoringStatusAdapter, MMMonitoringStatusSampleEventAdapter,
+                                          SampleEventAdapter, MMSampleEventProtocolAdapter, SampleAttributeByMethodAdapter, MethodAttributeByMethodAdapter,
+                                          LUDataLevelByMethodAdapter, LUUnitByMethodAdapter, LUDataTypeByMethodAdapter, MethodAttributeCodeByMethodAdapter,
+                                          SampleAttributeCodeByMethodAdapter, MethodByMethodAdapter, MethodVersionByMethodAdapter, MMMethodReferenceByMethodAdapter,
+                                          MMOrganizationMethodadapter, OrganizationByMethodAdapter, OrganizationGroupByMEthodAdapter, MMProtocolMethodAdapter,
+                                          ProtocolAdapter, MMProjectProtocolAdapter, ProjectAdapter, ProgramAdapter, LUContactAdapter, ProtocolVersionAdapter,
+                                          ReferenceBookByMethodAdapter, ReferenceJournalByMethodAdapter, ReferenceWebsiteByMethodAdapter, DataGridViewSettingsAdapter,
+                                          CWDFuelConstAdapter, DLFuelConstAdapter, ExpDLFuelConstAdapter, FWDFuelConstAdapter, VegFuelConstAdapter,
+                                          LUlifecycleAdapter, LUmacroPlotTypeAdapter, LUShapeAdapter, MSLMAdapter, PELTALINVersionAdapter})
 
                 ' Counts are captured before the lists grow. Later checks on MacroPlotCount,
                 ' ProjUnitsCount and RegUnitsCount therefore test what the caller passed, not what
@@ -498,6 +511,11 @@ Partial Public Class FFIMTDataInstance
             ' set is still returned below.
             Import_Helpers.PrintAllErrs(_ExportData)
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+        Finally
+            For Each TempAdapter As SqlCeDataAdapter In CreatedAdapters
+                If TempAdapter.SelectCommand IsNot Nothing Then TempAdapter.SelectCommand.Dispose()
+                TempAdapter.Dispose()
+            Next
         End Try
         Return _ExportData
     End Function
