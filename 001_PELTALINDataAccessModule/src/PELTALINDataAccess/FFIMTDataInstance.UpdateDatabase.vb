@@ -33,6 +33,7 @@ Namespace PELTALINDataAccess
                     ' Setup variables for logging.
                     Dim sqlAuditLogInstance As SqlAuditLog = Nothing
                     Dim txn As IDbTransaction = Nothing
+                    Dim committed As Boolean = False
                     ' One timestamp serves every stamp and audit entry in this call, including the
                     ' method-data save below. If auditDate is Nothing, the current UTC time is
                     ' taken once here, so all rows saved in the same call carry an identical date.
@@ -154,7 +155,7 @@ Namespace PELTALINDataAccess
                             End If
 
                             ' Any failure in the write passes or in the method-data save lands in
-                            ' this catch, which rolls back and returns False.
+                            ' this catch, which rolls back any uncommitted writes and returns False.
                             Try
                                 ' -- DELETE ITEMS --
                                 ' Check to see if there are any deletes that need to be performed, and do them first.
@@ -267,6 +268,7 @@ Namespace PELTALINDataAccess
                                     projectUnit.Update(projectUnitRowsToBeDeleted)
 
                                     ' Note: the Registration Unit table isn't registered in the audit log.
+                                    regUnit.Update(_dataset.RegistrationUnit.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                 End If
 
                                 ' -- INSERT ITEMS --
@@ -571,6 +573,7 @@ Namespace PELTALINDataAccess
 
                                 ' Commit the changes.
                                 trans.Commit()
+                                committed = True
 
                                 ' Accept changes in the DataSet to reset row state.
                                 _dataset.DataGridViewSettings.AcceptChanges()
@@ -608,7 +611,7 @@ Namespace PELTALINDataAccess
                                         ' Every protocol linked to a sample event must be present
                                         ' in the protocol data set. FindBy returns Nothing for an
                                         ' unknown key, and the next statement then throws, which
-                                        ' rolls back to the catch below.
+                                        ' passes to the catch below.
                                         Dim protocol = ProtocolDataInstance.DataSet.Protocol.FindByProtocol_GUID(mm_sampleEvent_protocolRow.MM_Protocol_GUID)
 
                                         ' The GUID column is converted to a string so that it can
@@ -642,8 +645,10 @@ Namespace PELTALINDataAccess
                                 result = True
                                 Return result
                             Catch ex As Exception
-                                ' Since we know that a transaction is in progress, rollback the transaction that is open, but not saved.
-                                trans.Rollback()
+                                ' If the transaction has not been committed yet, rollback the transaction that is open, but not saved.
+                                If Not committed Then
+                                    trans.Rollback()
+                                End If
                                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
                                 result = False
                             End Try
