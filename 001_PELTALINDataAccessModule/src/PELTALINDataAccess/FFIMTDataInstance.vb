@@ -118,13 +118,15 @@ Namespace PELTALINDataAccess
                                         If Not live.IsLocalSpecies_MasterSpeciesGUIDNull Then
                                             Dim mslr() As DataRow = _dataset.MasterSpecies.Select("MasterSpecies_Guid = " & GuidToSQL_String(live.LocalSpecies_MasterSpeciesGUID))
                                             For Each ms As DataRow In mslr
-                                                ' This count runs through the public overload on its
-                                                ' own connection, outside the transaction, so it
-                                                ' sees only committed rows. If that call fails it
-                                                ' returns Nothing, and reading Rows throws into the
-                                                ' Catch below, which rolls back.
+                                                ' This count runs on the transaction's own
+                                                ' connection, inside the transaction, so it sees
+                                                ' the rows changed above. If it fails it throws
+                                                ' into the Catch below, which rolls back.
                                                 Dim ssql As String = "SELECT COUNT(*) AS RecordCount FROM MasterSpecies WHERE MasterSpecies_Guid = '" & live.LocalSpecies_MasterSpeciesGUID.ToString & "'"
-                                                Dim dtCount As DataTable = ExecuteSQLAgainstDatabaseGetDataTable(ssql, ConnectionString)
+                                                Dim dtCount As DataTable = New DataTable
+                                                Using countCommand As SqlCommand = New SqlCommand(ssql, conn, transaction)
+                                                    dtCount.Load(countCommand.ExecuteReader())
+                                                End Using
                                                 If CInt(dtCount.Rows(0)("RecordCount")) > 0 Then
                                                     ' SetModified only works on an Unchanged row, which
                                                     ' is how Fill leaves rows by default. Rows whose
@@ -415,6 +417,8 @@ Namespace PELTALINDataAccess
                 _dataset.FuelConstants_ExpDL.EndInit()
                 _dataset.FuelConstants_FWD.EndInit()
                 _dataset.FuelConstants_Veg.EndInit()
+                _dataset.DataGridViewSettings.EndInit()
+                _dataset.Settings.EndInit()
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
             End Try
