@@ -268,6 +268,7 @@ Namespace PELTALINDataAccess
                             ' logged here and not rethrown.
                             _trans.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return 0
                         End Try
 
                     End Using
