@@ -34,7 +34,7 @@ Partial Public Class PELTALINDataInstance
                          ByVal macroPlotGuids As String, _
                          ByVal excludeSampleEventGuids As String) As PELTALINExportImport Implements IDataInstance.GetImport
 
-        ' Created outside the Try, so whatever was filled before a failure is still returned.
+        ' Created outside the Try, so the Catch can report whatever was filled before a failure.
         Dim result As New PELTALINExportImport
         Try
             ' This one connection serves every adapter in the method except the master species
@@ -808,13 +808,14 @@ Partial Public Class PELTALINDataInstance
             End Using
 
         Catch ex As System.Exception
-            ' Any exception ends the export here. It is logged and not rethrown, and the partly
-            ' filled result is returned, so tables filled after the failing step stay empty.
+            ' Any exception ends the export here. It is logged and rethrown, so a partly
+            ' filled result is never returned to the caller.
             Import_Helpers.PrintAllErrs(result)
             PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
-        ' Reached on both success and failure.
+        ' Reached only on success.
         Return result
     End Function
 #End Region
