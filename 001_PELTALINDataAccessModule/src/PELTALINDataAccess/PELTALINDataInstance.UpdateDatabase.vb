@@ -213,6 +213,7 @@ Namespace PELTALINDataAccess
               If auditingEnabled Then
                 trans = t
               End If
+              Dim committed As Boolean = False
               Try
 
                 'Deletes
@@ -220,7 +221,7 @@ Namespace PELTALINDataAccess
 
                   ' Deletes run child tables first: the link tables, then sample events,
                   ' monitoring status, candidate plots, metadata and the project unit to macro
-                  ' plot links, then macro plots and finally project units. This way no row is
+                  ' plot links, then macro plots, project units and finally registration units. This way no row is
                   ' removed while another row still refers to it.
                   dataGridViewSettingsTA.Update(_dataset.DataGridViewSettings.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
@@ -314,6 +315,8 @@ Namespace PELTALINDataAccess
                     Next
                   End If
                   projectUnitTA.Update(projectUnits)
+
+                  registrationUnitTA.Update(_dataset.RegistrationUnit.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
                 End If
 
@@ -582,6 +585,7 @@ Namespace PELTALINDataAccess
                 ' before this point, the database is rolled back and this AcceptChanges pass is
                 ' skipped.
                 t.Commit()
+                committed = True
 
                 ' Make sure table adapter update order takes place in order the top down
 
@@ -636,9 +640,9 @@ Namespace PELTALINDataAccess
                 Return True
 
               Catch ex As Exception
-                ' On failure the transaction is rolled back and the error is logged. The method
+                ' On failure before the commit the transaction is rolled back, and the error is logged. The method
                 ' then returns False instead of throwing, so the caller must check the result.
-                t.Rollback()
+                If Not committed Then t.Rollback()
                 LogExceptionInFunction(ex, False)
                 Return False
               End Try
