@@ -150,7 +150,7 @@ Partial Public Class PELTALINDataInstance
 
                                     Dim colName As String = col.ColumnName
                                     ' This reads the Current version, which is still readable
-                                    ' after Update has accepted the row.
+                                    ' after Update.
                                     Dim newValue As Object = rowMonitoringStatus.Item(col)
 
                                     'process the record
@@ -263,6 +263,7 @@ Partial Public Class PELTALINDataInstance
                         ' logged and not rethrown.
                         tx.Rollback()
                         LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
 
                 End Using
