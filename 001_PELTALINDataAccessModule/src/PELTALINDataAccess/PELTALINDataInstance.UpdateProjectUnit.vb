@@ -501,8 +501,6 @@ Namespace PELTALINDataAccess
                             _dataset.MM_ProjectUnit_MacroPlot.AcceptChanges()
                         Catch ex As DBConcurrencyException
                             'not recoverable, triggered by update functions while record is being updated by another user
-                            MsgBox("Concurrency violation" + Chr(13) + Chr(10) + ex.Row(0).ToString)
-
                             ' The adapter raises DBConcurrencyException when an UPDATE or
                             ' DELETE affects no rows, meaning the record changed or
                             ' disappeared since it was loaded. ex.Row(0) is the first column
@@ -510,6 +508,8 @@ Namespace PELTALINDataAccess
                             ' record it was.
                             Call trans.Rollback()
                             Call LogExceptionInFunction(ex, False)
+                            Dim rowVersion = If(ex.Row.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Default)
+                            MsgBox("Concurrency violation" + Chr(13) + Chr(10) + ex.Row(0, rowVersion).ToString)
                             Return False
                         Catch ex As Exception
                             ' Any other database or audit failure is handled the same way:
