@@ -32,6 +32,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             tn.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -44,9 +45,9 @@ Namespace PELTALINDataAccess
         Function DeleteRegistrationUnit(RegistrationUnitGUID As System.Guid) As Boolean Implements IDataInstance.DeleteRegistrationUnit
             Dim bln As Boolean = False
             Try
-                Dim RegistrationUnitConnection As SqlConnection = New SqlConnection(ConnectionString())
+                Using RegistrationUnitConnection As SqlConnection = New SqlConnection(ConnectionString())
                 RegistrationUnitConnection.Open()
-                Dim RegistrationUnitCommand As SqlCommand = New SqlCommand("[sp_DeleteRegistrationUnit]", RegistrationUnitConnection)
+                Using RegistrationUnitCommand As SqlCommand = New SqlCommand("[sp_DeleteRegistrationUnit]", RegistrationUnitConnection)
                 With RegistrationUnitCommand
                     .CommandType = CommandType.StoredProcedure
                     ' The timeout is in seconds. A large value lets a long cascading delete in the
@@ -63,6 +64,8 @@ Namespace PELTALINDataAccess
                 ' Close the connection.
                 RegistrationUnitConnection.Close()
                 RegistrationUnitCommand.Dispose()
+                End Using
+                End Using
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
             End Try
@@ -336,6 +339,7 @@ Namespace PELTALINDataAccess
                     Catch ex As Exception
                         tn.Rollback()
                         LogExceptionInFunction(ex, False)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -457,6 +461,7 @@ Namespace PELTALINDataAccess
                                         SampleEventCommand.ExecuteNonQuery()
                                 Catch ex As Exception
                                     bln = False
+                                    Throw
                                 End Try
                             End Using
                             ' All four deletes and the reads before them commit or roll back as
