@@ -94,8 +94,10 @@ Namespace PELTALINDataAccess
                                             ' Select returns every in-memory master row with this
                                             ' GUID. When the local species file has none, the
                                             ' array is empty and the Update below writes nothing.
+                                            ' Rows already sent for an earlier local species of the
+                                            ' same GUID are no longer Unchanged and are left out.
                                             Dim msrows() As DataRow = _dataset.MasterSpecies.Select( _
-                                                "MasterSpecies_Guid = " & GuidToSQL_String(lsRow.LocalSpecies_MasterSpeciesGUID))
+                                                "MasterSpecies_Guid = " & GuidToSQL_String(lsRow.LocalSpecies_MasterSpeciesGUID), Nothing, DataViewRowState.Unchanged)
 
                                             ' The existence check opens its own connection from
                                             ' ConnectionString and does not run under
@@ -110,12 +112,14 @@ Namespace PELTALINDataAccess
                                                 "WHERE MasterSpecies_Guid = '" & lsRow.LocalSpecies_MasterSpeciesGUID.ToString & "'", ConnectionString)
 
                                                 'if the record exists on the SQL database, set the row state to modified.
-                                                'otherwise, don't (and let it default to been_inserted)
+                                                'otherwise, mark it as added so the adapter inserts it
                                                 If CInt(sqlData.Rows(0).Item("RecordCount")) > 0 Then
                                                     ' Marking the row modified makes the adapter write
                                                     ' it as an UPDATE for a species the server already
                                                     ' holds.
                                                     msrow.SetModified()
+                                                Else
+                                                    msrow.SetAdded()
                                                 End If
 
                                             Next
@@ -132,12 +136,13 @@ Namespace PELTALINDataAccess
 
                                 Catch ex As Exception
                                     ' Rollback undoes the trim, the NULL update and every row
-                                    ' written so far as one unit. RejectChanges then drops the
-                                    ' SetModified marks in memory. If Rollback itself throws, the
-                                    ' outer catch handles it.
+                                    ' written so far as one unit. AcceptChanges then drops the
+                                    ' SetModified and SetAdded marks in memory and keeps the rows,
+                                    ' which RejectChanges would remove where added. If Rollback
+                                    ' itself throws, the outer catch handles it.
                                     sqlTransaction.Rollback()
                                     LogExceptionInFunction(ex, False)
-                                    _dataset.MasterSpecies.RejectChanges()
+                                    _dataset.MasterSpecies.AcceptChanges()
                                 End Try
                             End Using
                             sqlConnection.Close()
@@ -409,14 +414,13 @@ Namespace PELTALINDataAccess
                     LU_LifeCycleTableAdapter.Fill(_dataset.LU_LifeCycle)
                     LU_LifeFormTableAdapter.Fill(_dataset.LU_LifeForm)
 
-                    'fill master species with the filtered results
-                    FillMasterSpecies()
-
-                    ' FillMasterSpecies has already run at this point, before LocalSpecies is
-                    ' filled here, so its copy loop worked only from the LocalSpecies rows
-                    ' _dataset held from an earlier load.
                     AuxSpeciesTableAdapter.Fill(_dataset.AuxSpecies, RegistrationUnitGUID)
                     LocalSpeciesTableAdapter.Fill(_dataset.LocalSpecies, RegistrationUnitGUID)
+
+                    'fill master species with the filtered results
+                    ' LocalSpecies is filled above, so the copy loop in FillMasterSpecies works
+                    ' from the LocalSpecies rows of this load.
+                    FillMasterSpecies()
                     SpeciesPickListTableAdapter.Fill(_dataset.SpeciesPickList, RegistrationUnitGUID)
                     MM_LocalSpecies_SpeciesPickListTableAdapter.Fill(_dataset.MM_LocalSpecies_SpeciesPickList, RegistrationUnitGUID)
 
@@ -477,6 +481,8 @@ Namespace PELTALINDataAccess
                 _dataset.FuelConstants_ExpDL.EndInit()
                 _dataset.FuelConstants_FWD.EndInit()
                 _dataset.FuelConstants_Veg.EndInit()
+                _dataset.DataGridViewSettings.EndInit()
+                _dataset.Settings.EndInit()
 
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
