@@ -696,12 +696,12 @@ Partial Public Class PELTALINDataInstance
         Catch ex As Exception
             'catch SQL errors
             Import_Helpers.PrintAllErrs(export)
-            ' The error is logged and not rethrown. The caller gets the export as filled up to the
-            ' failure, with no other signal.
+            ' The error is logged and then rethrown to the caller.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
-        ' Returned on success and failure alike.
+        ' Returned only when the export completed.
         Return export
     End Function
 #End Region

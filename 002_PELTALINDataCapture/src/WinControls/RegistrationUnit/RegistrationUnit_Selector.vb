@@ -302,6 +302,7 @@ Public Class RegistrationUnit_Selector
             MsgBox("Export Complete")
 
         Catch ex As Exception
+            _LoadingList = False
             'Log the exception
             LogExceptionInHandler(ex, False)
         End Try
