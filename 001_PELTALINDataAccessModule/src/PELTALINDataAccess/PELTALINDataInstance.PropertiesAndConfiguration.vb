@@ -270,10 +270,21 @@ Namespace PELTALINDataAccess
 
                         ' Nothing is computed for an event unless the aroma table holds a summary
                         ' row.
-                        If SampleAromaDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
+                        If SampleAromaDataTable IsNot Nothing AndAlso SampleAromaDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
                             ' The sample attribute table must have a row, because a new summary
                             ' row takes its ID from row 0.
                             If SampleComplexityLinkedDataTable.SampleAttributeDataTable.Rows.Count > 0 Then
+
+                                Aroma_Sum = 0
+                                Aroma_Nrated = 0
+                                Flavor_Sum = 0
+                                Flavor_Nrated = 0
+                                AromaASTM_Sum = 0
+                                AromaASTM_Nrated = 0
+                                OtherOdors_Sum = 0
+                                OtherOdors_Nrated = 0
+                                OriginalComplexity_Sum = 0
+                                OriginalComplexity_Nrated = 0
 
                                 'Get the required data from each related table and set sum and nrated values
                                 If SampleAromaDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
@@ -285,22 +296,22 @@ Namespace PELTALINDataAccess
                                     Aroma_Nrated = Convert.ToInt16(SampleAromaDataTable.MethodAttributeDataTable(0).Item("NRated"))
                                 End If
 
-                                If SampleFlavorDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If SampleFlavorDataTable IsNot Nothing AndAlso SampleFlavorDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
                                     Flavor_Sum = Convert.ToDecimal(SampleFlavorDataTable.MethodAttributeDataTable(0).Item("Sum"))
                                     Flavor_Nrated = Convert.ToInt16(SampleFlavorDataTable.MethodAttributeDataTable(0).Item("NRated"))
                                 End If
 
-                                If SampleAromaASTMDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If SampleAromaASTMDataTable IsNot Nothing AndAlso SampleAromaASTMDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
                                     AromaASTM_Sum = Convert.ToDecimal(SampleAromaASTMDataTable.MethodAttributeDataTable(0).Item("Sum"))
                                     AromaASTM_Nrated = Convert.ToInt16(SampleAromaASTMDataTable.MethodAttributeDataTable(0).Item("NRated"))
                                 End If
 
-                                If SampleOtherOdorsDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If SampleOtherOdorsDataTable IsNot Nothing AndAlso SampleOtherOdorsDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
                                     OtherOdors_Sum = Convert.ToDecimal(SampleOtherOdorsDataTable.MethodAttributeDataTable(0).Item("Sum"))
                                     OtherOdors_Nrated = Convert.ToInt16(SampleOtherOdorsDataTable.MethodAttributeDataTable(0).Item("NRated"))
                                 End If
 
-                                If SampleOriginalComplexityDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
+                                If SampleOriginalComplexityDataTable IsNot Nothing AndAlso SampleOriginalComplexityDataTable.MethodAttributeDataTable.Rows.Count > 0 Then
                                     OriginalComplexity_Sum = Convert.ToDecimal(SampleOriginalComplexityDataTable.MethodAttributeDataTable(0).Item("Sum"))
                                     OriginalComplexity_Nrated = Convert.ToInt16(SampleOriginalComplexityDataTable.MethodAttributeDataTable(0).Item("NRated"))
                                 End If
@@ -318,15 +329,18 @@ Namespace PELTALINDataAccess
                                 PT_Sum = US_Sum + OS_Sum
                                 PT_Nrated = US_Nrated + OS_Nrated
 
-                                ' Means are set only when all three counts are above zero, so no
-                                ' division is by zero.
-                                If PT_Nrated > 0 And OS_Nrated > 0 And US_Nrated > 0 Then
+                                ' Each mean is set only when its own count is above zero, so no
+                                ' division is by zero; otherwise it is zero.
+                                PT_Mean = 0
+                                OS_Mean = 0
+                                US_Mean = 0
+                                If PT_Nrated > 0 Then
                                     ' Decimal division: a PT_Sum of 12.5 over a PT_Nrated of 4
                                     ' gives 3.125.
                                     PT_Mean = PT_Sum / PT_Nrated
-                                    OS_Mean = OS_Sum / OS_Nrated
-                                    US_Mean = US_Sum / US_Nrated
                                 End If
+                                If OS_Nrated > 0 Then OS_Mean = OS_Sum / OS_Nrated
+                                If US_Nrated > 0 Then US_Mean = US_Sum / US_Nrated
 
 
                                 Dim SampleComplexityDataRow As DataRow
@@ -487,9 +501,9 @@ Namespace PELTALINDataAccess
             Dim result As Integer = 0
 
             Try
-                Dim con As New SqlConnection(connectionString)
+                Using con As New SqlConnection(connectionString)
                 con.Open()
-                Dim cmd As New SqlCommand("[sp_CreateProcsAndViews]", con)
+                Using cmd As New SqlCommand("[sp_CreateProcsAndViews]", con)
                 cmd.CommandType = Data.CommandType.StoredProcedure
 
                 ' CommandTimeout is in seconds: 6000 allows 100 minutes, against the 30-second
@@ -500,6 +514,8 @@ Namespace PELTALINDataAccess
                 result = CInt(cmd.ExecuteScalar())
                 cmd.Dispose()
                 con.Close()
+                End Using
+                End Using
 
                 Return result
             Catch ex As Exception
@@ -520,12 +536,13 @@ Namespace PELTALINDataAccess
                         Return False
                     End If
                 Else
-                    ' The exception is caught just below, so the function returns False instead of
-                    ' throwing.
+                    ' The exception is caught just below, so the function returns True (treated as
+                    ' in use) instead of throwing.
                     Throw New Exception("Failure to determine the usage of the GUID in the data tables.")
                 End If
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
+                Return True
             End Try
 
         End Function
