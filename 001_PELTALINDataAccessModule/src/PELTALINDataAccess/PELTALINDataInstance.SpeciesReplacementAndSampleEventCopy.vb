@@ -293,6 +293,8 @@ Namespace PELTALINDataAccess
                                 If transConn.State = ConnectionState.Closed Then
                                     transConn.Open()
                                 End If
+                                sampleAttributeDataAdapter.InsertCommand.Connection = conn
+                                sampleAttributeDataAdapter.InsertCommand.Transaction = tran
 
                                 For Each r As DataRow In DestGroupViewTable.Rows
                                     Dim oldID As Integer = CInt(r(SampleDataPrimaryKeyName))
@@ -338,6 +340,8 @@ Namespace PELTALINDataAccess
                                         Next
                                     End If
                                 Next
+                                sampleAttributeDataAdapter.InsertCommand.Transaction = Nothing
+                                sampleAttributeDataAdapter.InsertCommand.Connection = CType(transConn, SqlClient.SqlConnection)
                                 ' Merge followed by AcceptChanges leaves the copies in the
                                 ' destination tables marked as saved, so a later Update does not
                                 ' insert them again.
@@ -352,6 +356,8 @@ Namespace PELTALINDataAccess
                                     If transConn.State = ConnectionState.Closed Then
                                         transConn.Open()
                                     End If
+                                    methodAttributeDataAdapter.InsertCommand.Connection = conn
+                                    methodAttributeDataAdapter.InsertCommand.Transaction = tran
                                     For Each r As DataRow In attributeTable.Rows
                                         r(AttributePrimaryKeyName) = DBNull.Value
                                         If attributeTable.Columns.Contains("IsVerified") Then
@@ -376,6 +382,8 @@ Namespace PELTALINDataAccess
                                             Next
                                         End If
                                     Next
+                                    methodAttributeDataAdapter.InsertCommand.Transaction = Nothing
+                                    methodAttributeDataAdapter.InsertCommand.Connection = CType(transConn, SqlClient.SqlConnection)
                                     destTable.MethodAttributeDataTable.Merge(attributeTable)
                                     destTable.MethodAttributeDataTable.AcceptChanges()
                                 End If
@@ -450,11 +458,12 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             tran.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
-                ' Failures inside the transaction are rolled back and logged without rethrowing,
-                ' so True is still returned. Only failures outside it leave the default False.
+                ' Failures inside the transaction are rolled back, logged and return False.
+                ' Failures outside it leave the default False.
                 Return True
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
