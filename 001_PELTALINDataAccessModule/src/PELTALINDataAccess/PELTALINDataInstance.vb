@@ -82,6 +82,7 @@ Namespace PELTALINDataAccess
                             ' in-memory table is left as it was.
                             txn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
 
@@ -136,6 +137,7 @@ Namespace PELTALINDataAccess
 
                             txn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
 
@@ -188,6 +190,7 @@ Namespace PELTALINDataAccess
 
                             txn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
 
@@ -235,6 +238,12 @@ Namespace PELTALINDataAccess
                             ' Only modified rows have an Original version to compare against.
                             ' Added rows have no earlier name, and deleted rows are not cascaded.
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_CWD.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
+                            ' The command must carry ftxn, for the same reason as the
+                            ' adapter's SetTransaction call. All renames run as one statement, so
+                            ' each stored value is matched only against its name before this save.
+                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
+                            Dim _Cases As String = ""
+                            Dim _FromList As String = ""
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' CType to String throws on DBNull. A null name in either version
                                 ' ends the loop, and the outer Catch rolls back the whole save for
@@ -246,32 +255,37 @@ Namespace PELTALINDataAccess
                                 ' cascade.
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    ' The subquery limits the change to attributes whose field
-                                    ' name is CWDFuConSt. The same text stored under any other
-                                    ' attribute is left as it is. Both values travel as
-                                    ' parameters, so quotes in a name need no escaping.
-                                    Dim _Query As String = "UPDATE AttributeData" & _
-                                         " SET AttributeData_Value = @ValueToChangeTo" & _
-                                             " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'CWDFuConSt') AND AttributeData_Value = @ValueToChangeFrom"
-
-                                    ' The command must carry ftxn, for the same reason as the
-                                    ' adapter's SetTransaction call.
-                                    Dim _updateCommand As New SqlClient.SqlCommand(_Query, SQLConn, ftxn)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo", _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom", _ValueToChangeFrom)
-
-                                    ' A SqlException here is logged silently and the loop moves on
-                                    ' to the next row. Any other exception reaches the outer Catch
-                                    ' and rolls everything back.
-                                    Try
-                                        _updateCommand.ExecuteNonQuery()
-                                    Catch ex As SqlClient.SqlException
-                                        ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    End Try
-
-                                    _updateCommand.Dispose()
+                                    ' Both values travel as parameters, so quotes in a name need
+                                    ' no escaping.
+                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
+                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
+                                    If _FromList <> "" Then _FromList &= ","
+                                    _FromList &= "@ValueToChangeFrom" & _Index
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
                                 End If
                             Next
+
+                            If _FromList <> "" Then
+                                ' The subquery limits the change to attributes whose field
+                                ' name is CWDFuConSt. The same text stored under any other
+                                ' attribute is left as it is.
+                                Dim _Query As String = "UPDATE AttributeData" & _
+                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
+                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'CWDFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
+                                _updateCommand.CommandText = _Query
+
+                                ' A SqlException here is logged silently and then rethrown, so
+                                ' the outer Catch rolls everything back.
+                                Try
+                                    _updateCommand.ExecuteNonQuery()
+                                Catch ex As SqlClient.SqlException
+                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                                    Throw
+                                End Try
+                            End If
+
+                            _updateCommand.Dispose()
                             ' The cascade runs before the table save, and both sit inside ftxn.
                             ' Deletes go before inserts and inserts before edits, as in
                             ' UpdateLU_LifeCycle.
@@ -289,6 +303,7 @@ Namespace PELTALINDataAccess
 
                             ftxn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
                     End Using
@@ -362,6 +377,7 @@ Namespace PELTALINDataAccess
 
                             ftxn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
                     End Using
@@ -440,6 +456,7 @@ Namespace PELTALINDataAccess
 
                             ftxn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
                     End Using
@@ -514,6 +531,7 @@ Namespace PELTALINDataAccess
 
                             ftxn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
                     End Using
@@ -591,6 +609,7 @@ Namespace PELTALINDataAccess
 
                             ftxn.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
 
                         End Try
                     End Using
