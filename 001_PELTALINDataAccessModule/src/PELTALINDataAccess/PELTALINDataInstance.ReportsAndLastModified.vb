@@ -147,7 +147,7 @@ Partial Public Class PELTALINDataInstance
 
                 For Each row As DataRow In dtUpdatedPlotReport.Rows
                     Dim SampleEventGuId As String = row("SampleEvent_GUID").ToString
-                    Dim methodGuidString As String = row("Method_GUID")
+                    Dim methodGuidString As String = row("Method_GUID").ToString
 
                     If String.IsNullOrEmpty(methodGuidString) = False Then
                         Dim methodSampleTableName As String = GetDataBaseSampleTableName(methodGuidString)
@@ -190,8 +190,8 @@ Partial Public Class PELTALINDataInstance
             ' fails after the delete, the table is left empty and False is returned.
             Dim qry As String = "Delete from [dbo].[Last_Modified_Date]"
             ' Single quotes are doubled so machine or user names containing an apostrophe stay
-            ' inside their string literals. The date uses the current culture's ToString format.
-            Dim qry2 As String = "Insert into [dbo].[Last_Modified_Date] (Last_Edit_Date, Machine_Name, User_Name) VALUES ('" + dtEDit.ToString + "', '" + comp.Replace("'", "''") + "', '" + usr.Replace("'", "''") + "')"
+            ' inside their string literals. The date uses the culture-independent sortable format.
+            Dim qry2 As String = "Insert into [dbo].[Last_Modified_Date] (Last_Edit_Date, Machine_Name, User_Name) VALUES ('" + dtEDit.ToString("s", System.Globalization.CultureInfo.InvariantCulture) + "', '" + comp.Replace("'", "''") + "', '" + usr.Replace("'", "''") + "')"
             ExecuteSQLAgainstDatabase(qry, Me.ConnectionString)
 
             ExecuteSQLAgainstDatabase(qry2, Me.ConnectionString)
