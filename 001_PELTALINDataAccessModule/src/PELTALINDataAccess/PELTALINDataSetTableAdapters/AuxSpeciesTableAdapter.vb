@@ -13,8 +13,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
         Inherits Global.System.ComponentModel.Component
         
         ''' <summary>
-        ''' The adapter and the command collection are normally created through their properties.
-        ''' SetTransaction reads these fields directly.
+        ''' The adapter and the command collection are created through their properties.
         ''' </summary>
         Private WithEvents _adapter As Global.System.Data.SqlClient.SqlDataAdapter
         
@@ -26,9 +25,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
         
         ''' <summary>
         ''' Attaches one transaction to every command, so that Fill, GetData, the Update overloads,
-        ''' Insert and Delete all run inside it. This method reads the backing fields rather than
-        ''' the lazy properties. The adapter, the command collection and the connection must
-        ''' therefore already exist. The connection must also be open and be the one the transaction
+        ''' Insert and Delete all run inside it. The adapter and the command collection are built
+        ''' here if they do not exist yet. The connection must be open and be the one the transaction
         ''' was started on, because SqlClient refuses to run a command whose transaction belongs to
         ''' another connection.
         ''' </summary>
@@ -41,8 +39,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 ' transaction is attached. If the transaction is rolled back, the same changes can
                 ' be submitted again from the same rows. The caller must call AcceptChanges itself
                 ' after the commit, or the next Update sends the same changes a second time.
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each item In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each item In Me.CommandCollection
                     If (item IsNot Nothing) Then
                         item.Transaction = inTransaction
                     End If
@@ -60,10 +58,11 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                     Me._adapter.SelectCommand.Transaction = inTransaction
                 End If
             Catch ex As Exception
-                ' Any exception from this method ends here, including the closed-connection check
-                ' above. It is logged and not rethrown. Commands reached before the failure keep
+                ' Any exception from this method is caught here, including the closed-connection
+                ' check above. It is logged and then rethrown. Commands reached before the failure keep
                 ' the new transaction, and the others keep the one they had.
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
