@@ -33,8 +33,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each command As SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each command As SqlClient.SqlCommand In Me.CommandCollection
                     If command Is Nothing = False Then
                         command.Transaction = inTransaction
                     End If
@@ -54,6 +54,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
