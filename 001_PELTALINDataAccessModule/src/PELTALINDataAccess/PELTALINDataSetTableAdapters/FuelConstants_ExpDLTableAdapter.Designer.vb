@@ -28,9 +28,9 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If _connection.State <> ConnectionState.Open Then
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 Else
-                    Me._adapter.AcceptChangesDuringUpdate = False
+                    Me.Adapter.AcceptChangesDuringUpdate = False
                     Dim command As SqlClient.SqlCommand
-                    For Each command In _commandCollection
+                    For Each command In Me.CommandCollection
                         If (command IsNot Nothing) Then
                             command.Transaction = inTransaction
                         End If
@@ -51,6 +51,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Exception
                 Call ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
