@@ -29,8 +29,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If Me._connection.State <> ConnectionState.Open Then
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each _command As SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each _command As SqlClient.SqlCommand In Me.CommandCollection
                     If _command IsNot Nothing Then _command.Transaction = inTransaction
                 Next
                 If Not (Me._adapter.InsertCommand Is Nothing) Then Me._adapter.InsertCommand.Transaction = inTransaction
@@ -39,6 +39,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If Not (Me._adapter.SelectCommand Is Nothing) Then Me._adapter.SelectCommand.Transaction = inTransaction
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
