@@ -29,8 +29,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each com As SqlClient.SqlCommand In _commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each com As SqlClient.SqlCommand In Me.CommandCollection
                     If com IsNot Nothing Then
                         com.Transaction = inTransaction
                     End If
@@ -49,6 +49,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
