@@ -31,8 +31,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If (Me._connection.State <> ConnectionState.Open) Then
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each command As SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each command As SqlCommand In Me.CommandCollection
                     If (Not (command) Is Nothing) Then
                         command.Transaction = inTransaction
                     End If
@@ -51,6 +51,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
