@@ -27,8 +27,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If Not (_connection.State = ConnectionState.Open) Then
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                _adapter.AcceptChangesDuringUpdate = False
-                For Each c As System.Data.SqlClient.SqlCommand In _commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each c As System.Data.SqlClient.SqlCommand In Me.CommandCollection
                     If c IsNot Nothing Then
                         c.Transaction = inTransaction
                     End If
@@ -47,6 +47,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
