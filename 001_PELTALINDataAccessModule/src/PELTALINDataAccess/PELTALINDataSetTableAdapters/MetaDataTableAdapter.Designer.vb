@@ -32,9 +32,9 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
 
                 'must manually disallow accepting changes during update
-                _adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
                 'set the transaction on all commands
-                For Each command As SqlClient.SqlCommand In _commandCollection
+                For Each command As SqlClient.SqlCommand In Me.CommandCollection
                     If Not (command Is Nothing) Then
                         command.Transaction = inTransaction
                     End If
@@ -56,6 +56,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
 
                 ' Log Exception
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
 
             End Try
         End Sub
