@@ -37,8 +37,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If Not (Me._connection.State = Global.System.Data.ConnectionState.Open) Then
                     Throw New Global.System.ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each command As Global.System.Data.SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each command As Global.System.Data.SqlClient.SqlCommand In Me.CommandCollection
                     If command IsNot Nothing Then
                         command.Transaction = inTransaction
                     End If
@@ -57,6 +57,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Global.System.Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
