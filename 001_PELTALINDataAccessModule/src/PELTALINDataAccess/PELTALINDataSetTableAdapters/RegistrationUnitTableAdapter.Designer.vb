@@ -28,8 +28,8 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 If Not (Me._connection.State = Global.System.Data.ConnectionState.Open) Then
                     Throw New Global.System.ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                Me._adapter.AcceptChangesDuringUpdate = false
-                For Each command As Global.System.Data.SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = false
+                For Each command As Global.System.Data.SqlClient.SqlCommand In Me.CommandCollection
                     If (Not (command) Is Nothing) Then
                         command.Transaction = inTransaction
                     End If
@@ -48,6 +48,7 @@ Namespace PELTALINDataAccess.PELTALINDataSetTableAdapters
                 End If
             Catch ex As Global.System.Exception
                 Global.PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, false)
+                Throw
             End Try
         End Sub
         
