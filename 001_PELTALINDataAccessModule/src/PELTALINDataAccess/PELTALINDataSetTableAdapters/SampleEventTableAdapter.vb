@@ -8,8 +8,8 @@ Partial Public Class SampleEventTableAdapter
             If (Me._connection.State = ConnectionState.Open) Then
                 ' Rows keep their pending changes after Update, so a rolled-back transaction does
                 ' not leave them marked as saved.
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each m As SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each m As SqlClient.SqlCommand In Me.CommandCollection
                     If (Not (m) Is Nothing) Then
                         m.Transaction = inTransaction
                     End If
@@ -27,12 +27,13 @@ Partial Public Class SampleEventTableAdapter
                     Me._adapter.SelectCommand.Transaction = inTransaction
                 End If
             Else
-                ' This is caught below and only logged, so the commands keep their previous
-                ' transaction.
+                ' This is logged below and passed on to the caller, and the commands keep their
+                ' previous transaction.
                 Throw New System.ArgumentException("Cannot use a transaction on a closed connection.")
             End If
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 End Class
