@@ -19,6 +19,7 @@ Namespace PELTALINDataAccess
         '''<param name="RegistrationUnit">The unit to be filled</param>
         Private Sub FillDataset(ByVal RegistrationUnit As PELTALINDataSet.RegistrationUnitRow)
             Try
+                Try
                 ' One connection serves every adapter below, and the Using block disposes it even
                 ' when a fill throws.
                 Using con As New SqlCeConnection(_databaseInformation.ConnectionString)
@@ -130,8 +131,9 @@ Namespace PELTALINDataAccess
                     con.Close()
                 End Using
 
-                ' These calls are reached only when every fill succeeded. An exception jumps
-                ' straight to the Catch and skips all of them.
+                Finally
+                ' These calls run whether or not every fill succeeded, before an exception
+                ' reaches the Catch.
                 _dataset.Schema_Version.EndInit()
                 _dataset.LU_LifeCycle.EndInit()
                 _dataset.LU_LifeForm.EndInit()
@@ -158,6 +160,7 @@ Namespace PELTALINDataAccess
                 _dataset.MasterSpecies_LastModified.EndInit()
                 _dataset.DataGridViewSettings.EndInit()
                 _dataset.Settings.EndInit()
+                End Try
 
             Catch ex As Exception
                 ' Errors are logged and not rethrown, so a caller is left with whatever tables
@@ -369,6 +372,7 @@ Namespace PELTALINDataAccess
                             ' already written. The error is logged and not rethrown.
                             trans.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -433,6 +437,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             trans.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex)
+                            Return False
                         End Try
                     End Using
                 End Using
