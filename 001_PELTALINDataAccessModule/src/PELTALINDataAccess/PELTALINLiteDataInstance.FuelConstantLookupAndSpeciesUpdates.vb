@@ -24,6 +24,7 @@ Partial Public Class PELTALINLiteDataInstance
                     ' call. Otherwise they would run outside the unit that is committed or rolled
                     ' back.
                     SqlCeTools.SetAdapterTransactions(_FuelConstantsExpDL_Adapter, _transaction)
+                    _FuelConstantsExpDL_Adapter.AcceptChangesDuringUpdate = False
 
                     Try
                         Dim dr As DataRow()
@@ -93,12 +94,13 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
-            ' This Return is also reached after the inner catch has rolled back. Only an exception
-            ' outside it, such as failing to open the connection, falls through to the default
-            ' False.
+            ' This Return is reached only after a commit. A rolled-back save returns False from
+            ' the inner catch, and an exception outside it, such as failing to open the
+            ' connection, falls through to the default False.
             Return True
         Catch ex As Exception
             LogExceptionInFunction(ex)
@@ -485,6 +487,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
                 _conn.Close()
@@ -548,6 +551,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
