@@ -42,15 +42,17 @@ Namespace PELTALINDataAccess
                             ' earlier rows are removed before any new ones are inserted.
                             da_MM_MonitoringStatus_SampleEvent.Update(_dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             da_MM_MonitoringStatus_SampleEvent.Update(_dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.Added))
-                            Try
-                                ' A concurrency conflict here is logged without interrupting the
-                                ' save, so the deletes and inserts above still commit.
-                                da_MM_MonitoringStatus_SampleEvent.Update(_dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
-                            Catch ex1 As DBConcurrencyException
-                                ' Rows that hit the conflict are also marked Unchanged by
-                                ' AcceptChanges below, so a later call does not send them again.
-                                LogSilentExceptionInFunction(ex1, False)
-                            End Try
+                            For Each modifiedRow As DataRow In _dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
+                                Try
+                                    ' A concurrency conflict here is logged without interrupting the
+                                    ' save, so the deletes and inserts above still commit.
+                                    da_MM_MonitoringStatus_SampleEvent.Update(New DataRow() {modifiedRow})
+                                Catch ex1 As DBConcurrencyException
+                                    ' Rows that hit the conflict are also marked Unchanged by
+                                    ' AcceptChanges below, so a later call does not send them again.
+                                    LogSilentExceptionInFunction(ex1, False)
+                                End Try
+                            Next
                             'Save successful, accept changes
                             tx.Commit(CommitMode.Immediate)
                             ' AcceptChanges runs only after a successful commit. After a rollback
@@ -58,15 +60,16 @@ Namespace PELTALINDataAccess
                             _dataset.MM_MonitoringStatus_SampleEvent.AcceptChanges()
 
                         Catch ex As Exception
-                            ' The error is rolled back and logged here, not rethrown, so execution
-                            ' still reaches the Return below.
+                            ' The error is rolled back and logged here, not rethrown, and False
+                            ' is returned.
                             tx.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
 
-                ' True is returned even when the inner block rolled back. False comes back only
+                ' True is returned only when the inner block committed. False also comes back
                 ' when the outer catch runs, because the function then ends without a Return.
                 Return True
 
@@ -121,6 +124,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             tx.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -394,14 +398,15 @@ Namespace PELTALINDataAccess
                 'Copy monitoring status associations to the modidified setup macroplot sampleevent
                 If setupComplete Then
 
-                    ' Created once, outside the sample event loop, so each target status receives
-                    ' a new link for at most one sample event during this call.
-                    monitoringStatus_GUIDs = New List(Of Guid)
                     ' Every live sample event of the macroplot is relinked, not only the one where
                     ' the match was found.
                     For Each SampleEvent As PELTALINDataSet.SampleEventRow In sampleEventRows
 
                         If SampleEvent.RowState <> DataRowState.Deleted AndAlso SampleEvent.RowState <> DataRowState.Detached Then
+
+                            ' Created for each sample event, so each target status receives at
+                            ' most one new link per sample event during this call.
+                            monitoringStatus_GUIDs = New List(Of Guid)
 
                             'Delete associations for the modified setup monitoring statuses / modified setup macroplot sampleevent
                             For Each monitoringStatusRow As PELTALINDataSet.MonitoringStatusRow In monitoringStatusRows
