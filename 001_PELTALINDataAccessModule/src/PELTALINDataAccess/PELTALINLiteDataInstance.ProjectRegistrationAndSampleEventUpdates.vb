@@ -101,7 +101,7 @@ Namespace PELTALINDataAccess
                             ' affects no rows. ex.Row is the row that failed, and its first column
                             ' goes into the message shown to the user before rollback.
                             Dim lMessage As String = "Concurrency violation" + vbCrLf
-                            lMessage += CStr(ex.Row(0))
+                            lMessage += If(ex.Row.RowState = DataRowState.Deleted, ex.Row(0, DataRowVersion.Original), ex.Row(0)).ToString
                             MsgBox(lMessage)
                             lTransaction.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
@@ -151,6 +151,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             lCeTransaction.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -269,7 +270,7 @@ Namespace PELTALINDataAccess
                                 ' through MM_ProjectUnit_MacroPlot. Attribute rows go first
                                 ' because they are located through the sample rows deleted next.
                                 lCommand.CommandText = "DELETE FROM " & lAttributeTable & " WHERE " & _
-                                AttributeSampleForeignKeyName & " IN (SELECT " & AttributeSampleForeignKeyName & " FROM " & _
+                                AttributeSampleForeignKeyName & " IN (SELECT " & SampleDataPrimaryKeyName & " FROM " & _
                                 lSampleTable & " WHERE SampleData_SampleEvent_GUID IN (SELECT SampleEvent_GUID FROM " & _
                                 "SampleEvent WHERE SampleEvent_Plot_GUID IN (SELECT MacroPlot_GUID FROM " & _
                                 "MacroPlot WHERE MacroPlot_RegistrationUnit_GUID = @RegistrationUnit_GUID) OR SampleEvent_Plot_GUID IN " & _
@@ -447,6 +448,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             lTransaction.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
 
