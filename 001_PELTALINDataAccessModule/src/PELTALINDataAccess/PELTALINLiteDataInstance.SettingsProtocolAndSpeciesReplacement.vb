@@ -569,10 +569,11 @@ Namespace PELTALINDataAccess
                         ' instead of deferring it.
                         transaction.Commit(CommitMode.Immediate)
                     Catch ex As Exception
-                        ' Any failure rolls back, is logged and is not rethrown, so the caller
-                        ' gets no signal that nothing was copied.
+                        ' Any failure rolls back, is logged and is rethrown, so the caller
+                        ' learns that nothing was copied.
                         transaction.Rollback()
                         LogExceptionInFunction(ex, False)
+                        Throw
 
                     End Try
 

@@ -837,7 +837,12 @@ Public Class SampleEvents_Builder
         'save any changes to the current sample event
         If Me.Save_Changes = True Then
             'save all the previous data and return back the new data.
-            My.Application.CurrentPELTALINDataInstance.CopyPreviousSampleEventData(prevSampleEvent, Me._SampleEventRow, My.Application.gbl_AuditingEnabled, Nothing)
+            Try
+                My.Application.CurrentPELTALINDataInstance.CopyPreviousSampleEventData(prevSampleEvent, Me._SampleEventRow, My.Application.gbl_AuditingEnabled, Nothing)
+            Catch ex As Exception
+                PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
+                Return
+            End Try
 
             'merge the data since we created a new data element.
             ' Refresh the data instance
