@@ -32,10 +32,7 @@ Namespace PELTALINDataAccess
                 Using Conn As New SqlCeConnection(ConnectionString)
                     Conn.Open()
                     Dim sqlCommand As New SqlCeCommand(SQL, Conn)
-                    If sqlCommand.ExecuteNonQuery() > 0 Then
-                        ' Something went wrong.
-                        Return False
-                    End If
+                    sqlCommand.ExecuteNonQuery()
 
                     Return True
                 End Using
@@ -123,6 +120,7 @@ Namespace PELTALINDataAccess
                             ' does not rethrow.
                             tnx.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -136,7 +134,8 @@ Namespace PELTALINDataAccess
         Private Shared Function GetBatchNum(ByVal start_number As Integer?, ByVal increment_by As Integer?, i As Integer) As String
             Dim val As String = "00"
             Dim nextNumber As Integer? = start_number + (i * increment_by)
-            Return Right(val & nextNumber, 3)
+            Dim padded As String = val & nextNumber
+            Return Right(padded, Math.Max(3, padded.Length - val.Length))
         End Function
         Public Function CreateMacroPlotBatch(registrationUnit_GUID As Guid?,
                                              projectUnit_GUID As Guid?,
