@@ -83,16 +83,19 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                                     If Not localspeciesrow.IsLocalSpecies_MasterSpeciesGUIDNull Then
                                         Dim dr() As DataRow = _dataset.MasterSpecies.Select("MasterSpecies_Guid = " & guidtosql_string(localspeciesrow.LocalSpecies_MasterSpeciesGUID))
                                         For Each mcrow As DataRow In dr
-                                            ' This count runs on its own connection from
-                                            ' ConnectionString(), not on localdb inside the open
+                                            ' This count runs on localdb inside the open
                                             ' transaction.
-                                            Dim mscdatatable As DataTable = ExecuteSQLAgainstDatabaseGetDataTable("SELECT COUNT(*) AS RecordCount FROM MasterSpecies WHERE MasterSpecies_Guid = '" & localspeciesrow.LocalSpecies_MasterSpeciesGUID.ToString & "'", ConnectionString())
+                                            Dim recordCount As Integer
+                                            Using countCommand As New SqlCeCommand("SELECT COUNT(*) FROM MasterSpecies WHERE MasterSpecies_Guid = @guid", localdb, sqlceTransaction)
+                                                countCommand.Parameters.Add(New SqlCeParameter("@guid", localspeciesrow.LocalSpecies_MasterSpeciesGUID))
+                                                recordCount = Convert.ToInt32(countCommand.ExecuteScalar())
+                                            End Using
 
                                             ' Rows fresh from Fill are Unchanged, and Update skips
                                             ' them. Marking a row Modified makes Update write it
                                             ' as an UPDATE. Species whose GUID the local database
                                             ' lacks stay Unchanged, so they are never inserted.
-                                            If DirectCast(mscdatatable.Rows(0)("RecordCount"), Integer) > 0 Then
+                                            If recordCount > 0 Then
                                                 mcrow.SetModified()
                                             End If
                                         Next
@@ -180,8 +183,8 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
         Dim all_Nrated As Int16 = 0
         Dim all_mean As New Decimal
 
-        ' The sums and counts are declared outside the loop. A method with no row for an event
-        ' keeps the value from the previous event.
+        ' The sums and counts are declared outside the loop. They are reset to zero for each
+        ' event, so a method with no row for an event adds nothing.
         Try
             'Step through events adding up totals
             For Each sampleeventrow As PELTALINDataSet.SampleEventRow In Me.DataSet.SampleEvent.Rows
@@ -200,32 +203,34 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                     sampleeventDataTableTableAdapter = DataTableFactory.GetDataTableTableAdapter(ProtocolDataInstance, Method107, sampleeventrow, Me)
                     ' These keys repeat the GUIDs looked up above in upper case. Guid parsing
                     ' ignores case, so the values are equal.
-                    sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("D5A6E0FB-E2BF-4227-99F2-B90C34B27AF3"), Method102DataTableTableAdapter)
-                    sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("7817CE6D-5D54-42B6-BA36-AA15561D34D4"), Method103DataTableTableAdapter)
-                    sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("12A0B964-B2C4-4A35-95B3-9246A16B4CFA"), Method104DataTableTableAdapter)
-                    sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("389A6356-5149-4295-8F08-33D42BF878CA"), Method105DataTableTableAdapter)
-                    sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("DBBB2B8B-B74D-4DB3-AF45-D78A3487F392"), Method106DataTableTableAdapter)
+                    If Method102DataTableTableAdapter IsNot Nothing Then sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("D5A6E0FB-E2BF-4227-99F2-B90C34B27AF3"), Method102DataTableTableAdapter)
+                    If Method103DataTableTableAdapter IsNot Nothing Then sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("7817CE6D-5D54-42B6-BA36-AA15561D34D4"), Method103DataTableTableAdapter)
+                    If Method104DataTableTableAdapter IsNot Nothing Then sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("12A0B964-B2C4-4A35-95B3-9246A16B4CFA"), Method104DataTableTableAdapter)
+                    If Method105DataTableTableAdapter IsNot Nothing Then sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("389A6356-5149-4295-8F08-33D42BF878CA"), Method105DataTableTableAdapter)
+                    If Method106DataTableTableAdapter IsNot Nothing Then sampleeventDataTableTableAdapter.AddRelatedDataTableTableAdapter(New Guid("DBBB2B8B-B74D-4DB3-AF45-D78A3487F392"), Method106DataTableTableAdapter)
 
-                    If Method102DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                    If Method102DataTableTableAdapter IsNot Nothing AndAlso Method102DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                         If sampleeventDataTableTableAdapter.SampleAttributeDataTable.Rows.Count > 0 Then
+                            mi_sum = 0 : mi_nrated = 0 : mo_sum = 0 : mo_nrated = 0 : mt_sum = 0 : mt_nrated = 0
+                            ni_sum = 0 : ni_nrated = 0 : nm_sum = 0 : nm_nrated = 0
                             If Method102DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                                 mi_sum = Convert.ToDecimal(Method102DataTableTableAdapter.MethodAttributeDataTable(0)("Sum"))
                                 mi_nrated = Convert.ToInt16(Method102DataTableTableAdapter.MethodAttributeDataTable(0)("NRated"))
                             End If
-                            If Method103DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                            If Method103DataTableTableAdapter IsNot Nothing AndAlso Method103DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                                 mo_sum = Convert.ToDecimal(Method103DataTableTableAdapter.MethodAttributeDataTable(0)("Sum"))
                                 mo_nrated = Convert.ToInt16(Method103DataTableTableAdapter.MethodAttributeDataTable(0)("NRated"))
                             End If
-                            If Method104DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                            If Method104DataTableTableAdapter IsNot Nothing AndAlso Method104DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                                 mt_sum = Convert.ToDecimal(Method104DataTableTableAdapter.MethodAttributeDataTable(0)("Sum"))
                                 mt_nrated = Convert.ToInt16(Method104DataTableTableAdapter.MethodAttributeDataTable(0)("NRated"))
                             End If
-                            If Method105DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                            If Method105DataTableTableAdapter IsNot Nothing AndAlso Method105DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                                 ni_sum = Convert.ToDecimal(Method105DataTableTableAdapter.MethodAttributeDataTable(0)("Sum"))
                                 ni_nrated = Convert.ToInt16(Method105DataTableTableAdapter.MethodAttributeDataTable(0)("NRated"))
                             End If
 
-                            If Method106DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                            If Method106DataTableTableAdapter IsNot Nothing AndAlso Method106DataTableTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                                 nm_sum = Convert.ToDecimal(Method106DataTableTableAdapter.MethodAttributeDataTable(0)("Sum"))
                                 nm_nrated = Convert.ToInt16(Method106DataTableTableAdapter.MethodAttributeDataTable(0)("NRated"))
                             End If
@@ -241,14 +246,11 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                             allsum = mi_plus_nm_sum + f_plus_nm_sum
                             all_Nrated = mi_plus_nm_nurated + f_plus_nm_nrated
 
-                            ' Decimal division by zero throws, so all three means are computed
-                            ' only when every group has a rated item. Otherwise each mean keeps
-                            ' its earlier value, which is zero for the first event.
-                            If all_Nrated > 0 And f_plus_nm_nrated > 0 And mi_plus_nm_nurated > 0 Then
-                                all_mean = allsum / all_Nrated
-                                f_mean = f_plus_nm_sum / f_plus_nm_nrated
-                                mi_mean = mi_plus_nm_sum / mi_plus_nm_nurated
-                            End If
+                            ' Decimal division by zero throws, so each mean is computed only
+                            ' when its group has a rated item. Otherwise that mean is zero.
+                            If all_Nrated > 0 Then all_mean = allsum / all_Nrated Else all_mean = 0
+                            If f_plus_nm_nrated > 0 Then f_mean = f_plus_nm_sum / f_plus_nm_nrated Else f_mean = 0
+                            If mi_plus_nm_nurated > 0 Then mi_mean = mi_plus_nm_sum / mi_plus_nm_nurated Else mi_mean = 0
 
                             Dim datarow As DataRow
                             ' An event that already has an attribute row is edited in place.
@@ -359,8 +361,8 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
             Using sceConnection As New SqlCeConnection(ConnectionString)
                 sceConnection.Open()
 
-                ' One transaction covers every table. A failure rolls back all replacements, but
-                ' the returned count still includes the rows counted before it.
+                ' One transaction covers every table. A failure rolls back all replacements, and
+                ' the returned count is then zero.
                 Using sceTransaction As SqlCeTransaction = sceConnection.BeginTransaction()
                     Try
                         For Each drv As DataRowView In methodAttrView
@@ -392,6 +394,7 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                         sceTransaction.Commit(CommitMode.Immediate)
                     Catch ex As Exception
                         sceTransaction.Rollback()
+                        rowsReplace = 0
                         ExceptionHandling.LogExceptionInFunction(ex, False)
                     End Try
                 End Using
