@@ -22,9 +22,11 @@ namespace System.DirectoryServices.AccountManagement
         public void Dispose() { }
     }
 
-    public abstract class Principal
+    public abstract class Principal : IDisposable
     {
         public string Name { get; set; }
+
+        public void Dispose() { }
     }
 
     public class GroupPrincipal : Principal

@@ -51,6 +51,9 @@ Namespace PELTALINDataAccess
                 
                 ' Let's first look if the user has rights at the server level
                 Dim dt As DataTable = DatabaseTools.ExecuteSQLAgainstDatabaseGetDataTable("exec sp_helpsrvrolemember 'sysadmin'", SqlConnStrBuilder.ConnectionString)
+                If dt Is Nothing Then
+                    Return UserAccessLevel.unauthorized
+                End If
 
                 For Each DataRow As DataRow In dt.Rows
                     If Not DataRow.IsNull("MemberName") Then
@@ -73,26 +76,29 @@ Namespace PELTALINDataAccess
                 If domain <> String.Empty AndAlso shortname <> String.Empty Then
 
                     Dim searchResultCollection As New List(Of GroupPrincipal)
-                    Dim objectPrincipalContext As New PrincipalContext(ContextType.Domain)
-                    ' The lookup uses only the short name in the machine's current domain. The
-                    ' domain part of UserName is used only to prefix the group names below.
-                    Dim user As UserPrincipal = UserPrincipal.FindByIdentity(objectPrincipalContext, shortname)
+                    Using objectPrincipalContext As New PrincipalContext(ContextType.Domain)
+                        ' The lookup uses only the short name in the machine's current domain. The
+                        ' domain part of UserName is used only to prefix the group names below.
+                        Using user As UserPrincipal = UserPrincipal.FindByIdentity(objectPrincipalContext, shortname)
 
-                    If user IsNot Nothing Then
+                            If user IsNot Nothing Then
 
-                        'get the groups the user is in
-                        Dim result = user.GetAuthorizationGroups
+                                'get the groups the user is in
+                                Using result = user.GetAuthorizationGroups
 
-                        For Each authPrincipal As Principal In result
-                            If TypeOf authPrincipal Is GroupPrincipal Then
-                                Dim authGroup As GroupPrincipal = CType(authPrincipal, GroupPrincipal)
-                                ' Groups are stored as "DOMAIN\Group" so they can be compared with
-                                ' sysadmin member names and passed to sp_helpuser. The user's own
-                                ' domain is used even when a group lives in another domain.
-                                groupList.Add(domain & "\" & authGroup.Name)
+                                    For Each authPrincipal As Principal In result
+                                        If TypeOf authPrincipal Is GroupPrincipal Then
+                                            Dim authGroup As GroupPrincipal = CType(authPrincipal, GroupPrincipal)
+                                            ' Groups are stored as "DOMAIN\Group" so they can be compared with
+                                            ' sysadmin member names and passed to sp_helpuser. The user's own
+                                            ' domain is used even when a group lives in another domain.
+                                            groupList.Add(domain & "\" & authGroup.Name)
+                                        End If
+                                    Next
+                                End Using
                             End If
-                        Next
-                    End If
+                        End Using
+                    End Using
 
                 End If
 
@@ -179,9 +185,9 @@ Namespace PELTALINDataAccess
                                 roleLevels.Add(UserAccessLevel.dbOwner)
                             Case "db_manager"
                                 roleLevels.Add(UserAccessLevel.dbOwner)
-                            Case "db_writer"
+                            Case "db_writer", "db_datawriter"
                                 roleLevels.Add(UserAccessLevel.dbWriter)
-                            Case "db_reader"
+                            Case "db_reader", "db_datareader"
                                 roleLevels.Add(UserAccessLevel.dbReader)
                         End Select
                     Next
