@@ -52,7 +52,7 @@ Namespace PELTALINDataAccess
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
                 If conn.TableExists("Schema_Version") = True Then
-                    Dim comm As New SqlCeCommand("SELECT * FROM Schema_Version", conn)
+                    Using comm As New SqlCeCommand("SELECT * FROM Schema_Version", conn)
                     comm.CommandType = CommandType.Text
                     Dim reader As SqlCeDataReader = comm.ExecuteReader
                     Dim dTable As New DataTable
@@ -72,6 +72,7 @@ Namespace PELTALINDataAccess
                             _schemaVersion = "Null"
                         End If
                     End If
+                    End Using
                 End If
             Catch exc As Exception
                 LogExceptionInFunction(exc, False)
@@ -85,7 +86,7 @@ Namespace PELTALINDataAccess
                 Using conn As New SqlCeConnection(ConnectionString)
                     conn.Open()
                     If conn.TableExists("Last_Modified_Date") = True Then
-                        Dim comm As New SqlCeCommand("SELECT * FROM Last_Modified_Date", conn)
+                        Using comm As New SqlCeCommand("SELECT * FROM Last_Modified_Date", conn)
                         comm.CommandType = CommandType.Text
                         Dim reader As SqlCeDataReader = comm.ExecuteReader
                         Dim dTable As New DataTable
@@ -98,6 +99,7 @@ Namespace PELTALINDataAccess
                         Else
                             _lastModifiedDate = Date.MinValue
                         End If
+                        End Using
                     End If
                 End Using
             Catch exc As Exception
@@ -141,7 +143,7 @@ Namespace PELTALINDataAccess
             LogWarning(ScriptsDirectory & vbCrLf & ServerName & " " & DatabaseName & " " & UserID & "  " & Chr(34) _
                        & directory & "\" & filename & Chr(34))
             Dim DBDocumentInfo As New System.IO.FileInfo(IO.Path.Combine(directory, filename))
-            Dim temp As String = DBDocumentInfo.OpenText.ReadToEnd
+            Dim temp As String = IO.File.ReadAllText(DBDocumentInfo.FullName)
             ' Splits only on lines holding nothing but GO (case-sensitive) with surrounding
             ' whitespace, because SQL Server Compact runs one statement per command. Batches that
             ' are empty or only whitespace are skipped below.
