@@ -81,6 +81,10 @@ Namespace PELTALINDataAccess
           _compatibility_level = DatabaseRow.Item("compatibility_level")
         End If
 
+        If DatabaseRow.Table.Columns.Contains("dbid") AndAlso Not IsDBNull(DatabaseRow.Item("dbid")) Then
+          _dbId = DatabaseRow.Item("dbid").ToString()
+        End If
+
       Catch ex As Exception
         LogExceptionInFormNew(ex, False)
       End Try
@@ -119,13 +123,13 @@ Namespace PELTALINDataAccess
           End Using
         End Using
 
+        ' Set even when the query finds no row, so the lookup is not repeated. The setter
+        ' then takes the insert path, because _auditingEnabled is still Nothing. A failed query
+        ' leaves it unset.
+        _auditingEnabledSet = True
       Catch ex As Exception
         LogExceptionInFunction(ex, False)
       End Try
-
-      ' Set even when the query fails or finds no row, so the lookup is not repeated. The setter
-      ' then takes the insert path, because _auditingEnabled is still Nothing.
-      _auditingEnabledSet = True
     End Sub
 
     Private Sub UpdateAuditLogEnabled(ByRef value As Boolean)
@@ -142,6 +146,7 @@ Namespace PELTALINDataAccess
         End Using
       Catch ex As Exception
         LogExceptionInFunction(ex, False)
+        Throw
       End Try
     End Sub
 
@@ -157,6 +162,7 @@ Namespace PELTALINDataAccess
         End Using
       Catch ex As Exception
         LogExceptionInFunction(ex, False)
+        Throw
       End Try
     End Sub
 
@@ -325,19 +331,22 @@ Namespace PELTALINDataAccess
           back = UserID.Substring(index + 1, UserID.Length - index - 1)
         End If
         If front <> String.Empty AndAlso back <> String.Empty Then
-          Dim ctx As New PrincipalContext(ContextType.Domain)
-          Dim user As UserPrincipal = UserPrincipal.FindByIdentity(ctx, back)
-          If user IsNot Nothing Then
-            Dim groups1 As PrincipalSearchResult(Of Principal) = user.GetAuthorizationGroups
-            For Each p As Principal In groups1
-              If TypeOf p Is GroupPrincipal Then
-                Dim gp As GroupPrincipal = p
-                ' Each group name is given the user's own domain prefix. This matches the
-                ' DOMAIN\name form in which sp_helpsrvrolemember lists Windows logins.
-                groupnames_windows.Add(front & "\" & gp.Name)
+          Using ctx As New PrincipalContext(ContextType.Domain)
+            Using user As UserPrincipal = UserPrincipal.FindByIdentity(ctx, back)
+              If user IsNot Nothing Then
+                Using groups1 As PrincipalSearchResult(Of Principal) = user.GetAuthorizationGroups
+                  For Each p As Principal In groups1
+                    If TypeOf p Is GroupPrincipal Then
+                      Dim gp As GroupPrincipal = p
+                      ' Each group name is given the user's own domain prefix. This matches the
+                      ' DOMAIN\name form in which sp_helpsrvrolemember lists Windows logins.
+                      groupnames_windows.Add(front & "\" & gp.Name)
+                    End If
+                  Next
+                End Using
               End If
-            Next
-          End If
+            End Using
+          End Using
         End If
         ' Now check sysadmin permissions for Windows groups
         For Each t As DataRow In insysadmins.Rows
@@ -469,10 +478,13 @@ Namespace PELTALINDataAccess
                & " " & Me.UserID _
                & "  """ & directory & "\" & filename & """")
       Dim __sqlFile As New IO.FileInfo(IO.Path.Combine(directory, filename))
-      Dim __textString As String = __sqlFile.OpenText().ReadToEnd
-      ' The file is cut at every occurrence of the text GO. Each non-blank piece runs as its own
+      Dim __textString As String
+      Using __reader As StreamReader = __sqlFile.OpenText()
+        __textString = __reader.ReadToEnd
+      End Using
+      ' The file is cut at every line that holds only the text GO. Each non-blank piece runs as its own
       ' command.
-      Dim __splitString As String() = Regex.Split(__textString, "GO")
+      Dim __splitString As String() = Regex.Split(__textString, "^\s*GO\s*$", RegexOptions.Multiline)
       Using __sqlConnection As New SqlClient.SqlConnection(Me.ConnectionString)
         __sqlConnection.Open()
         ' All pieces share one transaction, so the first failing piece rolls back every earlier
@@ -528,7 +540,7 @@ Namespace PELTALINDataAccess
       Get
         Try
           Dim builder As New SqlClient.SqlConnectionStringBuilder(_sqlconnectionstring)
-          If builder.DataSource Is Nothing Then
+          If String.IsNullOrEmpty(builder.DataSource) Then
             Return "(local)"
           Else
             Return builder.DataSource
