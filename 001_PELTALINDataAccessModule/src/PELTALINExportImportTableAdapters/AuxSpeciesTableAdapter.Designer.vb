@@ -527,7 +527,7 @@ Namespace PELTALINExportImportTableAdapters
                             Return Adapter.DeleteCommand.Transaction
                         Else
                             'all commands are empty try the SelectCommand
-                            If Not IsNothing(Adapter.SelectCommand.Transaction) Then
+                            If Not IsNothing(Adapter.SelectCommand) AndAlso Not IsNothing(Adapter.SelectCommand.Transaction) Then
                                 Return Adapter.SelectCommand.Transaction
                             Else
                                 Return Nothing
@@ -539,15 +539,15 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If Not IsNothing(Adapter.UpdateCommand) Then
                     Adapter.UpdateCommand.Transaction = value
-                    Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.DeleteCommand) Then
                     Adapter.DeleteCommand.Transaction = value
-                    Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.InsertCommand) Then
                     Adapter.InsertCommand.Transaction = value
-                    Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.InsertCommand.Connection = value.Connection
                 End If
             End Set
         End Property
