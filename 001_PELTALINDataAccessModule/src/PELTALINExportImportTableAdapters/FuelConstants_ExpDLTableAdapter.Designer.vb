@@ -367,8 +367,8 @@ Namespace PELTALINExportImportTableAdapters
                                     = true) Then
                             Return Me.Adapter.DeleteCommand.Transaction
                         Else
-                            If (Not (Global.Microsoft.VisualBasic.Information.IsNothing(Me.Adapter.SelectCommand.Transaction)) _
-                                        = true) Then
+                            If ((Global.Microsoft.VisualBasic.Information.IsNothing(Me.Adapter.SelectCommand) = false) _
+                                        AndAlso (Not (Global.Microsoft.VisualBasic.Information.IsNothing(Me.Adapter.SelectCommand.Transaction)) = true)) Then
                                 Return Me.Adapter.SelectCommand.Transaction
                             Else
                                 Return Nothing
@@ -380,16 +380,24 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If (Global.Microsoft.VisualBasic.Information.IsNothing(Me.Adapter.UpdateCommand) = false) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If (Not (value) Is Nothing) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If (Global.Microsoft.VisualBasic.Information.IsNothing(Me.Adapter.DeleteCommand) = false) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If (Not (value) Is Nothing) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If (Global.Microsoft.VisualBasic.Information.IsNothing(Me.Adapter.InsertCommand) = false) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If (Not (value) Is Nothing) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If (Not (value) Is Nothing) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
     End Class
