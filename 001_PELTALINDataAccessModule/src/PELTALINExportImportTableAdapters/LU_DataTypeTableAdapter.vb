@@ -499,7 +499,7 @@ Namespace PELTALINExportImportTableAdapters
                     Return Me.Adapter.InsertCommand.Transaction
                 ElseIf Not IsNothing(Me.Adapter.DeleteCommand.Transaction) Then
                     Return Me.Adapter.DeleteCommand.Transaction
-                ElseIf Not IsNothing(Me.Adapter.SelectCommand.Transaction) Then
+                ElseIf Not IsNothing(Me.Adapter.SelectCommand) AndAlso Not IsNothing(Me.Adapter.SelectCommand.Transaction) Then
                     Return Me.Adapter.SelectCommand.Transaction
                 Else
                     Return Nothing
@@ -507,21 +507,30 @@ Namespace PELTALINExportImportTableAdapters
             End Get
             Set(value As Global.System.Data.SqlClient.SqlTransaction)
                 ' Each command is moved onto the transaction's own connection because SqlClient
-                ' requires a command's connection to match its transaction's connection. Only the
-                ' update, delete and insert commands are bound here; the select command and the
-                ' command collection keep their current connection and transaction.
+                ' requires a command's connection to match its transaction's connection. The
+                ' update, delete and insert commands and every command in the collection, which
+                ' supplies the select command, are bound here; clearing the transaction leaves
+                ' each command on its current connection.
                 If Not IsNothing(Me.Adapter.UpdateCommand) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.DeleteCommand) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.InsertCommand) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If Not IsNothing(value) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
 
