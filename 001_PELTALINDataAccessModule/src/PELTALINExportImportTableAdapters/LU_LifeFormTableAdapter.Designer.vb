@@ -337,7 +337,7 @@ Namespace PELTALINExportImportTableAdapters
                         If (Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.DeleteCommand.Transaction)) = true) Then
                             Return Me.Adapter.DeleteCommand.Transaction
                         Else 
-                            If (Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.SelectCommand.Transaction)) = true) Then
+                            If ((Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.SelectCommand))) AndAlso (Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.SelectCommand.Transaction)) = true)) Then
                                 Return Me.Adapter.SelectCommand.Transaction
                             Else 
                                 Return Nothing
@@ -349,16 +349,24 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If (Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.UpdateCommand)) = true) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If (Not (value Is Nothing)) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If (Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.DeleteCommand)) = true) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If (Not (value Is Nothing)) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If (Not (Microsoft.VisualBasic.IsNothing(Me.Adapter.InsertCommand)) = true) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If (Not (value Is Nothing)) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If (Not (value Is Nothing)) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
     End Class
