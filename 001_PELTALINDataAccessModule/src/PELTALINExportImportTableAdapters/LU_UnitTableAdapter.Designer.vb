@@ -484,7 +484,7 @@ Namespace PELTALINExportImportTableAdapters
                     Return Adapter.InsertCommand.Transaction
                 ElseIf Not IsNothing(Adapter.DeleteCommand.Transaction) Then
                     Return Adapter.DeleteCommand.Transaction
-                ElseIf Not IsNothing(Adapter.SelectCommand.Transaction) Then
+                ElseIf Not IsNothing(Adapter.SelectCommand) AndAlso Not IsNothing(Adapter.SelectCommand.Transaction) Then
                     Return Adapter.SelectCommand.Transaction
                 Else
                     Return Nothing ' This shouldn't happen.
@@ -494,15 +494,15 @@ Namespace PELTALINExportImportTableAdapters
             Set(ByVal value As Global.System.Data.SqlClient.SqlTransaction)
                 If Not IsNothing(Adapter.UpdateCommand) Then
                     Adapter.UpdateCommand.Transaction = value
-                    Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.DeleteCommand) Then
                     Adapter.DeleteCommand.Transaction = value
-                    Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.InsertCommand) Then
                     Adapter.InsertCommand.Transaction = value
-                    Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.InsertCommand.Connection = value.Connection
                 End If
             End Set
         End Property
