@@ -310,7 +310,7 @@ Namespace PELTALINExportImportTableAdapters
                     Return Adapter.InsertCommand.Transaction
                 ElseIf Not IsNothing(Adapter.DeleteCommand.Transaction) Then
                     Return Adapter.DeleteCommand.Transaction
-                ElseIf Not IsNothing(Adapter.SelectCommand.Transaction) Then
+                ElseIf Not IsNothing(Adapter.SelectCommand) AndAlso Not IsNothing(Adapter.SelectCommand.Transaction) Then
                     Return Adapter.SelectCommand.Transaction
                 End If
                 Return Nothing
@@ -328,6 +328,14 @@ Namespace PELTALINExportImportTableAdapters
                     Adapter.InsertCommand.Transaction = value
                     Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If Not IsNothing(value) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
     End Class
