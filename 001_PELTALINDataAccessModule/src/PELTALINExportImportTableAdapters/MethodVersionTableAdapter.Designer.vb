@@ -449,15 +449,15 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If Not IsNothing(Me.Adapter.UpdateCommand) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If (Not (value) Is Nothing) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.DeleteCommand) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If (Not (value) Is Nothing) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.InsertCommand) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If (Not (value) Is Nothing) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
             End Set
         End Property
