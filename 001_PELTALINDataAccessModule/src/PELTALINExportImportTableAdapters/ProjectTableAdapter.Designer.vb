@@ -389,7 +389,7 @@ Namespace PELTALINExportImportTableAdapters
                             Return Me.Adapter.DeleteCommand.Transaction
                             
                         Else 
-                            If (Not (IsNothing(Me.Adapter.SelectCommand.Transaction)) ) Then
+                            If (Not (IsNothing(Me.Adapter.SelectCommand)) AndAlso Not (IsNothing(Me.Adapter.SelectCommand.Transaction)) ) Then
                                 Return Me.Adapter.SelectCommand.Transaction
                                 
                             Else 
@@ -407,17 +407,17 @@ Namespace PELTALINExportImportTableAdapters
             
                 If (Not (IsNothing(Me.Adapter.UpdateCommand)) ) Then
                     Me.Adapter.UpdateCommand.Transaction = Value
-                    Me.Adapter.UpdateCommand.Connection = Value.Connection
+                    If (Not (IsNothing(Value)) ) Then Me.Adapter.UpdateCommand.Connection = Value.Connection
                 End If
                 
                 If (Not (IsNothing(Me.Adapter.DeleteCommand)) ) Then
                     Me.Adapter.DeleteCommand.Transaction = Value
-                    Me.Adapter.DeleteCommand.Connection = Value.Connection
+                    If (Not (IsNothing(Value)) ) Then Me.Adapter.DeleteCommand.Connection = Value.Connection
                 End If
                 
                 If (Not (IsNothing(Me.Adapter.InsertCommand)) ) Then
                     Me.Adapter.InsertCommand.Transaction = Value
-                    Me.Adapter.InsertCommand.Connection = Value.Connection
+                    If (Not (IsNothing(Value)) ) Then Me.Adapter.InsertCommand.Connection = Value.Connection
                 End If
                 
             End Set
