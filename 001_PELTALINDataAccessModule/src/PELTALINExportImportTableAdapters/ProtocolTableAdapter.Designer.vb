@@ -412,7 +412,7 @@ Namespace PELTALINExportImportTableAdapters
                         If (Not (IsNothing(Me.Adapter.DeleteCommand.Transaction)) = true) Then
                             Return Me.Adapter.DeleteCommand.Transaction
                         Else
-                            If (Not (IsNothing(Me.Adapter.SelectCommand.Transaction)) = true) Then
+                            If (Not (IsNothing(Me.Adapter.SelectCommand)) AndAlso Not (IsNothing(Me.Adapter.SelectCommand.Transaction))) Then
                                 Return Me.Adapter.SelectCommand.Transaction
                             Else
                                 Return Nothing
@@ -424,15 +424,15 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If (Not (IsNothing(Me.Adapter.UpdateCommand)) = true) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If (Not (IsNothing(value))) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If (Not (IsNothing(Me.Adapter.DeleteCommand)) = true) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If (Not (IsNothing(value))) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If (Not (IsNothing(Me.Adapter.InsertCommand)) = true) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If (Not (IsNothing(value))) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
             End Set
         End Property
