@@ -27,15 +27,15 @@ Namespace PELTALINExportImportTableAdapters
                     ' SqlClient requires a command's connection to be its transaction's
                     ' connection, so both are switched together. The connection field and
                     ' CommandCollection keep the earlier connection.
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If Not (IsNothing(value)) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not (IsNothing(Me.Adapter.DeleteCommand)) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If Not (IsNothing(value)) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not (IsNothing(Me.Adapter.InsertCommand)) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If Not (IsNothing(value)) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
             End Set
         End Property
