@@ -474,7 +474,7 @@ Namespace PELTALINExportImportTableAdapters
                     Return Me.Adapter.InsertCommand.Transaction
                 ElseIf Not IsNothing(Me.Adapter.DeleteCommand.Transaction) Then
                     Return Me.Adapter.DeleteCommand.Transaction
-                ElseIf Not IsNothing(Me.Adapter.SelectCommand.Transaction) Then
+                ElseIf Not IsNothing(Me.Adapter.SelectCommand) AndAlso Not IsNothing(Me.Adapter.SelectCommand.Transaction) Then
                     Return Me.Adapter.SelectCommand.Transaction
                 Else
                     Return Nothing
@@ -483,16 +483,24 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If Not IsNothing(Me.Adapter.UpdateCommand) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.DeleteCommand) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.InsertCommand) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If Not IsNothing(value) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
     End Class
