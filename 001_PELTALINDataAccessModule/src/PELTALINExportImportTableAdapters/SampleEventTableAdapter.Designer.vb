@@ -600,7 +600,7 @@ Namespace PELTALINExportImportTableAdapters
                     Return Adapter.InsertCommand.Transaction
                 ElseIf Not IsNothing(Adapter.DeleteCommand.Transaction) Then
                     Return Adapter.DeleteCommand.Transaction
-                ElseIf Not IsNothing(Adapter.SelectCommand.Transaction) Then
+                ElseIf Not IsNothing(Adapter.SelectCommand) AndAlso Not IsNothing(Adapter.SelectCommand.Transaction) Then
                     Return Adapter.SelectCommand.Transaction
                 End If
                 Return Nothing
