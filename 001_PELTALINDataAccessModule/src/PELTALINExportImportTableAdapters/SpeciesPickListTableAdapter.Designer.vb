@@ -469,7 +469,7 @@ Namespace PELTALINExportImportTableAdapters
                 If (Not IsNothing(Me.Adapter.DeleteCommand.Transaction)) Then
                     Return Me.Adapter.DeleteCommand.Transaction
                 End If
-                If (Not IsNothing(Me.Adapter.SelectCommand.Transaction)) Then
+                If (Not IsNothing(Me.Adapter.SelectCommand)) AndAlso (Not IsNothing(Me.Adapter.SelectCommand.Transaction)) Then
                     Return Me.Adapter.SelectCommand.Transaction
                 End If
                 Return Nothing
@@ -477,15 +477,15 @@ Namespace PELTALINExportImportTableAdapters
             Set(ByVal value As System.Data.SqlClient.SqlTransaction)
                 If (Not IsNothing(Me.Adapter.UpdateCommand)) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If (Not IsNothing(value)) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If (Not IsNothing(Me.Adapter.DeleteCommand)) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If (Not IsNothing(value)) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If (Not IsNothing(Me.Adapter.InsertCommand)) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If (Not IsNothing(value)) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
             End Set
         End Property
