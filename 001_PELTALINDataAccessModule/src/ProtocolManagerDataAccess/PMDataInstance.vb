@@ -18,7 +18,7 @@ Namespace ProtocolManagerDataAccess
 
         ''' <summary>
         ''' Saves every table of the dataset in one transaction. Returns False when there is nothing
-        ''' to save, or when an exception escapes the inner handler.
+        ''' to save, or when the save fails.
         ''' </summary>
         Public Function UpdateEntireDataset() As Boolean Implements IPMDataInstance.UpdateEntireDataset
             ' With no pending changes, no connection is opened and the function ends without a
@@ -134,11 +134,22 @@ Namespace ProtocolManagerDataAccess
                             MM_Protocol_MethodTableAdapter.SetTransaction(mytransaction)
 
                             Try
-                                ' Tables go parent before child: lookups first, then program,
-                                ' project, protocol and method, then attributes, organizations and
-                                ' references, and last the version and many-to-many link tables.
-                                ' Each Update call here sends all of that table's deleted,
-                                ' modified and added rows together.
+                                ' Deleted rows of the tables that hold a method ID go first, codes
+                                ' before their attributes, so no method is deleted while rows still
+                                ' refer to it.
+                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                SampleAttributeTableAdapter.Update(_dataset.SampleAttribute.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                ' The remaining changes go parent before child: lookups first, then
+                                ' program, project, protocol and method, then attributes,
+                                ' organizations and references, and last the version and
+                                ' many-to-many link tables. Each Update call here sends all of that
+                                ' table's remaining deleted, modified and added rows together.
                                 SchemaVersionTableAdapter.Update(_dataset.Schema_Version)
                                 LuContactTableAdapter.Update(_dataset.LU_Contact)
                                 LuDataLevelTableAdapter.Update(_dataset.LU_DataLevel)
@@ -243,6 +254,7 @@ Namespace ProtocolManagerDataAccess
                                 ' all tables. The exception is logged and not rethrown.
                                 mytransaction.Rollback()
                                 LogExceptionInFunction(ex, False)
+                                Return False
                             End Try
                         End Using
                     End Using
@@ -357,6 +369,7 @@ Namespace ProtocolManagerDataAccess
                             ' database receives either all three passes or none of them.
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -399,6 +412,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -436,6 +450,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -473,6 +488,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -526,6 +542,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -578,6 +595,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -643,6 +661,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -653,8 +672,8 @@ Namespace ProtocolManagerDataAccess
             End Try
         End Function
         ''' <summary>
-        ''' Same scheme as UpdateProgram without the Program table. Here deletes run Protocol before
-        ''' the project-protocol links, and inserts write the links before Protocol.
+        ''' Same scheme as UpdateProgram without the Program table. Here deletes run the
+        ''' project-protocol links before Protocol, and inserts write Protocol before the links.
         ''' </summary>
         Public Function UpdateProject() As Boolean
             Dim LuContactTableAdapter As New PMDataSetTableAdapters.LU_ContactTableAdapter
@@ -678,8 +697,8 @@ Namespace ProtocolManagerDataAccess
                         ProtocolTableAdapter.SetTransaction(mytransaction)
 
                         Try
-                            ProtocolTableAdapter.Update(_dataset.Protocol.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            ProtocolTableAdapter.Update(_dataset.Protocol.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             ProjectTableAdapter.Update(_dataset.Project.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             LuContactTableAdapter.Update(_dataset.LU_Contact.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
@@ -690,8 +709,8 @@ Namespace ProtocolManagerDataAccess
 
                             LuContactTableAdapter.Update(_dataset.LU_Contact.Select(Nothing, Nothing, DataViewRowState.Added))
                             ProjectTableAdapter.Update(_dataset.Project.Select(Nothing, Nothing, DataViewRowState.Added))
-                            MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol.Select(Nothing, Nothing, DataViewRowState.Added))
                             ProtocolTableAdapter.Update(_dataset.Protocol.Select(Nothing, Nothing, DataViewRowState.Added))
+                            MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol.Select(Nothing, Nothing, DataViewRowState.Added))
 
                             mytransaction.Commit()
                             _dataset.LU_Contact.AcceptChanges()
@@ -701,6 +720,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -768,6 +788,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -806,6 +827,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -843,6 +865,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -882,6 +905,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -919,6 +943,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -956,6 +981,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
