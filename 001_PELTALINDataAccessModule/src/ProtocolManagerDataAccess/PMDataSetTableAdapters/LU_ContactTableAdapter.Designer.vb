@@ -491,9 +491,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
                 ' Set all used transactions
-                For Each cmd As SqlCommand In Me._commandCollection
+                For Each cmd As SqlCommand In Me.CommandCollection
                     If Not cmd Is Nothing Then
                         cmd.Transaction = inTransaction
                     End If
@@ -513,6 +513,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
 
             Catch ex As Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
