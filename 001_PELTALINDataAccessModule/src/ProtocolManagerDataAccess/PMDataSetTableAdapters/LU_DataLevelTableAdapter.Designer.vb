@@ -31,10 +31,10 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
 
                 'Set the transaction for the adapter
-                _adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
                 Dim command As SqlCommand
-                For Each command In _commandCollection
+                For Each command In Me.CommandCollection
                     If (Not (command) Is Nothing) Then
                         command.Transaction = inTransaction
                     End If
@@ -54,6 +54,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
 
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
