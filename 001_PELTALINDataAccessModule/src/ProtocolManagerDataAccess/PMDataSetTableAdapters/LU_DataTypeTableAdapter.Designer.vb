@@ -29,8 +29,8 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                     Throw New System.ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each m As Global.System.Data.SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each m As Global.System.Data.SqlClient.SqlCommand In Me.CommandCollection
                     If (m IsNot Nothing) Then
                         CType(m, Global.System.Data.SqlClient.SqlCommand).Transaction = inTransaction
                     End If
@@ -53,6 +53,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
