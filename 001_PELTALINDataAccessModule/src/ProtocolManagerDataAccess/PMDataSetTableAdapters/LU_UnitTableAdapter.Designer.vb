@@ -26,9 +26,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 If Me._connection.State <> ConnectionState.Open Then
                     Throw New System.ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                Me._adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
-                For Each command As SqlClient.SqlCommand In Me._commandCollection
+                For Each command As SqlClient.SqlCommand In Me.CommandCollection
                     If command IsNot Nothing Then
                         command.Transaction = inTransaction
                     End If
@@ -51,6 +51,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
