@@ -28,8 +28,8 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 If Not (Me._connection.State = Global.System.Data.ConnectionState.Open) Then
                     Throw New Global.System.ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each cmd As Global.System.Data.SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each cmd As Global.System.Data.SqlClient.SqlCommand In Me.CommandCollection
                     If (Not (cmd) Is Nothing) Then
                         cmd.Transaction = inTransaction
                     End If
@@ -48,6 +48,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch ex As Global.System.Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
