@@ -29,10 +29,10 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
 
 
-                _adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
                 Dim com As SqlClient.SqlCommand
-                For Each com In _commandCollection
+                For Each com In Me.CommandCollection
                     If (Not (com Is Nothing)) Then
                         com.Transaction = inTransaction
                     End If
@@ -54,6 +54,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch exH As Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(exH, False)
+                Throw
 
             End Try
 
