@@ -29,9 +29,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
-                For Each command As SqlClient.SqlCommand In Me._commandCollection
+                For Each command As SqlClient.SqlCommand In Me.CommandCollection
                     If Not command Is Nothing Then
                         command.Transaction = inTransaction
                     End If
@@ -54,6 +54,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch ex As Exception
                 Global.PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
