@@ -30,9 +30,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                _adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
-                For Each dbcmd As SqlClient.SqlCommand In _commandCollection
+                For Each dbcmd As SqlClient.SqlCommand In Me.CommandCollection
                     ' activate transaction for select first
                     If dbcmd IsNot Nothing Then
                         dbcmd.Transaction = inTransaction
@@ -58,6 +58,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
