@@ -30,9 +30,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
         Public Sub SetTransaction(ByVal inTransaction As System.Data.SqlClient.SqlTransaction)
             Try
                 If Not _connection.State = ConnectionState.Open Then Throw New ArgumentException("Cannot use a transaction on a closed connection.")
-                _adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
-                For Each cmd As SqlClient.SqlCommand In _commandCollection
+                For Each cmd As SqlClient.SqlCommand In Me.CommandCollection
                     If Not (cmd Is Nothing) Then cmd.Transaction = inTransaction
                 Next
 
@@ -42,6 +42,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 If Not (_adapter.SelectCommand Is Nothing) Then _adapter.SelectCommand.Transaction = inTransaction
             Catch ex As Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
