@@ -28,8 +28,8 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
 
 
-                Me._adapter.AcceptChangesDuringUpdate = False
-                For Each c As SqlClient.SqlCommand In Me._commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each c As SqlClient.SqlCommand In Me.CommandCollection
                     If c IsNot Nothing Then
                         c.Transaction = inTransaction
                     End If
@@ -53,6 +53,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
 
             Catch ex As Exception
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
 
         End Sub
