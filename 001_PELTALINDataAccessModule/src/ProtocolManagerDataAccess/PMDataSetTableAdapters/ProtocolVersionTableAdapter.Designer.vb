@@ -23,8 +23,8 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
         Public Sub SetTransaction(ByVal inTransaction As Global.System.Data.SqlClient.SqlTransaction)
             Try
                 If Not (_connection.State = Global.System.Data.ConnectionState.Open) Then Throw New Global.System.ArgumentException("Cannot use a transaction on a closed connection.")
-                _adapter.AcceptChangesDuringUpdate = False
-                For Each command As Global.System.Data.SqlClient.SqlCommand In _commandCollection
+                Me.Adapter.AcceptChangesDuringUpdate = False
+                For Each command As Global.System.Data.SqlClient.SqlCommand In Me.CommandCollection
                     If command IsNot Nothing Then command.Transaction = inTransaction
                 Next
                 If _adapter.InsertCommand IsNot Nothing Then _adapter.InsertCommand.Transaction = inTransaction
@@ -33,6 +33,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 If _adapter.SelectCommand IsNot Nothing Then _adapter.SelectCommand.Transaction = inTransaction
             Catch ex As Global.System.Exception
                 Global.PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
