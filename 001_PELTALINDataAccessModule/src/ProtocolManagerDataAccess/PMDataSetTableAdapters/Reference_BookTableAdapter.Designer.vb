@@ -36,9 +36,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
 
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
-                For Each command As SqlClient.SqlCommand In Me._commandCollection
+                For Each command As SqlClient.SqlCommand In Me.CommandCollection
 
                     If command IsNot Nothing Then
 
@@ -75,6 +75,8 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
             Catch generatedExceptionName As Exception
 
                 PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(generatedExceptionName, False)
+
+                Throw
 
             End Try
 
