@@ -31,10 +31,10 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                     Throw New ArgumentException("Cannot use a transaction on a closed connection.")
                 End If
 
-                Me._adapter.AcceptChangesDuringUpdate = False
+                Me.Adapter.AcceptChangesDuringUpdate = False
 
 
-                For Each cic As SqlCommand In _commandCollection
+                For Each cic As SqlCommand In Me.CommandCollection
                     If (Not (cic) Is Nothing) Then
                         cic.Transaction = inTransaction
                     End If
@@ -57,6 +57,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
                 End If
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         
