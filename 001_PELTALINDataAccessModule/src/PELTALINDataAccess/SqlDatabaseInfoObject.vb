@@ -412,7 +412,7 @@ Namespace PELTALINDataAccess
             groupIds.Add(Utilities.UserAccessLevel.dbOwner)
           ElseIf s = "db_writer" Then
             groupIds.Add(Utilities.UserAccessLevel.dbWriter)
-          ElseIf s = "db_reader" Then
+          ElseIf s = "db_reader" OrElse s = "db_datareader" Then
             groupIds.Add(Utilities.UserAccessLevel.dbReader)
           End If
         Next
