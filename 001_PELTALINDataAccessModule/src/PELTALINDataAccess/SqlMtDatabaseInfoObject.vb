@@ -512,7 +512,7 @@ Public Class SqlMtDatabaseInfoObject
                         _cases.Add(UserAccessLevel.dbOwner)
                     Case "db_writer"
                         _cases.Add(UserAccessLevel.dbWriter)
-                    Case "db_reader"
+                    Case "db_reader", "db_datareader"
                         _cases.Add(UserAccessLevel.dbReader)
                     Case Else
                         'do nothing
