@@ -30,8 +30,8 @@ Public Class SqlMtDatabaseInfoObject
     Private _scriptsDirectory As String = My.Application.Info.DirectoryPath & "\Scripts\SQLMT\"
     ''' <summary>
     ''' Together with _auditingEnabledSet this has three states. Nothing with the flag False means
-    ''' not read yet. Nothing with the flag True means the read ran but found no row or failed. A
-    ''' value means the row was read.
+    ''' not read yet or the read failed. Nothing with the flag True means the read ran but found no
+    ''' row. A value means the row was read.
     ''' </summary>
     Private _auditingEnabled As Boolean? = Nothing
     Private _auditingEnabledSet As Boolean = False
@@ -90,6 +90,10 @@ Public Class SqlMtDatabaseInfoObject
                 Me._compatibility_level = DatabaseRow("compatibility_level")
             End If
 
+            If DatabaseRow.Table.Columns.Contains("dbid") AndAlso Not IsDBNull(DatabaseRow("dbid")) Then
+                Me._dbId = DatabaseRow("dbid").ToString()
+            End If
+
         Catch ex As Exception
             LogExceptionInFormNew(ex, False)
         End Try
@@ -124,13 +128,13 @@ Public Class SqlMtDatabaseInfoObject
                     End If
                 End Using
             End Using 'Connection closed automatically here.
+
+            ' This is set even when the query found no row, so the getter does not query again on
+            ' every access. A failed query leaves it unset.
+            Me._auditingEnabledSet = True
         Catch ex As Exception
             LogExceptionInFunction(ex, False)
         End Try
-
-        ' This is set even when the query failed, so the getter does not query again on every
-        ' access.
-        Me._auditingEnabledSet = True
 
     End Sub
 
@@ -148,6 +152,7 @@ Public Class SqlMtDatabaseInfoObject
             End Using 'Connection closed automatically here.
         Catch ex As Exception
             LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
@@ -166,6 +171,7 @@ Public Class SqlMtDatabaseInfoObject
             End Using 'Connection closed automatically here.
         Catch ex As Exception
             LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
@@ -411,21 +417,24 @@ Public Class SqlMtDatabaseInfoObject
                 If Not _domain = String.Empty AndAlso Not _user = String.Empty Then
                     ' With no name given, PrincipalContext binds to the domain of the machine
                     ' running this code. _domain is used only to prefix the group names.
-                    Dim _usercontext As New PrincipalContext(ContextType.Domain)
-                    Dim _usr As UserPrincipal = UserPrincipal.FindByIdentity(_usercontext, _user)
-                    If _usr IsNot Nothing Then
-                        ' GetAuthorizationGroups returns security groups, nested groups included.
-                        ' Only GroupPrincipal entries are kept.
-                        Dim _groupsForEntry As PrincipalSearchResult(Of Principal) = _usr.GetAuthorizationGroups()
-                        For Each group As Principal In _groupsForEntry
-                            If TypeOf group Is GroupPrincipal Then
-                                Dim g As GroupPrincipal = CType(group, GroupPrincipal)
-                                ' Each name is built as "DOMAIN\Group" so it can match the
-                                ' MemberName form that the SQL Server role lists return.
-                                _groups.Add(_domain & "\" & g.Name)
+                    Using _usercontext As New PrincipalContext(ContextType.Domain)
+                        Using _usr As UserPrincipal = UserPrincipal.FindByIdentity(_usercontext, _user)
+                            If _usr IsNot Nothing Then
+                                ' GetAuthorizationGroups returns security groups, nested groups included.
+                                ' Only GroupPrincipal entries are kept.
+                                Using _groupsForEntry As PrincipalSearchResult(Of Principal) = _usr.GetAuthorizationGroups()
+                                    For Each group As Principal In _groupsForEntry
+                                        If TypeOf group Is GroupPrincipal Then
+                                            Dim g As GroupPrincipal = CType(group, GroupPrincipal)
+                                            ' Each name is built as "DOMAIN\Group" so it can match the
+                                            ' MemberName form that the SQL Server role lists return.
+                                            _groups.Add(_domain & "\" & g.Name)
+                                        End If
+                                    Next
+                                End Using
                             End If
-                        Next
-                    End If
+                        End Using
+                    End Using
                 End If
             End If
 
@@ -593,12 +602,15 @@ Public Class SqlMtDatabaseInfoObject
         LogWarning(ScriptsDirectory & vbCrLf & Me.ServerName & " " & Me.DatabaseName & " " & Me.UserID & "  " & Chr(34) & directory & "\" & filename & Chr(34))
         'Object Description of the file inside Directory of the database
         Dim sfi As New IO.FileInfo(IO.Path.Combine(directory, filename))
-        Dim _sqlreader As IO.StreamReader = sfi.OpenText()
         'Contains the text of the file
-        Dim _sqlstringtotal As String = _sqlreader.ReadToEnd()
+        Dim _sqlstringtotal As String
+        Using _sqlreader As IO.StreamReader = sfi.OpenText()
+            _sqlstringtotal = _sqlreader.ReadToEnd()
+        End Using
 
-        'Split everything by the command to signify number of sqlcommands to read
-        Dim _sqlstringsplit() As String = Regex.Split(_sqlstringtotal, "GO")
+        'Split everything by the command to signify number of sqlcommands to read. Only a line
+        'that holds nothing but GO ends a command.
+        Dim _sqlstringsplit() As String = Regex.Split(_sqlstringtotal, "^\s*GO\s*$", RegexOptions.Multiline)
 
         'The SqlConnection and SqlTransaction state the beginning and end of a patch
         'If a patch succeeds in running a transaction to commits all statements of the patch
@@ -678,7 +690,7 @@ Public Class SqlMtDatabaseInfoObject
         Get
             Try
                 Dim sqlConnBuilder As New SqlClient.SqlConnectionStringBuilder(_sqlconnectionstring)
-                If sqlConnBuilder.DataSource Is Nothing Then
+                If String.IsNullOrEmpty(sqlConnBuilder.DataSource) Then
                     ' A connection string without a Data Source is shown as "(local)".
                     Return "(local)"
                 End If
