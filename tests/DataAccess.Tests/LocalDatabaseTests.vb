@@ -1,4 +1,7 @@
+Imports System.Data.SqlServerCe
 Imports System.IO
+Imports System.Reflection
+Imports PELTALIN.DataAccessModule
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
 Imports Xunit
@@ -118,6 +121,27 @@ Public Class LocalDatabaseTests
         Dim storedTree As DataRow = reread.MethodAttributeDataTable.Rows.Cast(Of DataRow).Single()
         Assert.Equal(12.5, CDbl(storedTree("Height")))
         Assert.Equal(storedSample(instance.SampleDataPrimaryKeyName), storedTree(instance.AttributeSampleForeignKeyName))
+    End Sub
+
+    <Fact>
+    Public Sub PatchChain_GoesOnPastAVersionPartOfOneDigit()
+        Dim info As SqlCEDatabaseInfoObject = NewProjectFile()
+        Using connection As New SqlCeConnection(info.ConnectionString)
+            connection.Open()
+            Call New SqlCeCommand("UPDATE Schema_Version SET Schema_Version = '1.9.0.0'", connection).ExecuteNonQuery()
+        End Using
+        ' The file's patch folder holds the chain 1.9.0.0 to 1.10.0.0 to 1.11.0.0.
+        Dim scripts As String = Path.Combine(Path.GetTempPath(), "Scripts_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Dim patches As String = Path.Combine(scripts, "PELTALIN", "Patches")
+        Directory.CreateDirectory(patches)
+        For Each versions As String() In {({"1.9.0.0", "1.10.0.0"}), ({"1.10.0.0", "1.11.0.0"})}
+            File.WriteAllText(Path.Combine(patches, "Patch_" & versions(0) & "-" & versions(1) & ".sql"), "UPDATE Schema_Version SET Schema_Version = '" & versions(1) & "'")
+        Next
+        Dim patched As New SqlCEDatabaseInfoObject(info.DatabaseName)
+        GetType(SqlCEDatabaseInfoObject).GetField("_scriptsDirectory", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(patched, scripts)
+
+        Assert.Equal(2, DatabaseTools.PatchDatabase(patched, True))
+        Assert.Equal("1.11.0.0", New SqlCEDatabaseInfoObject(info.DatabaseName).SchemaVersion)
     End Sub
 
 End Class
