@@ -480,18 +480,19 @@ Namespace PELTALINDataAccess
                             _dataset.MM_MonitoringStatus_SampleEvent.AcceptChanges()
                             _dataset.MM_ProjectUnit_MacroPlot.AcceptChanges()
                         Catch ex As DBConcurrencyException
-                            Dim msg As String = "Concurrency violation" & vbNewLine
-                            ' The message shows the first column of the row that failed, e.g.
-                            ' "Concurrency violation" followed by that row's key value on the next
-                            ' line.
-                            msg += ex.Row.Item(0).ToString
-
-                            MsgBox(msg)
-
                             ' The rollback undoes every write made earlier in this call, including
                             ' audit entries sent on this transaction.
                             sqlTransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+
+                            Dim msg As String = "Concurrency violation" & vbNewLine
+                            ' The message shows the first column of the row that failed, e.g.
+                            ' "Concurrency violation" followed by that row's key value on the next
+                            ' line. A deleted row is read through its Original version.
+                            Dim rowVersion = If(ex.Row.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Default)
+                            msg += ex.Row.Item(0, rowVersion).ToString
+
+                            MsgBox(msg)
                             Return False
                         Catch ex As Exception
                             ' Any other failure during the writes also rolls back everything and
