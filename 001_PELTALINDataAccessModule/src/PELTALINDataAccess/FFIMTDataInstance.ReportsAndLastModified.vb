@@ -227,9 +227,8 @@ Namespace PELTALINDataAccess
                 Using connection As New SqlConnection(ConnectionString())
                     connection.Open()
                     Using command As New SqlCommand(insertSql, connection)
-                        ' The date is sent as text in the current culture's format, so anything
-                        ' reading it back must parse it in that same format.
-                        command.Parameters.AddWithValue("@LastEditDate", currDateTime.ToString)
+                        ' The date is sent as text in the culture-independent sortable format.
+                        command.Parameters.AddWithValue("@LastEditDate", currDateTime.ToString("s", System.Globalization.CultureInfo.InvariantCulture))
                         command.Parameters.AddWithValue("@MachineName", If(machineName, String.Empty))
                         command.Parameters.AddWithValue("@UserName", If(userName, String.Empty))
                         command.ExecuteNonQuery()
