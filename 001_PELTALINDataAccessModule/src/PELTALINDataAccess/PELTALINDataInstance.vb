@@ -340,6 +340,11 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
+                            ' All renames run as one statement, so each stored value is matched only
+                            ' against its name before this save.
+                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
+                            Dim _Cases As String = ""
+                            Dim _FromList As String = ""
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole DL save.
@@ -348,24 +353,31 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    ' Only attribute values under the DLFuConSt field are renamed.
-                                    Dim _Query As String = "UPDATE AttributeData" & _
-                                         " SET AttributeData_Value = @ValueToChangeTo" & _
-                                             " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'DLFuConSt') AND AttributeData_Value = @ValueToChangeFrom"
-
-                                    Dim _updateCommand As New SqlClient.SqlCommand(_Query, SQLConn, ftxn)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo", _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom", _ValueToChangeFrom)
-
-                                    Try
-                                        _updateCommand.ExecuteNonQuery()
-                                    Catch ex As SqlClient.SqlException
-                                        ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    End Try
-
-                                    _updateCommand.Dispose()
+                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
+                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
+                                    If _FromList <> "" Then _FromList &= ","
+                                    _FromList &= "@ValueToChangeFrom" & _Index
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
                                 End If
                             Next
+
+                            If _FromList <> "" Then
+                                ' Only attribute values under the DLFuConSt field are renamed.
+                                Dim _Query As String = "UPDATE AttributeData" & _
+                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
+                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'DLFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
+                                _updateCommand.CommandText = _Query
+
+                                Try
+                                    _updateCommand.ExecuteNonQuery()
+                                Catch ex As SqlClient.SqlException
+                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                                    Throw
+                                End Try
+                            End If
+
+                            _updateCommand.Dispose()
                             _FuelConstants_DLtableadapter.Update(_dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             _FuelConstants_DLtableadapter.Update(_dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.Added))
                             _FuelConstants_DLtableadapter.Update(_dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
@@ -415,6 +427,11 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_ExpDL.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
+                            ' All renames run as one statement, so each stored value is matched only
+                            ' against its name before this save.
+                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
+                            Dim _Cases As String = ""
+                            Dim _FromList As String = ""
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole ExpDL save.
@@ -423,25 +440,32 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    ' Only attribute values under the ExpDLFuConSt field are
-                                    ' renamed.
-                                    Dim _Query As String = "UPDATE AttributeData" & _
-                                         " SET AttributeData_Value = @ValueToChangeTo" & _
-                                             " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'ExpDLFuConSt') AND AttributeData_Value = @ValueToChangeFrom"
-
-                                    Dim _updateCommand As New SqlClient.SqlCommand(_Query, SQLConn, ftxn)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo", _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom", _ValueToChangeFrom)
-
-                                    Try
-                                        _updateCommand.ExecuteNonQuery()
-                                    Catch ex As SqlClient.SqlException
-                                        ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    End Try
-
-                                    _updateCommand.Dispose()
+                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
+                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
+                                    If _FromList <> "" Then _FromList &= ","
+                                    _FromList &= "@ValueToChangeFrom" & _Index
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
                                 End If
                             Next
+
+                            If _FromList <> "" Then
+                                ' Only attribute values under the ExpDLFuConSt field are
+                                ' renamed.
+                                Dim _Query As String = "UPDATE AttributeData" & _
+                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
+                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'ExpDLFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
+                                _updateCommand.CommandText = _Query
+
+                                Try
+                                    _updateCommand.ExecuteNonQuery()
+                                Catch ex As SqlClient.SqlException
+                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                                    Throw
+                                End Try
+                            End If
+
+                            _updateCommand.Dispose()
                             _FuelConstants_ExpDLtableadapter.Update(_dataset.FuelConstants_ExpDL.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             _FuelConstants_ExpDLtableadapter.Update(_dataset.FuelConstants_ExpDL.Select(Nothing, Nothing, DataViewRowState.Added))
                             ' _rowsToUpdate is the same modified-row set the other methods select
@@ -493,6 +517,11 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
+                            ' All renames run as one statement, so each stored value is matched only
+                            ' against its name before this save.
+                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
+                            Dim _Cases As String = ""
+                            Dim _FromList As String = ""
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole FWD save.
@@ -501,25 +530,32 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    ' Only attribute values under the FWDFuConSt field are
-                                    ' renamed.
-                                    Dim _Query As String = "UPDATE AttributeData" & _
-                                         " SET AttributeData_Value = @ValueToChangeTo" & _
-                                             " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'FWDFuConSt') AND AttributeData_Value = @ValueToChangeFrom"
-
-                                    Dim _updateCommand As New SqlClient.SqlCommand(_Query, SQLConn, ftxn)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo", _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom", _ValueToChangeFrom)
-
-                                    Try
-                                        _updateCommand.ExecuteNonQuery()
-                                    Catch ex As SqlClient.SqlException
-                                        ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    End Try
-
-                                    _updateCommand.Dispose()
+                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
+                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
+                                    If _FromList <> "" Then _FromList &= ","
+                                    _FromList &= "@ValueToChangeFrom" & _Index
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
                                 End If
                             Next
+
+                            If _FromList <> "" Then
+                                ' Only attribute values under the FWDFuConSt field are
+                                ' renamed.
+                                Dim _Query As String = "UPDATE AttributeData" & _
+                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
+                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'FWDFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
+                                _updateCommand.CommandText = _Query
+
+                                Try
+                                    _updateCommand.ExecuteNonQuery()
+                                Catch ex As SqlClient.SqlException
+                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                                    Throw
+                                End Try
+                            End If
+
+                            _updateCommand.Dispose()
                             _FuelConstants_FWDtableadapter.Update(_dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             _FuelConstants_FWDtableadapter.Update(_dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.Added))
                             _FuelConstants_FWDtableadapter.Update(_dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
@@ -569,6 +605,11 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_Veg.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
+                            ' All renames run as one statement, so each stored value is matched only
+                            ' against its name before this save.
+                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
+                            Dim _Cases As String = ""
+                            Dim _FromList As String = ""
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole Veg save.
@@ -577,25 +618,32 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    ' The field name in this subquery is VegFuCon, the same
-                                    ' spelling as the column read above.
-                                    Dim _Query As String = "UPDATE AttributeData" & _
-                                         " SET AttributeData_Value = @ValueToChangeTo" & _
-                                             " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'VegFuCon') AND AttributeData_Value = @ValueToChangeFrom"
-
-                                    Dim _updateCommand As New SqlClient.SqlCommand(_Query, SQLConn, ftxn)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo", _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom", _ValueToChangeFrom)
-
-                                    Try
-                                        _updateCommand.ExecuteNonQuery()
-                                    Catch ex As SqlClient.SqlException
-                                        ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    End Try
-
-                                    _updateCommand.Dispose()
+                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
+                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
+                                    If _FromList <> "" Then _FromList &= ","
+                                    _FromList &= "@ValueToChangeFrom" & _Index
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
+                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
                                 End If
                             Next
+
+                            If _FromList <> "" Then
+                                ' The field name in this subquery is VegFuCon, the same
+                                ' spelling as the column read above.
+                                Dim _Query As String = "UPDATE AttributeData" & _
+                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
+                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'VegFuCon') AND AttributeData_Value IN (" & _FromList & ")"
+                                _updateCommand.CommandText = _Query
+
+                                Try
+                                    _updateCommand.ExecuteNonQuery()
+                                Catch ex As SqlClient.SqlException
+                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                                    Throw
+                                End Try
+                            End If
+
+                            _updateCommand.Dispose()
                             ' The cascade is already done inside ftxn. These three calls save the
                             ' table in delete, insert, edit order.
                             _FuelConstants_Vegtableadapter.Update(_dataset.FuelConstants_Veg.Select(Nothing, Nothing, DataViewRowState.Deleted))
