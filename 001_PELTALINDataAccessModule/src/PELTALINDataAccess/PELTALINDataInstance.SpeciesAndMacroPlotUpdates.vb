@@ -8,9 +8,9 @@ Namespace PELTALINDataAccess
 
         ''' <summary>
         ''' Saves pending species changes in one transaction, in three passes: deletes, then adds,
-        ''' then modifications. The result is True once the connection block completes, even when
-        ''' the inner catch rolled the save back. Only failures outside the inner try, such as
-        ''' opening the connection or starting the transaction, leave it False.
+        ''' then modifications. The result is True once the save is committed. A save that the
+        ''' inner catch rolled back, and failures outside the inner try, such as opening the
+        ''' connection or starting the transaction, give False.
         ''' </summary>
         Public Function UpdateLocalSpecies() As Boolean Implements IDataInstance.UpdateLocalSpecies
             Dim continueQ As Boolean
@@ -115,6 +115,7 @@ Namespace PELTALINDataAccess
                             LogExceptionInFunction(ex, False)
                             _dataset.MasterSpecies.RejectChanges()
                             'Error on update. 
+                            Return False
                         End Try
                     End Using
                     projectPulldownsConnection.Close()
@@ -131,7 +132,7 @@ Namespace PELTALINDataAccess
         ''' Saves plot and project-unit link changes in one transaction and can audit each column
         ''' change. When import is True, rows keep the incoming created and modified values.
         ''' Otherwise they are stamped with the current user and entryDate. As with the species
-        ''' save, the result is True even when the inner catch rolled back.
+        ''' save, the result is False when the inner catch rolled back.
         ''' </summary>
         Public Function UpdateMacroPlot(
             Optional ByVal import As Boolean = False,
@@ -337,6 +338,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             projectPackageTransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -351,7 +353,7 @@ Namespace PELTALINDataAccess
         ''' <summary>
         ''' Saves monitoring-status and sample-event link changes in one transaction, with an
         ''' optional column audit. entryDate is set only when auditing is on, because only the audit
-        ''' uses it. The result is True even when the inner catch rolled back.
+        ''' uses it. The result is False when the inner catch rolled back.
         ''' </summary>
         Public Function UpdateMM_MonitoringStatus_SampleEvent(
             Optional ByVal auditingEnabled As Boolean = False,
@@ -473,6 +475,7 @@ Namespace PELTALINDataAccess
                             project_UpdTransaction.Rollback()
                             LogExceptionInFunction(ex, False)
                             'Error on update. 
+                            Return False
                         End Try
                     End Using
                 End Using
