@@ -26,9 +26,9 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
 		Public Sub SetTransaction(ByVal inTransaction As SqlClient.SqlTransaction)
 			Try
 				If (_connection.State <> ConnectionState.Open) Then Throw New ArgumentException("Cannot use a transaction on a closed connection.")
-				_adapter.AcceptChangesDuringUpdate = False
+				Me.Adapter.AcceptChangesDuringUpdate = False
 				Dim command As SqlClient.SqlCommand
-				For Each command In _commandCollection
+				For Each command In Me.CommandCollection
 					If (Not (command Is Nothing)) Then command.Transaction = inTransaction
 				Next
 				If _adapter.InsertCommand IsNot Nothing Then _adapter.InsertCommand.Transaction = inTransaction
@@ -37,6 +37,7 @@ Namespace ProtocolManagerDataAccess.PMDataSetTableAdapters
 				If _adapter.SelectCommand IsNot Nothing Then _adapter.SelectCommand.Transaction = inTransaction
 			Catch ex As Exception
 				Call ExceptionHandling.LogExceptionInFunction(ex, False)
+				Throw
 			End Try
 		End Sub
         
