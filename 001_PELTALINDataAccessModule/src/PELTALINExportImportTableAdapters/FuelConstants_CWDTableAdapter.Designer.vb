@@ -365,6 +365,14 @@ Namespace PELTALINExportImportTableAdapters
                     Me.Adapter.InsertCommand.Transaction = value
                     If (Not IsNothing(value)) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If (Not IsNothing(value)) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
     End Class

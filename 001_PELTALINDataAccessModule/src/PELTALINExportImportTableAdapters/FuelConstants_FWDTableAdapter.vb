@@ -387,16 +387,24 @@ Namespace PELTALINExportImportTableAdapters
             Set
                 If Not IsNothing(Adapter.UpdateCommand) Then
                     Adapter.UpdateCommand.Transaction = value
-                    Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.DeleteCommand) Then
                     Adapter.DeleteCommand.Transaction = value
-                    Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.InsertCommand) Then
                     Adapter.InsertCommand.Transaction = value
-                    Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If Not IsNothing(value) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
     End Class

@@ -318,15 +318,15 @@ Namespace PELTALINExportImportTableAdapters
             Set(ByVal value As Global.System.Data.SqlClient.SqlTransaction)
                 If Not IsNothing(Adapter.UpdateCommand) Then
                     Adapter.UpdateCommand.Transaction = value
-                    Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.DeleteCommand) Then
                     Adapter.DeleteCommand.Transaction = value
-                    Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Adapter.InsertCommand) Then
                     Adapter.InsertCommand.Transaction = value
-                    Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Adapter.InsertCommand.Connection = value.Connection
                 End If
                 Dim i As Integer = 0
                 Do While (i < Me.CommandCollection.Length)

@@ -335,15 +335,15 @@ Namespace PELTALINExportImportTableAdapters
             Set(ByVal value As Global.System.Data.SqlClient.SqlTransaction)
                 If Not IsNothing(Me.Adapter.UpdateCommand) Then
                     Me.Adapter.UpdateCommand.Transaction = value
-                    Me.Adapter.UpdateCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.DeleteCommand) Then
                     Me.Adapter.DeleteCommand.Transaction = value
-                    Me.Adapter.DeleteCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.DeleteCommand.Connection = value.Connection
                 End If
                 If Not IsNothing(Me.Adapter.InsertCommand) Then
                     Me.Adapter.InsertCommand.Transaction = value
-                    Me.Adapter.InsertCommand.Connection = value.Connection
+                    If Not IsNothing(value) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
                 Dim i As Integer = 0
                 Do While (i < Me.CommandCollection.Length)

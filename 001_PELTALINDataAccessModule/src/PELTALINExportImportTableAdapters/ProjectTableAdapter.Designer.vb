@@ -419,6 +419,14 @@ Namespace PELTALINExportImportTableAdapters
                     Me.Adapter.InsertCommand.Transaction = Value
                     If (Not (IsNothing(Value)) ) Then Me.Adapter.InsertCommand.Connection = Value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = Value
+                        If (Not (IsNothing(Value)) ) Then Me.CommandCollection(i).Connection = Value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
                 
             End Set
         End Property

@@ -15,7 +15,7 @@ Namespace PELTALINExportImportTableAdapters
                     Return Me.Adapter.InsertCommand.Transaction
                 ElseIf Not (IsNothing(Me.Adapter.DeleteCommand.Transaction)) Then
                     Return Me.Adapter.DeleteCommand.Transaction
-                ElseIf Not (IsNothing(Me.Adapter.SelectCommand.Transaction)) Then
+                ElseIf Not (IsNothing(Me.Adapter.SelectCommand)) AndAlso Not (IsNothing(Me.Adapter.SelectCommand.Transaction)) Then
                     Return Me.Adapter.SelectCommand.Transaction
                 Else
                     Return Nothing
@@ -25,8 +25,8 @@ Namespace PELTALINExportImportTableAdapters
                 If Not (IsNothing(Me.Adapter.UpdateCommand)) Then
                     Me.Adapter.UpdateCommand.Transaction = value
                     ' SqlClient requires a command's connection to be its transaction's
-                    ' connection, so both are switched together. The connection field and
-                    ' CommandCollection keep the earlier connection.
+                    ' connection, so both are switched together, here and for the commands of
+                    ' CommandCollection below. The connection field keeps the earlier connection.
                     If Not (IsNothing(value)) Then Me.Adapter.UpdateCommand.Connection = value.Connection
                 End If
                 If Not (IsNothing(Me.Adapter.DeleteCommand)) Then
@@ -37,6 +37,14 @@ Namespace PELTALINExportImportTableAdapters
                     Me.Adapter.InsertCommand.Transaction = value
                     If Not (IsNothing(value)) Then Me.Adapter.InsertCommand.Connection = value.Connection
                 End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Transaction = value
+                        If Not (IsNothing(value)) Then Me.CommandCollection(i).Connection = value.Connection
+                    End If
+                    i = (i + 1)
+                Loop
             End Set
         End Property
 
