@@ -120,6 +120,7 @@ Partial Public Class PELTALINLiteDataInstance
                 _conn.Open()
                 Using _transaction As SqlCeTransaction = _conn.BeginTransaction
                     SqlCeTools.SetAdapterTransactions(_FuelConstantsFWD_Adapter, _transaction)
+                    _FuelConstantsFWD_Adapter.AcceptChangesDuringUpdate = False
 
                     Try
                         Dim dr As DataRow()
@@ -170,6 +171,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -192,6 +194,7 @@ Partial Public Class PELTALINLiteDataInstance
                 _conn.Open()
                 Using _transaction As SqlCeTransaction = _conn.BeginTransaction
                     SqlCeTools.SetAdapterTransactions(_FuelConstantsVeg_Adapter, _transaction)
+                    _FuelConstantsVeg_Adapter.AcceptChangesDuringUpdate = False
 
                     Try
                         Dim dr As DataRow()
@@ -240,6 +243,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -276,6 +280,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -310,6 +315,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
@@ -344,6 +350,7 @@ Partial Public Class PELTALINLiteDataInstance
                     Catch ex As Exception
                         _transaction.Rollback()
                         LogExceptionInFunction(ex)
+                        Return False
                     End Try
                 End Using
             End Using
