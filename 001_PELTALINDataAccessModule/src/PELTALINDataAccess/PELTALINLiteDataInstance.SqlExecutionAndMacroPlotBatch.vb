@@ -151,8 +151,8 @@ Namespace PELTALINDataAccess
                                              protocol_GUIDS As String,
                                              Optional auditingEnabled As Boolean = False,
                                              Optional auditDate As Date? = Nothing) As Integer Implements IDataInstance.CreateMacroPlotBatch
-            ' Stays 0 only when an exception escapes the outer Try, for example when opening the
-            ' connection fails.
+            ' Stays 0 when the batch is rolled back or an exception escapes the outer Try, for
+            ' example when opening the connection fails.
             Dim success As Integer = 0
             Try
                 Using conn As New SqlCeConnection(_databaseInformation.ConnectionString)
@@ -279,6 +279,7 @@ Namespace PELTALINDataAccess
                         Catch ex As Exception
                             tnx.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex)
+                            Return 0
                         End Try
                     End Using
                 End Using
