@@ -301,6 +301,7 @@ Namespace PELTALINDataAccess
                         ' The adapter's insert, update and delete commands are given the same
                         ' transaction, so the constant rows are written inside it as well.
                         SqlCeTools.SetAdapterTransactions(FuelConstantsCWDDa, trans)
+                        FuelConstantsCWDDa.AcceptChangesDuringUpdate = False
                         Try
                             ' Only rows in the ModifiedCurrent state are taken, because only they
                             ' have both an Original and a Current version of the name; added rows
@@ -394,6 +395,7 @@ Namespace PELTALINDataAccess
                     con.Open()
                     Using trans As SqlCeTransaction = con.BeginTransaction
                         SqlCeTools.SetAdapterTransactions(FuelConstantsDLDa, trans)
+                        FuelConstantsDLDa.AcceptChangesDuringUpdate = False
                         Try
                             ' Modified rows only, captured before any Update call, for the same
                             ' reason as in UpdateFuelConstantsCWD.
