@@ -377,6 +377,46 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAnotherAdministrativeUnit_KeepsTheTreesOfThisOne()
+        ' "Unit" and a second unit "Other", each with a visit that has one tree.
+        Dim data = NewProject(withUnit:=True, withVisit:=True)
+        Dim visit = data.SampleEvent.Single()
+        DataEntryTests.ImportSampleProtocols(visit, "Tree Data")
+        Dim others As New PELTALINDataSet.RegistrationUnitDataTable
+        Dim other = others.AddRegistrationUnitRow(Guid.NewGuid(), "Other", Nothing, Nothing, Nothing, Nothing)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateRegistrationUnit(others, App.gbl_SqlDatabaseInfoObject.ConnectionString))
+        Dim plot = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 2" : plot.MacroPlot_RegistrationUnit_GUID = other.RegistrationUnit_GUID
+        data.MacroPlot.AddMacroPlotRow(plot)
+        Dim otherVisit = data.SampleEvent.NewSampleEventRow()
+        otherVisit.SampleEvent_GUID = Guid.NewGuid() : otherVisit.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : otherVisit.SampleEvent_Date = New Date(2020, 7, 1)
+        data.SampleEvent.AddSampleEventRow(otherVisit)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
+        Dim individuals = pm.DataSet.Method.Single(Function(m) m.Method_Name = "Tree Data - Individual")
+        Dim trees = Function(v As PELTALINDataSet.SampleEventRow) App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, individuals, v, App.CurrentPELTALINDataInstance)
+        For Each v In {visit, otherVisit}
+            Dim adapter = trees(v)
+            Dim row As DataRow = adapter.MethodAttributeDataTable.NewRow()
+            row("Num") = 1
+            adapter.MethodAttributeDataTable.Rows.Add(row)
+            Assert.True(adapter.updateDataTables())
+        Next
+
+        Dim units As New PELTALINDataSet
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
+        Using selector As New WinControls.RegistrationUnit.RegistrationUnit_Selector(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+            selector.Show()
+            selector.pnlRegistrationUnitSelection.Controls.OfType(Of CheckBox)().Single(Function(c) c.Text = "Other").Checked = True
+            ' Yes to deleting it, No to a backup first.
+            Dim answers As New Queue(Of String)({"Yes", "No"})
+            Assert.Empty(AsUser(selector, Function(f) Pressing(answers.Dequeue())(f), Sub() selector.btnDelete.PerformClick()))
+        End Using
+        Assert.Empty(trees(otherVisit).MethodAttributeDataTable.Rows)
+        Assert.Equal(1, trees(visit).MethodAttributeDataTable.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub CancelOnANewProjectUnit_DiscardsIt_OnceTheUserAgrees()
         Dim data = NewProject()
         Using host As New Form
