@@ -234,7 +234,7 @@ Public Class CEDatabaseSelect
                             CompactDatabase()
                         Else
                             ' Wrong version
-                            If SelectedDatabaseInformation.SchemaVersion < _DatabaseVersion Then
+                            If New Version(SelectedDatabaseInformation.SchemaVersion) < New Version(_DatabaseVersion) Then
                                 Select Case MessageBox.Show("The connection was successful, however" & Environment.NewLine &
                                                             "the selected database is version " & SelectedDatabaseInformation.SchemaVersion & ", " & Environment.NewLine &
                                                             "not version " & _DatabaseVersion & "." & Environment.NewLine & Environment.NewLine &
