@@ -391,11 +391,21 @@ Namespace ProtocolManagerDataAccess
 
                             ' Make the updates.
                             Try
-                                ' Tables are written parents first. Schema version and lookups go
-                                ' first, then program, project, protocol and method, then the
-                                ' method children and link tables. Each Update sends the inserts,
-                                ' updates and deletes for its table in one call, so this order
-                                ' applies to all three kinds of change.
+                                ' Deleted rows of the tables that hold a method ID go first, codes
+                                ' before their attributes, so no method is deleted while rows still
+                                ' refer to it.
+                                mmMethodRefAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                methodVersionAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                mmOrgMethodAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                mmProtocolMethodAdapter.Update(_dataset.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                sampleAttributeCodeAdapter.Update(_dataset.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                sampleAttributeAdapter.Update(_dataset.SampleAttribute.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                methodAttributeCodeAdapter.Update(_dataset.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                methodAttributeAdapter.Update(_dataset.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                ' The remaining changes are written parents first. Schema version
+                                ' and lookups go first, then program, project, protocol and method,
+                                ' then the method children and link tables. Each Update sends the
+                                ' remaining inserts, updates and deletes for its table in one call.
                                 schemaAdapter.Update(_dataset.Schema_Version)
                                 contactAdapter.Update(_dataset.LU_Contact)
                                 datalevelAdapter.Update(_dataset.LU_DataLevel)
@@ -515,12 +525,12 @@ Namespace ProtocolManagerDataAccess
                                 ' Rollback the transaction. 
                                 myTransaction.Rollback()
                                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                                Return False
                             End Try
                         End Using
                     End Using
-                    ' True is returned whenever nothing escapes to the outer handler. A failure
-                    ' inside the transaction is rolled back and logged by the inner handler and
-                    ' still ends here.
+                    ' True is returned once the transaction has committed. A failure inside the
+                    ' transaction is rolled back and logged by the inner handler, which returns False.
                     Return True
                 Catch ex As Exception
                     ExceptionHandling.LogExceptionInFunction(ex, False)
@@ -645,11 +655,12 @@ Namespace ProtocolManagerDataAccess
                             ' Rollback the transaction. 
                             myTransaction.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
-                ' As in UpdateEntireDataset, a failure inside the transaction is rolled back and
-                ' logged, and this still returns True. Unlike that method there is no HasChanges
+                ' As in UpdateEntireDataset, a failure inside the transaction is rolled back,
+                ' logged and returns False. Unlike that method there is no HasChanges
                 ' check, so the connection and transaction are opened even when nothing is
                 ' pending.
                 Return True
@@ -729,11 +740,12 @@ Namespace ProtocolManagerDataAccess
                             ' Rollback the transaction. 
                             myTransaction.Rollback()
                             ExceptionHandling.LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
-                ' A rolled-back failure is logged inside and still returns True. False comes only
-                ' from an error outside the transaction.
+                ' A rolled-back failure is logged inside and returns False, as does an error
+                ' outside the transaction.
                 Return True
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
