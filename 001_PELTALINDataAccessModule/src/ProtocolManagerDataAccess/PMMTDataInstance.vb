@@ -472,10 +472,21 @@ Namespace ProtocolManagerDataAccess
 
                             Try
 
-                                ' Each full Update sends a table's deletions, edits and insertions
-                                ' together. The table order here applies to all three kinds of
-                                ' change: schema version and lookups first, then parent tables,
-                                ' then link tables last.
+                                ' Deleted rows of the tables that hold a method ID go first, codes
+                                ' before their attributes, so no method is deleted while rows still
+                                ' refer to it.
+                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                SampleAttributeTableAdapter.Update(_dataset.SampleAttribute.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                ' Each full Update sends a table's remaining deletions, edits and
+                                ' insertions together. The table order here applies to all three
+                                ' kinds of change: schema version and lookups first, then parent
+                                ' tables, then link tables last.
                                 Schema_VersionTableAdapter.Update(_dataset.Schema_Version)
                                 LU_ContactTableAdapter.Update(_dataset.LU_Contact)
                                 LU_DataLevelTableAdapter.Update(_dataset.LU_DataLevel)
@@ -612,6 +623,7 @@ Namespace ProtocolManagerDataAccess
                             Catch ex As Exception
                                 mytransaction.Rollback()
                                 LogExceptionInFunction(ex, False)
+                                Return False
                             End Try
 
                         End Using
@@ -737,6 +749,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -786,6 +799,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -832,6 +846,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -878,6 +893,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -946,6 +962,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1010,6 +1027,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1088,6 +1106,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1104,8 +1123,9 @@ Namespace ProtocolManagerDataAccess
 
 
         ''' <summary>
-        ''' Edits and insertions write LU_Contact and Project before MM_Project_Protocol and
-        ''' Protocol. Change flags are cleared on these four tables only, and only after the commit.
+        ''' Edits and insertions write LU_Contact and Project first. Deletions remove the
+        ''' project-protocol links before Protocol, and insertions write Protocol before the links.
+        ''' Change flags are cleared on these four tables only, and only after the commit.
         ''' </summary>
         Public Function UpdateProject() As Boolean
             Dim LU_ContactTableAdapter As New PMDataSetTableAdapters.LU_ContactTableAdapter
@@ -1135,8 +1155,8 @@ Namespace ProtocolManagerDataAccess
 
 
                         Try
-                            ProtocolTableAdapter.Update(_dataset.Protocol.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                            ProtocolTableAdapter.Update(_dataset.Protocol.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             ProjectTableAdapter.Update(_dataset.Project.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             LU_ContactTableAdapter.Update(_dataset.LU_Contact.Select(Nothing, Nothing, DataViewRowState.Deleted))
 
@@ -1147,8 +1167,8 @@ Namespace ProtocolManagerDataAccess
 
                             LU_ContactTableAdapter.Update(_dataset.LU_Contact.Select(Nothing, Nothing, DataViewRowState.Added))
                             ProjectTableAdapter.Update(_dataset.Project.Select(Nothing, Nothing, DataViewRowState.Added))
-                            MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol.Select(Nothing, Nothing, DataViewRowState.Added))
                             ProtocolTableAdapter.Update(_dataset.Protocol.Select(Nothing, Nothing, DataViewRowState.Added))
+                            MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol.Select(Nothing, Nothing, DataViewRowState.Added))
 
 
                             mytransaction.Commit()
@@ -1159,6 +1179,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1238,6 +1259,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1286,6 +1308,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1332,6 +1355,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1373,6 +1397,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
                     End Using
                 End Using
@@ -1414,6 +1439,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
@@ -1460,6 +1486,7 @@ Namespace ProtocolManagerDataAccess
                         Catch ex As Exception
                             mytransaction.Rollback()
                             LogExceptionInFunction(ex, False)
+                            Return False
                         End Try
 
                     End Using
