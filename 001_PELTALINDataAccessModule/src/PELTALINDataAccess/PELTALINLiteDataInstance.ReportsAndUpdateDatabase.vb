@@ -408,15 +408,14 @@ Namespace PELTALINDataAccess
         Public Function UpdateLastModified() As Boolean Implements IDataInstance.UpdateLastModified
             Dim success As Boolean = True
             Try
-                ' The date is written with the current culture's ToString format, so the stored
-                ' text depends on the machine's regional settings.
+                ' The date is written in the culture-independent sortable format.
                 Dim lastModifiedDate As DateTime = DateTime.Now
                 Dim machineName As String = My.Computer.Name
                 Dim userName As String = My.User.Name
                 Dim sqlDelete As String = "Delete from [Last_Modified_Date]"
                 ' Single quotes in the machine and user names are doubled so each value stays
                 ' inside its string literal.
-                Dim sqlInsert As String = "Insert into [Last_Modified_Date] (Last_Edit_Date, Machine_Name, User_Name)" & " VALUES ('" & lastModifiedDate.ToString & "', '" & machineName.Replace("'", "''") & "', '" & userName.Replace("'", "''") & "')"
+                Dim sqlInsert As String = "Insert into [Last_Modified_Date] (Last_Edit_Date, Machine_Name, User_Name)" & " VALUES ('" & lastModifiedDate.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "', '" & machineName.Replace("'", "''") & "', '" & userName.Replace("'", "''") & "')"
                 ExecuteSQLAgainstDatabaseCe(sqlDelete, Me.ConnectionString)
                 ExecuteSQLAgainstDatabaseCe(sqlInsert, Me.ConnectionString)
             Catch ex As Exception
