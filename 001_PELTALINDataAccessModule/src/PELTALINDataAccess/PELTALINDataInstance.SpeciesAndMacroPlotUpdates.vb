@@ -454,22 +454,22 @@ Namespace PELTALINDataAccess
                                 Next
                             End If
                             'Try catch here because, if the values are equal but the data has been modified by another user, we don't want to overwrite with what we have here.
-                            Try
-                                ' The audit above has already written entries for the modified
-                                ' rows, including any row the database then rejects.
-                                mmTA.Update(rMonitoringStatusSampleEventModified)
-                            Catch ex As DBConcurrencyException
-                                ' A concurrency failure stops the update at the conflicting row.
-                                ' Rows later in the array are not sent. The transaction still
-                                ' commits the deletes, the adds and any modified rows written
-                                ' before the conflict.
-                                LogSilentExceptionInFunction(ex, False)
-                            End Try
+                            ' Each modified row is sent on its own, so a concurrency failure
+                            ' skips only the conflicting row and later rows are still sent.
+                            For Each mmRow As DataRow In rMonitoringStatusSampleEventModified
+                                Try
+                                    ' The audit above has already written entries for the modified
+                                    ' rows, including any row the database then rejects.
+                                    mmTA.Update(mmRow)
+                                Catch ex As DBConcurrencyException
+                                    LogSilentExceptionInFunction(ex, False)
+                                End Try
+                            Next
 
                             project_UpdTransaction.Commit()
-                            ' This also clears the pending state of modified rows that were not
-                            ' written. Their local values stay, but a later save does not resend
-                            ' them.
+                            ' This also clears the pending state of a conflicting row that was
+                            ' not written. Its local values stay, but a later save does not resend
+                            ' it.
                             _dataset.MM_MonitoringStatus_SampleEvent.AcceptChanges()
                         Catch ex As Exception
                             project_UpdTransaction.Rollback()
