@@ -1068,13 +1068,8 @@ Public Module DatabaseTools
                 cn.Open()
                 Dim cmd As New SqlCommand(SQL, cn)
                 cmd.CommandTimeout = 600
-                Dim TempInt As Integer = cmd.ExecuteNonQuery()
-
-                If TempInt > 0 Then
-                    Return Nothing
-                Else
-                    Return Nothing
-                End If
+                cmd.ExecuteNonQuery()
+                Return Nothing
             End Using
         Catch sqlE As System.Data.SqlClient.SqlException
             If Not loginFailedErrorNumbers.Contains(sqlE.Number) Then

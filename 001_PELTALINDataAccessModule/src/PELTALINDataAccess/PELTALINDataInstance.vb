@@ -209,6 +209,42 @@ Namespace PELTALINDataAccess
         End Function
 
         ''' <summary>
+        ''' Renames the attribute values stored under one fuel-constant field, for the renamed
+        ''' rows of a fuel-constant save (pairs of old and new name). All renames run as one
+        ''' statement, so each stored value is matched only against its name before this save.
+        ''' The command carries the save's transaction, for the same reason as the adapter's
+        ''' SetTransaction call. A SqlException is logged silently and then rethrown, so the
+        ''' save rolls everything back.
+        ''' </summary>
+        Private Shared Sub RenameAttributeValues(ByVal fieldName As String, ByVal renames As List(Of KeyValuePair(Of String, String)), ByVal connection As SqlConnection, ByVal transaction As SqlTransaction)
+            If renames.Count = 0 Then Return
+            Using _updateCommand As New SqlClient.SqlCommand("", connection, transaction)
+                Dim _Cases As String = ""
+                Dim _FromList As String = ""
+                For _Index As Integer = 0 To renames.Count - 1
+                    ' Both values travel as parameters, so quotes in a name need no escaping.
+                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
+                    If _FromList <> "" Then _FromList &= ","
+                    _FromList &= "@ValueToChangeFrom" & _Index
+                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, renames(_Index).Value)
+                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, renames(_Index).Key)
+                Next
+                ' The subquery limits the change to attributes of that field name. The same text
+                ' stored under any other attribute is left as it is.
+                _updateCommand.CommandText = "UPDATE AttributeData" & _
+                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
+                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = @FieldName) AND AttributeData_Value IN (" & _FromList & ")"
+                _updateCommand.Parameters.AddWithValue("@FieldName", fieldName)
+                Try
+                    _updateCommand.ExecuteNonQuery()
+                Catch ex As SqlClient.SqlException
+                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
+                    Throw
+                End Try
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' Updates the FuelConstants_CWD table values in the database.
         ''' </summary>
         ''' <returns></returns>
@@ -238,12 +274,7 @@ Namespace PELTALINDataAccess
                             ' Only modified rows have an Original version to compare against.
                             ' Added rows have no earlier name, and deleted rows are not cascaded.
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_CWD.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
-                            ' The command must carry ftxn, for the same reason as the
-                            ' adapter's SetTransaction call. All renames run as one statement, so
-                            ' each stored value is matched only against its name before this save.
-                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
-                            Dim _Cases As String = ""
-                            Dim _FromList As String = ""
+                            Dim _renames As New List(Of KeyValuePair(Of String, String))
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' CType to String throws on DBNull. A null name in either version
                                 ' ends the loop, and the outer Catch rolls back the whole save for
@@ -255,37 +286,11 @@ Namespace PELTALINDataAccess
                                 ' cascade.
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    ' Both values travel as parameters, so quotes in a name need
-                                    ' no escaping.
-                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
-                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
-                                    If _FromList <> "" Then _FromList &= ","
-                                    _FromList &= "@ValueToChangeFrom" & _Index
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
+                                    _renames.Add(New KeyValuePair(Of String, String)(_ValueToChangeFrom, _ValueToChangeTo))
                                 End If
                             Next
 
-                            If _FromList <> "" Then
-                                ' The subquery limits the change to attributes whose field
-                                ' name is CWDFuConSt. The same text stored under any other
-                                ' attribute is left as it is.
-                                Dim _Query As String = "UPDATE AttributeData" & _
-                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
-                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'CWDFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
-                                _updateCommand.CommandText = _Query
-
-                                ' A SqlException here is logged silently and then rethrown, so
-                                ' the outer Catch rolls everything back.
-                                Try
-                                    _updateCommand.ExecuteNonQuery()
-                                Catch ex As SqlClient.SqlException
-                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    Throw
-                                End Try
-                            End If
-
-                            _updateCommand.Dispose()
+                            RenameAttributeValues("CWDFuConSt", _renames, SQLConn, ftxn)
                             ' The cascade runs before the table save, and both sit inside ftxn.
                             ' Deletes go before inserts and inserts before edits, as in
                             ' UpdateLU_LifeCycle.
@@ -340,11 +345,7 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
-                            ' All renames run as one statement, so each stored value is matched only
-                            ' against its name before this save.
-                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
-                            Dim _Cases As String = ""
-                            Dim _FromList As String = ""
+                            Dim _renames As New List(Of KeyValuePair(Of String, String))
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole DL save.
@@ -353,31 +354,11 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
-                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
-                                    If _FromList <> "" Then _FromList &= ","
-                                    _FromList &= "@ValueToChangeFrom" & _Index
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
+                                    _renames.Add(New KeyValuePair(Of String, String)(_ValueToChangeFrom, _ValueToChangeTo))
                                 End If
                             Next
 
-                            If _FromList <> "" Then
-                                ' Only attribute values under the DLFuConSt field are renamed.
-                                Dim _Query As String = "UPDATE AttributeData" & _
-                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
-                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'DLFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
-                                _updateCommand.CommandText = _Query
-
-                                Try
-                                    _updateCommand.ExecuteNonQuery()
-                                Catch ex As SqlClient.SqlException
-                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    Throw
-                                End Try
-                            End If
-
-                            _updateCommand.Dispose()
+                            RenameAttributeValues("DLFuConSt", _renames, SQLConn, ftxn)
                             _FuelConstants_DLtableadapter.Update(_dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             _FuelConstants_DLtableadapter.Update(_dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.Added))
                             _FuelConstants_DLtableadapter.Update(_dataset.FuelConstants_DL.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
@@ -427,11 +408,7 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_ExpDL.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
-                            ' All renames run as one statement, so each stored value is matched only
-                            ' against its name before this save.
-                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
-                            Dim _Cases As String = ""
-                            Dim _FromList As String = ""
+                            Dim _renames As New List(Of KeyValuePair(Of String, String))
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole ExpDL save.
@@ -440,32 +417,11 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
-                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
-                                    If _FromList <> "" Then _FromList &= ","
-                                    _FromList &= "@ValueToChangeFrom" & _Index
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
+                                    _renames.Add(New KeyValuePair(Of String, String)(_ValueToChangeFrom, _ValueToChangeTo))
                                 End If
                             Next
 
-                            If _FromList <> "" Then
-                                ' Only attribute values under the ExpDLFuConSt field are
-                                ' renamed.
-                                Dim _Query As String = "UPDATE AttributeData" & _
-                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
-                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'ExpDLFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
-                                _updateCommand.CommandText = _Query
-
-                                Try
-                                    _updateCommand.ExecuteNonQuery()
-                                Catch ex As SqlClient.SqlException
-                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    Throw
-                                End Try
-                            End If
-
-                            _updateCommand.Dispose()
+                            RenameAttributeValues("ExpDLFuConSt", _renames, SQLConn, ftxn)
                             _FuelConstants_ExpDLtableadapter.Update(_dataset.FuelConstants_ExpDL.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             _FuelConstants_ExpDLtableadapter.Update(_dataset.FuelConstants_ExpDL.Select(Nothing, Nothing, DataViewRowState.Added))
                             ' _rowsToUpdate is the same modified-row set the other methods select
@@ -517,11 +473,7 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
-                            ' All renames run as one statement, so each stored value is matched only
-                            ' against its name before this save.
-                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
-                            Dim _Cases As String = ""
-                            Dim _FromList As String = ""
+                            Dim _renames As New List(Of KeyValuePair(Of String, String))
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole FWD save.
@@ -530,32 +482,11 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
-                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
-                                    If _FromList <> "" Then _FromList &= ","
-                                    _FromList &= "@ValueToChangeFrom" & _Index
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
+                                    _renames.Add(New KeyValuePair(Of String, String)(_ValueToChangeFrom, _ValueToChangeTo))
                                 End If
                             Next
 
-                            If _FromList <> "" Then
-                                ' Only attribute values under the FWDFuConSt field are
-                                ' renamed.
-                                Dim _Query As String = "UPDATE AttributeData" & _
-                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
-                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'FWDFuConSt') AND AttributeData_Value IN (" & _FromList & ")"
-                                _updateCommand.CommandText = _Query
-
-                                Try
-                                    _updateCommand.ExecuteNonQuery()
-                                Catch ex As SqlClient.SqlException
-                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    Throw
-                                End Try
-                            End If
-
-                            _updateCommand.Dispose()
+                            RenameAttributeValues("FWDFuConSt", _renames, SQLConn, ftxn)
                             _FuelConstants_FWDtableadapter.Update(_dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.Deleted))
                             _FuelConstants_FWDtableadapter.Update(_dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.Added))
                             _FuelConstants_FWDtableadapter.Update(_dataset.FuelConstants_FWD.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent))
@@ -605,11 +536,7 @@ Namespace PELTALINDataAccess
                         Try
 
                             Dim _rowsToUpdate() As DataRow = _dataset.FuelConstants_Veg.Select(Nothing, Nothing, DataViewRowState.ModifiedCurrent)
-                            ' All renames run as one statement, so each stored value is matched only
-                            ' against its name before this save.
-                            Dim _updateCommand As New SqlClient.SqlCommand("", SQLConn, ftxn)
-                            Dim _Cases As String = ""
-                            Dim _FromList As String = ""
+                            Dim _renames As New List(Of KeyValuePair(Of String, String))
                             For Each _modifiedrow As DataRow In _rowsToUpdate
                                 ' A DBNull in either version throws on this cast and rolls back
                                 ' the whole Veg save.
@@ -618,32 +545,11 @@ Namespace PELTALINDataAccess
 
                                 If _ValueToChangeTo <> _ValueToChangeFrom Then
 
-                                    Dim _Index As Integer = _updateCommand.Parameters.Count \ 2
-                                    _Cases &= " WHEN @ValueToChangeFrom" & _Index & " THEN @ValueToChangeTo" & _Index
-                                    If _FromList <> "" Then _FromList &= ","
-                                    _FromList &= "@ValueToChangeFrom" & _Index
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeTo" & _Index, _ValueToChangeTo)
-                                    _updateCommand.Parameters.AddWithValue("@ValueToChangeFrom" & _Index, _ValueToChangeFrom)
+                                    _renames.Add(New KeyValuePair(Of String, String)(_ValueToChangeFrom, _ValueToChangeTo))
                                 End If
                             Next
 
-                            If _FromList <> "" Then
-                                ' The field name in this subquery is VegFuCon, the same
-                                ' spelling as the column read above.
-                                Dim _Query As String = "UPDATE AttributeData" & _
-                                     " SET AttributeData_Value = CASE AttributeData_Value" & _Cases & " END" & _
-                                         " WHERE AttributeData_MethodAtt_ID IN (SELECT MethodAtt_ID FROM MethodAttribute WHERE MethodAtt_FieldName = 'VegFuCon') AND AttributeData_Value IN (" & _FromList & ")"
-                                _updateCommand.CommandText = _Query
-
-                                Try
-                                    _updateCommand.ExecuteNonQuery()
-                                Catch ex As SqlClient.SqlException
-                                    ExceptionHandling.LogSilentExceptionInFunction(ex, False)
-                                    Throw
-                                End Try
-                            End If
-
-                            _updateCommand.Dispose()
+                            RenameAttributeValues("VegFuCon", _renames, SQLConn, ftxn)
                             ' The cascade is already done inside ftxn. These three calls save the
                             ' table in delete, insert, edit order.
                             _FuelConstants_Vegtableadapter.Update(_dataset.FuelConstants_Veg.Select(Nothing, Nothing, DataViewRowState.Deleted))

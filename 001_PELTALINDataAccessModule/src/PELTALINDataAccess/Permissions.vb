@@ -77,27 +77,27 @@ Namespace PELTALINDataAccess
 
                     Dim searchResultCollection As New List(Of GroupPrincipal)
                     Using objectPrincipalContext As New PrincipalContext(ContextType.Domain)
-                        ' The lookup uses only the short name in the machine's current domain. The
-                        ' domain part of UserName is used only to prefix the group names below.
-                        Using user As UserPrincipal = UserPrincipal.FindByIdentity(objectPrincipalContext, shortname)
+                    ' The lookup uses only the short name in the machine's current domain. The
+                    ' domain part of UserName is used only to prefix the group names below.
+                    Using user As UserPrincipal = UserPrincipal.FindByIdentity(objectPrincipalContext, shortname)
 
-                            If user IsNot Nothing Then
+                    If user IsNot Nothing Then
 
-                                'get the groups the user is in
-                                Using result = user.GetAuthorizationGroups
+                        'get the groups the user is in
+                        Using result = user.GetAuthorizationGroups
 
-                                    For Each authPrincipal As Principal In result
-                                        If TypeOf authPrincipal Is GroupPrincipal Then
-                                            Dim authGroup As GroupPrincipal = CType(authPrincipal, GroupPrincipal)
-                                            ' Groups are stored as "DOMAIN\Group" so they can be compared with
-                                            ' sysadmin member names and passed to sp_helpuser. The user's own
-                                            ' domain is used even when a group lives in another domain.
-                                            groupList.Add(domain & "\" & authGroup.Name)
-                                        End If
-                                    Next
-                                End Using
+                        For Each authPrincipal As Principal In result
+                            If TypeOf authPrincipal Is GroupPrincipal Then
+                                Dim authGroup As GroupPrincipal = CType(authPrincipal, GroupPrincipal)
+                                ' Groups are stored as "DOMAIN\Group" so they can be compared with
+                                ' sysadmin member names and passed to sp_helpuser. The user's own
+                                ' domain is used even when a group lives in another domain.
+                                groupList.Add(domain & "\" & authGroup.Name)
                             End If
+                        Next
                         End Using
+                    End If
+                    End Using
                     End Using
 
                 End If
