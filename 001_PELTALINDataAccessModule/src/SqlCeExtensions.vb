@@ -134,7 +134,7 @@ Public Module SqlCeExtensions
 
         Try
 
-            Using tempStream As New System.IO.FileStream(filename, IO.FileMode.Open)
+            Using tempStream As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
 
                 ' BinaryReader reads the Int32 at offset 16 as little-endian, and it must
                 ' exactly match a key in fileTags.
