@@ -7,7 +7,7 @@ Public Class StateKey
 
     Public Sub New()
         Try
-            _key = New Guid
+            _key = Guid.NewGuid()
 
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
