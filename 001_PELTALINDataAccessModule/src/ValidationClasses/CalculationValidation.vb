@@ -38,7 +38,7 @@ Namespace ValidationClasses
         ''' Operators that can occur inside a calculation. Anonymous group
         ''' </summary>
         ''' <remarks></remarks>
-        Private _Operator As String = "(?:\*|\/|\+|\-|\>|\<|\>\=|\<\=|\=|\<\>)"
+        Private _Operator As String = "(?:\>\=|\<\=|\<\>|\*|\/|\+|\-|\>|\<|\=)"
 
         ''' <summary>
         ''' Calculations are all numeric values that are attached to a test result entry screen, which could have
@@ -127,6 +127,7 @@ Namespace ValidationClasses
                     Text = Text.Remove(values.Key, values.Value)
                     Text = Text.Insert(values.Key, "~")
                 End While
+                If Text = "~" Then Exit Sub
 
                 'Assume the current statement contains the simple operators before calling itself again on the individual Terms
                 regex = New Regex(_Operator)
@@ -166,11 +167,14 @@ Namespace ValidationClasses
                 'Bail if the whole thing is empty
                 If Text.Length = 0 Then Return matchArray
 
-                ' Split also returns the text captured by the groups, so balanced innermost groups
-                ' come back without their parentheses. A "(" or ")" still in a piece was not part
-                ' of such a pair.
-                Dim regex As New Regex("(?:\(([^\(\)]*)\))*([^\(\)]*)")
-                matchArray = regex.Split(Text)
+                ' Balanced pairs, innermost first, are replaced by a separator until none are left,
+                ' so every group comes back without its parentheses. A "(" or ")" still in a piece
+                ' was not part of such a pair.
+                Dim regex As New Regex("\(([^\(\)]*)\)")
+                While regex.IsMatch(Text)
+                    Text = regex.Replace(Text, vbNullChar + "$1" + vbNullChar)
+                End While
+                matchArray = Text.Split(CChar(vbNullChar))
 
                 'check that every match with parentheses has a closing Parentheses and if it doesn't then add to errors
                 For Each m As String In matchArray
@@ -197,11 +201,10 @@ Namespace ValidationClasses
                 matchArray = New String() {""}
                 If Text.Length = 0 Then Return matchArray
                 Dim matches As MatchCollection
-                ' Because (.*) runs to the end of the text, each piece yields one match at most,
-                ' so only its first field is checked here; CheckEverything reaches every field
-                ' when it splits at operators.
-                Dim regex As New Regex("(?:(?:\[(?<TableName>" + _TableName + ")\.(?<FieldName>" + _TableName + ")\])(.*))+")
-                matchArray = regex.Split(Text)
+                ' Every field in the piece is checked here; the split drops the fields and keeps
+                ' only the text between them.
+                Dim regex As New Regex(_TableField)
+                matchArray = New Regex("\[" + _TableName + "\." + _TableName + "\]").Split(Text)
                 matches = regex.Matches(Text)
                 For Each m As Match In matches
                     CheckField(m.Groups.Item("TableName").ToString, m.Groups.Item("FieldName").ToString, f_stringbuilder, table, DataSet, Method_GUID)
