@@ -14,6 +14,7 @@ Public Class FuelConstants_CWD_Builder
     ''' </summary>
     Private _DefaultRow As FuelConstants_CWDRow
     Private _changesSaved As Boolean = False
+    Private _endEditFailed As Boolean = False
 
 
     Public Sub New()
@@ -115,11 +116,13 @@ Public Class FuelConstants_CWD_Builder
 
     Protected Overrides Sub EndEdit()
         Try
+            _endEditFailed = False
             ' Commits the grid's pending row edit to the table, so GetChanges and HasErrors in
             ' Save_Records include it.
             FuelConstants_CWD_BindingSource.EndEdit()
 
         Catch ex As Exception
+            _endEditFailed = True
             LogExceptionInFunction(ex, False)
         End Try
 
@@ -127,6 +130,15 @@ Public Class FuelConstants_CWD_Builder
 
     Protected Overrides Function Save_Records() As Boolean
         Try
+            ' A pending row that could not be committed blocks the save.
+            If _endEditFailed Then
+                MessageBox.Show("The form has errors." & System.Environment.NewLine & _
+                                  "Changes cannot be saved until all the errors on the form have been resolved.", _
+                                  "Fuel Constants | Coarse Woody Debris has Errors", _
+                                  MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
+            End If
+
             ' Having nothing to save counts as success.
             If My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.GetChanges() IsNot Nothing _
                     AndAlso My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.GetChanges.Rows.Count > 0 Then
