@@ -59,13 +59,17 @@ Public Class FuelConstants_DL_Builder
             'access the table object and the needed columns
             Dim table As FuelConstants_DLDataTable = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL
             ' New rows are named from the table's row count, which includes the hidden Default
-            ' row; with 3 rows the name is NewConstants_3. That name can match an existing set,
-            ' which the DataError handler then reports.
+            ' row; with 3 rows the name starts at NewConstants_3 and counts up until the name
+            ' does not match an existing set.
             Dim colName As String = table.DLFuConStColumn.ColumnName
             Dim colLittB As String = table.LittBDColumn.ColumnName
             Dim colDuffBD As String = table.DuffBDColumn.ColumnName
             'give the name column a default value
-            e.Row.Cells(colName).Value = "NewConstants_" & table.Rows.Count.ToString()
+            Dim nameIndex As Integer = table.Rows.Count
+            Do While table.FindByDLFuConSt("NewConstants_" & nameIndex.ToString()) IsNot Nothing
+                nameIndex += 1
+            Loop
+            e.Row.Cells(colName).Value = "NewConstants_" & nameIndex.ToString()
 
             ' New sets start from the default densities, or from 0 when no Default row exists.
             If _DefaultRow IsNot Nothing Then
