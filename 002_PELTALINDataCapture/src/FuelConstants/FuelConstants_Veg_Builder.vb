@@ -54,9 +54,14 @@ Public Class FuelConstants_Veg_Builder
     Private Sub dtgFuelConstants_Veg_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dtgFuelConstants_Veg.DefaultValuesNeeded
         Try
             With My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg
-                ' The suffix is the table's row count, which includes the hidden Default row. For
-                ' example, Default plus 3 rows gives "NewConstant_4".
-                e.Row.Cells(.VegFuConColumn.ColumnName).Value = "NewConstant_" & CType(.Rows.Count, String)
+                ' The suffix starts at the table's row count, which includes the hidden Default row,
+                ' and is raised until the name is not already in use. For example, Default plus 3
+                ' rows gives "NewConstant_4" when that name is free.
+                Dim suffix As Integer = .Rows.Count
+                Do While Not .FindByVegFuCon("NewConstant_" & CType(suffix, String)) Is Nothing
+                    suffix += 1
+                Loop
+                e.Row.Cells(.VegFuConColumn.ColumnName).Value = "NewConstant_" & CType(suffix, String)
 
                 If Not _DefaultRow Is Nothing Then
                     e.Row.Cells(.VegBDColumn.ColumnName).Value = _DefaultRow.VegBD
