@@ -9,9 +9,9 @@ Public Class ListBoxFixer
     Private _FireEvent As Boolean = True
 
     ''' <summary>
-    ''' A click that lands on no item restores the tracked selection and turns tracking off, so the
-    ''' SetSelected calls below do not overwrite listBox1_selection. Tracking stays off until a
-    ''' later click lands on an item or FireEvent is set.
+    ''' A click that lands on no item restores the tracked selection with tracking turned off, so the
+    ''' SetSelected calls below do not overwrite listBox1_selection. Tracking is turned back on once
+    ''' the selection has been restored.
     ''' </summary>
     Private Sub MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
 
@@ -27,6 +27,7 @@ Public Class ListBoxFixer
                     _ListBox.SetSelected(i, False)
                 End If
             Next
+            _FireEvent = True
         Else
             ' A click on an item turns tracking back on, so the change it makes is recorded.
             _FireEvent = True
