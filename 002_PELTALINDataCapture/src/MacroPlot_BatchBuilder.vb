@@ -258,17 +258,17 @@ Public Class MacroPlot_BatchBuilder
 
         Dim requiredMissing As Boolean = False
 
-        If String.IsNullOrEmpty(txtNumPlots.Text) Then
+        If String.IsNullOrEmpty(txtNumPlots.Text.Trim) Then
             msg = msg & "Please specify the number of plots to create." & vbCrLf
             requiredMissing = True
         End If
 
-        If String.IsNullOrEmpty(txtStartNumber.Text) Then
+        If String.IsNullOrEmpty(txtStartNumber.Text.Trim) Then
             msg = msg & "Please specify the start number." & vbCrLf
             requiredMissing = True
         End If
 
-        If String.IsNullOrEmpty(txtIncrementBy.Text) Then
+        If String.IsNullOrEmpty(txtIncrementBy.Text.Trim) Then
             msg = msg & "Please specify the number to increment by." & vbCrLf
             requiredMissing = True
         End If
@@ -317,6 +317,15 @@ Public Class MacroPlot_BatchBuilder
         Dim monitoring_status_guid As Guid
         Dim batchCreationResult As Integer
 
+
+        ' Answering No returns before any unit or status is written.
+        If willDuplicate() Then
+            Dim result As MsgBoxResult = MsgBox("This will create duplicate macro plot names within the administrative unit." & vbCrLf & "Do you wish to continue?", MsgBoxStyle.YesNo, "Duplicates Detected")
+
+            If result = MsgBoxResult.No Then
+                Exit Sub
+            End If
+        End If
 
         'if this is a new project unit, add it
         If cbProjectUnits.SelectedValue Is Nothing And Not String.IsNullOrEmpty(cbProjectUnits.Text.Trim) Then
@@ -390,15 +399,6 @@ Public Class MacroPlot_BatchBuilder
 
             temp += _ProtocolList(i).ToString
         Next
-
-        ' Answering No returns after the units and statuses above have already been written.
-        If willDuplicate() Then
-            Dim result As MsgBoxResult = MsgBox("This will create duplicate macro plot names within the administrative unit." & vbCrLf & "Do you wish to continue?", MsgBoxStyle.YesNo, "Duplicates Detected")
-
-            If result = MsgBoxResult.No Then
-                Exit Sub
-            End If
-        End If
 
         'call the function to enter the macroplots, and save them
         batchCreationResult = My.Application.CurrentPELTALINDataInstance.CreateMacroPlotBatch(My.Application.gbl_RegistrationUnitGUID(), project_unit_guid, Integer.Parse(txtNumPlots.Text), dtpSampleEventDate.Value, monitoring_status_guid, Integer.Parse(txtStartNumber.Text), Integer.Parse(txtIncrementBy.Text), txtName.Text, cbPrefixSuffix.SelectedItem.ToString, cbType.Text, txtPurpose.Text, temp, auditing, changeTime)
