@@ -288,7 +288,9 @@ Public Class MonitoringStatus_Changer
         ' here.
         If hasChanges() Then
             If MsgBox("Would you like to save your changes?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                SaveData()
+                If Not SaveData() Then
+                    e.Cancel = True
+                End If
             End If
         End If
     End Sub
@@ -304,6 +306,10 @@ Public Class MonitoringStatus_Changer
             For Each row As DataRow In _MonitoringStatusList
                 MonitoringStatusList = MonitoringStatusList & "'" & CType(row, DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow).MonitoringStatus_GUID.ToString & "',"
             Next
+            ' With no statuses, a fresh GUID keeps the IN list valid while matching no status.
+            If String.IsNullOrEmpty(MonitoringStatusList) Then
+                MonitoringStatusList = "'" & Guid.NewGuid.ToString & "'"
+            End If
             MonitoringStatusList = MonitoringStatusList.Trim(CChar(","))
 
             For Each dgvRow As DataGridViewRow In dgvMonitoringStatus.Rows
