@@ -88,11 +88,12 @@ Public Class BarChartDisplay
             If dr = Windows.Forms.DialogResult.OK Then
                 ' Each call draws a fresh bitmap at the picture box's current size, so the saved
                 ' file matches the window size.
-                Dim tBitmap As Bitmap = _AnalysisChart.GetChartBitmap 'this adds the page items
-                ' SetResolution only changes the stored DPI; the pixel count stays that of the
-                ' window.
-                tBitmap.SetResolution(600, 600)
-                tBitmap.Save(Me.SaveFileDialogBitMap.FileName.ToString)
+                Using tBitmap As Bitmap = _AnalysisChart.GetChartBitmap 'this adds the page items
+                    ' SetResolution only changes the stored DPI; the pixel count stays that of the
+                    ' window.
+                    tBitmap.SetResolution(600, 600)
+                    tBitmap.Save(Me.SaveFileDialogBitMap.FileName.ToString, System.Drawing.Imaging.ImageFormat.Bmp)
+                End Using
             End If
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
@@ -101,6 +102,8 @@ Public Class BarChartDisplay
 
     Private Sub mnbCopy_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbCopy.Activate
         Try
+            ' Not disposed: the clipboard keeps this bitmap, and Mono reads it only when another
+            ' program pastes.
             Dim tBitmap As Bitmap = _AnalysisChart.GetChartBitmap
             tBitmap.SetResolution(600, 600)
             Clipboard.SetImage(tBitmap)
@@ -118,7 +121,10 @@ Public Class BarChartDisplay
     ''' The whole chart is rebuilt on every paint; no bitmap is kept between paints.
     ''' </summary>
     Private Sub picBox_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picChartDisplay.Paint
-        e.Graphics.DrawImage(_AnalysisChart.GetChartBitmap, 0, 0)
+        If _AnalysisChart Is Nothing Then Return
+        Using tBitmap As Bitmap = _AnalysisChart.GetChartBitmap
+            If tBitmap IsNot Nothing Then e.Graphics.DrawImage(tBitmap, 0, 0)
+        End Using
     End Sub
 
     Private Sub BarChartDisplay_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
