@@ -67,8 +67,9 @@ Public Class BarChartPlots
         ' Indexed by status column, so at most ten statuses can be drawn; the legend uses the same
         ' index, so swatches match bars.
         Dim HatchStylesNineScale As HatchStyle() = {HatchStyle.Percent80, HatchStyle.Percent70, HatchStyle.Percent50, HatchStyle.Percent30, HatchStyle.Percent20, _
-                                                    HatchStyle.Percent75, HatchStyle.Percent60, HatchStyle.Percent40, HatchStyle.Percent20, HatchStyle.Percent10} 'matrix II
+                                                    HatchStyle.Percent75, HatchStyle.Percent60, HatchStyle.Percent40, HatchStyle.Percent25, HatchStyle.Percent10} 'matrix II
         Dim SplatNeeded As Boolean = False
+        Dim grfx As Graphics = Nothing
         Try
             'figure the scale
             'Scale from 0 to 100
@@ -76,7 +77,7 @@ Public Class BarChartPlots
 
 
             RetBitMap = New Bitmap(_PicBox.Width, _PicBox.Height)
-            Dim grfx As Graphics = Graphics.FromImage(RetBitMap)
+            grfx = Graphics.FromImage(RetBitMap)
 
             'get the longest word in the monstat headers
             LongestTickLabelLen = 0
@@ -90,8 +91,8 @@ Public Class BarChartPlots
             ' at 113, so a 12-character header gives a bound of 137.
             XBoundMax = 110 + LongestTickLabelLen + 3
             YBoundMax = 120
-            ' Pixels per unit. Example: 612 pixels over 152 units gives 4.03, which CShort below
-            ' rounds to 4, so the drawing may not fill the box exactly.
+            ' Pixels per unit. Example: 612 pixels over 152 units gives 4.03, which is used
+            ' unrounded below, so the drawing fills the box.
             Dim XScale As Double = _PicBox.Width / (XBoundMax - XBoundMin)
             Dim YScale As Double = _PicBox.Height / (YBoundMax - YBoundMin)
 
@@ -131,7 +132,7 @@ Public Class BarChartPlots
 
             ' The negative y scale makes bars grow upward; y 120 lands on the top edge and -15 on
             ' the bottom.
-            grfx.ScaleTransform(CShort(XScale), CShort(-YScale))
+            grfx.ScaleTransform(CSng(XScale), CSng(-YScale))
             grfx.TranslateTransform(CShort(-XBoundMin), CShort(-YBoundMax))
             grfx.Clear(Color.White)
 
@@ -169,7 +170,9 @@ Public Class BarChartPlots
                         CellRect.Height = CInt((_StrataReportData(FirstStrata)(plt, i) - CenterAxisTickValsAndNums(0)) / DeltaTickMark)
                     End If
 
-                    grfx.FillRectangle(New HatchBrush(HatchStylesNineScale(i), Color.Black, Color.White), CellRect)
+                    Using hb As New HatchBrush(HatchStylesNineScale(i), Color.Black, Color.White)
+                        grfx.FillRectangle(hb, CellRect)
+                    End Using
                     grfx.DrawRectangle(pen, CellRect)
 
                     CellRect.X += 1
@@ -180,21 +183,21 @@ Public Class BarChartPlots
             ' Text needs an unflipped y axis; here y 0 is the top of the axis and y 100 the x
             ' axis, so a value sits at 100 minus its bar height.
             grfx.ResetTransform()
-            grfx.ScaleTransform(CShort(XScale), CShort(YScale))
+            grfx.ScaleTransform(CSng(XScale), CSng(YScale))
             grfx.TranslateTransform(CShort(-XBoundMin), CShort(YBoundMax - 100)) '"tick mark" y axis
             Dim StartValue As Double = CenterAxisTickValsAndNums(0)
             Dim EndValue As Double = CenterAxisTickValsAndNums(1)
             Dim StepRate As Double = CenterAxisTickValsAndNums(2)
             Dim TickMark As Double
             For TickMark = StartValue To EndValue Step StepRate
-                grfx.DrawLine(pen, 0, CInt(TickMark / DeltaTickMark), -1, CInt(TickMark / DeltaTickMark))
+                grfx.DrawLine(pen, 0, 100 - CInt((TickMark - CenterAxisTickValsAndNums(0)) / DeltaTickMark), -1, 100 - CInt((TickMark - CenterAxisTickValsAndNums(0)) / DeltaTickMark))
                 grfx.DrawString(TickMark.ToString, DrawingFont, FontBrush, -2 * TickMark.ToString.Length, 100 - CInt((TickMark - CenterAxisTickValsAndNums(0)) / DeltaTickMark))
             Next
 
             'plot header section
             For plt As Integer = 0 To _StrataMaxPlots(FirstStrata) - 1
                 grfx.ResetTransform()
-                grfx.ScaleTransform(CShort(XScale), CShort(YScale))
+                grfx.ScaleTransform(CSng(XScale), CSng(YScale))
                 grfx.TranslateTransform(CShort(-XBoundMin), CShort(YBoundMax - 100)) '"tick mark" y axis
                 ' Underlines this plot's bars, from first to last, just below the x axis.
                 grfx.DrawLine(pen, _
@@ -205,7 +208,7 @@ Public Class BarChartPlots
 
                 If AdjacentPlotsNeedRotationQ = True Then
                     grfx.ResetTransform()
-                    grfx.ScaleTransform(CShort(XScale), CShort(YScale))
+                    grfx.ScaleTransform(CSng(XScale), CSng(YScale))
                     grfx.TranslateTransform(CShort(-XBoundMin + ((plt * (_StrataMonStatusHeaders(FirstStrata).Length + 1) * (CellRect.Width)) + (plt * _StrataMonStatusHeaders(FirstStrata).Length) + CellRect.Width)), CShort(YBoundMax - 100 + 102)) '"tick mark" y axis
                     ' With y pointing down, a positive angle slants the label downward to the
                     ' right.
@@ -219,7 +222,7 @@ Public Class BarChartPlots
 #Region " Draw Methods Headers"
             'text boxes for header information
             grfx.ResetTransform()
-            grfx.ScaleTransform(CShort(XScale), CShort(YScale))
+            grfx.ScaleTransform(CSng(XScale), CSng(YScale))
             grfx.TranslateTransform(CShort(-XBoundMin), CShort(YBoundMax - 100)) '"tick mark" y axis
 
             ' _MethodHeaders needs at least five entries: index 3 is the y axis title and index 4
@@ -238,7 +241,9 @@ Public Class BarChartPlots
                 MarginRect.Width = 2
                 MarginRect.Height = 4
                 MarginRect.Y = attribute * 6
-                grfx.FillRectangle(New HatchBrush(HatchStylesNineScale(attribute), Color.Black, Color.White), MarginRect)
+                Using hb As New HatchBrush(HatchStylesNineScale(attribute), Color.Black, Color.White)
+                    grfx.FillRectangle(hb, MarginRect)
+                End Using
                 grfx.DrawRectangle(pen, MarginRect)
                 If Left(_StrataMonStatusHeaders(FirstStrata)(attribute), 1) = "*" Then
                     grfx.DrawString("* " & Split(_StrataMonStatusHeaders(FirstStrata)(attribute), "-")(1), DrawingFontForSplat, FontBrush, MarginRect.X + 3, (attribute * 6) + 1)
@@ -254,7 +259,7 @@ Public Class BarChartPlots
 #Region " 4 liners "
             Dim NarrowestTickCharLen As Integer = Math.Max(CenterAxisTickValsAndNums(1).ToString.Length, CenterAxisTickValsAndNums(2).ToString.Length)
             grfx.ResetTransform()
-            grfx.ScaleTransform(CShort(XScale), CShort(YScale))
+            grfx.ScaleTransform(CSng(XScale), CSng(YScale))
             ' Moves the y axis title left of the widest tick label, 2 units per character plus 4,
             ' and lowers its start by half its length toward mid-axis.
             grfx.TranslateTransform(CShort(-XBoundMin - ((2 * NarrowestTickCharLen) + 4)), CShort(YBoundMax - 100 + 50 + _MethodHeaders(3).Length / 2))
@@ -267,6 +272,13 @@ Public Class BarChartPlots
         Catch ex As Exception
             ' Falls through after logging, so the caller gets Nothing.
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+        Finally
+            If grfx IsNot Nothing Then grfx.Dispose()
+            pen.Dispose()
+            DrawingFont.Dispose()
+            DrawingFontBold.Dispose()
+            DrawingFontForSplat.Dispose()
+            FontBrush.Dispose()
         End Try
 
     End Function
