@@ -34,18 +34,23 @@ Namespace StatisticsReports.AnalysisCharts
         Public Overrides Function GetChartBitmap() As Bitmap
             ' Any exception is logged and returns Nothing in place of a bitmap.
             GetChartBitmap = Nothing
+            Dim g As Graphics = Nothing
+            Dim pen As Pen = Nothing
+            Dim fontSmall As Font = Nothing
+            Dim fontBold As Font = Nothing
+            Dim s2 As Font = Nothing
+            Dim XFont As Font = Nothing
+            Dim fontBrush As SolidBrush = Nothing
             Try
                 Dim chart As Bitmap
-                Dim g As Graphics
-                Dim pen As Pen
                 pen = New Pen(Color.Black, -1)
                 ' Font sizes are small because text goes through the scale transform and grows
                 ' with the picture box.
-                Dim fontSmall As New Font("Arial", 2, FontStyle.Regular)
-                Dim fontBold As New Font("Arial", 2, FontStyle.Bold)
-                Dim s2 As New Font("Arial", 2, FontStyle.Regular)
-                Dim XFont As New Font("Arial", 2, FontStyle.Bold)
-                Dim fontBrush As New SolidBrush(Color.Black)
+                fontSmall = New Font("Arial", 2, FontStyle.Regular)
+                fontBold = New Font("Arial", 2, FontStyle.Bold)
+                s2 = New Font("Arial", 2, FontStyle.Regular)
+                XFont = New Font("Arial", 2, FontStyle.Bold)
+                fontBrush = New SolidBrush(Color.Black)
                 Dim rect As Rectangle
                 Dim Rotate270 As Boolean = False
                 Dim CIppresent As Boolean = False
@@ -109,13 +114,13 @@ Namespace StatisticsReports.AnalysisCharts
                 For i As Integer = 0 To _StrataHeaders.Length - 1
                     Dim StrataLabels As String() = _StrataMonStatusHeaders(_StrataHeaders(i))
                     For Each Label As String In StrataLabels
-                        If Label.Length > maxNumLabelLength Then
+                        If 2 * Label.Length > maxNumLabelLength Then
                             ' This stores twice the character count, taking about two world units
                             ' per character.
                             maxNumLabelLength = 2 * Label.Length
                         End If
                     Next
-                    If _StrataHeaders(i).Length > maxNumChars Then
+                    If 2 * _StrataHeaders(i).Length > maxNumChars Then
                         maxNumChars = 2 * _StrataHeaders(i).Length
                     End If
                 Next
@@ -152,8 +157,8 @@ Namespace StatisticsReports.AnalysisCharts
                         ' A value of -999 marks a missing CI or a missing mean. For a status
                         ' without a CI, only its mean widens the axis range.
                         If _CILow(j) = -999 Then
-                            If _Mean(j) < Minimum Then Minimum = _Mean(j)
-                            If _Mean(j) > Maximum Then Maximum = _Mean(j)
+                            If _Mean(j) <> -999 AndAlso _Mean(j) < Minimum Then Minimum = _Mean(j)
+                            If _Mean(j) <> -999 AndAlso _Mean(j) > Maximum Then Maximum = _Mean(j)
                         Else
                             If _CILow(j) < Minimum Then Minimum = _CILow(j)
                             If _CIUp(j) > Maximum Then Maximum = _CIUp(j)
@@ -192,7 +197,7 @@ Namespace StatisticsReports.AnalysisCharts
                 For i As Integer = 0 To _StrataHeaders.Length - 1
                     ' Labels are rotated once any stratum name, counted at two units per
                     ' character, is wider than its bar group plus one bar.
-                    If maxNumChars > (_StrataPlots(_StrataHeaders(i)).Length * rect.Width + (_StrataPlots(_StrataHeaders(i)).Length - 1) * 1 + rect.Width) Then Rotate270 = True
+                    If maxNumChars > (_StrataMonStatusHeaders(_StrataHeaders(i)).Length * rect.Width + (_StrataMonStatusHeaders(_StrataHeaders(i)).Length - 1) * 1 + rect.Width) Then Rotate270 = True
                     Dim ReDoStats As Boolean = False
                     ' The label starts where the first bar of this stratum will be drawn.
                     XLabelPosition(i) = rect.X + rect.Width
@@ -224,7 +229,9 @@ Namespace StatisticsReports.AnalysisCharts
                             End If
                         Else
                             rect.Height = (_Mean(j) - xTicks(0)) / yTicks
-                            g.FillRectangle(New System.Drawing.Drawing2D.HatchBrush(ColorPatternDic(_StrataMonStatusHeaders(_StrataHeaders(i))(j)), Color.Black, Color.White), rect)
+                            Using hb As New System.Drawing.Drawing2D.HatchBrush(ColorPatternDic(_StrataMonStatusHeaders(_StrataHeaders(i))(j)), Color.Black, Color.White)
+                                g.FillRectangle(hb, rect)
+                            End Using
                             g.DrawRectangle(pen, rect)
                         End If
                         If Not _CILow(j) = -999 Then
@@ -297,7 +304,9 @@ Namespace StatisticsReports.AnalysisCharts
                     topRect.Width = 2
                     topRect.Height = 4
                     topRect.Y = i * 6
-                    g.FillRectangle(New System.Drawing.Drawing2D.HatchBrush(ColorArray(i), Color.Black, Color.White), topRect)
+                    Using hb As New System.Drawing.Drawing2D.HatchBrush(ColorArray(i), Color.Black, Color.White)
+                        g.FillRectangle(hb, topRect)
+                    End Using
                     g.DrawRectangle(pen, topRect)
                     If Left(MonitoringStatusSort(i), 1) = "*" Then
                         ' Status names must contain "-". Only the second segment is shown.
@@ -330,6 +339,14 @@ Namespace StatisticsReports.AnalysisCharts
                 Return chart
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+            Finally
+                If g IsNot Nothing Then g.Dispose()
+                If pen IsNot Nothing Then pen.Dispose()
+                If fontSmall IsNot Nothing Then fontSmall.Dispose()
+                If fontBold IsNot Nothing Then fontBold.Dispose()
+                If s2 IsNot Nothing Then s2.Dispose()
+                If XFont IsNot Nothing Then XFont.Dispose()
+                If fontBrush IsNot Nothing Then fontBrush.Dispose()
             End Try
         End Function
 
