@@ -45,6 +45,7 @@ Partial Public Class BarChartStrataMedian
     Public Overrides Function GetChartBitmap() As Bitmap
         'Bitmap for Chart                
         Dim MonStatBitMap As Bitmap
+        Dim g As Graphics = Nothing
         'X and Y-coordinate gridlines.
         Dim axisPen As New Pen(Color.Black, CSng(-1))
         'Tick Mark Numbers
@@ -96,7 +97,7 @@ Partial Public Class BarChartStrataMedian
             'Sets bitmap to the image box dimensions.
             MonStatBitMap = New Bitmap(_PicBox.Width, _PicBox.Height)
             'Creates the drawing surface.
-            Dim g As Graphics = Graphics.FromImage(MonStatBitMap)
+            g = Graphics.FromImage(MonStatBitMap)
 
             'Find the highest number of monstats of all the cover class.
 
@@ -137,12 +138,12 @@ Partial Public Class BarChartStrataMedian
                 For Each MonStatus As String In MonStats
                     ' Text width is counted as 2 chart units per character, matching the 2-unit
                     ' font size.
-                    If MonStatus.Length > MaxStratumTitleLength Then
+                    If 2 * MonStatus.Length > MaxStratumTitleLength Then
                         MaxStratumTitleLength = 2 * MonStatus.Length
                     End If
                 Next
                 'Sets the longest stratum name
-                If _StrataHeaders(i).Length > MaxCoverClassTitleLength Then
+                If 2 * _StrataHeaders(i).Length > MaxCoverClassTitleLength Then
                     MaxCoverClassTitleLength = 2 * _StrataHeaders(i).Length
                 End If
             Next
@@ -187,7 +188,7 @@ Partial Public Class BarChartStrataMedian
                     ' A CIlow of -999 means no interval was computed, so only the median counts
                     ' toward the range.
                     If _CIlow(k) = -999 Then
-                        If _Median(k) < YMin Then
+                        If _Median(k) < YMin AndAlso _Median(k) <> -999 Then
                             YMin = _Median(k)
                         End If
                         If _Median(k) > YMax Then
@@ -224,7 +225,7 @@ Partial Public Class BarChartStrataMedian
             YmultiplierAxis = (YAxis(1) - YAxis(0)) / 100
 
             'Draws the y axis
-            g.ScaleTransform(CShort(XCoordinateScale), CShort(-YCoordinateScale))
+            g.ScaleTransform(CSng(XCoordinateScale), CSng(-YCoordinateScale))
             ' Combined with the flip, chart y maps to (120 - y) * scale. So y = 0 is the baseline
             ' and y = 100 is the top of the plot.
             g.TranslateTransform(CShort(-XminAxis), CShort(-YmaxAxis))
@@ -241,7 +242,7 @@ Partial Public Class BarChartStrataMedian
             For i = 0 To _StrataHeaders.Length - 1
 
                 'Gets the Max Title Length
-                If MaxCoverClassTitleLength > ((_StrataPlots(_StrataHeaders(i)).Length * ThisBar.Width) + ((_StrataPlots(_StrataHeaders(i)).Length - 1) * 1) + ThisBar.Width) Then
+                If MaxCoverClassTitleLength > ((_StrataMonStatusHeaders(_StrataHeaders(i)).Length * ThisBar.Width) + ((_StrataMonStatusHeaders(_StrataHeaders(i)).Length - 1) * 1) + ThisBar.Width) Then
                     StratumXOutOfBounds = True
                 End If
 
@@ -282,7 +283,9 @@ Partial Public Class BarChartStrataMedian
                         ThisBar.Height = CInt((_Median(k) - YAxis(0)) / YmultiplierAxis)
                         ' The hatch is looked up by status name, so one status looks the same in
                         ' every stratum.
-                        g.FillRectangle(New HatchBrush(MonStatColors(_StrataMonStatusHeaders(_StrataHeaders(i))(k)), Color.Black, Color.White), ThisBar)
+                        Using BarBrush As New HatchBrush(MonStatColors(_StrataMonStatusHeaders(_StrataHeaders(i))(k)), Color.Black, Color.White)
+                            g.FillRectangle(BarBrush, ThisBar)
+                        End Using
                         g.DrawRectangle(axisPen, ThisBar)
                     End If
 
@@ -313,7 +316,7 @@ Partial Public Class BarChartStrataMedian
             Next
             g.ResetTransform()
             'Scale from X and Y coordinated to make chart.
-            g.ScaleTransform(CShort(XCoordinateScale), CShort(YCoordinateScale))
+            g.ScaleTransform(CSng(XCoordinateScale), CSng(YCoordinateScale))
             ' The Y axis now points down, and y maps to (y + 20) * scale. Plot value v therefore
             ' sits at row 100 - v, on the same baseline as the flipped drawing.
             g.TranslateTransform(CShort(-XminAxis), CShort(YmaxAxis - 100))
@@ -332,7 +335,7 @@ Partial Public Class BarChartStrataMedian
             For i = 0 To _StrataHeaders.Length - 1
                 g.ResetTransform()
                 'Scale from X and Y coordinated to make chart.
-                g.ScaleTransform(CShort(XCoordinateScale), CShort(YCoordinateScale))
+                g.ScaleTransform(CSng(XCoordinateScale), CSng(YCoordinateScale))
                 g.TranslateTransform(CShort(-XminAxis), CShort(YmaxAxis - 100))
                 ' Underlines the stratum's bars just below the baseline, from the first bar's left
                 ' edge across all its bars and gaps.
@@ -341,7 +344,7 @@ Partial Public Class BarChartStrataMedian
                 If StratumXOutOfBounds Then
                     g.ResetTransform()
                     'Scale from X and Y coordinated to make chart.
-                    g.ScaleTransform(CShort(XCoordinateScale), CShort(YCoordinateScale))
+                    g.ScaleTransform(CSng(XCoordinateScale), CSng(YCoordinateScale))
                     ' Rotated labels need the origin at the label start, since RotateTransform
                     ' turns around the origin. With y down, 22.5 degrees slants the text downward.
                     g.TranslateTransform(CShort(-XminAxis + BarXCenter(i)), CShort(YmaxAxis - 100 + 102))
@@ -355,7 +358,7 @@ Partial Public Class BarChartStrataMedian
             'Draws the title of the chart.
             g.ResetTransform()
             'Scale from X and Y coordinated to make chart.
-            g.ScaleTransform(CShort(XCoordinateScale), CShort(YCoordinateScale))
+            g.ScaleTransform(CSng(XCoordinateScale), CSng(YCoordinateScale))
             g.TranslateTransform(CShort(-XminAxis), CShort(YmaxAxis - 100))
 
             'Draws Various labels
@@ -377,7 +380,9 @@ Partial Public Class BarChartStrataMedian
                 LegendBar.Y = i * 6
                 ' Index i matches the order hatches were assigned, so each legend swatch matches
                 ' its bars.
-                g.FillRectangle(New HatchBrush(ColorList(i), Color.Black, Color.White), LegendBar)
+                Using LegendBrush As New HatchBrush(ColorList(i), Color.Black, Color.White)
+                    g.FillRectangle(LegendBrush, LegendBar)
+                End Using
                 g.DrawRectangle(axisPen, LegendBar)
                 If Left(MonStatOrder(i), 1) = "*" Then
                     ' Shows only the text after the first "-". A name without "-" throws.
@@ -403,7 +408,7 @@ Partial Public Class BarChartStrataMedian
             AxisLabelLength = System.Math.Max(YAxis(1).ToString.Length, YAxis(2).ToString.Length)
             g.ResetTransform()
             'Scale from X and Y coordinated to make chart.
-            g.ScaleTransform(CShort(XCoordinateScale), CShort(YCoordinateScale))
+            g.ScaleTransform(CSng(XCoordinateScale), CSng(YCoordinateScale))
             ' Moves the title left of the widest tick label and roughly centres it vertically. The
             ' -90 degree turn makes it read bottom to top.
             g.TranslateTransform(CShort(-XminAxis - ((2 * AxisLabelLength) + 4)), CShort(YmaxAxis - 100 + 50 + CIlevelOut.Length / 2))
@@ -413,6 +418,14 @@ Partial Public Class BarChartStrataMedian
             Return MonStatBitMap
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+        Finally
+            If g IsNot Nothing Then g.Dispose()
+            axisPen.Dispose()
+            MedianFont.Dispose()
+            HeaderFont.Dispose()
+            MonStatusMedianFont.Dispose()
+            RareFont.Dispose()
+            b.Dispose()
         End Try
 
     End Function
