@@ -614,6 +614,8 @@ Public Class AnalysisReportDisplay
                         ' the 10-wide value. This takes the place of the Diff and %Diff columns
                         ' for single-value cells.
                         sbReport.Append(String.Format(GetDecimalFormatString(False).PadRight(33), "***"))
+                    ElseIf _Mean(0) = -999 Then
+                        sbReport.Append(String.Format(GetDecimalFormatString(True), _Mean(intMSCnt), "***", "***"))
                     Else
                         ' -1 × (Mean(0) − Mean(i)) is Mean(i) − Mean(0). For example, means 20 and
                         ' 25 give Diff 5 and %Diff 25. A zero baseline mean is not special-cased
@@ -630,7 +632,7 @@ Public Class AnalysisReportDisplay
                 End If
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Mean(intMSCnt) = -999 Then
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
+                        _CSVBuilder.Append(String.Format("," & GetDecimalFormatString(False) & ",,", "***"))
                     Else
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Mean(intMSCnt), (-1 * (_Mean(0) - _Mean(intMSCnt))), (-1 * ((_Mean(0) - _Mean(intMSCnt)) / _Mean(0)) * 100)))
                     End If
@@ -806,7 +808,7 @@ Public Class AnalysisReportDisplay
                 End If
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Median(intMSCnt) = -999 Then
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
+                        _CSVBuilder.Append(String.Format("," & GetDecimalFormatString(False) & ",,", "***"))
                     Else
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Median(intMSCnt), (-1 * (_Median(0) - _Median(intMSCnt))), (-1 * ((_Median(0) - _Median(intMSCnt)) / _Median(0)) * 100)))
                     End If
