@@ -179,7 +179,7 @@ Namespace StatisticsReports.DataFormat
                     Else
                         ' Single quotes in the stratum value are doubled so the filter literal
                         ' stays valid.
-                        ImportRows.RowFilter = StrataField & "=" & "'" & Stratas(i).Replace("'", "''") & "'"
+                        ImportRows.RowFilter = "[" & StrataField & "]=" & "'" & Stratas(i).Replace("'", "''") & "'"
                         sourceTable = ImportRows.ToTable
                     End If
 
