@@ -598,7 +598,12 @@ GetDefinedStringBuilder:
                     Dim outputValueString As String
 
                     If Not IsDBNull(row(column.ColumnName)) Then
-                        outputValueString = CStr(row(column.ColumnName)).Replace(fnQ, fnQQ)
+                        Dim cellValue As Object = row(column.ColumnName)
+                        If TypeOf cellValue Is Double OrElse TypeOf cellValue Is Single OrElse TypeOf cellValue Is Decimal Then
+                            outputValueString = Convert.ToString(cellValue, System.Globalization.CultureInfo.InvariantCulture)
+                        Else
+                            outputValueString = CStr(cellValue).Replace(fnQ, fnQQ)
+                        End If
                     Else
                         outputValueString = ""
                     End If
