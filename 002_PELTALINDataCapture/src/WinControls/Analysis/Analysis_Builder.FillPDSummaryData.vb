@@ -108,7 +108,12 @@ Namespace WinControls.Analysis
                                 End If
                                 ' Attribute values are copied only where the column is not null,
                                 ' so DBNull never reaches a typed property.
+                                Dim baseValues As Object() = BySpeciesRow.ItemArray
                                 For Each attr As DataRow In dt2.GetAttributeDataGivenSampleData(sampleQB)
+                                    If (BySpeciesRow.RowState <> DataRowState.Detached) Then
+                                        BySpeciesRow = WorkingDataset.DataSum_PD.NewDataSum_PDRow
+                                        BySpeciesRow.ItemArray = baseValues
+                                    End If
 
                                     With BySpeciesRow
 
@@ -365,7 +370,12 @@ Namespace WinControls.Analysis
                                 End If
                                 ' Only non-null attribute columns are copied, matching the first
                                 ' method.
+                                Dim baseValues As Object() = BySpeciesRow.ItemArray
                                 For Each attr As DataRow In dt2.GetAttributeDataGivenSampleData(sampleQB)
+                                    If (BySpeciesRow.RowState <> DataRowState.Detached) Then
+                                        BySpeciesRow = WorkingDataset.DataSum_PD.NewDataSum_PDRow
+                                        BySpeciesRow.ItemArray = baseValues
+                                    End If
 
                                     With BySpeciesRow
 
@@ -557,36 +567,35 @@ Namespace WinControls.Analysis
                             End With
                         Next sampleQB
                     Next
-                    ' The unit conversion sits inside the second method's branch, so it runs only
-                    ' when that method is found in the protocol. It then walks every row in
-                    ' DataSum_PD at that point, including the rows added by the first method
-                    ' above. It must stay after both fill loops, because any row added later would
-                    ' keep its original units.
-                    If (radMetric.Checked) Then
-                        For Each Row In WorkingDataset.DataSum_PD
-                            ' The null test is needed because reading a null column through a
-                            ' typed row property throws. Null values stay null and are not
-                            ' converted.
-                            If (Row.IsSHTNull = False) Then
-                                ' Multiplying by 0.3048 turns feet into metres, so 10 ft becomes
-                                ' 3.048 m. The loop runs once per call, and running it again over
-                                ' the same table would scale every value a second time.
-                                Row.SHT *= 0.3048
-                            End If
-                            If (Row.IsCBHNull = False) Then
-                                Row.CBH *= 0.3048
-                            End If
-                            If (Row.IsFLengthNull = False) Then
-                                Row.FLength *= 0.3048
-                            End If
-                            If (Row.IsSRateNull = False) Then
-                                ' SRate is scaled by the same 0.3048 factor as the lengths, so a
-                                ' stored 20 becomes 6.096.
-                                Row.SRate *= 0.3048
-                            End If
-                        Next
-                    End If
                 Else
+                End If
+                ' The unit conversion runs after both methods' branches, whichever of them
+                ' is found in the protocol. It walks every row in DataSum_PD at that point,
+                ' including the rows added by either method above. It must stay after both
+                ' fill loops, because any row added later would keep its original units.
+                If (radMetric.Checked) Then
+                    For Each Row In WorkingDataset.DataSum_PD
+                        ' The null test is needed because reading a null column through a
+                        ' typed row property throws. Null values stay null and are not
+                        ' converted.
+                        If (Row.IsSHTNull = False) Then
+                            ' Multiplying by 0.3048 turns feet into metres, so 10 ft becomes
+                            ' 3.048 m. The loop runs once per call, and running it again over
+                            ' the same table would scale every value a second time.
+                            Row.SHT *= 0.3048
+                        End If
+                        If (Row.IsCBHNull = False) Then
+                            Row.CBH *= 0.3048
+                        End If
+                        If (Row.IsFLengthNull = False) Then
+                            Row.FLength *= 0.3048
+                        End If
+                        If (Row.IsSRateNull = False) Then
+                            ' SRate is scaled by the same 0.3048 factor as the lengths, so a
+                            ' stored 20 becomes 6.096.
+                            Row.SRate *= 0.3048
+                        End If
+                    Next
                 End If
 
             Catch ex As Exception
