@@ -448,56 +448,56 @@ Namespace WinControls.Analysis
 
                     Next
 
-                    ' The metric step sits inside the fuel moisture block, so it runs only when
-                    ' that method was found. When it runs, it converts every row in DataSum_FB,
-                    ' including those added by the fire behavior pass.
-                    If Me.radMetric.Checked Then
-
-                        ' Each English factor here is the inverse of the factor used above. For
-                        ' example, 100 meters of elevation becomes 328.08399 feet, then 328.08399
-                        ' * 0.3048 is about 100.0000000152, so stored metric values come back to
-                        ' within rounding.
-                        For Each FBRow As PELTALINSummaryDataSet.DataSum_FBRow In WorkingDataset.DataSum_FB
-
-                            'Convert English to Metric
-                            If Not FBRow.IsElevNull Then FBRow.Elev = FBRow.Elev * 0.3048
-
-                            ' Fahrenheit to Celsius, for example 68 becomes (68 - 32) * 5 / 9 =
-                            ' 20. The subtraction must come before the scaling.
-                            If Not FBRow.IsDryBulbNull Then FBRow.DryBulb = ((FBRow.DryBulb - 32) * 5) / 9
-
-                            If Not FBRow.IsWetBulbNull Then FBRow.WetBulb = ((FBRow.WetBulb - 32) * 5) / 9
-
-                            If Not FBRow.IsDewPointNull Then FBRow.DewPoint = ((FBRow.DewPoint - 32) * 5) / 9
-
-                            ' Miles per hour to kilometers per hour, for example 6.21371192
-                            ' becomes about 10.
-                            If Not FBRow.IsWindSpNull Then FBRow.WindSp = FBRow.WindSp * 1.609344
-
-                            If Not FBRow.IsGustSpNull Then FBRow.GustSp = FBRow.GustSp * 1.609344
-
-                            ' The distances use feet to meters, 0.3048, the inverse of 3.2808399
-                            ' above. The seven distance fields and Elev are the only lengths
-                            ' converted.
-                            If Not FBRow.IsSRateNull Then FBRow.SRate = FBRow.SRate * 0.3048
-
-                            If Not FBRow.IsFLengthNull Then FBRow.FLength = FBRow.FLength * 0.3048
-
-                            If Not FBRow.IsFlameHtNull Then FBRow.FlameHt = FBRow.FlameHt * 0.3048
-
-                            If Not FBRow.IsFDepthNull Then FBRow.FDepth = FBRow.FDepth * 0.3048
-
-                            If Not FBRow.IsSpotMinNull Then FBRow.SpotMin = FBRow.SpotMin * 0.3048
-
-                            If Not FBRow.IsSpotMaxNull Then FBRow.SpotMax = FBRow.SpotMax * 0.3048
-
-                            If Not FBRow.IsPlumeHtNull Then FBRow.PlumeHt = FBRow.PlumeHt * 0.3048
-
-                        Next
-
-                    End If
-
                 Else
+                End If
+
+                ' The metric step runs after both passes, whichever methods were found. It
+                ' converts every row in DataSum_FB, including those added by the fire
+                ' behavior pass.
+                If Me.radMetric.Checked Then
+
+                    ' Each English factor here is the inverse of the factor used above. For
+                    ' example, 100 meters of elevation becomes 328.08399 feet, then 328.08399
+                    ' * 0.3048 is about 100.0000000152, so stored metric values come back to
+                    ' within rounding.
+                    For Each FBRow As PELTALINSummaryDataSet.DataSum_FBRow In WorkingDataset.DataSum_FB
+
+                        'Convert English to Metric
+                        If Not FBRow.IsElevNull Then FBRow.Elev = FBRow.Elev * 0.3048
+
+                        ' Fahrenheit to Celsius, for example 68 becomes (68 - 32) * 5 / 9 =
+                        ' 20. The subtraction must come before the scaling.
+                        If Not FBRow.IsDryBulbNull Then FBRow.DryBulb = ((FBRow.DryBulb - 32) * 5) / 9
+
+                        If Not FBRow.IsWetBulbNull Then FBRow.WetBulb = ((FBRow.WetBulb - 32) * 5) / 9
+
+                        If Not FBRow.IsDewPointNull Then FBRow.DewPoint = ((FBRow.DewPoint - 32) * 5) / 9
+
+                        ' Miles per hour to kilometers per hour, for example 6.21371192
+                        ' becomes about 10.
+                        If Not FBRow.IsWindSpNull Then FBRow.WindSp = FBRow.WindSp * 1.609344
+
+                        If Not FBRow.IsGustSpNull Then FBRow.GustSp = FBRow.GustSp * 1.609344
+
+                        ' The distances use feet to meters, 0.3048, the inverse of 3.2808399
+                        ' above. The seven distance fields and Elev are the only lengths
+                        ' converted.
+                        If Not FBRow.IsSRateNull Then FBRow.SRate = FBRow.SRate * 0.3048
+
+                        If Not FBRow.IsFLengthNull Then FBRow.FLength = FBRow.FLength * 0.3048
+
+                        If Not FBRow.IsFlameHtNull Then FBRow.FlameHt = FBRow.FlameHt * 0.3048
+
+                        If Not FBRow.IsFDepthNull Then FBRow.FDepth = FBRow.FDepth * 0.3048
+
+                        If Not FBRow.IsSpotMinNull Then FBRow.SpotMin = FBRow.SpotMin * 0.3048
+
+                        If Not FBRow.IsSpotMaxNull Then FBRow.SpotMax = FBRow.SpotMax * 0.3048
+
+                        If Not FBRow.IsPlumeHtNull Then FBRow.PlumeHt = FBRow.PlumeHt * 0.3048
+
+                    Next
+
                 End If
 
 
