@@ -32,6 +32,7 @@ Partial Public Class Analysis_Builder
             ' Column names handed to each sum step. The grouping keys come first, then the count
             ' columns.
             Dim GroupByList As List(Of String) = New List(Of String)
+            Dim SummaryFilled As Boolean = False
 
             ' The working tables are emptied so each fill starts fresh. The final DataSumTD and
             ' DataSumTD_Strata tables are not cleared here.
@@ -87,6 +88,7 @@ Partial Public Class Analysis_Builder
                 If WorkingDataset.DataSumTD.Count = 0 Then
                     'FALSE = use the regular (not macroplot alone) DataSumTD table.
                     FillTD_DataSum(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
                     'table is already populated no need to refill it.
@@ -100,6 +102,7 @@ Partial Public Class Analysis_Builder
 
                     'TRUE = use the Strata version (not macroplot alone) DataSumTD table.
                     FillTD_DataSumStrata(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
                     'table is already populated no need to refill it.
@@ -115,7 +118,7 @@ Partial Public Class Analysis_Builder
 
                 ' Values are changed in place in the stored rows, so anything reading DataSumTD
                 ' afterwards gets metric numbers.
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     For Each row As PELTALINSummaryDataSet.DataSumTDRow In WorkingDataset.DataSumTD.Rows
                         ' Typed row properties throw when a null column is read, so each value is
                         ' checked first. A null stays null instead of turning into zero.
@@ -188,7 +191,7 @@ Partial Public Class Analysis_Builder
 
             Else  'Read in the strata level data.
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     ' Same factors as the project branch, applied to the per-stratum rows.
                     For Each row As PELTALINSummaryDataSet.DataSumTD_StrataRow In WorkingDataset.DataSumTD_Strata.Rows
                         If row.IsMatureNull = False Then
@@ -267,6 +270,7 @@ Partial Public Class Analysis_Builder
 
         Try
             Dim GroupByList As List(Of String) = New List(Of String)
+            Dim SummaryFilled As Boolean = False
 
             WorkingDataset.DataDefinition.Clear()
             WorkingDataset.TDTree_Data.Clear()
@@ -323,6 +327,7 @@ Partial Public Class Analysis_Builder
                 If WorkingDataset.DataSumTDSpp.Count = 0 Then
                     'FALSE = use the regular (not macroplot alone) DataSumTDSpp table.
                     FillTDSpp_DataSum(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
                     'Table has already been populated.
@@ -333,6 +338,7 @@ Partial Public Class Analysis_Builder
                 If WorkingDataset.DataSumTDSpp_Strata.Count = 0 Then
 
                     FillTDSpp_DataSumStrata(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
 
@@ -343,7 +349,7 @@ Partial Public Class Analysis_Builder
 
             If StrataReport = False Then
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     ' Same unit factors as in FillTDSummaryData: 2.471 for densities, 0.229568 for
                     ' basal areas, 0.3048 for heights and 2.54 for QMD and DBH2Sum.
                     For Each row As PELTALINSummaryDataSet.DataSumTDSppRow In WorkingDataset.DataSumTDSpp.Rows
@@ -406,7 +412,7 @@ Partial Public Class Analysis_Builder
 
             Else  'Read in the strata level data.
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     For Each row As PELTALINSummaryDataSet.DataSumTDSpp_StrataRow In WorkingDataset.DataSumTDSpp_Strata.Rows
                         If row.IsMatureNull = False Then
                             row.Mature *= 2.471
