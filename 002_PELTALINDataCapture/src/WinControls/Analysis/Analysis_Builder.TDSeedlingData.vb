@@ -305,9 +305,10 @@ Namespace WinControls.Analysis
 
 
             Catch ex As Exception
-                ' The exception is logged and swallowed. Rows added before the failure stay in
-                ' TDSeedling_Data, and the caller gets no signal that the table is incomplete.
+                ' The exception is logged and passed on to the caller. Rows added before the
+                ' failure stay in TDSeedling_Data.
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
 
             End Try
         End Sub
@@ -455,6 +456,7 @@ Namespace WinControls.Analysis
 
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
