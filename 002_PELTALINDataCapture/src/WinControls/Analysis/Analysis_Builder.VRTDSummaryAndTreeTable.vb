@@ -85,7 +85,7 @@ Namespace WinControls.Analysis
                                 cRow.QMD = cRow.QMD * 2.54
                             End If
                             If Not cRow.IsDBH2SumNull Then
-                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54
+                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54 * 2.54
                             End If
 
                         Next
@@ -121,7 +121,7 @@ Namespace WinControls.Analysis
                                 cRow.QMD = cRow.QMD * 2.54
                             End If
                             If Not cRow.IsDBH2SumNull Then
-                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54
+                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54 * 2.54
                             End If
 
                         Next
@@ -202,7 +202,7 @@ Namespace WinControls.Analysis
                                 cRow.QMD = cRow.QMD * 2.54
                             End If
                             If Not cRow.IsDBH2SumNull Then
-                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54
+                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54 * 2.54
                             End If
 
                         Next
@@ -234,7 +234,7 @@ Namespace WinControls.Analysis
                                 cRow.QMD = cRow.QMD * 2.54
                             End If
                             If Not cRow.IsDBH2SumNull Then
-                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54
+                                cRow.DBH2Sum = cRow.DBH2Sum * 2.54 * 2.54
                             End If
 
                         Next
