@@ -15,7 +15,7 @@ Partial Public Class Analysis_Builder
         ' coarse and duff/litter tables, then sums them. It combines those sums into DataSumFL, or
         ' into DataSumFL_Strata when StrataReport is True. If radMetric is checked, it then scales
         ' that one table to metric. Every step changes the passed dataset in place. Errors are
-        ' logged, not thrown, so the caller cannot tell a finished summary from a partial one.
+        ' logged and then rethrown, so the caller can tell a finished summary from a partial one.
         Try
             ' These grouping keys are passed unchanged to every sum routine below. The names come
             ' from FLFine_Data only, so the coarse and duff/litter sums get the same strings. That
@@ -455,10 +455,10 @@ Partial Public Class Analysis_Builder
             End If
 
         Catch ex As Exception
-            ' Logging with False and not rethrowing means the sub returns normally after any
-            ' failure. It may leave some tables cleared and others refilled, or only part of the
-            ' rows converted.
+            ' The error is logged and then rethrown, so the caller does not go on with tables
+            ' that may be cleared, partly refilled or only partly converted.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
