@@ -9029,6 +9029,10 @@ Partial Public Class PELTALINSummaryDataSet
             Return Me.IsNull(Me.tableFLFine_Data.MonStatusColumn)
         End Function
         
+        Public Function IsNumTranNull() As Boolean
+            Return Me.IsNull(Me.tableFLFine_Data.NumTranColumn)
+        End Function
+        
         Public Function IsSlopeNull() As Boolean
             Return Me.IsNull(Me.tableFLFine_Data.SlopeColumn)
         End Function

@@ -73,7 +73,7 @@ Namespace WinControls.Analysis
                                 End With
                                 ' Only rows with NumTran above zero are kept. This also protects
                                 ' the later division by NumTran.
-                                If FLFineRow.NumTran > 0 Then
+                                If Not FLFineRow.IsNumTranNull AndAlso FLFineRow.NumTran > 0 Then
                                     WorkingDataset.FLFine_Data.AddFLFine_DataRow(FLFineRow)
                                 End If
                             End If
@@ -110,7 +110,7 @@ Namespace WinControls.Analysis
                                     ' FuelConstErr.
                                     If Not IsDBNull(AttrDataRow.Item("FWDFuConSt")) Then .FWDFuConSt = AttrDataRow.Item("FWDFuConSt")
                                 End With
-                                If FLFineRow.NumTran > 0 Then
+                                If Not FLFineRow.IsNumTranNull AndAlso FLFineRow.NumTran > 0 Then
                                     WorkingDataset.FLFine_Data.AddFLFine_DataRow(FLFineRow)
                                 End If
                             Next
@@ -153,7 +153,7 @@ Namespace WinControls.Analysis
 
                                     .FWDFuConSt = "Default"
                                 End With
-                                If FLFineRow.NumTran > 0 Then
+                                If Not FLFineRow.IsNumTranNull AndAlso FLFineRow.NumTran > 0 Then
                                     WorkingDataset.FLFine_Data.AddFLFine_DataRow(FLFineRow)
                                 End If
                             End If
@@ -185,7 +185,7 @@ Namespace WinControls.Analysis
                                     If Not IsDBNull(AttrDataRow.Item("HunHr")) Then .HunHr = AttrDataRow.Item("HunHr")
                                     If Not IsDBNull(AttrDataRow.Item("FWDFuConSt")) Then .FWDFuConSt = AttrDataRow.Item("FWDFuConSt")
                                 End With
-                                If FLFineRow.NumTran > 0 Then
+                                If Not FLFineRow.IsNumTranNull AndAlso FLFineRow.NumTran > 0 Then
                                     WorkingDataset.FLFine_Data.AddFLFine_DataRow(FLFineRow)
                                 End If
                             Next
