@@ -230,9 +230,10 @@ Partial Public Class Analysis_Builder
                 End If
             Next
         Catch ex As Exception
-            ' Errors are logged and swallowed. FLCoarse_Data may be left partly filled, and
-            ' FuelConstErr may not reflect every row.
+            ' Errors are logged and passed on to the caller, so a partly filled FLCoarse_Data
+            ' is not used as if it were complete.
             LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
