@@ -197,7 +197,8 @@ Namespace WinControls.Analysis
                         ' others.
                         If Not rowMatch Then
                             ' All fine-fuel averages divide by fineplotCount, the rows with a
-                            ' OneHr value, not by the count of rows holding the value itself. That
+                            ' OneHr, TenHr, HunHr or FineWood value, not by the count of rows
+                            ' holding the value itself. That
                             ' per-value count only decides whether the column is set at all, so a
                             ' measure no row had stays unassigned instead of becoming zero.
                             ' Example: OneHr 2 and 4 over two rows gives 6 / 2 = 3.
@@ -285,15 +286,17 @@ Namespace WinControls.Analysis
                             If thGT_50RtnplotCount > 0 _
                                 Then newDataSumRow.Th_GT_50_Rot = sumfromGT_50rotwdht / coarseplotCount
                             ' TotalWood divides by woodplotCount, the distinct macroplots with
-                            ' OneHr or ThSound. TotalAll divides by plotCount, all distinct
+                            ' OneHr, TenHr, HunHr, ThSound or ThRotten. TotalAll divides by
+                            ' plotCount, all distinct
                             ' macroplots in the stratum. Both differ from the row counts used
                             ' above when one macroplot has several rows. Example: plot A has OneHr
                             ' 2, ThSound 10 and Duff 4, and plot B has OneHr 4 and Litter 1.
                             ' TotalWood = (2 + 4 + 10) / 2 = 8, TotalAll = (16 + 4 + 1) / 2 =
-                            ' 10.5, and Litter = 1 / 1 = 1 because only A has Duff.
+                            ' 10.5, and Litter = 1 / 2 = 0.5 because both plots have a duff or
+                            ' litter value.
                             If totwdplotCount > 0 Then newDataSumRow.TotalWood = sumfromtotwd / woodplotCount
                             ' Duff, Litter and all four depth averages share one divisor,
-                            ' dufflittplotCount, the rows with a Duff value.
+                            ' dufflittplotCount, the rows with a Duff, Litter or depth value.
                             If duffplotCount > 0 Then newDataSumRow.Duff = sumfromduff / dufflittplotCount
                             If littrplotCount > 0 Then newDataSumRow.Litter = sumfromlittr / dufflittplotCount
                             If totplotCount > 0 Then newDataSumRow.TotalAll = sumfromtotall / plotCount
@@ -446,19 +449,22 @@ Namespace WinControls.Analysis
                     End If
 
                     ' woodplotCount counts a macroplot once per stratum if any of its rows has
-                    ' OneHr or ThSound. "OneHR" still finds the OneHr column because DataRow
+                    ' OneHr, TenHr, HunHr, ThSound or ThRotten. "OneHR" still finds the OneHr column because DataRow
                     ' lookup by name falls back to a case-insensitive match when that match is
                     ' unique.
                     If Not savedPlotIDs.Contains(CStr(DSRow("MacroPlot"))) And (Not DSRow.IsNull("OneHR") Or _
-                                                                                Not DSRow.IsNull("ThSound")) Then
+                                                                                Not DSRow.IsNull("TenHr") Or _
+                                                                                Not DSRow.IsNull("HunHr") Or _
+                                                                                Not DSRow.IsNull("ThSound") Or _
+                                                                                Not DSRow.IsNull("ThRotten")) Then
                         savedPlotIDs.Add(CStr(DSRow("MacroPlot")))
                         woodplotCount = woodplotCount + 1
                     End If
 
 
                     ' OneHr, TenHr, HunHr, ThSound and ThRotten each feed both the TotalWood and
-                    ' TotalAll sums. Only OneHr advances fineplotCount, the divisor of every
-                    ' fine-fuel average.
+                    ' TotalAll sums. A row with any fine-fuel value advances fineplotCount once,
+                    ' the divisor of every fine-fuel average.
                     If Not DSRow.IsNull("OneHr") Then
                         sumfromonehr += CDbl(DSRow("OneHr"))
                         sumfromtotwd += CDbl(DSRow("OneHr"))
@@ -491,6 +497,11 @@ Namespace WinControls.Analysis
                     If Not DSRow.IsNull("FineWood") Then
                         sumfromfinewd += CDbl(DSRow("FineWood"))
                         finewoodplotCount = finewoodplotCount + 1
+                    End If
+
+                    If DSRow.IsNull("OneHr") And Not (DSRow.IsNull("TenHr") And DSRow.IsNull("HunHr") And _
+                                                      DSRow.IsNull("FineWood")) Then
+                        fineplotCount = fineplotCount + 1
                     End If
 
                     ' Only ThSound advances coarseplotCount, the divisor for all large-wood
@@ -699,8 +710,8 @@ Namespace WinControls.Analysis
                         thGT_50RtnplotCount = thGT_50RtnplotCount + 1
                     End If
 
-                    ' Duff and Litter add to TotalAll but not to TotalWood. Only Duff advances
-                    ' dufflittplotCount.
+                    ' Duff and Litter add to TotalAll but not to TotalWood. A row with any Duff,
+                    ' Litter or depth value advances dufflittplotCount once.
                     If Not DSRow.IsNull("Duff") Then
                         sumfromduff += CDbl(DSRow("Duff"))
                         sumfromtotall += CDbl(DSRow("Duff"))
@@ -735,6 +746,12 @@ Namespace WinControls.Analysis
                     If Not DSRow.IsNull("FuelBedDep") Then
                         sumfromfuelbeddepth += CDbl(DSRow("FuelBedDep"))
                         fulebeddepthplotcount = fulebeddepthplotcount + 1
+                    End If
+
+                    If DSRow.IsNull("Duff") And Not (DSRow.IsNull("Litter") And DSRow.IsNull("DuffDep") And _
+                                                     DSRow.IsNull("LittDep") And DSRow.IsNull("TotDep") And _
+                                                     DSRow.IsNull("FuelBedDep")) Then
+                        dufflittplotCount = dufflittplotCount + 1
                     End If
 
                 Next
