@@ -35,7 +35,7 @@ Partial Public Class Analysis_Builder
             FillExpDuffLitt_DataTable(WorkingDataset, FuelConstErr)
 
             ' FuelConstErr is True when at least one working row found no fuel constants set, so
-            ' its bulk densities were never filled.
+            ' its bulk densities were never filled, or when the working table could not be filled.
             If FuelConstErr = True Then
                 MsgBox("Missing fuel constants.     " & vbCrLf &
                        "No data will display on report.     ", MsgBoxStyle.Exclamation, "Summary Report Error")
@@ -411,8 +411,9 @@ Partial Public Class Analysis_Builder
 
 
         Catch ex As Exception
-            ' If an error occurs partway through, the tables keep the rows added so far and
-            ' FuelConstErr may still be False. The caller would then summarise incomplete data.
+            ' If an error occurs partway through, the tables keep the rows added so far, so
+            ' FuelConstErr is set to keep the caller from summarising incomplete data.
+            FuelConstErr = True
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
     End Sub
