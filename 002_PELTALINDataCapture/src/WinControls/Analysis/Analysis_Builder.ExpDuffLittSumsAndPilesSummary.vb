@@ -310,44 +310,44 @@ Partial Public Class Analysis_Builder
                             LastDataSumExpDuffLittRow.Litter = LitterBD / LitterCount / PlotCount
                             LastDataSumExpDuffLittRow.LittDep = LitterDepth / LitterCount / PlotCount
                             'BD Samp & Total BD Calc
-                            TotalBD = (TotalBD + LitterBD / LitterCount) / PlotCount
-                            TotalDepth = (TotalDepth + LitterDepth / LitterCount) / PlotCount
+                            TotalBD += LitterBD / LitterCount
+                            TotalDepth += LitterDepth / LitterCount
                         End If
                         If Not (LiveMossCount = 0) Then
                             LastDataSumExpDuffLittRow.LiveMoss = LiveMossBD / LiveMossCount / PlotCount
                             LastDataSumExpDuffLittRow.LiveMossDep = LiveMossDepth / LiveMossCount / PlotCount
                             'BD Samp & Total BD Calc
-                            TotalBD = (TotalBD + LiveMossBD / LiveMossCount) / PlotCount
-                            TotalDepth = (TotalDepth + LiveMossDepth / LiveMossCount) / PlotCount
+                            TotalBD += LiveMossBD / LiveMossCount
+                            TotalDepth += LiveMossDepth / LiveMossCount
                         End If
                         If Not (DeadMossCount = 0) Then
                             LastDataSumExpDuffLittRow.DeadMoss = DeadMossBD / DeadMossCount / PlotCount
                             LastDataSumExpDuffLittRow.DeadMossDep = DeadMossDepth / DeadMossCount / PlotCount
                             'BD Samp & Total BD Calc
-                            TotalBD = (TotalBD + DeadMossBD / DeadMossCount) / PlotCount
-                            TotalDepth = (TotalDepth + DeadMossDepth / DeadMossCount) / PlotCount
+                            TotalBD += DeadMossBD / DeadMossCount
+                            TotalDepth += DeadMossDepth / DeadMossCount
                         End If
                         If Not (UpperDuffCount = 0) Then
                             LastDataSumExpDuffLittRow.UpperDuff = UpperDuffBD / UpperDuffCount / PlotCount
                             LastDataSumExpDuffLittRow.UppDuffDep = UpperDuffDepth / UpperDuffCount / PlotCount
                             'BD Samp & Total BD Calc
-                            TotalBD = (TotalBD + UpperDuffBD / UpperDuffCount) / PlotCount
-                            TotalDepth = (TotalDepth + UpperDuffDepth / UpperDuffCount) / PlotCount
+                            TotalBD += UpperDuffBD / UpperDuffCount
+                            TotalDepth += UpperDuffDepth / UpperDuffCount
                         End If
                         If Not (LowerDuffCount = 0) Then
                             LastDataSumExpDuffLittRow.LowerDuff = LowerDuffBD / LowerDuffCount / PlotCount
                             LastDataSumExpDuffLittRow.LowDuffDep = LowerDuffDepth / LowerDuffCount / PlotCount
                             'BD Samp & Total BD Calc
-                            TotalBD = (TotalBD + LowerDuffBD / LowerDuffCount) / PlotCount
-                            TotalDepth = (TotalDepth + LowerDuffDepth / LowerDuffCount) / PlotCount
+                            TotalBD += LowerDuffBD / LowerDuffCount
+                            TotalDepth += LowerDuffDepth / LowerDuffCount
                         End If
                         'BD Samp & Total BD Calc
                         If Not (LichenCount = 0) Then
                             LastDataSumExpDuffLittRow.Lichen = LichenBD / LichenCount / PlotCount
                             LastDataSumExpDuffLittRow.LichenDep = LichenDepth / LichenCount / PlotCount
                             'BD Samp & Total BD Calc
-                            TotalBD = (TotalBD + LichenBD / LichenCount) / PlotCount
-                            TotalDepth = (TotalDepth + LichenDepth / LichenCount) / PlotCount
+                            TotalBD += LichenBD / LichenCount
+                            TotalDepth += LichenDepth / LichenCount
                         End If
                         If TreeCount > 0 Then
                             LastDataSumExpDuffLittRow.Total = TotalBD / PlotCount
@@ -433,44 +433,44 @@ Partial Public Class Analysis_Builder
                     LastDataSumExpDuffLittRow.Litter = LitterBD / LitterCount / PlotCount
                     LastDataSumExpDuffLittRow.LittDep = LitterDepth / LitterCount / PlotCount
                     'BD Samp & Total BD Calc
-                    TotalBD = (TotalBD + LitterBD / LitterCount) / PlotCount
-                    TotalDepth = (TotalDepth + LitterDepth / LitterCount) / PlotCount
+                    TotalBD += LitterBD / LitterCount
+                    TotalDepth += LitterDepth / LitterCount
                 End If
                 If Not (LiveMossCount = 0) Then
                     LastDataSumExpDuffLittRow.LiveMoss = LiveMossBD / LiveMossCount / PlotCount
                     LastDataSumExpDuffLittRow.LiveMossDep = LiveMossDepth / LiveMossCount / PlotCount
                     'BD Samp & Total BD Calc
-                    TotalBD = (TotalBD + LiveMossBD / LiveMossCount) / PlotCount
-                    TotalDepth = (TotalDepth + LiveMossDepth / LiveMossCount) / PlotCount
+                    TotalBD += LiveMossBD / LiveMossCount
+                    TotalDepth += LiveMossDepth / LiveMossCount
                 End If
                 If Not (DeadMossCount = 0) Then
                     LastDataSumExpDuffLittRow.DeadMoss = DeadMossBD / DeadMossCount / PlotCount
                     LastDataSumExpDuffLittRow.DeadMossDep = DeadMossDepth / DeadMossCount / PlotCount
                     'BD Samp & Total BD Calc
-                    TotalBD = (TotalBD + DeadMossBD / DeadMossCount) / PlotCount
-                    TotalDepth = (TotalDepth + DeadMossDepth / DeadMossCount) / PlotCount
+                    TotalBD += DeadMossBD / DeadMossCount
+                    TotalDepth += DeadMossDepth / DeadMossCount
                 End If
                 If Not (UpperDuffCount = 0) Then
                     LastDataSumExpDuffLittRow.UpperDuff = UpperDuffBD / UpperDuffCount / PlotCount
                     LastDataSumExpDuffLittRow.UppDuffDep = UpperDuffDepth / UpperDuffCount / PlotCount
                     'BD Samp & Total BD Calc
-                    TotalBD = (TotalBD + UpperDuffBD / UpperDuffCount) / PlotCount
-                    TotalDepth = (TotalDepth + UpperDuffDepth / UpperDuffCount) / PlotCount
+                    TotalBD += UpperDuffBD / UpperDuffCount
+                    TotalDepth += UpperDuffDepth / UpperDuffCount
                 End If
                 If Not (LowerDuffCount = 0) Then
                     LastDataSumExpDuffLittRow.LowerDuff = LowerDuffBD / LowerDuffCount / PlotCount
                     LastDataSumExpDuffLittRow.LowDuffDep = LowerDuffDepth / LowerDuffCount / PlotCount
                     'BD Samp & Total BD Calc
-                    TotalBD = (TotalBD + LowerDuffBD / LowerDuffCount) / PlotCount
-                    TotalDepth = (TotalDepth + LowerDuffDepth / LowerDuffCount) / PlotCount
+                    TotalBD += LowerDuffBD / LowerDuffCount
+                    TotalDepth += LowerDuffDepth / LowerDuffCount
                 End If
                 'BD Samp & Total BD Calc
                 If Not (LichenCount = 0) Then
                     LastDataSumExpDuffLittRow.Lichen = LichenBD / LichenCount / PlotCount
                     LastDataSumExpDuffLittRow.LichenDep = LichenDepth / LichenCount / PlotCount
                     'BD Samp & Total BD Calc
-                    TotalBD = (TotalBD + LichenBD / LichenCount) / PlotCount
-                    TotalDepth = (TotalDepth + LichenDepth / LichenCount) / PlotCount
+                    TotalBD += LichenBD / LichenCount
+                    TotalDepth += LichenDepth / LichenCount
                 End If
                 If TreeCount > 0 Then
                     LastDataSumExpDuffLittRow.Total = TotalBD / PlotCount
