@@ -47,7 +47,7 @@ Partial Public Class Analysis_Builder
 
             If SaveFileDialogAccessDB.ShowDialog() = DialogResult.OK Then
                 projPath = SaveFileDialogAccessDB.FileName
-                _ProjectExportPath = SaveFileDialogAccessDB.FileName
+                _ProjectExportPath = System.IO.Path.GetDirectoryName(SaveFileDialogAccessDB.FileName)
             Else
                 Return
             End If
