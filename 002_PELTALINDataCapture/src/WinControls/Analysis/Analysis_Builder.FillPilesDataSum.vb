@@ -146,8 +146,8 @@ Partial Public Class Analysis_Builder
 
                 'compute each type of sum
                 If dr.IsNull("PileShp") = False And dr.IsNull("PileCnt") = False Then
-                    Dim pilearea2d As Double
-                    Dim pilearea3d As Double
+                    Dim pilearea2d As Double = 0
+                    Dim pilearea3d As Double = 0
                     ' Shape codes are compared exactly, case-sensitive. For example, Width1 10,
                     ' Height1 5, PileCnt 1 gives area 3.1416*25 = 78.54 and volume
                     ' 4*3.1416*5*100/6 = 1047.2.
@@ -251,7 +251,9 @@ Partial Public Class Analysis_Builder
 
                             ' Load divides each pile's own mass by that row's NumPilesAc before
                             ' summing. It is not the group mass divided by one shared value.
-                            PileVolume += (pilemassholder / 2000) / CDbl(dr("NumPilesAc"))
+                            If CDbl(dr("NumPilesAc")) > 0 Then
+                                PileVolume += (pilemassholder / 2000) / CDbl(dr("NumPilesAc"))
+                            End If
 
                             NumMachinevl += 1
                         End If
@@ -288,10 +290,14 @@ Partial Public Class Analysis_Builder
                             If CStr(dr("PileComp")) = "Conifer" Then
                                 'Hand conifer
                                 PileMassHand += Math.Exp(4.4281 + 0.8028 * Math.Log(DBH)) * 0.00110231
-                                PileVolumeHand += (Math.Exp(4.4281 + 0.8028 * Math.Log(DBH)) * 0.00110231) / CDbl(dr("NumPilesAc"))
+                                If CDbl(dr("NumPilesAc")) > 0 Then
+                                    PileVolumeHand += (Math.Exp(4.4281 + 0.8028 * Math.Log(DBH)) * 0.00110231) / CDbl(dr("NumPilesAc"))
+                                End If
                             Else 'Hand deciduous
                                 PileMassHand += Math.Exp(3.0393 + 1.3129 * Math.Log(DBH)) * 0.00110231
-                                PileVolumeHand += (Math.Exp(3.0393 + 1.3129 * Math.Log(DBH)) * 0.00110231) / CDbl(dr("NumPilesAc"))
+                                If CDbl(dr("NumPilesAc")) > 0 Then
+                                    PileVolumeHand += (Math.Exp(3.0393 + 1.3129 * Math.Log(DBH)) * 0.00110231) / CDbl(dr("NumPilesAc"))
+                                End If
                             End If
                             ' Hand mass and load always count together, so their two counters stay
                             ' equal.
