@@ -597,7 +597,7 @@ Namespace WinControls.Analysis
                             End If
                         Next
                         If rowFitsIn = False Then
-                            If NumTran = 0 Or NumQuadTran = 0 Then
+                            If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                             Else
                                 ' The strata summary pools the cover of every plot in the group.
                                 ' It divides by one plot's quadrat count and then by plotCount.
@@ -609,22 +609,22 @@ Namespace WinControls.Analysis
                                 dataSumCFStrataRow.Cover = (RowCovTotal / (NumTran * NumQuadTran)) / plotCount
                             End If
 
-                            If NumTran = 0 Or NumQuadTran = 0 Then
+                            If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                             Else
                                 dataSumCFStrataRow.Frame1 = ((NRFTotalF1 / (NumTran * NumQuadTran)) * 100) / plotCount
                             End If
 
-                            If NumTran = 0 Or NumQuadTran = 0 Then
+                            If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                             Else
                                 dataSumCFStrataRow.Frame2 = ((NRFTotalF2 / (NumTran * NumQuadTran)) * 100) / plotCount
                             End If
 
-                            If NumTran = 0 Or NumQuadTran = 0 Then
+                            If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                             Else
                                 dataSumCFStrataRow.Frame3 = ((NRFTotalF3 / (NumTran * NumQuadTran)) * 100) / plotCount
                             End If
 
-                            If NumTran = 0 Or NumQuadTran = 0 Then
+                            If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                             Else
                                 dataSumCFStrataRow.Frame4 = ((NRFTotalF4 / (NumTran * NumQuadTran)) * 100) / plotCount
                             End If
@@ -719,27 +719,27 @@ Namespace WinControls.Analysis
 
                 ''Write last row
                 If dataSumCFStrataRow IsNot Nothing Then
-                    If NumTran = 0 Or NumQuadTran = 0 Then
+                    If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                     Else
                         dataSumCFStrataRow.Cover = (RowCovTotal / (NumTran * NumQuadTran)) / plotCount
                     End If
 
-                    If NumTran = 0 Or NumQuadTran = 0 Then
+                    If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                     Else
                         dataSumCFStrataRow.Frame1 = ((NRFTotalF1 / (NumTran * NumQuadTran)) * 100) / plotCount
                     End If
 
-                    If NumTran = 0 Or NumQuadTran = 0 Then
+                    If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                     Else
                         dataSumCFStrataRow.Frame2 = ((NRFTotalF2 / (NumTran * NumQuadTran)) * 100) / plotCount
                     End If
 
-                    If NumTran = 0 Or NumQuadTran = 0 Then
+                    If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                     Else
                         dataSumCFStrataRow.Frame3 = ((NRFTotalF3 / (NumTran * NumQuadTran)) * 100) / plotCount
                     End If
 
-                    If NumTran = 0 Or NumQuadTran = 0 Then
+                    If NumTran = 0 Or NumQuadTran = 0 Or plotCount = 0 Then
                     Else
                         dataSumCFStrataRow.Frame4 = ((NRFTotalF4 / (NumTran * NumQuadTran)) * 100) / plotCount
                     End If
