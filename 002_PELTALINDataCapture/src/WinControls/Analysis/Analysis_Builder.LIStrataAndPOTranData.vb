@@ -82,7 +82,7 @@ Partial Public Class Analysis_Builder
                     ' Cover is left unset when NumTran is 0, and Height is left unset when no row
                     ' in the group had a height.
                     If IsSameRow = False Then
-                        If NumTran = 0 Then
+                        If NumTran = 0 OrElse PlotCount = 0 Then
 
                         Else
                             ' Summed transect cover is divided by transects per plot and then by
@@ -139,7 +139,7 @@ Partial Public Class Analysis_Builder
 
             ' No following row triggers the close of the last group, so it is closed here.
             If DataRow IsNot Nothing Then
-                If NumTran = 0 Then
+                If NumTran = 0 OrElse PlotCount = 0 Then
                 Else
                     DataRow.Cover = Cover / NumTran / PlotCount
                 End If
