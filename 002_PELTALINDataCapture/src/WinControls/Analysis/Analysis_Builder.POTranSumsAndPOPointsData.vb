@@ -248,7 +248,7 @@ Namespace WinControls.Analysis
                         If (mergeToPreviouse = False) Then
 
                             ' Need to do the averages here ?
-                            If (NumTransect = 0) Then
+                            If (NumTransect = 0 OrElse MacroCount = 0) Then
                                 ' Do nothing'
                             Else
                                 ' Cover is averaged per transect and then per plot. Example:
@@ -310,7 +310,7 @@ Namespace WinControls.Analysis
 
                 ' Add the last row'
                 If (Not WorkingPOTran_DataSumRow Is Nothing) Then
-                    If (NumTransect = 0) Then
+                    If (NumTransect = 0 OrElse MacroCount = 0) Then
                         ' Do nothing'
                     Else
                         ' Flushes the last group with the same per-plot cover rule as inside the
