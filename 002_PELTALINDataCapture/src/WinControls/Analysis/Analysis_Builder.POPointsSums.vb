@@ -321,10 +321,10 @@ Partial Public Class Analysis_Builder
                     hasHits = False
                 End If
 
-                ' And evaluates both operands, so NotBiological is cast on every row, including
-                ' rows with no CanopyLayer. A DBNull there throws, and the Catch ends the fill
-                ' with only the groups already added.
-                If (Not dr.IsNull("CanopyLayer") And CType(dr("NotBiological"), Boolean) = False) Then
+                ' AndAlso stops at the first False operand, so NotBiological is cast only on rows
+                ' that have a CanopyLayer and a set NotBiological. A null NotBiological is not
+                ' counted.
+                If (Not dr.IsNull("CanopyLayer") AndAlso Not dr.IsNull("NotBiological") AndAlso CType(dr("NotBiological"), Boolean) = False) Then
                     numPts += 1
                     hasHits = True
                 End If
