@@ -81,17 +81,17 @@ Partial Public Class Analysis_Builder
                     Next
                     If Not inGroup Then
                         'close out the previous record
-                        If numTrans = 0 Then
+                        If numTrans = 0 OrElse maxPlots = 0 Then
                         Else
                             ' The sum is averaged over transects, then over plots. For example, a
                             ' Count sum of 30 with NumTran 3 and PlotCount 5 gives 30 / 3 / 5 = 2.
                             NewDataSumRow.Count = (dblCount / numTrans) / maxPlots
                         End If
-                        If numTrans = 0 Then
+                        If numTrans = 0 OrElse maxPlots = 0 Then
                         Else
                             NewDataSumRow.Hits = (dblHits / numTrans) / maxPlots
                         End If
-                        If numTrans = 0 Then
+                        If numTrans = 0 OrElse maxPlots = 0 Then
                         Else
                             NewDataSumRow.Cover = (dblCover / numTrans) / maxPlots
                             NewDataSumRow.OverlapCover = (dblOverlapCover / numTrans) / maxPlots
@@ -158,15 +158,15 @@ Partial Public Class Analysis_Builder
             ' The last group has no following row to close it, so it is closed here.
             If Not NewDataSumRow Is Nothing Then
                 'close out the previous record
-                If numTrans = 0 Then
+                If numTrans = 0 OrElse maxPlots = 0 Then
                 Else
                     NewDataSumRow.Count = (dblCount / numTrans) / maxPlots
                 End If
-                If numTrans = 0 Then
+                If numTrans = 0 OrElse maxPlots = 0 Then
                 Else
                     NewDataSumRow.Hits = (dblHits / numTrans) / maxPlots
                 End If
-                If numTrans = 0 Then
+                If numTrans = 0 OrElse maxPlots = 0 Then
                 Else
                     NewDataSumRow.Cover = (dblCover / numTrans) / maxPlots
                     NewDataSumRow.OverlapCover = (dblOverlapCover / numTrans) / maxPlots
@@ -248,6 +248,7 @@ Partial Public Class Analysis_Builder
 
             End If
         Catch ex As Exception
+            ErrMsg = True
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
 
