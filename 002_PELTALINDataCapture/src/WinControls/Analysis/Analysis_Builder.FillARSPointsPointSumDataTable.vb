@@ -34,7 +34,6 @@ Partial Public Class Analysis_Builder
         Dim drFoliarCover As DataAccessModule.PELTALINDataAccess.PELTALINSummaryDataSet.ARSPoints_PointSumRow = Nothing
         Dim drBasalCover As DataAccessModule.PELTALINDataAccess.PELTALINSummaryDataSet.ARSPoints_PointSumRow = Nothing
         Dim drBareGround As DataAccessModule.PELTALINDataAccess.PELTALINSummaryDataSet.ARSPoints_PointSumRow = Nothing
-        Dim matchingColumnsFound As Boolean = False
         Try
             ErrMsg = False
             For Each grpColumn As String In groupColumns
@@ -50,13 +49,14 @@ Partial Public Class Analysis_Builder
 
             Dim view As DataView = WorkingDataset.ARSPoints_Data.DefaultView
             Dim sortArsPoints As DataTable = view.ToTable
+            Dim checkArsPoints As DataTable = New DataView(WorkingDataset.ARSPoints_Data, "", "Macroplot ASC, MonStatus ASC, Transect ASC, Point ASC", DataViewRowState.CurrentRows).ToTable
             Dim index As Integer
-            ' Only neighbouring rows are compared, so this relies on the sort placing rows with
+            ' Only neighbouring rows are compared, so checkArsPoints is sorted to place rows with
             ' equal Macroplot, MonStatus, Transect and Point next to each other. The first
             ' duplicate found ends the method before any summary row is added.
-            For index = 1 To sortArsPoints.Rows.Count - 1
-                If CStr(sortArsPoints.Rows(index)("Macroplot")) = CStr(sortArsPoints.Rows(index - 1)("Macroplot")) And CStr(sortArsPoints.Rows(index)("MonStatus")) = CStr(sortArsPoints.Rows(index - 1)("MonStatus")) And CStr(sortArsPoints.Rows(index)("Transect")) = CStr(sortArsPoints.Rows(index - 1)("Transect")) And CStr(sortArsPoints.Rows(index)("Point")) = CStr(sortArsPoints.Rows(index - 1)("Point")) Then
-                    MsgBox("Duplicate Transect and Point numbers found on a Macroplot/Sample Event." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Fix error in Data Entry and Edit." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Project  |  Macroplot  |  SampleEvent  |  Transect  |  Point " & Chr(13) & Chr(10) & CStr(sortArsPoints.Rows(index)("ProjUnit")) & " | " & CStr(sortArsPoints.Rows(index)("Macroplot")) & " | " & CStr(sortArsPoints.Rows(index)("MonStatus")) & " | " & CStr(sortArsPoints.Rows(index)("Transect")) & " | " & CStr(sortArsPoints.Rows(index)("Point")))
+            For index = 1 To checkArsPoints.Rows.Count - 1
+                If CStr(checkArsPoints.Rows(index)("Macroplot")) = CStr(checkArsPoints.Rows(index - 1)("Macroplot")) And CStr(checkArsPoints.Rows(index)("MonStatus")) = CStr(checkArsPoints.Rows(index - 1)("MonStatus")) And CStr(checkArsPoints.Rows(index)("Transect")) = CStr(checkArsPoints.Rows(index - 1)("Transect")) And CStr(checkArsPoints.Rows(index)("Point")) = CStr(checkArsPoints.Rows(index - 1)("Point")) Then
+                    MsgBox("Duplicate Transect and Point numbers found on a Macroplot/Sample Event." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Fix error in Data Entry and Edit." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Project  |  Macroplot  |  SampleEvent  |  Transect  |  Point " & Chr(13) & Chr(10) & CStr(checkArsPoints.Rows(index)("ProjUnit")) & " | " & CStr(checkArsPoints.Rows(index)("Macroplot")) & " | " & CStr(checkArsPoints.Rows(index)("MonStatus")) & " | " & CStr(checkArsPoints.Rows(index)("Transect")) & " | " & CStr(checkArsPoints.Rows(index)("Point")))
                     ErrMsg = True
                     Exit Sub
                 End If
@@ -73,49 +73,34 @@ Partial Public Class Analysis_Builder
                 Dim d5_drArsPoints As String = ""
                 Dim Db_drArsPoints_Fc As String = ""
 
-                matchingColumnsFound = False
+                ' A new set of ten rows is made for every point, so no row object is added twice.
+                'Create New Datarow from dataset
+                drTopCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                dr1LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                dr2LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                dr3LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                dr4LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                dr5LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                drSoilSurf = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                drFoliarCover = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                drBasalCover = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
+                drBareGround = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
 
-                ' drTopCan carries the group values of the current group. It is Nothing on the
-                ' first row, so the first row always starts a new set of summary rows.
-                If drTopCan IsNot Nothing Then
-                    matchingColumnsFound = True
-                    For Each grpColumn As String In groupColumns
-                        matchingColumnsFound = CompareColumnValues(Row.Item(grpColumn), DirectCast(drTopCan, DataRow)(grpColumn))
-                        If Not matchingColumnsFound Then Exit For
-                    Next
-                End If
+                For Each grpColumn As String In groupColumns
+                    ' Unlike the other rows, drTopCan keeps a DBNull group value unset.
+                    If Not IsDBNull(Row(grpColumn)) Then DirectCast(drTopCan, DataRow)(grpColumn) = Row(grpColumn)
+                    'Ensure proper grouping fields are filled in for other PointSum entries
+                    DirectCast(dr1LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(dr2LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(dr3LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(dr4LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(dr5LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(drSoilSurf, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(drFoliarCover, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(drBasalCover, DataRow)(grpColumn) = Row.Item(grpColumn)
+                    DirectCast(drBareGround, DataRow)(grpColumn) = Row.Item(grpColumn)
+                Next
 
-                ' A new set of ten rows is made only when a group column differs from the previous
-                ' group. Rows in the same group reuse the same row objects.
-                If Not matchingColumnsFound Then
-                    'Create New Datarow from dataset
-                    drTopCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    dr1LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    dr2LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    dr3LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    dr4LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    dr5LowCan = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    drSoilSurf = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    drFoliarCover = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    drBasalCover = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-                    drBareGround = WorkingDataset.ARSPoints_PointSum.NewARSPoints_PointSumRow
-
-                    For Each grpColumn As String In groupColumns
-                        ' Unlike the other rows, drTopCan keeps a DBNull group value unset.
-                        If Not IsDBNull(Row(grpColumn)) Then DirectCast(drTopCan, DataRow)(grpColumn) = Row(grpColumn)
-                        'Ensure proper grouping fields are filled in for other PointSum entries
-                        DirectCast(dr1LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(dr2LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(dr3LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(dr4LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(dr5LowCan, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(drSoilSurf, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(drFoliarCover, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(drBasalCover, DataRow)(grpColumn) = Row.Item(grpColumn)
-                        DirectCast(drBareGround, DataRow)(grpColumn) = Row.Item(grpColumn)
-                    Next
-
-                End If
 
 
                 'This is for TopCan
