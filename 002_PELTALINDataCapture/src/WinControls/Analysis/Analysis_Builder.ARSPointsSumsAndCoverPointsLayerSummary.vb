@@ -287,7 +287,7 @@ Namespace WinControls.Analysis
                         ' The summed percentages are divided by PlotCount from the group's first
                         ' row, not by the number of rows summed. For example, rows of 10 and 30
                         ' percent with PlotCount 2 give 20.
-                        If (numtran > 0 And numpts > 0) Then NewGroup.Cover = cover / plotcount
+                        If (numtran > 0 And numpts > 0 And plotcount > 0) Then NewGroup.Cover = cover / plotcount
                         If (topcan > 0) Then NewGroup.AvgTopCanHt = avgtopcan / topcan
                         If (low1can > 0) Then NewGroup.AvgLowCan1Ht = avglow1can / low1can
                         If (low2can > 0) Then NewGroup.AvgLowCan2Ht = avglow2can / low2can
@@ -386,7 +386,7 @@ Namespace WinControls.Analysis
                 ' This completes the last group, as in the per-plot version.
                 If Not NewGroup Is Nothing Then
 
-                    If (numtran > 0 And numpts > 0) Then NewGroup.Cover = cover / plotcount
+                    If (numtran > 0 And numpts > 0 And plotcount > 0) Then NewGroup.Cover = cover / plotcount
 
                     If (topcan > 0) Then NewGroup.AvgTopCanHt = avgtopcan / topcan
                     If (low1can > 0) Then NewGroup.AvgLowCan1Ht = avglow1can / low1can
