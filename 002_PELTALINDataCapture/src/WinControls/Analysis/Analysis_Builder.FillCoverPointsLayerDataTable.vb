@@ -15,7 +15,7 @@ Partial Class Analysis_Builder
     ''' <param name="WorkingDataset"></param>
     ''' <remarks></remarks>
     Private Sub FillCoverPointsLayer_DataTable(ByRef WorkingDataset As PELTALINDataAccess.PELTALINSummaryDataSet)
-        ' Any exception stops the fill and is only logged, so the caller gets no sign of failure.
+        ' Any exception stops the fill, is logged and is then passed on to the caller.
         ' Rows already added to CoverPointsLayer_Data stay there, and the table is left partly
         ' filled.
         Try
@@ -343,9 +343,10 @@ Partial Class Analysis_Builder
             End If
 
         Catch ex As Exception
-            ' Logging is the only handling. Execution then leaves the sub normally, with whatever
-            ' rows were added before the exception.
+            ' The exception is logged and then passed on to the caller. Whatever rows were added
+            ' before the exception remain in the table.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
