@@ -22,8 +22,8 @@ Namespace WinControls.Analysis
         ''' <summary>
         ''' Turns each sampled point in CoverPointsLayer_Data into CoverPointsLayer_PointSum rows:
         ''' one per species hit in each canopy layer and ground surface, plus FoliarCover,
-        ''' BasalCover and BareGround hits. ErrMsg is True only when a duplicate point stops the
-        ''' run.
+        ''' BasalCover and BareGround hits. ErrMsg is True when a duplicate point or an error
+        ''' stops the run.
         ''' </summary>
         Private Sub FillCoverPointsLayer_PointSumDataTable(ByRef WorkingDataset As PELTALINDataAccess.PELTALINSummaryDataSet, ByVal groupColumns As List(Of String), ByRef ErrMsg As Boolean)
             Dim sortOrder As New StringBuilder
@@ -135,7 +135,7 @@ Namespace WinControls.Analysis
                     End If
                     ' The text "Null" marks an empty layer. A real DBNull in any of these columns
                     ' makes CStr throw; the Catch logs it and the remaining points are skipped
-                    ' with ErrMsg still False.
+                    ' with ErrMsg set to True.
                     If CStr(r("LowCan1")) <> "Null" Then
                         coverPtsSumT1.Item = CStr(r("LowCan1"))
                         Tc1 = CStr(r("LowCan1"))
@@ -212,6 +212,7 @@ Namespace WinControls.Analysis
                 ' Errors are logged, not rethrown. Rows already added stay in
                 ' CoverPointsLayer_PointSum.
                 LogExceptionInFunction(ex, False)
+                ErrMsg = True
             End Try
         End Sub
 
