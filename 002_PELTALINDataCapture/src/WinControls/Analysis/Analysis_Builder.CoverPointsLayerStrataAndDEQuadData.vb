@@ -85,7 +85,7 @@ Partial Public Class Analysis_Builder
                     'builds a sibling row from the collected data
                     If bCompared = False Then 'if there are any fields that are different when compared then a new sibling row can be built
                         'generates cover percent by dividing the PointSum count by the product of the number of points per transect and number of transects. ( * 100 / plotcount if strata report)
-                        If iNumTran > 0 And iNumPtsTran > 0 Then dsrCoverPointRow.Cover = (iItemCount / (iNumTran * iNumPtsTran)) * 100 / iPlotCount
+                        If iNumTran > 0 And iNumPtsTran > 0 And iPlotCount > 0 Then dsrCoverPointRow.Cover = (iItemCount / (iNumTran * iNumPtsTran)) * 100 / iPlotCount
                         ' The finished group is added only when the next key differs. The last
                         ' group is handled after the loop.
                         WorkingDataset.DataSum_CoverPointsLayer_Strata.AddDataSum_CoverPointsLayer_StrataRow(dsrCoverPointRow)
@@ -133,7 +133,7 @@ Partial Public Class Analysis_Builder
             If dsrCoverPointRow IsNot Nothing Then
                 ' Flushes the final group, which never meets a differing row. If the table is
                 ' empty, dsrCoverPointRow stays Nothing and no row is added.
-                If iNumTran > 0 And iNumPtsTran > 0 Then dsrCoverPointRow.Cover = (iItemCount / (iNumTran * iNumPtsTran)) * 100 / iPlotCount
+                If iNumTran > 0 And iNumPtsTran > 0 And iPlotCount > 0 Then dsrCoverPointRow.Cover = (iItemCount / (iNumTran * iNumPtsTran)) * 100 / iPlotCount
                 WorkingDataset.DataSum_CoverPointsLayer_Strata.AddDataSum_CoverPointsLayer_StrataRow(dsrCoverPointRow)
             End If
             '----------------------------------Strata END--------------------------------------
