@@ -203,7 +203,7 @@ Partial Public Class Analysis_Builder
                     totalQuadArea += (CDbl(row.Item("Count")) / CDbl(row.Item("SubFrac")))
                     totalQuadCount += (CDbl(row.Item("Count")) / CDbl(row.Item("SubFrac")))
                 End If
-                If (row.IsNull("Height") = False And row.IsNull("SubFrac") = False) Then
+                If (row.IsNull("Height") = False And row.IsNull("SubFrac") = False And row.IsNull("Count") = False) Then
                     ' Each height is weighted by its scaled count, so the result is a
                     ' count-weighted mean. Heights 2 (Count 4) and 5 (Count 1), both at SubFrac 1,
                     ' give (8 + 5) / 5 = 2.6.
@@ -403,7 +403,7 @@ Partial Public Class Analysis_Builder
                     totalQuadArea += (CDbl(row.Item("Count")) / CDbl(row.Item("SubFrac")))
                     totalQuadCount += (CDbl(row.Item("Count")) / CDbl(row.Item("SubFrac")))
                 End If
-                If (row.IsNull("Height") = False And row.IsNull("SubFrac") = False) Then
+                If (row.IsNull("Height") = False And row.IsNull("SubFrac") = False And row.IsNull("Count") = False) Then
                     totalQuadHeight += (CDbl(row.Item("Height")) * (1 / CDbl(row.Item("SubFrac"))) * CDbl(row.Item("Count"))) 'total height for each Macro at adjusted count weighting
                     totalHeightWeighting += ((1 / CDbl(row.Item("SubFrac"))) * CDbl(row.Item("Count"))) 'Weighting factor for heights, at adjusted count level
                 End If
