@@ -395,7 +395,7 @@ Namespace WinControls.Analysis
                         DensitySum += CDbl(SortedRow("Count")) / CDbl(SortedRow("SubFrac"))
                         BeltSum += CDbl(SortedRow("Count")) / CDbl(SortedRow("SubFrac"))
                     End If
-                    If Not SortedRow.IsNull("Height") And Not SortedRow.IsNull("SubFrac") Then
+                    If Not SortedRow.IsNull("Height") And Not SortedRow.IsNull("SubFrac") And Not SortedRow.IsNull("Count") Then
                         ' Height is weighted by the same scaled count. For example, 3 plants at 2
                         ' ft with SubFrac 1 and 1 plant at 4 ft with SubFrac 0.5 give weights 3
                         ' and 2, so the average is (6 + 8) / 5 = 2.8 ft.
@@ -493,20 +493,20 @@ Namespace WinControls.Analysis
                             End If
                         Next
                         If Not bDoesMatch Then
-                            If NumTran <> 0 Then
+                            If NumTran <> 0 And PlotCount <> 0 Then
                                 ' The stratum figures are further divided by the group's
                                 ' PlotCount, giving a mean per plot. PlotCount comes from the
                                 ' first row of the group, like the belt dimensions.
                                 CurrentDataRow.Belt = BeltSum / NumTran / PlotCount
                             End If
-                            If NumTran <> 0 And TranLen <> 0 And TranWid <> 0 Then
+                            If NumTran <> 0 And PlotCount <> 0 And TranLen <> 0 And TranWid <> 0 Then
                                 CurrentDataRow.SqFtm = DensitySum / NumTran / (TranLen * TranWid) / PlotCount
-                            ElseIf NumTran <> 0 And Area <> 0 Then
+                            ElseIf NumTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                                 CurrentDataRow.SqFtm = DensitySum / NumTran / Area / PlotCount
                             End If
-                            If NumTran <> 0 And TranLen <> 0 And TranWid <> 0 Then
+                            If NumTran <> 0 And PlotCount <> 0 And TranLen <> 0 And TranWid <> 0 Then
                                 CurrentDataRow.AcreHa = DensitySum / NumTran / (TranLen * TranWid) * 43560 / PlotCount
-                            ElseIf NumTran <> 0 And Area <> 0 Then
+                            ElseIf NumTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                                 CurrentDataRow.AcreHa = DensitySum / NumTran / Area * 43560 / PlotCount
                             End If
                             If HeightWeight <> 0 Then
@@ -558,24 +558,24 @@ Namespace WinControls.Analysis
                         DensitySum += CDbl(SortedRow("Count")) / CDbl(SortedRow("SubFrac"))
                         BeltSum += CDbl(SortedRow("Count")) / CDbl(SortedRow("SubFrac"))
                     End If
-                    If Not SortedRow.IsNull("Height") And Not SortedRow.IsNull("SubFrac") Then
+                    If Not SortedRow.IsNull("Height") And Not SortedRow.IsNull("SubFrac") And Not SortedRow.IsNull("Count") Then
                         HeightSum += CDbl(SortedRow("Height")) * (1 / CDbl(SortedRow("SubFrac"))) * CDbl(SortedRow("Count"))
                         HeightWeight += 1 / CDbl(SortedRow("SubFrac")) * CDbl(SortedRow("Count"))
                     End If
                 Next
 
                 If CurrentDataRow IsNot Nothing Then
-                    If NumTran <> 0 Then
+                    If NumTran <> 0 And PlotCount <> 0 Then
                         CurrentDataRow.Belt = BeltSum / NumTran / PlotCount
                     End If
-                    If NumTran <> 0 And TranLen <> 0 And TranWid <> 0 Then
+                    If NumTran <> 0 And PlotCount <> 0 And TranLen <> 0 And TranWid <> 0 Then
                         CurrentDataRow.SqFtm = DensitySum / NumTran / (TranLen * TranWid) / PlotCount
-                    ElseIf NumTran <> 0 And Area <> 0 Then
+                    ElseIf NumTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                         CurrentDataRow.SqFtm = DensitySum / NumTran / Area / PlotCount
                     End If
-                    If NumTran <> 0 And TranLen <> 0 And TranWid <> 0 Then
+                    If NumTran <> 0 And PlotCount <> 0 And TranLen <> 0 And TranWid <> 0 Then
                         CurrentDataRow.AcreHa = DensitySum / NumTran / (TranLen * TranWid) * 43560 / PlotCount
-                    ElseIf NumTran <> 0 And Area <> 0 Then
+                    ElseIf NumTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                         CurrentDataRow.AcreHa = DensitySum / NumTran / Area * 43560 / PlotCount
                     End If
                     If HeightWeight <> 0 Then
