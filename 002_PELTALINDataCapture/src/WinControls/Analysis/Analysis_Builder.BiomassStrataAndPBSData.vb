@@ -91,9 +91,9 @@ Namespace WinControls.Analysis
                         If blnGetNewPELTALINSummaryDataSumBiomass_StrataRow = False Then
                             ' The transect count, quadrat count and quadrat size come from the
                             ' first row of the group only, so later rows in the group are summed
-                            ' using the first row's layout. If any of the four is zero, Biomass is
-                            ' left unassigned but the row is still added.
-                            If intTransectNumber = 0 Or intQuadratNumber = 0 Or dblQuadratLength = 0.0 Or dblQuadratWidth = 0.0 Then
+                            ' using the first row's layout. If any of the four or the plot count is
+                            ' zero, Biomass is left unassigned but the row is still added.
+                            If intTransectNumber = 0 Or intQuadratNumber = 0 Or dblQuadratLength = 0.0 Or dblQuadratWidth = 0.0 Or intPlotCount = 0 Then
                                 ' either no sample events or we have zero length transects or widths meaning nothing collected
                             Else
                                 ' quad_biomass (kg/ha) = (quadrat mass)/length of quadrat *width of quads 
@@ -170,7 +170,7 @@ Namespace WinControls.Analysis
                 If newPELTALINSummaryDataSumBiomass_StrataRow IsNot Nothing Then
                     ' This adds the final group. With no input rows the summary row is still
                     ' Nothing, so nothing is added.
-                    If intTransectNumber = 0 Or intQuadratNumber = 0 Or dblQuadratLength = 0.0 Or dblQuadratWidth = 0.0 Then
+                    If intTransectNumber = 0 Or intQuadratNumber = 0 Or dblQuadratLength = 0.0 Or dblQuadratWidth = 0.0 Or intPlotCount = 0 Then
                         ' either no sample events or we have zero length transects or widths meaning nothing collected
                     Else
                         ' quad_biomass (kg/ha) = (quadrat mass)/length of quadrat *width of quads 
