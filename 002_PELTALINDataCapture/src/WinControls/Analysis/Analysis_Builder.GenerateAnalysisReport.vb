@@ -236,6 +236,9 @@ Partial Public Class Analysis_Builder
                 If cboAnalysisSpecies.Text <> Nothing Then
                     pDestination.FileName = pDestination.FileName & "-" & cboAnalysisSpecies.Text
                 End If
+                For Each c As Char In System.IO.Path.GetInvalidFileNameChars()
+                    pDestination.FileName = pDestination.FileName.Replace(c, "_"c)
+                Next
 
                 ' If the dialog is cancelled, nothing further happens.
                 If pDestination.ShowDialog = Windows.Forms.DialogResult.OK Then
