@@ -130,7 +130,7 @@ Namespace WinControls.Analysis
                                     If Not TopRow.IsMonStatusNull Then NewRow.MonStatus = TopRow.MonStatus
                                     If Not TopRow.IsMonStatusOrdNull Then NewRow.MonStatusOrd = TopRow.MonStatusOrd
 
-                                    If Not IsDBNull(DataTableRow.Item("PlotSize")) Then NewRow.PlotSize = CDbl(DataTableRow.Item("PlotSize"))
+                                    If Not IsDBNull(DataTableRow.Item("PlotSize")) Then NewRow.PlotSize = CDbl(DataTableRow.Item("PlotSize")) * 2.47105
                                     NewRow.CWDFuConSt = "Default"
 
                                 End With
