@@ -17,7 +17,7 @@ Inherits ClassLibrary.WinControls.AbstractBuilderControl
     ''' </remarks>
     Private Sub FillFA_Logs_DataSum(ByRef WorkingDataset As DataAccessModule.PELTALINDataAccess.PELTALINSummaryDataSet,
                                     ByVal groupColumns As List(Of String))
-        ' Any exception is logged and swallowed. Group rows already added stay in DataSumFA_Logs,
+        ' Any exception is logged and rethrown. Group rows already added stay in DataSumFA_Logs,
         ' and the group being built when it is thrown is never added.
         Try
 
@@ -1807,9 +1807,10 @@ Inherits ClassLibrary.WinControls.AbstractBuilderControl
             End If
 
         Catch ex As Exception
-            ' The False argument is passed through to the logger. The caller gets no exception and
-            ' cannot tell a partial summary from a complete one.
+            ' The False argument is passed through to the logger. The exception is then rethrown,
+            ' so the caller can tell a partial summary from a complete one.
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
