@@ -589,7 +589,7 @@ Namespace WinControls.Analysis
                                 segLgArea2 = 0.4417875
                                 segSmArea2 = 0.19635
                                 segLgArea1 = 0.19635
-                                segSmArea1 = 0.0490875
+                                segSmArea1 = (smallDia / 12 / 2) ^ 2 * 3.1416
                             End If
 
                             ' Each segment's weight uses the same weighted end-area formula as the
