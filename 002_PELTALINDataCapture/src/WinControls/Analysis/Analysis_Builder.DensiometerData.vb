@@ -284,6 +284,7 @@ Namespace WinControls.Analysis
 
                 Dim quadScoreSum As Double
                 Dim totalTransects, totalPoints, NumQdrts, NumPlots As Double
+                Dim dataRowCounter As Integer
                 Dim CovSum As Double
 
                 For Each dataRow As DataRow In orderedLineTable.Rows
@@ -303,14 +304,14 @@ Namespace WinControls.Analysis
                         If blnIsGroup = False Then
                             ' If we hit the start of a new group, then finish out our last row and
                             '   add it to the dataset
-                            If NumQdrts = 0.0 Then
+                            If dataRowCounter = 0 Then
                             Else
                                 ' NumPlots is a Double, so a null or zero PlotCount gives Infinity
                                 ' or NaN here, not an exception.
                                 currentRow.DenAvg = quadScoreSum / NumPlots
 
                             End If
-                            If NumQdrts = 0.0 Then
+                            If dataRowCounter = 0 Then
                             Else
                                 currentRow.Cover = CovSum / NumPlots
                             End If
@@ -331,6 +332,7 @@ Namespace WinControls.Analysis
                         ' recent complete row.
                         quadScoreSum = 0.0
                         CovSum = 0.0
+                        dataRowCounter = 0
                         If Not dataRow.IsNull("PlotCount") Then
                             ' PlotCount is read from the group's first row only. The stratum mean
                             ' divides by this count, not by the plots actually found.
@@ -358,9 +360,11 @@ Namespace WinControls.Analysis
                                 ' plot means of 13 and 15 with PlotCount 2 give 14.
                                 quadScoreSum += (CDbl(dataRow("DenN")) + CDbl(dataRow("DenE")) + CDbl(dataRow("DenS")) + CDbl(dataRow("DenW"))) / 4 / NumQdrts
                                 CovSum += (CDbl(dataRow("DenN")) + CDbl(dataRow("DenE")) + CDbl(dataRow("DenS")) + CDbl(dataRow("DenW"))) / 4 / DotsCount * 100 / NumQdrts
+                                dataRowCounter += 1
                             ElseIf CType(dataRow("Canopy"), String) = "Open" Then 'Open so flip
                                 quadScoreSum += ((DotsCount - CDbl(dataRow("DenN"))) + (DotsCount - CDbl(dataRow("DenE"))) + (DotsCount - CDbl(dataRow("DenS"))) + (DotsCount - CDbl(dataRow("DenW")))) / 4 / NumQdrts
                                 CovSum += ((DotsCount - CDbl(dataRow("DenN"))) + (DotsCount - CDbl(dataRow("DenE"))) + (DotsCount - CDbl(dataRow("DenS"))) + (DotsCount - CDbl(dataRow("DenW")))) / 4 / DotsCount * 100 / NumQdrts
+                                dataRowCounter += 1
                             End If
                         End If
 
@@ -372,12 +376,12 @@ Namespace WinControls.Analysis
                 If currentRow IsNot Nothing Then
 
 
-                    If NumQdrts = 0.0 Then
+                    If dataRowCounter = 0 Then
                     Else
                         currentRow.DenAvg = quadScoreSum / NumPlots
                     End If
 
-                    If NumQdrts = 0.0 Then
+                    If dataRowCounter = 0 Then
                     Else
                         currentRow.Cover = CovSum / NumPlots
                     End If
