@@ -182,17 +182,17 @@ Namespace WinControls.Analysis
 
                                     If Not IsDBNull(AttributeData("PlantNo")) Then DataRow.PlantNo = AttributeData("PlantNo")
                                     ' Direct-method distances are taken as meters and stored in
-                                    ' feet, so 10 becomes 32.804. Indirect-method values above are
+                                    ' feet, so 10 becomes 32.8084. Indirect-method values above are
                                     ' copied without any conversion.
-                                    If Not IsDBNull(AttributeData("DistAlongBL")) Then DataRow.DistAlongBL = CDbl(AttributeData("DistAlongBL")) * 3.2804
-                                    If Not IsDBNull(AttributeData("DistFromBL")) Then DataRow.DistFromBL = CDbl(AttributeData("DistFromBL")) * 3.2804
+                                    If Not IsDBNull(AttributeData("DistAlongBL")) Then DataRow.DistAlongBL = CDbl(AttributeData("DistAlongBL")) * 3.28084
+                                    If Not IsDBNull(AttributeData("DistFromBL")) Then DataRow.DistFromBL = CDbl(AttributeData("DistFromBL")) * 3.28084
                                     If Not IsDBNull(AttributeData("Status")) Then DataRow.Status = AttributeData("Status")
                                     If Not IsDBNull(AttributeData("Stage")) Then DataRow.Stage = AttributeData("Stage")
                                     ' Direct-method diameters are taken as centimeters and stored
                                     ' in inches, so 2 becomes about 0.787.
                                     If Not IsDBNull(AttributeData("MaxDia")) Then DataRow.MaxDia = CDbl(AttributeData("MaxDia")) * 0.393701
                                     If Not IsDBNull(AttributeData("Dia2")) Then DataRow.Dia2 = CDbl(AttributeData("Dia2")) * 0.393701
-                                    If Not IsDBNull(AttributeData("Height")) Then DataRow.Height = CDbl(AttributeData("Height")) * 3.2804
+                                    If Not IsDBNull(AttributeData("Height")) Then DataRow.Height = CDbl(AttributeData("Height")) * 3.28084
                                     If Not IsDBNull(AttributeData("Stems")) Then DataRow.Stems = AttributeData("Stems")
                                     If Not IsDBNull(AttributeData("Flowers")) Then DataRow.Flowers = AttributeData("Flowers")
                                     If Not IsDBNull(AttributeData("Fruits")) Then DataRow.Fruits = AttributeData("Fruits")
@@ -212,28 +212,26 @@ Namespace WinControls.Analysis
 
                     Next
 
-                    ' Metric display works only inside the direct branch. The loop converts every
-                    ' row in DataSum_RarePlants, including the indirect rows added above. If the
-                    ' direct method is not in the protocol, nothing is converted, even with
-                    ' radMetric checked.
-                    If Me.radMetric.Checked Then
-                        For Each row In WorkingDataset.DataSum_RarePlants
-                            'convert from english system to metric system
-                            If Not row.IsDistAlongBLNull Then row.DistAlongBL = row.DistAlongBL * 0.3048
-                            ' Each direct value makes a round trip that is not exact. For example,
-                            ' 10 m becomes 32.804 ft above, and 32.804 * 0.3048 gives about 9.9987
-                            ' m here.
-                            If Not row.IsDistFromBLNull Then row.DistFromBL = row.DistFromBL * 0.3048
-                            If Not row.IsHeightNull Then row.Height = row.Height * 0.3048
-                            If Not row.IsMaxDiaNull Then row.MaxDia = row.MaxDia * 2.54
-                            If Not row.IsDia2Null Then row.Dia2 = row.Dia2 * 2.54
-
-                        Next
-                    End If
                 Else
 
+                End If
 
+                ' Metric display applies after both branches. The loop converts every
+                ' row in DataSum_RarePlants, including the indirect rows added above,
+                ' whichever methods are in the protocol.
+                If Me.radMetric.Checked Then
+                    For Each row In WorkingDataset.DataSum_RarePlants
+                        'convert from english system to metric system
+                        If Not row.IsDistAlongBLNull Then row.DistAlongBL = row.DistAlongBL * 0.3048
+                        ' Each direct value makes a round trip back to its original. For example,
+                        ' 10 m becomes 32.8084 ft above, and 32.8084 * 0.3048 gives about 10
+                        ' m here.
+                        If Not row.IsDistFromBLNull Then row.DistFromBL = row.DistFromBL * 0.3048
+                        If Not row.IsHeightNull Then row.Height = row.Height * 0.3048
+                        If Not row.IsMaxDiaNull Then row.MaxDia = row.MaxDia * 2.54
+                        If Not row.IsDia2Null Then row.Dia2 = row.Dia2 * 2.54
 
+                    Next
                 End If
 
             Catch ex As Exception
