@@ -573,7 +573,7 @@ Partial Public Class Analysis_Builder
                                     ' End With. sp is the Status read above. Only the two
                                     ' individual-tree methods apply this rule; BAF and size-class
                                     ' rows are always added.
-                                    If (sp = "D" Or sp = "X") And (.CrwnCl = "CUS" Or .CrwnCl = "DD") Then
+                                    If Not IsDBNull(ax("Status")) AndAlso (sp = "D" Or sp = "X") And (.CrwnCl = "CUS" Or .CrwnCl = "DD") Then
                                         isThereTheshold = False
                                     End If
                                 End If
@@ -1623,16 +1623,16 @@ Partial Public Class Analysis_Builder
                                     .CrwnCl = ax("CrwnCl")
                                     ' Metric individual trees follow the same exclusion: "D" or
                                     ' "X" with crown class "CUS" or "DD" is not added.
-                                    If (sp = "D" Or sp = "X") And (.CrwnCl = "CUS" Or .CrwnCl = "DD") Then
+                                    If Not IsDBNull(ax("Status")) AndAlso (sp = "D" Or sp = "X") And (.CrwnCl = "CUS" Or .CrwnCl = "DD") Then
                                         isThereTheshold = False
                                     End If
                                 End If
 
                                 If Not IsDBNull(ax("LiCrBHt")) Then
-                                    .LiCrBHt = Math.Round(CDbl(ax("LiCrBHt")), 4)
+                                    .LiCrBHt = Math.Round(CDbl(ax("LiCrBHt")) * 3.2808, 4)
                                 End If
                                 If Not IsDBNull(ax("GrwthRt")) Then
-                                    .DG = Math.Round(CDbl(ax("GrwthRt")) * 0.3973, 3)
+                                    .DG = Math.Round(CDbl(ax("GrwthRt")) * 0.3937, 3)
                                 End If
 
                                 'If there is no DamCd Recorded then leave it null
@@ -1937,7 +1937,7 @@ Partial Public Class Analysis_Builder
                                     .LiCrBHt = Math.Round(CDbl(ax("LiCrBHt")) * 3.2808, 4)
                                 End If
                                 If Not IsDBNull(ax("GrwthRt")) Then
-                                    .DG = Math.Round(CDbl(ax("GrwthRt")) * 0.3973, 3)
+                                    .DG = Math.Round(CDbl(ax("GrwthRt")) * 0.3937, 3)
                                 End If
 
                                 'If there is no DamCd Recorded then leave it null
