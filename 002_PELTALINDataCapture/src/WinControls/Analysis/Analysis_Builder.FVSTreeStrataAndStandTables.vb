@@ -111,6 +111,8 @@ Partial Public Class Analysis_Builder
             ' These relations link rows by Macroplot_GUID. The default Add creates constraints, so
             ' Macroplot_GUID must be unique in DataDefinition. Every child GUID must also exist
             ' there. Add throws if a relation with the same name is already present.
+            If WorkingDataset.Relations.Contains("DataDef_FVS_Relation") Then WorkingDataset.Relations.Remove("DataDef_FVS_Relation")
+            If WorkingDataset.Relations.Contains("DataDef_PD_Relation") Then WorkingDataset.Relations.Remove("DataDef_PD_Relation")
             WorkingDataset.Relations.Add("DataDef_FVS_Relation", WorkingDataset.Tables("DataDefinition").Columns("Macroplot_GUID"), WorkingDataset.Tables("DataSumFL").Columns("Macroplot_GUID"))
             WorkingDataset.Relations.Add("DataDef_PD_Relation", WorkingDataset.Tables("DataDefinition").Columns("Macroplot_GUID"), WorkingDataset.Tables("DataSum_PD").Columns("Macroplot_GUID"))
 
