@@ -201,9 +201,11 @@ Partial Public Class Analysis_Builder
 
         Catch ex As Exception
             ' Any exception, including one from parsing the form fields, lands here. The clearing
-            ' and the relation removal at the end of the Try are then skipped, and rows added
-            ' before the failure stay in FVS_Plot.
+            ' at the end of the Try is then skipped, and rows added before the failure stay in
+            ' FVS_Plot. Relations already added are removed here.
             LogExceptionInFunction(ex, False)
+            If WorkingDataset.Relations.Contains("DataDef_FVS_Relation") Then WorkingDataset.Relations.Remove("DataDef_FVS_Relation")
+            If WorkingDataset.Relations.Contains("DataDef_PD_Relation") Then WorkingDataset.Relations.Remove("DataDef_PD_Relation")
         End Try
 
     End Sub
