@@ -329,11 +329,11 @@ Partial Public Class Analysis_Builder
                         If countTh_GT_50_Rot > 0 Then
                             CurrentSource.Th_GT_50_Rot = tmpTh_GT_50_Rot / countTh_GT_50_Rot
                         End If
-                        ' TotalWood's divisor is the number of non-null class values that fed it,
-                        ' not the number of rows. A single row with OneHr 2, TenHr 4 and every
-                        ' other wood class null gives 6 / 2.
+                        ' TotalWood is the sum of the wood class means, so a plot's fine and
+                        ' coarse loads, which come on separate rows, add up. A single row with
+                        ' OneHr 2, TenHr 4 and every other wood class null gives 2 + 4 = 6.
                         If countTotalWood > 0 Then
-                            CurrentSource.TotalWood = tmpTotalWood / countTotalWood
+                            CurrentSource.TotalWood = tmpOneHr / Math.Max(countOneHr, 1) + tmpTenHr / Math.Max(countTenHr, 1) + tmpHunHr / Math.Max(countHunHr, 1) + tmpThSound / Math.Max(countThSound, 1) + tmpThRotten / Math.Max(countThRotten, 1)
                         End If
                         If countDuff > 0 Then
                             CurrentSource.Duff = tmpDuff / countDuff
@@ -341,10 +341,10 @@ Partial Public Class Analysis_Builder
                         If countLitter > 0 Then
                             CurrentSource.Litter = tmpLitter / countLitter
                         End If
-                        ' TotalAll follows the same rule, with Duff and Litter values counted
-                        ' alongside the wood classes.
+                        ' TotalAll follows the same rule, with the Duff and Litter means added to
+                        ' the wood classes.
                         If countTotalAll > 0 Then
-                            CurrentSource.TotalAll = tmpTotalAll / countTotalAll
+                            CurrentSource.TotalAll = tmpOneHr / Math.Max(countOneHr, 1) + tmpTenHr / Math.Max(countTenHr, 1) + tmpHunHr / Math.Max(countHunHr, 1) + tmpThSound / Math.Max(countThSound, 1) + tmpThRotten / Math.Max(countThRotten, 1) + tmpDuff / Math.Max(countDuff, 1) + tmpLitter / Math.Max(countLitter, 1)
                         End If
                         If countDuffDep > 0 Then
                             CurrentSource.DuffDep = tmpDuffDep / countDuffDep
@@ -845,7 +845,7 @@ Partial Public Class Analysis_Builder
                     CurrentSource.Th_GT_50_Rot = tmpTh_GT_50_Rot / countTh_GT_50_Rot
                 End If
                 If countTotalWood > 0 Then
-                    CurrentSource.TotalWood = tmpTotalWood / countTotalWood
+                    CurrentSource.TotalWood = tmpOneHr / Math.Max(countOneHr, 1) + tmpTenHr / Math.Max(countTenHr, 1) + tmpHunHr / Math.Max(countHunHr, 1) + tmpThSound / Math.Max(countThSound, 1) + tmpThRotten / Math.Max(countThRotten, 1)
                 End If
                 If countDuff > 0 Then
                     CurrentSource.Duff = tmpDuff / countDuff
@@ -854,7 +854,7 @@ Partial Public Class Analysis_Builder
                     CurrentSource.Litter = tmpLitter / countLitter
                 End If
                 If countTotalAll > 0 Then
-                    CurrentSource.TotalAll = tmpTotalAll / countTotalAll
+                    CurrentSource.TotalAll = tmpOneHr / Math.Max(countOneHr, 1) + tmpTenHr / Math.Max(countTenHr, 1) + tmpHunHr / Math.Max(countHunHr, 1) + tmpThSound / Math.Max(countThSound, 1) + tmpThRotten / Math.Max(countThRotten, 1) + tmpDuff / Math.Max(countDuff, 1) + tmpLitter / Math.Max(countLitter, 1)
                 End If
                 If countDuffDep > 0 Then
                     CurrentSource.DuffDep = tmpDuffDep / countDuffDep
