@@ -23,6 +23,8 @@ Namespace WinControls.Analysis
             ' This is set by either tree loop when a Stand_ID is longer than 26 characters. It is
             ' checked once, after all rows are written and the connection is closed.
             Dim Len26 As Boolean = False
+            Dim myCommand As SQLiteCommand = New SQLiteCommand
+            Dim myConnevtion As SQLiteConnection = New SQLiteConnection
             Try
                 ' strFvsKey collects the stand-level keyword block and strGrpAddFile the
                 ' plot-level one. Both are stored as plain text in FVS_GroupAddFilesAndKeywords
@@ -50,8 +52,6 @@ Namespace WinControls.Analysis
                 ' TABLE and CREATE INDEX statements below do not meet tables from an earlier
                 ' export. From here on the file exists on disk, even if a later step throws.
                 SQLiteConnection.CreateFile(DBLocation)
-                Dim myCommand As SQLiteCommand = New SQLiteCommand
-                Dim myConnevtion As SQLiteConnection = New SQLiteConnection
                 myConnevtion.ConnectionString = ConString
                 myCommand.Connection = myConnevtion
                 ' One connection and one command serve every statement that follows. Each
@@ -1017,7 +1017,7 @@ Namespace WinControls.Analysis
                         ' sets the flag and a 26-character one does not. The flag only goes from
                         ' False to True, so one long name anywhere in the tree rows is enough to
                         ' raise the warning at the end.
-                        If t.Stand_ID.Length > 26 Then Len26 = True
+                        If (Not t.IsStand_IDNull()) AndAlso t.Stand_ID.Length > 26 Then Len26 = True
                         Dim sqlInsert As String = "INSERT INTO [FVS_TreeInit] ("
                         Dim SqlInsertValues As String = " VALUES ("
                         If (Not t.IsStand_CNNull()) Then
@@ -1084,7 +1084,7 @@ Namespace WinControls.Analysis
                             SqlInsertValues &= ", @Species"
                             myCommand.Parameters.AddWithValue("@Species", t.Species)
                         End If
-                        If (Not t.IsSpeciesNull()) Then
+                        If (Not t.IsSciNameNull()) Then
                             sqlInsert &= ", SciName"
                             SqlInsertValues &= ", @SciName"
                             myCommand.Parameters.AddWithValue("@SciName", t.SciName)
@@ -1186,7 +1186,7 @@ Namespace WinControls.Analysis
                         ' This is the same length test as for the per-plot tree rows, and it feeds
                         ' the same flag. Either set of tree rows can trigger the single warning
                         ' shown after the export.
-                        If ts.Stand_ID.Length > 26 Then Len26 = True
+                        If (Not ts.IsStand_IDNull()) AndAlso ts.Stand_ID.Length > 26 Then Len26 = True
                         Dim sqlInsert As String = "INSERT INTO [FVS_TreeInit] ("
                         Dim SqlInsertValues As String = " VALUES ("
                         If (Not ts.IsStand_CNNull()) Then
@@ -1234,7 +1234,7 @@ Namespace WinControls.Analysis
                             SqlInsertValues &= ", @Species"
                             myCommand.Parameters.AddWithValue("@Species", ts.Species)
                         End If
-                        If (Not ts.IsSpeciesNull()) Then
+                        If (Not ts.IsSciNameNull()) Then
                             sqlInsert &= ", SciName"
                             SqlInsertValues &= ", @SciName"
                             myCommand.Parameters.AddWithValue("@SciName", ts.SciName)
@@ -1418,6 +1418,9 @@ Namespace WinControls.Analysis
                 ' the caller returns normally and the long-name warning is not shown. Any tables
                 ' and rows written before the failure remain in the file.
                 LogExceptionInFunction(ex, False)
+            Finally
+                myCommand.Dispose()
+                myConnevtion.Dispose()
             End Try
         End Sub
 
