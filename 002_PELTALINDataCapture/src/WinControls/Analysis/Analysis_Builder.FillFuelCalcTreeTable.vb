@@ -99,10 +99,10 @@ Partial Public Class Analysis_Builder
                 ' Totals are keyed by stratum name joined to monitoring status, so each stratum
                 ' gets a separate total per status. Every key starts at 0 so the += below never
                 ' meets a missing key.
-                If Not smbMacroPlotHash.ContainsKey(summaryRow.Strata & summaryRow.MonStatus) Then smbMacroPlotHash.Add(summaryRow.Strata & summaryRow.MonStatus, 0)
-                If Not smbSnagPlotHash.ContainsKey(summaryRow.Strata & summaryRow.MonStatus) Then smbSnagPlotHash.Add(summaryRow.Strata & summaryRow.MonStatus, 0)
-                If Not sseMacroPlotHash.ContainsKey(summaryRow.Strata & summaryRow.MonStatus) Then sseMacroPlotHash.Add(summaryRow.Strata & summaryRow.MonStatus, 0)
-                If Not sweMicroPlotHash.ContainsKey(summaryRow.Strata & summaryRow.MonStatus) Then sweMicroPlotHash.Add(summaryRow.Strata & summaryRow.MonStatus, 0)
+                If Not smbMacroPlotHash.ContainsKey(StrataKey(summaryRow)) Then smbMacroPlotHash.Add(StrataKey(summaryRow), 0)
+                If Not smbSnagPlotHash.ContainsKey(StrataKey(summaryRow)) Then smbSnagPlotHash.Add(StrataKey(summaryRow), 0)
+                If Not sseMacroPlotHash.ContainsKey(StrataKey(summaryRow)) Then sseMacroPlotHash.Add(StrataKey(summaryRow), 0)
+                If Not sweMicroPlotHash.ContainsKey(StrataKey(summaryRow)) Then sweMicroPlotHash.Add(StrataKey(summaryRow), 0)
             Next
 
             'Get the macroplotsize per stratum
@@ -118,10 +118,10 @@ Partial Public Class Analysis_Builder
                                 ' Each DataDefinition row adds its plot size once for every sample
                                 ' data row returned. A sample event listed twice in DataDefinition
                                 ' is counted twice.
-                                smbMacroPlotHash(summaryRow.Strata & summaryRow.MonStatus) += CType(dRow.Item("MacroPlotSize"), Double)
+                                smbMacroPlotHash(StrataKey(summaryRow)) += CType(dRow.Item("MacroPlotSize"), Double)
                             End If
                             If Not IsDBNull(dRow.Item("SnagPlotSize")) Then
-                                smbSnagPlotHash(summaryRow.Strata & summaryRow.MonStatus) += CType(dRow.Item("SnagPlotSize"), Double)
+                                smbSnagPlotHash(StrataKey(summaryRow)) += CType(dRow.Item("SnagPlotSize"), Double)
                             End If
 
                         End With
@@ -135,7 +135,7 @@ Partial Public Class Analysis_Builder
                     For Each dRow As DataRow In sseDataTable.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(summaryRow.SampleEvent_GUID))
                         With TreeRow
                             If Not IsDBNull(dRow.Item("MacroPlotSize")) Then
-                                sseMacroPlotHash(summaryRow.Strata & summaryRow.MonStatus) += CType(dRow.Item("MacroPlotSize"), Double)
+                                sseMacroPlotHash(StrataKey(summaryRow)) += CType(dRow.Item("MacroPlotSize"), Double)
                             End If
                         End With
 
@@ -148,7 +148,7 @@ Partial Public Class Analysis_Builder
                 If sweDataTable IsNot Nothing Then
                     For Each dRow As DataRow In sweDataTable.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(summaryRow.SampleEvent_GUID))
                         If Not IsDBNull(dRow.Item("MicroPlotSize")) Then
-                            sweMicroPlotHash(summaryRow.Strata & summaryRow.MonStatus) += CType(dRow.Item("MicroPlotSize"), Double)
+                            sweMicroPlotHash(StrataKey(summaryRow)) += CType(dRow.Item("MicroPlotSize"), Double)
                         End If
                     Next
                 Else
@@ -164,12 +164,12 @@ Partial Public Class Analysis_Builder
                                 ' hectare. They are added to the same totals as the English plots,
                                 ' so a stratum mixing both keeps one acre total. Example: a 0.1 ha
                                 ' plot adds 0.247105 acres.
-                                smbMacroPlotHash(summaryRow.Strata & summaryRow.MonStatus) += (CType(dRow.Item("MacroPlotSize"), Double) * 2.47105)
+                                smbMacroPlotHash(StrataKey(summaryRow)) += (CType(dRow.Item("MacroPlotSize"), Double) * 2.47105)
                             End If
                             If Not IsDBNull(dRow.Item("SnagPlotSize")) Then
                                 ' Metric snag plot sizes are converted the same way and join the
                                 ' English snag totals.
-                                smbSnagPlotHash(summaryRow.Strata & summaryRow.MonStatus) += (CType(dRow.Item("SnagPlotSize"), Double) * 2.47105)
+                                smbSnagPlotHash(StrataKey(summaryRow)) += (CType(dRow.Item("SnagPlotSize"), Double) * 2.47105)
                             End If
 
                         End With
@@ -185,7 +185,7 @@ Partial Public Class Analysis_Builder
                             If Not IsDBNull(dRow.Item("MacroPlotSize")) Then
                                 ' Metric shrub plot sizes feed sseMacroPlotHash alongside the
                                 ' English shrub plots, converted from hectares to acres.
-                                sseMacroPlotHash(summaryRow.Strata & summaryRow.MonStatus) += (CType(dRow.Item("MacroPlotSize"), Double) * 2.47105)
+                                sseMacroPlotHash(StrataKey(summaryRow)) += (CType(dRow.Item("MacroPlotSize"), Double) * 2.47105)
                             End If
 
                         End With
@@ -202,7 +202,7 @@ Partial Public Class Analysis_Builder
                             If Not IsDBNull(dRow.Item("MicroPlotSize")) Then
                                 ' Metric seedling microplot sizes feed sweMicroPlotHash alongside
                                 ' the English microplots, converted from hectares to acres.
-                                sweMicroPlotHash(summaryRow.Strata & summaryRow.MonStatus) += (CType(dRow.Item("MicroPlotSize"), Double) * 2.47105)
+                                sweMicroPlotHash(StrataKey(summaryRow)) += (CType(dRow.Item("MicroPlotSize"), Double) * 2.47105)
                             End If
 
                         End With
@@ -291,7 +291,7 @@ Partial Public Class Analysis_Builder
                                                 ' be positive, and it is part of that total.
                                                 ' Example: four 0.25 acre plots total 1 acre, so a
                                                 ' SubFrac 1 tree counts 1 per acre.
-                                                .TreeExpansionFactor = 1 / (smbMacroPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac"))
+                                                .TreeExpansionFactor = 1 / (smbMacroPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac"))
                                             End If
                                         End If
                                         If (Not IsDBNull(tdRow.Item("SnagPlotSize")) And Not IsDBNull(atdRow.Item("SubFrac")) And CStr(atdRow.Item("Status")) = "D") Then
@@ -299,7 +299,7 @@ Partial Public Class Analysis_Builder
                                                 ' Dead trees use the stratum snag plot total
                                                 ' instead. Example: snag plots totalling 2 acres
                                                 ' with SubFrac 0.5 give 1 per acre.
-                                                .TreeExpansionFactor = 1 / (smbSnagPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac"))
+                                                .TreeExpansionFactor = 1 / (smbSnagPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac"))
                                             End If
                                         End If
 
@@ -492,7 +492,7 @@ Partial Public Class Analysis_Builder
                                         If CDbl(tdRow.Item("MacroPlotSize")) > 0 And CDbl(atdRow.Item("SubFrac")) > 0 Then
                                             ' Example: a stratum shrub total of 1 acre with
                                             ' SubFrac 1 and Count 5 gives 5 per acre.
-                                            .TreeExpansionFactor = 1 / (sseMacroPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
+                                            .TreeExpansionFactor = 1 / (sseMacroPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
                                         End If
                                     End If
 
@@ -606,7 +606,7 @@ Partial Public Class Analysis_Builder
                                         '  expansionfactor = 1/ microplot size total / subfraction
                                         If Not IsDBNull(tdRow.Item("MicroPlotSize")) And Not IsDBNull(atdRow.Item("SubFrac")) And Not IsDBNull(atdRow.Item("Count")) Then
                                             If CDbl(tdRow.Item("MicroPlotSize")) > 0 And CDbl(atdRow.Item("SubFrac")) > 0 Then
-                                                .TreeExpansionFactor = 1 / (sweMicroPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
+                                                .TreeExpansionFactor = 1 / (sweMicroPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
                                             End If
                                         End If
 
@@ -724,12 +724,12 @@ Partial Public Class Analysis_Builder
                                         '  expansionfactor = 1/ macroplot size total / subfraction
                                         If (Not IsDBNull(tdRow.Item("MacroPlotSize")) And Not IsDBNull(atdRow.Item("SubFrac")) And CStr(atdRow.Item("Status")) <> "D") Then
                                             If (CDbl(tdRow.Item("MacroPlotSize")) > 0 And CDbl(atdRow.Item("SubFrac")) > 0) Then
-                                                .TreeExpansionFactor = 1 / (smbMacroPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac"))
+                                                .TreeExpansionFactor = 1 / (smbMacroPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac"))
                                             End If
                                         End If
                                         If (Not IsDBNull(tdRow.Item("SnagPlotSize")) And Not IsDBNull(atdRow.Item("SubFrac")) And CStr(atdRow.Item("Status")) = "D") Then
                                             If (CDbl(tdRow.Item("SnagPlotSize")) > 0 And CDbl(atdRow.Item("SubFrac")) > 0) Then
-                                                .TreeExpansionFactor = 1 / (smbSnagPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac"))
+                                                .TreeExpansionFactor = 1 / (smbSnagPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac"))
                                             End If
                                         End If
 
@@ -912,7 +912,7 @@ Partial Public Class Analysis_Builder
                                     '  expansionfactor = 1/ macroplot size total / subfraction
                                     If Not IsDBNull(tdRow.Item("MacroPlotSize")) And Not IsDBNull(atdRow.Item("SubFrac")) And Not IsDBNull(atdRow.Item("Count")) Then
                                         If CDbl(tdRow.Item("MacroPlotSize")) > 0 And CDbl(atdRow.Item("SubFrac")) > 0 Then
-                                            .TreeExpansionFactor = 1 / (sseMacroPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
+                                            .TreeExpansionFactor = 1 / (sseMacroPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
                                         End If
                                     End If
 
@@ -1026,7 +1026,7 @@ Partial Public Class Analysis_Builder
                                         '  expansionfactor = 1/ microplot size total / subfraction
                                         If Not IsDBNull(tdRow.Item("MicroPlotSize")) And Not IsDBNull(atdRow.Item("SubFrac")) And Not IsDBNull(atdRow.Item("Count")) Then
                                             If CDbl(tdRow.Item("MicroPlotSize")) > 0 And CDbl(atdRow.Item("SubFrac")) > 0 Then
-                                                .TreeExpansionFactor = 1 / (sweMicroPlotHash.Item(summaryRow.Strata & summaryRow.MonStatus)) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
+                                                .TreeExpansionFactor = 1 / (sweMicroPlotHash.Item(StrataKey(summaryRow))) / CDec(atdRow.Item("SubFrac")) * CDec(atdRow.Item("Count"))
                                             End If
                                         End If
 
@@ -1089,6 +1089,11 @@ Partial Public Class Analysis_Builder
         End Try
 
     End Sub
+
+    Private Function StrataKey(ByVal summaryRow As PELTALINSummaryDataSet.DataDefinitionRow) As String
+        If summaryRow.IsMonStatusNull Then Return summaryRow.Strata
+        Return summaryRow.Strata & summaryRow.MonStatus
+    End Function
 
 End Class
 End Namespace
