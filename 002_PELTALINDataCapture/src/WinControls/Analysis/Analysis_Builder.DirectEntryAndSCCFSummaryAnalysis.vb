@@ -175,9 +175,10 @@ Partial Public Class Analysis_Builder
             Next
 
         Catch ex As Exception
-            ' The exception is swallowed, so the caller cannot tell a partial fill from a complete
-            ' one.
+            ' The exception is logged and raised again, so the caller can tell a partial fill from a
+            ' complete one.
             ExceptionHandling.LogExceptionInHandler(ex, False)
+            Throw
         End Try
 
 
@@ -214,10 +215,10 @@ Partial Public Class Analysis_Builder
 
                         ' A visited sample event with no attribute rows still gets one row
                         ' carrying only the definition fields, so the plot appears in the summary.
-                        ' "And" evaluates both sides every time. A DBNull Visited makes CBool
-                        ' throw, and the outer Catch then ends the whole fill. The rows added so
-                        ' far are kept.
-                        If SCAdpt.GetAttributeDataGivenSampleData(Row).Length = 0 And CBool(Row.Item("Visited")) = True Then
+                        ' "AndAlso" reads Visited only when there are no attribute rows. A DBNull
+                        ' Visited then makes CBool throw, and the outer Catch ends the whole fill.
+                        ' The rows added so far are kept.
+                        If SCAdpt.GetAttributeDataGivenSampleData(Row).Length = 0 AndAlso CBool(Row.Item("Visited")) = True Then
                             SCRow = WorkingDataset.DataSumSC.NewDataSumSCRow
                             With SCRow
                                 If Not DataDefRow.IsStrataNull Then
@@ -308,7 +309,7 @@ Partial Public Class Analysis_Builder
 
             End If
             ' This is the second method GUID, handled the same way as the first except for the
-            ' height scaling and the metric pass.
+            ' height scaling.
             SCMethod = My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("4FF4F43F-B097-4EFC-9316-1E457734D385"))
             If SCMethod IsNot Nothing Then
                 SCAdpt = My.Application.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance,
@@ -320,9 +321,9 @@ Partial Public Class Analysis_Builder
 
 
                         ' Same rule as the first method: visited plots with no attribute rows get
-                        ' one row of definition fields only. A DBNull Visited throws and stops the
-                        ' fill.
-                        If SCAdpt.GetAttributeDataGivenSampleData(Row).Length = 0 And CBool(Row.Item("Visited")) = True Then
+                        ' one row of definition fields only. A DBNull Visited on a plot with no
+                        ' attribute rows throws and stops the fill.
+                        If SCAdpt.GetAttributeDataGivenSampleData(Row).Length = 0 AndAlso CBool(Row.Item("Visited")) = True Then
                             SCRow = WorkingDataset.DataSumSC.NewDataSumSCRow
                             With SCRow
                                 If Not DataDefRow.IsStrataNull Then
@@ -405,19 +406,18 @@ Partial Public Class Analysis_Builder
                         Next
                     Next
                 Next
-                ' The metric pass sits inside the second method's block, so it runs only when that
-                ' method is found. It converts every DataSumSC row, including rows from the first
-                ' method and any rows already in the table. When the second method is absent,
-                ' heights stay as read. Example: 10 becomes 3.048.
-                If radMetric.Checked = True Then
-                    For Each sumRow As PELTALINSummaryDataSet.DataSumSCRow In WorkingDataset.DataSumSC
-                        If Not sumRow.IsHeightNull Then
-                            sumRow.Height = sumRow.Height * 0.3048
-                        End If
-                    Next
-                End If
             Else
 
+            End If
+            ' The metric pass runs after both method blocks, whichever method is found. It
+            ' converts every DataSumSC row, including rows from the first method and any rows
+            ' already in the table. Example: 10 becomes 3.048.
+            If radMetric.Checked = True Then
+                For Each sumRow As PELTALINSummaryDataSet.DataSumSCRow In WorkingDataset.DataSumSC
+                    If Not sumRow.IsHeightNull Then
+                        sumRow.Height = sumRow.Height * 0.3048
+                    End If
+                Next
             End If
         Catch ex As Exception
             ' The exception is logged and swallowed, so the caller gets a partial DataSumSC with
