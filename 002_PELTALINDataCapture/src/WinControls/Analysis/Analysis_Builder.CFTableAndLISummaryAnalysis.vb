@@ -219,9 +219,10 @@ Partial Public Class Analysis_Builder
             '--------------------------------------------------------------------------------------------------------------------------------------------------
 
         Catch ex As Exception
-            ' The exception is logged and the method returns normally, so rows added before the
-            ' failure stay in CF_Data.
+            ' The exception is logged and then rethrown, so the caller does not go on to
+            ' summarize a partly filled CF_Data.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
