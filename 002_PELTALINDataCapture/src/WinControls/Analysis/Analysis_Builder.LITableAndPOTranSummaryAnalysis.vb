@@ -53,6 +53,7 @@ Partial Public Class Analysis_Builder
                                 If Not PELTALINDataDef.IsPlotCountNull Then LI_DataRow.PlotCount = PELTALINDataDef.PlotCount
                                 If Not PELTALINDataDef.IsRegUnitNull Then LI_DataRow.RegUnit = PELTALINDataDef.RegUnit
                                 If Not PELTALINDataDef.IsProjUnitNull Then LI_DataRow.ProjUnit = PELTALINDataDef.ProjUnit
+                                If Not PELTALINDataDef.IsMacroplot_GUIDNull Then LI_DataRow.Macroplot_GUID = PELTALINDataDef.Macroplot_GUID
                                 If Not PELTALINDataDef.IsMacroplotNull Then LI_DataRow.Macroplot = PELTALINDataDef.Macroplot
                                 If Not PELTALINDataDef.IsMonStatusNull Then LI_DataRow.MonStatus = PELTALINDataDef.MonStatus
                                 If Not PELTALINDataDef.IsMonStatusOrdNull Then LI_DataRow.MonStatusOrd = PELTALINDataDef.MonStatusOrd
@@ -125,6 +126,7 @@ Partial Public Class Analysis_Builder
                                 If Not PELTALINDataDef.IsPlotCountNull Then LI_DataRow.PlotCount = PELTALINDataDef.PlotCount
                                 If Not PELTALINDataDef.IsRegUnitNull Then LI_DataRow.RegUnit = PELTALINDataDef.RegUnit
                                 If Not PELTALINDataDef.IsProjUnitNull Then LI_DataRow.ProjUnit = PELTALINDataDef.ProjUnit
+                                If Not PELTALINDataDef.IsMacroplot_GUIDNull Then LI_DataRow.Macroplot_GUID = PELTALINDataDef.Macroplot_GUID
                                 If Not PELTALINDataDef.IsMacroplotNull Then LI_DataRow.Macroplot = PELTALINDataDef.Macroplot
                                 If Not PELTALINDataDef.IsMonStatusNull Then LI_DataRow.MonStatus = PELTALINDataDef.MonStatus
                                 If Not PELTALINDataDef.IsMonStatusOrdNull Then LI_DataRow.MonStatusOrd = PELTALINDataDef.MonStatusOrd
