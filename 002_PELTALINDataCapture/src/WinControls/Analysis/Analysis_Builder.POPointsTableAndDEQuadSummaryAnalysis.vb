@@ -238,9 +238,10 @@ Partial Public Class Analysis_Builder
             End If
 
         Catch ex As Exception
-            ' Errors are logged and swallowed. Rows already added stay in POPoints_Data, and if
-            ' the first block throws, the second method's rows are never added.
+            ' Errors are logged and passed on to the caller. Rows already added stay in
+            ' POPoints_Data, and if the first block throws, the second method's rows are never added.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
@@ -311,9 +312,10 @@ Partial Public Class Analysis_Builder
 
 
         Catch ex As Exception
-            ' Errors are logged and swallowed. The conversion loop may have stopped partway,
-            ' leaving some rows converted and others not.
+            ' Errors are logged and passed on to the caller. The conversion loop may have stopped
+            ' partway, leaving some rows converted and others not.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
