@@ -346,10 +346,10 @@ Partial Public Class Analysis_Builder
             ' DDTR_Strata_next, which is only set when an earlier row exists. With no rows,
             ' neither branch adds anything and the dictionary stays empty.
             If datastrataDefView.Rows.Count = 1 Then
-                ' The key is the stratum text followed directly by the status order, with no
-                ' separator: stratum "North" and order 3 give "North3". The write-back loop
+                ' The key is the stratum text, then separator_strata, then the status order:
+                ' stratum "North" and order 3 give "North 3". The write-back loop
                 ' further down must build its key the same way.
-                StrataMSOrder = datastrataDefView.Rows(0).Item("Strata").ToString & datastrataDefView.Rows(0).Item("MonStatusOrd").ToString
+                StrataMSOrder = datastrataDefView.Rows(0).Item("Strata").ToString & separator_strata & datastrataDefView.Rows(0).Item("MonStatusOrd").ToString
 
                 If Not IsDBNull(datastrataDefView.Rows(0).Item("PlotCount")) Then
                     plotCount += 1
@@ -359,15 +359,15 @@ Partial Public Class Analysis_Builder
             Else
                 ' Run-length count over the sorted copy. Each row with a non-null PlotCount adds
                 ' one. When the next row's key differs, the running total is stored under the
-                ' current key and reset to 0. Example with sorted keys North3 (marked), North3
-                ' (null), North3 (marked), South1 (marked): at the third row the key changes, so
-                ' North3 = 2, and the last row then stores South1 = 1.
+                ' current key and reset to 0. Example with sorted keys "North 3" (marked), "North 3"
+                ' (null), "North 3" (marked), "South 1" (marked): at the third row the key changes, so
+                ' "North 3" = 2, and the last row then stores "South 1" = 1.
                 For treecounter = 0 To datastrataDefView.Rows.Count - 1
 
                     If treecounter < datastrataDefView.Rows.Count - 1 Then
 
-                        StrataMSOrder = datastrataDefView.Rows(treecounter).Item("Strata").ToString & datastrataDefView.Rows(treecounter).Item("MonStatusOrd").ToString
-                        DDTR_Strata_next = datastrataDefView.Rows(treecounter + 1).Item("Strata").ToString & datastrataDefView.Rows(treecounter + 1).Item("MonStatusOrd").ToString
+                        StrataMSOrder = datastrataDefView.Rows(treecounter).Item("Strata").ToString & separator_strata & datastrataDefView.Rows(treecounter).Item("MonStatusOrd").ToString
+                        DDTR_Strata_next = datastrataDefView.Rows(treecounter + 1).Item("Strata").ToString & separator_strata & datastrataDefView.Rows(treecounter + 1).Item("MonStatusOrd").ToString
 
                         If Not IsDBNull(datastrataDefView.Rows(treecounter).Item("PlotCount")) Then plotCount += 1
                         If StrataMSOrder <> DDTR_Strata_next Then
@@ -395,7 +395,7 @@ Partial Public Class Analysis_Builder
                 ' receives the group's plot total. Rows with a null Strata or order are skipped,
                 ' since reading them through the typed properties would throw.
                 If Not (ddtr_StrataMSOrder.IsStrataNull Or ddtr_StrataMSOrder.IsMonStatusOrdNull) Then 'has an error when running FMH
-                    ddtr_StrataMSOrder.PlotCount = PlotCount_ProjUnitStrataMonstatuses.Item(ddtr_StrataMSOrder.Strata & ddtr_StrataMSOrder.MonStatusOrd)
+                    ddtr_StrataMSOrder.PlotCount = PlotCount_ProjUnitStrataMonstatuses.Item(ddtr_StrataMSOrder.Strata & separator_strata & ddtr_StrataMSOrder.MonStatusOrd)
                 End If
             Next
 
