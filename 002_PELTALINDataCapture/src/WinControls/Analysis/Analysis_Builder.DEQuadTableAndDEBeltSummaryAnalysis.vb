@@ -398,9 +398,10 @@ Namespace WinControls.Analysis
                 End If
 
             Catch ex As Exception
-                ' Exceptions are logged, not rethrown. The caller carries on with whatever rows
-                ' were added before the failure.
+                ' Exceptions are logged, then rethrown so the caller does not carry on with
+                ' only the rows added before the failure.
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
@@ -458,7 +459,7 @@ Namespace WinControls.Analysis
                 End If
 
             Catch ex As Exception
-                ' As in the quadrat fill, a failure is logged and swallowed. Any step after the
+                ' A failure is logged and swallowed. Any step after the
                 ' failing one, including the metric conversion, is skipped.
                 ExceptionHandling.LogExceptionInFunction(ex, False)
             End Try
