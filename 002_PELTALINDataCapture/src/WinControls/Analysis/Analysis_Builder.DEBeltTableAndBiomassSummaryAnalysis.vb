@@ -33,8 +33,8 @@ Namespace WinControls.Analysis
         ''' <param name="WorkingDataset">The dataset that is being copied and filled as pa of the analysis</param>
         ''' ----------------------------------------------------------------------------------------
         Private Sub FillDEBelt_DataTableAnalysis(ByRef WorkingDataset As PELTALINSummaryDataSet)
-            ' Any exception is logged and swallowed. Rows already added to DEBelt_Data stay there,
-            ' so a failure can leave a partly filled table with no error reaching the caller.
+            ' Any exception is logged and passed on to the caller. Rows already added to
+            ' DEBelt_Data stay there, so a failure can leave a partly filled table.
             Try
                 ' The list gets one entry per definition row, even when FindBySampleEvent_GUID
                 ' finds nothing. The entry is then Nothing, and the list goes to the adapter as
@@ -98,6 +98,10 @@ Namespace WinControls.Analysis
 
                                     If Not aDataDefinitionRow.IsMonStatusOrdNull Then
                                         aBiomass_DataRow.MonStatusOrd = aDataDefinitionRow.MonStatusOrd
+                                    End If
+
+                                    If Not aDataDefinitionRow.IsMacroplot_GUIDNull Then
+                                        aBiomass_DataRow.Macroplot_GUID = aDataDefinitionRow.Macroplot_GUID
                                     End If
 
                                 End With
@@ -272,6 +276,10 @@ Namespace WinControls.Analysis
                                         aBiomass_DataRow.MonStatusOrd = aDataDefinitionRow.MonStatusOrd
                                     End If
 
+                                    If Not aDataDefinitionRow.IsMacroplot_GUIDNull Then
+                                        aBiomass_DataRow.Macroplot_GUID = aDataDefinitionRow.Macroplot_GUID
+                                    End If
+
                                 End With
 
                                 WorkingDataset.DEBelt_Data.AddDEBelt_DataRow(aBiomass_DataRow)
@@ -397,6 +405,7 @@ Namespace WinControls.Analysis
 
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
 
         End Sub
