@@ -325,8 +325,12 @@ Namespace WinControls.Analysis
 
                 dtDatainput = sumData.DataSumTDSpp
 
-                ' No row-count check comes before this line. An empty DataSumTDSpp makes Rows(0)
-                ' throw, the Catch passes it to LogExceptionInFunction and nothing is imported.
+                ' An empty DataSumTDSpp ends the method before Rows(0) is read, and nothing is
+                ' imported.
+                If dtDatainput.Rows.Count = 0 Then
+                    Exit Sub
+                End If
+
                 strProjectUnit = dtDatainput.Rows(0).Item("ProjUnit").ToString
 
                 Dim stratification As String
@@ -581,8 +585,8 @@ Namespace WinControls.Analysis
                             ' Placeholder rows take the chosen species name directly, so the
                             ' renaming loop below leaves them unchanged.
                             .Item("Species") = cboAnalysisSpecies.SelectedItem.ToString
-                            ' Only these six count columns get 0. Other metric columns such as
-                            ' LiveSeedling, QMD or Height stay null on the made-up row, and the
+                            ' Only these ten count columns get 0. Other metric columns such as
+                            ' QMD or Height stay null on the made-up row, and the
                             ' loop further down turns them into -999, not 0.
                             .Item("Mature") = 0
                             .Item("Sapling") = 0
@@ -590,6 +594,10 @@ Namespace WinControls.Analysis
                             .Item("Snag") = 0
                             .Item("Total") = 0
                             .Item("BA") = 0
+                            .Item("LiveSeedling") = 0
+                            .Item("DeadSeedling") = 0
+                            .Item("LiveSapling") = 0
+                            .Item("DeadSapling") = 0
 
                         End With
                         DT.Rows.Add(row)
