@@ -39,6 +39,11 @@ Partial Class Analysis_Builder
 
             FillSeedSapSppSummaryData(dsPELTALINSeedSapSppSummary, False)
             dtSeedSapSpp = dsPELTALINSeedSapSppSummary.DataSumTDSpp
+
+            If dtSeedSapSpp.Rows.Count = 0 Then
+                Return
+            End If
+
             ' The project unit comes from the first row. The same unit is taken to apply to every
             ' row passed to ImportData.
             unit = dtSeedSapSpp.Rows(0).Item("ProjUnit").ToString
