@@ -236,7 +236,6 @@ Partial Public Class Analysis_Builder
         'declare variables
         Dim TheDataSet As PELTALINSummaryDataSet
         Dim dtPiles As New DataTable
-        Dim dtTemp As New DataTable
         Try
 
             'Instantiate PELTALIN Data Set
@@ -321,7 +320,7 @@ Partial Public Class Analysis_Builder
             End Select
 
             'Make sure all populated fields have 0.0 or -999 for a missing value
-            For Each dr As DataRow In dtTemp.Rows
+            For Each dr As DataRow In dtPiles.Rows
 
                 If ValueMissing = True Then
                 'Set default 0.0 if value is missing
