@@ -116,7 +116,7 @@ Partial Public Class Analysis_Builder
                                     Else
                                         rowDataDefinition.Strata = lsvItm.Group.Name
                                     End If
-                                    rowDataDefinition.MonStatus = rowMonStatus.MonitoringStatus_Name
+                                    If Not rowMonStatus.IsMonitoringStatus_NameNull Then rowDataDefinition.MonStatus = rowMonStatus.MonitoringStatus_Name
                                     rowDataDefinition.MonStatusOrd = rowMonStatus.MonitoringStatus_Order
                                     WorkingDataset.DataDefinition.AddDataDefinitionRow(rowDataDefinition)
                                 End If
@@ -206,7 +206,7 @@ Partial Public Class Analysis_Builder
             ' A single row has no next row to compare with, so its count is stored directly as 0
             ' or 1.
             If tableToSort.Rows.Count = 1 Then
-                Dim key As String = tableToSort.Rows(0)("Strata").ToString & tableToSort.Rows(0)("MonStatusOrd").ToString
+                Dim key As String = tableToSort.Rows(0)("Strata").ToString & "|" & tableToSort.Rows(0)("MonStatusOrd").ToString
                 If Not IsDBNull(tableToSort.Rows(0)("PlotCount")) Then
                     intCounter += 1
                 End If
@@ -214,15 +214,15 @@ Partial Public Class Analysis_Builder
             Else
                 Dim nextKey As String = Nothing
                 ' The count only includes rows whose PlotCount is not null. For example, sorted
-                ' keys North2, North2, North2, South3 with PlotCount 1, null, 1, 1 give North2 = 2
-                ' and South3 = 1. With no rows this loop does not run and the dictionary stays
+                ' keys North|2, North|2, North|2, South|3 with PlotCount 1, null, 1, 1 give North|2 = 2
+                ' and South|3 = 1. With no rows this loop does not run and the dictionary stays
                 ' empty.
                 For i As Integer = 0 To tableToSort.Rows.Count - 1
                     If i < tableToSort.Rows.Count - 1 Then
-                        Dim key As String = tableToSort.Rows(i)("Strata").ToString & tableToSort.Rows(i)("MonStatusOrd").ToString
+                        Dim key As String = tableToSort.Rows(i)("Strata").ToString & "|" & tableToSort.Rows(i)("MonStatusOrd").ToString
                         ' After the loop ends, nextKey still holds the key of the last row, which
                         ' the last-row branch below uses.
-                        nextKey = tableToSort.Rows(i + 1)("Strata").ToString & tableToSort.Rows(i + 1)("MonStatusOrd").ToString
+                        nextKey = tableToSort.Rows(i + 1)("Strata").ToString & "|" & tableToSort.Rows(i + 1)("MonStatusOrd").ToString
 
                         If Not IsDBNull(tableToSort.Rows(i)("PlotCount")) Then
                             intCounter += 1
@@ -252,7 +252,7 @@ Partial Public Class Analysis_Builder
                 If Not (row.IsStrataNull Or row.IsMonStatusOrdNull) Then
                     ' The key is built the same way as in the counting loop. Every row in a group
                     ' receives the group's count, including rows whose own PlotCount was null.
-                    row.PlotCount = dictMonStatusOnSiteCounter(row.Strata & row.MonStatusOrd)
+                    row.PlotCount = dictMonStatusOnSiteCounter(row.Strata & "|" & row.MonStatusOrd)
                 End If
             Next
         Catch ex As Exception
