@@ -208,7 +208,7 @@ Namespace WinControls.Analysis
                 IELocationsList.Add("105 - Clearwater")
                 IELocationsList.Add("106 - Coeur d'Alene")
                 IELocationsList.Add("110 - Flathead")
-                IELocationsList.Add("113 - KaIEksu")
+                IELocationsList.Add("113 - Kaniksu")
                 IELocationsList.Add("114 - Kootenai")
                 IELocationsList.Add("116 - Lolo")
                 IELocationsList.Add("117 - Nez Perce")
