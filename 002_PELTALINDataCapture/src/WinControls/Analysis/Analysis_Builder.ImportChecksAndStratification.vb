@@ -99,15 +99,17 @@ Partial Public Class Analysis_Builder
             Return True
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Return True
         End Try
     End Function
 
     Private Function NonNumericMonStatusOrd(ByVal ImportTable As DataTable, ByVal Attribute As String) As Boolean
         Try
             For Each row As DataRow In ImportTable.Rows()
-                ' Double.Parse accepts fractions. The message asks for an integer, but a value
-                ' such as 2.5 passes this check.
-                Double.Parse(row(Attribute).ToString)
+                ' Double.Parse accepts fractions, so a value with a fractional part such as 2.5
+                ' is rejected separately, as the message asks for an integer.
+                Dim OrdValue As Double = Double.Parse(row(Attribute).ToString)
+                If OrdValue <> Math.Floor(OrdValue) Then Throw New FormatException()
             Next
             Return False
         Catch Ex As FormatException
@@ -167,22 +169,22 @@ Partial Public Class Analysis_Builder
             If Strata = "NoStrata" Then
                 For Each row As DataRow In iTable.Rows()
                     ' Only the first duplicate is reported before returning True.
-                    If MaxplotID.Contains(row(MonStat).ToString & row(Macroplot).ToString) Then
+                    If MaxplotID.Contains(row(MonStat).ToString & vbNullChar & row(Macroplot).ToString) Then
                         MsgBox("Duplicate Macroplots within a Monitoring Status.     ", MsgBoxStyle.Exclamation, "Import Data")
                         Return True
                     End If
-                    MaxplotID.Add(row(MonStat).ToString & row(Macroplot).ToString)
+                    MaxplotID.Add(row(MonStat).ToString & vbNullChar & row(Macroplot).ToString)
                 Next
             Else
                 For Each row As DataRow In iTable.Rows()
                     ' The key is strata, status and macroplot text joined together. Monitoring
                     ' status order is not part of it, so the same macroplot under the same status
                     ' counts as a duplicate even when the order values differ.
-                    If MaxplotID.Contains(row(Strata).ToString & row(MonStat).ToString & row(Macroplot).ToString) Then
+                    If MaxplotID.Contains(row(Strata).ToString & vbNullChar & row(MonStat).ToString & vbNullChar & row(Macroplot).ToString) Then
                         MsgBox("Duplicate Macroplots within a Strata and Monitoring Status.     ", MsgBoxStyle.Exclamation, "Import Data")
                         Return True
                     End If
-                    MaxplotID.Add(row(Strata).ToString & row(MonStat).ToString & row(Macroplot).ToString)
+                    MaxplotID.Add(row(Strata).ToString & vbNullChar & row(MonStat).ToString & vbNullChar & row(Macroplot).ToString)
                 Next
             End If
             Return False
@@ -280,7 +282,12 @@ Partial Public Class Analysis_Builder
 
     Private Sub FilterPlotsInListView()
         Try
+            Dim oldControls(pnlMonitoringStatusAssignmentBase.Controls.Count - 1) As Control
+            pnlMonitoringStatusAssignmentBase.Controls.CopyTo(oldControls, 0)
             pnlMonitoringStatusAssignmentBase.Controls.Clear()
+            For Each oldCtrl As Control In oldControls
+                oldCtrl.Dispose()
+            Next
 
             Dim ToolDictionary As New SortedList(Of String, MacroplotAssignmentTool)
             Dim macro As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MacroPlotRow
@@ -491,9 +498,9 @@ Partial Public Class Analysis_Builder
                     End If
 
                     Dim r As Integer = Report_Creator(_CSVData, InOrOut)
+                    Cursor = Cursors.Default
                     ' When Report_Creator returns 0, Exit Function returns the default value of 0.
                     If r = 0 Then Exit Function
-                    Cursor = Cursors.Default
                 End If
 
             Case Else
