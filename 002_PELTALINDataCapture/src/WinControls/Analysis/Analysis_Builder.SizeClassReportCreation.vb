@@ -703,6 +703,7 @@ Namespace WinControls.Analysis
       End Sub
 
       Private Sub dgv_SizeClass_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_SizeClass.EditingControlShowing
+         RemoveHandler e.Control.KeyDown, New KeyEventHandler(AddressOf SizeClass_KeyDown)
          AddHandler e.Control.KeyDown, New KeyEventHandler(AddressOf SizeClass_KeyDown)
          ' Records that the size class grid has been edited.
          b_SizAdd = True
@@ -729,6 +730,7 @@ Namespace WinControls.Analysis
       End Sub
 
       Private Sub dgv_Saping_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Sapling.EditingControlShowing
+         RemoveHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Sapling_KeyDown)
          AddHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Sapling_KeyDown)
          ' Records that the sapling grid has been edited.
          b_SapAdd = True
@@ -750,6 +752,7 @@ Namespace WinControls.Analysis
       End Sub
 
       Private Sub dgv_Seeding_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Seedling.EditingControlShowing
+         RemoveHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Seedling_KeyDown)
          AddHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Seedling_KeyDown)
          ' Records that the seedling grid has been edited.
          b_SeedAdd = True
