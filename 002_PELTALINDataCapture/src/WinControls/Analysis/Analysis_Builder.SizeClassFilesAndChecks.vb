@@ -495,6 +495,9 @@ Partial Public Class Analysis_Builder
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                     ' Only the malformed line is skipped; the rest of the file keeps loading.
                     MsgBox("Line " & ex.Message & " is invalid.  Skipping")
+                Catch ex As IndexOutOfRangeException
+                    ' A line with too few fields is reported and the rest of the file keeps loading.
+                    MsgBox("Line " & String.Join(",", currentLine) & " has too few fields.  Skipping")
                 End Try
             End While
             SizeClassOutput.Close()
