@@ -474,7 +474,9 @@ Namespace ProtocolManagerDataAccess
 
                                 ' Deleted rows of the tables that hold a method ID go first, codes
                                 ' before their attributes, so no method is deleted while rows still
-                                ' refer to it.
+                                ' refer to it. Deleted rows stay in the dataset until the commit,
+                                ' so below the rows are read, and these tables written again,
+                                ' through Select(), which leaves deleted rows out.
                                 MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                 MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                 MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
@@ -509,43 +511,43 @@ Namespace ProtocolManagerDataAccess
                                     ' tables, so the work grows with the number of methods times
                                     ' the number of child rows. A child row whose GUID matches no
                                     ' method keeps its existing ID.
-                                    For Each methodRow As PMDataSet.MethodRow In _dataset.Method
-                                        For Each methodAttributeRow As PMDataSet.MethodAttributeRow In _dataset.MethodAttribute
+                                    For Each methodRow As PMDataSet.MethodRow In _dataset.Method.Select()
+                                        For Each methodAttributeRow As PMDataSet.MethodAttributeRow In _dataset.MethodAttribute.Select()
                                             If _
                                            methodAttributeRow.MethodAtt_Method_GUID =
                                            methodRow.Method_GUID Then _
                                                 methodAttributeRow.MethodAtt_Method_ID =
                                                     methodRow.Method_ID
                                         Next
-                                        For Each sampleAttributeRow As PMDataSet.SampleAttributeRow In _dataset.SampleAttribute
+                                        For Each sampleAttributeRow As PMDataSet.SampleAttributeRow In _dataset.SampleAttribute.Select()
                                             If _
                                           sampleAttributeRow.SampleAtt_Method_GUID =
                                            methodRow.Method_GUID Then _
                                                 sampleAttributeRow.SampleAtt_Method_ID =
                                                     methodRow.Method_ID
                                         Next
-                                        For Each MM_Method_ReferenceRow As MM_Method_ReferenceRow In _dataset.MM_Method_Reference
+                                        For Each MM_Method_ReferenceRow As MM_Method_ReferenceRow In _dataset.MM_Method_Reference.Select()
                                             If _
                                            MM_Method_ReferenceRow.MM_Method_GUID =
                                            methodRow.Method_GUID Then _
                                                 MM_Method_ReferenceRow.MM_Method_ID =
                                                     methodRow.Method_ID
                                         Next
-                                        For Each MM_Protocol_MethodRow As MM_Protocol_MethodRow In _dataset.MM_Protocol_Method
+                                        For Each MM_Protocol_MethodRow As MM_Protocol_MethodRow In _dataset.MM_Protocol_Method.Select()
                                             If _
                                            MM_Protocol_MethodRow.MM_Method_GUID =
                                            methodRow.Method_GUID Then _
                                                 MM_Protocol_MethodRow.MM_Method_ID =
                                                     methodRow.Method_ID
                                         Next
-                                        For Each MM_Organization_MethodRow As MM_Organization_MethodRow In _dataset.MM_Organization_Method
+                                        For Each MM_Organization_MethodRow As MM_Organization_MethodRow In _dataset.MM_Organization_Method.Select()
                                             If _
                                            MM_Organization_MethodRow.MM_Method_GUID =
                                            methodRow.Method_GUID Then _
                                                 MM_Organization_MethodRow.MM_Method_ID =
                                                     methodRow.Method_ID
                                         Next
-                                        For Each methodVersionRow As MethodVersionRow In _dataset.MethodVersion
+                                        For Each methodVersionRow As MethodVersionRow In _dataset.MethodVersion.Select()
                                             If _
                                            methodVersionRow.MethodVersion_Method_GUID =
                                            methodRow.Method_GUID Then _
@@ -557,11 +559,11 @@ Namespace ProtocolManagerDataAccess
                                     ' into the code rows. MethodAttributeCode is written only
                                     ' after that copy, so the code rows carry the attribute IDs as
                                     ' they stand after this update.
-                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute)
-                                    For Each methodAttributeRow As PMDataSet.MethodAttributeRow In _dataset.MethodAttribute
+                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select())
+                                    For Each methodAttributeRow As PMDataSet.MethodAttributeRow In _dataset.MethodAttribute.Select()
                                         For Each _
                                             methodAttributeCodeRow As PMDataSet.MethodAttributeCodeRow In
-                                            _dataset.MethodAttributeCode
+                                            _dataset.MethodAttributeCode.Select()
                                             If _
                                                 methodAttributeRow.MethodAtt_GUID =
                                                 methodAttributeCodeRow.MethodAttributeCode_MethodAttribute_GUID Then
@@ -572,15 +574,15 @@ Namespace ProtocolManagerDataAccess
 
                                     Next
 
-                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode)
+                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select())
                                     ' SampleAttribute is written before SampleAtt_ID is copied
                                     ' into the code rows. SampleAttributeCode itself is written
                                     ' after the If block, in both branches.
-                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute)
+                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute.Select())
                                     For Each SampleAttributeRow As PMDataSet.SampleAttributeRow In _
-                                        _dataset.SampleAttribute
+                                        _dataset.SampleAttribute.Select()
                                         For Each sampleAttributeCodeRow As PMDataSet.SampleAttributeCodeRow In _
-                                            _dataset.SampleAttributeCode
+                                            _dataset.SampleAttributeCode.Select()
                                             If _
                                                 sampleAttributeCodeRow.SampleAttributeCode_SampleAttribute_GUID =
                                                 SampleAttributeRow.SampleAtt_GUID Then
@@ -591,14 +593,14 @@ Namespace ProtocolManagerDataAccess
                                         Next
                                     Next
                                 Else 'if we are programs
-                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute)
-                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode)
-                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute)
+                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select())
+                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select())
+                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute.Select())
                                 End If
                                 ' This call is shared by both branches. In the non-ProtocolManager
                                 ' path the code rows have just received their SampleAttribute IDs
                                 ' from the loop above.
-                                SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode)
+                                SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode.Select())
                                 OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup)
                                 OrganizationTableAdapter.Update(_dataset.Organization)
                                 Reference_BookTableAdapter.Update(_dataset.Reference_Book)
@@ -607,12 +609,12 @@ Namespace ProtocolManagerDataAccess
                                 ' MethodVersion and the method link tables are written after
                                 ' Method. In the non-ProtocolManager path they therefore carry the
                                 ' Method_ID copied at the top of this block.
-                                MethodVersionTableAdapter.Update(_dataset.MethodVersion)
+                                MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select())
                                 ProtocolVersionTableAdapter.Update(_dataset.ProtocolVersion)
-                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference)
-                                MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method)
+                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select())
+                                MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select())
                                 MM_Project_ProtocolTableAdapter.Update(_dataset.MM_Project_Protocol)
-                                MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method)
+                                MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select())
 
 
                                 ' AcceptChanges runs only after the commit succeeds. When an
