@@ -136,7 +136,9 @@ Namespace ProtocolManagerDataAccess
                             Try
                                 ' Deleted rows of the tables that hold a method ID go first, codes
                                 ' before their attributes, so no method is deleted while rows still
-                                ' refer to it.
+                                ' refer to it. Deleted rows stay in the dataset until the commit,
+                                ' so below the rows are read, and these tables written again,
+                                ' through Select(), which leaves deleted rows out.
                                 MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                 MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                 MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select(Nothing, Nothing, DataViewRowState.Deleted))
@@ -172,34 +174,34 @@ Namespace ProtocolManagerDataAccess
                                     ' times the number of child rows, for each of the six child
                                     ' tables. For example, 500 methods and 2,000 method attributes
                                     ' make 1,000,000 GUID comparisons for that table alone.
-                                    For Each methodRow In _dataset.Method
-                                        For Each methodAttributeRow In _dataset.MethodAttribute
+                                    For Each methodRow As PMDataSet.MethodRow In _dataset.Method.Select()
+                                        For Each methodAttributeRow As PMDataSet.MethodAttributeRow In _dataset.MethodAttribute.Select()
                                             ' A child row whose GUID matches no method row keeps
                                             ' the ID it already had.
                                             If methodAttributeRow.MethodAtt_Method_GUID = methodRow.Method_GUID Then methodAttributeRow.MethodAtt_Method_ID = methodRow.Method_ID
                                         Next
-                                        For Each sampleAttributeRow In _dataset.SampleAttribute
+                                        For Each sampleAttributeRow As PMDataSet.SampleAttributeRow In _dataset.SampleAttribute.Select()
                                             If sampleAttributeRow.SampleAtt_Method_GUID = methodRow.Method_GUID Then sampleAttributeRow.SampleAtt_Method_ID = methodRow.Method_ID
                                         Next
-                                        For Each mmMethodReferenceRow In _dataset.MM_Method_Reference
+                                        For Each mmMethodReferenceRow As PMDataSet.MM_Method_ReferenceRow In _dataset.MM_Method_Reference.Select()
                                             If mmMethodReferenceRow.MM_Method_GUID = methodRow.Method_GUID Then mmMethodReferenceRow.MM_Method_ID = methodRow.Method_ID
                                         Next
-                                        For Each mmProtocolMethodRow In _dataset.MM_Protocol_Method
+                                        For Each mmProtocolMethodRow As PMDataSet.MM_Protocol_MethodRow In _dataset.MM_Protocol_Method.Select()
                                             If mmProtocolMethodRow.MM_Method_GUID = methodRow.Method_GUID Then mmProtocolMethodRow.MM_Method_ID = methodRow.Method_ID
                                         Next
-                                        For Each mmOrganizationMethodRow In _dataset.MM_Organization_Method
+                                        For Each mmOrganizationMethodRow As PMDataSet.MM_Organization_MethodRow In _dataset.MM_Organization_Method.Select()
                                             If mmOrganizationMethodRow.MM_Method_GUID = methodRow.Method_GUID Then mmOrganizationMethodRow.MM_Method_ID = methodRow.Method_ID
                                         Next
-                                        For Each methodVersionRow In _dataset.MethodVersion
+                                        For Each methodVersionRow As PMDataSet.MethodVersionRow In _dataset.MethodVersion.Select()
                                             If methodVersionRow.MethodVersion_Method_GUID = methodRow.Method_GUID Then methodVersionRow.MethodVersion_Method_ID = methodRow.Method_ID
                                         Next
                                     Next
                                     ' MethodAttribute has to be saved before the loop below,
                                     ' because the code rows take MethodAtt_ID from the attribute
                                     ' rows as they stand after this update.
-                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute)
-                                    For Each methodAttributeRow In _dataset.MethodAttribute
-                                        For Each methodAttributeCodeRow In _dataset.MethodAttributeCode
+                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select())
+                                    For Each methodAttributeRow As PMDataSet.MethodAttributeRow In _dataset.MethodAttribute.Select()
+                                        For Each methodAttributeCodeRow As PMDataSet.MethodAttributeCodeRow In _dataset.MethodAttributeCode.Select()
                                             ' Code rows are matched to attributes by GUID. A code
                                             ' row with no matching attribute keeps its current ID.
                                             If methodAttributeRow.MethodAtt_GUID = methodAttributeCodeRow.MethodAttributeCode_MethodAttribute_GUID Then methodAttributeCodeRow.MethodAttributeCode_MethodAttribute_ID = methodAttributeRow.MethodAtt_ID
@@ -207,13 +209,13 @@ Namespace ProtocolManagerDataAccess
                                     Next
                                     ' This update must stay after the loop above so the code rows
                                     ' carry the copied attribute IDs.
-                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode)
+                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select())
                                     ' SampleAttribute is saved here so the loop below can copy
                                     ' SampleAtt_ID into the code rows. Those code rows are written
                                     ' by the shared SampleAttributeCode update after End If.
-                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute)
-                                    For Each SampleAttributeRow In _dataset.SampleAttribute
-                                        For Each SampleAttributeCodeRow In _dataset.SampleAttributeCode
+                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute.Select())
+                                    For Each SampleAttributeRow As PMDataSet.SampleAttributeRow In _dataset.SampleAttribute.Select()
+                                        For Each SampleAttributeCodeRow As PMDataSet.SampleAttributeCodeRow In _dataset.SampleAttributeCode.Select()
                                             ' Sample attribute code rows with no matching sample
                                             ' attribute GUID keep their current ID.
                                             If SampleAttributeCodeRow.SampleAttributeCode_SampleAttribute_GUID = SampleAttributeRow.SampleAtt_GUID Then SampleAttributeCodeRow.SampleAttributeCode_SampleAttribute_ID = SampleAttributeRow.SampleAtt_ID
@@ -222,14 +224,14 @@ Namespace ProtocolManagerDataAccess
                                 Else
                                     ' In this branch no IDs are copied between rows. Every child
                                     ' table is written with the ID values already in the dataset.
-                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute)
-                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode)
-                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute)
+                                    MethodAttributeTableAdapter.Update(_dataset.MethodAttribute.Select())
+                                    MethodAttributeCodeTableAdapter.Update(_dataset.MethodAttributeCode.Select())
+                                    SampleAttributeTableAdapter.Update(_dataset.SampleAttribute.Select())
                                 End If
 
                                 ' Both branches share this update. In the relinking branch it must
                                 ' run after the SampleAttribute loop has set the code rows' IDs.
-                                SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode)
+                                SampleAttributeCodeTableAdapter.Update(_dataset.SampleAttributeCode.Select())
                                 OrganizationGroupTableAdapter.Update(_dataset.OrganizationGroup)
                                 OrganizationTableAdapter.Update(_dataset.Organization)
 
@@ -237,12 +239,12 @@ Namespace ProtocolManagerDataAccess
                                 Reference_JournalTableAdapter.Update(_dataset.Reference_Journal)
                                 Reference_WebSiteTableAdapter.Update(_dataset.Reference_WebSite)
 
-                                MethodVersionTableAdapter.Update(_dataset.MethodVersion)
+                                MethodVersionTableAdapter.Update(_dataset.MethodVersion.Select())
                                 ProtocolVersionTableAdapter.Update(_dataset.ProtocolVersion)
-                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference)
-                                MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method)
+                                MM_Method_ReferenceTableAdapter.Update(_dataset.MM_Method_Reference.Select())
+                                MM_Organization_MethodTableAdapter.Update(_dataset.MM_Organization_Method.Select())
                                 MM_Project_ProtocolTableDataAdapter.Update(_dataset.MM_Project_Protocol)
-                                MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method)
+                                MM_Protocol_MethodTableAdapter.Update(_dataset.MM_Protocol_Method.Select())
 
                                 ' The dataset-wide AcceptChanges runs only after Commit has
                                 ' returned. If any earlier step throws, control skips straight to
