@@ -633,6 +633,8 @@ Public Class AnalysisReportDisplay
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Mean(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format("," & GetDecimalFormatString(False) & ",,", "***"))
+                    ElseIf _Mean(0) = -999 Then
+                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Mean(intMSCnt), "***", "***"))
                     Else
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Mean(intMSCnt), (-1 * (_Mean(0) - _Mean(intMSCnt))), (-1 * ((_Mean(0) - _Mean(intMSCnt)) / _Mean(0)) * 100)))
                     End If
@@ -793,6 +795,8 @@ Public Class AnalysisReportDisplay
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Median(intMSCnt) = -999 Then
                         sbReport.Append(String.Format(GetDecimalFormatString(False).PadRight(33), "***"))
+                    ElseIf _Median(0) = -999 Then
+                        sbReport.Append(String.Format(GetDecimalFormatString(True), _Median(intMSCnt), "***", "***"))
                     Else
                         ' Median(i) − Median(0), and its percentage of Median(0), are computed as
                         ' for the mean. A zero baseline median is not special-cased.
@@ -809,6 +813,8 @@ Public Class AnalysisReportDisplay
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Median(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format("," & GetDecimalFormatString(False) & ",,", "***"))
+                    ElseIf _Median(0) = -999 Then
+                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Median(intMSCnt), "***", "***"))
                     Else
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Median(intMSCnt), (-1 * (_Median(0) - _Median(intMSCnt))), (-1 * ((_Median(0) - _Median(intMSCnt)) / _Median(0)) * 100)))
                     End If
