@@ -473,24 +473,24 @@ Public Class AnalysisReportDisplay
                     If _ReportData(intPlotCnt, 0) = -999 Then
                         _CSVBuilder.Append(String.Format("***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _ReportData(intPlotCnt, 0)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _ReportData(intPlotCnt, 0)))
                     End If
                     For intStatusCnt = 1 To _MonitoringStatusHeaders.Length - 1
                         If _ReportData(intPlotCnt, intStatusCnt) = -999 Then
                             _CSVBuilder.Append(String.Format(",***,***,***"))
                         Else
                             If _ReportData(intPlotCnt, 0) = -999 Then
-                                _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), "***", "***"))
+                                _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), "***", "***"))
                             Else
                                 If (_ReportData(intPlotCnt, intStatusCnt) - _ReportData(intPlotCnt, 0)) = 0 Then
-                                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), _
+                                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), _
                                                                   (_ReportData(intPlotCnt, intStatusCnt) - _ReportData(intPlotCnt, 0)), 0))
                                 Else
                                     If _ReportData(intPlotCnt, 0) = 0 Then
-                                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), _
+                                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), _
                                                                       (_ReportData(intPlotCnt, intStatusCnt) - _ReportData(intPlotCnt, 0)), "***"))
                                     Else
-                                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), _
+                                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _ReportData(intPlotCnt, intStatusCnt), _
                                                                       (_ReportData(intPlotCnt, intStatusCnt) - _ReportData(intPlotCnt, 0)), _
                                                                       (((_ReportData(intPlotCnt, intStatusCnt) - _ReportData(intPlotCnt, 0)) / _ReportData(intPlotCnt, 0)) * 100)))
                                     End If
@@ -628,15 +628,15 @@ Public Class AnalysisReportDisplay
                 If _Mean(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _Mean(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _Mean(0)))
                 End If
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Mean(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format("," & GetDecimalFormatString(False) & ",,", "***"))
                     ElseIf _Mean(0) = -999 Then
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Mean(intMSCnt), "***", "***"))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _Mean(intMSCnt), "***", "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Mean(intMSCnt), (-1 * (_Mean(0) - _Mean(intMSCnt))), (-1 * ((_Mean(0) - _Mean(intMSCnt)) / _Mean(0)) * 100)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _Mean(intMSCnt), (-1 * (_Mean(0) - _Mean(intMSCnt))), (-1 * ((_Mean(0) - _Mean(intMSCnt)) / _Mean(0)) * 100)))
                     End If
 
                 Next
@@ -697,7 +697,7 @@ Public Class AnalysisReportDisplay
                 If _SDev(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _SDev(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _SDev(0)))
                 End If
                 ' After the baseline value a comma moves to the first status column. Each status
                 ' value is then followed by ",,,", which leaves its Diff and %Diff cells empty.
@@ -707,7 +707,7 @@ Public Class AnalysisReportDisplay
                     If _SDev(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _SDev(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _SDev(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -717,14 +717,14 @@ Public Class AnalysisReportDisplay
                 If _Plots(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _Plots(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _Plots(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Plots(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _Plots(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _Plots(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -733,14 +733,14 @@ Public Class AnalysisReportDisplay
                 If _CIlow(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIlow(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIlow(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _CIlow(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIlow(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIlow(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -749,14 +749,14 @@ Public Class AnalysisReportDisplay
                 If _CIup(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIup(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIup(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _CIup(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIup(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIup(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -808,15 +808,15 @@ Public Class AnalysisReportDisplay
                 If _Median(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _Median(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _Median(0)))
                 End If
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Median(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format("," & GetDecimalFormatString(False) & ",,", "***"))
                     ElseIf _Median(0) = -999 Then
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Median(intMSCnt), "***", "***"))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _Median(intMSCnt), "***", "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(True), _Median(intMSCnt), (-1 * (_Median(0) - _Median(intMSCnt))), (-1 * ((_Median(0) - _Median(intMSCnt)) / _Median(0)) * 100)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(True), _Median(intMSCnt), (-1 * (_Median(0) - _Median(intMSCnt))), (-1 * ((_Median(0) - _Median(intMSCnt)) / _Median(0)) * 100)))
                     End If
 
                 Next
@@ -876,14 +876,14 @@ Public Class AnalysisReportDisplay
                 If _Plots(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _Plots(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _Plots(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _Plots(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _Plots(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _Plots(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -892,14 +892,14 @@ Public Class AnalysisReportDisplay
                 If _CIlow(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIlow(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIlow(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _CIlow(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIlow(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIlow(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -908,14 +908,14 @@ Public Class AnalysisReportDisplay
                 If _CIup(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIup(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIup(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _CIup(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CIup(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CIup(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
@@ -924,14 +924,14 @@ Public Class AnalysisReportDisplay
                 If _CILevel(0) = -999 Then
                     _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                 Else
-                    _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CILevel(0)))
+                    _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CILevel(0)))
                 End If
                 _CSVBuilder.Append(",")
                 For intMSCnt = 1 To _MonitoringStatusHeaders.Length - 1
                     If _CILevel(intMSCnt) = -999 Then
                         _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), "***"))
                     Else
-                        _CSVBuilder.Append(String.Format(GetDecimalFormatString(False), _CILevel(intMSCnt)))
+                        _CSVBuilder.Append(String.Format(System.Globalization.CultureInfo.InvariantCulture, GetDecimalFormatString(False), _CILevel(intMSCnt)))
                     End If
                     _CSVBuilder.Append(",,,")
                 Next
