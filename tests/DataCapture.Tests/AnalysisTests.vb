@@ -176,4 +176,58 @@ Public Class AnalysisTests
         Assert.Equal(0, App.CurrentPELTALINDataInstance.InitializeDatabaseProtocolStructure())
     End Sub
 
+    ''' <summary>The values of the column in the rows of the CSV file that Save as CSV writes (after its units line and a blank line).</summary>
+    Private Shared Function SavedAsCSV(ByVal builder As Analysis_Builder, ByVal column As String) As List(Of Double)
+        Dim csvFile As String = Path.Combine(Path.GetTempPath(), "Summary_" & Guid.NewGuid().ToString("N") & ".csv")
+        ReportsTests.AnsweringFileDialog(builder, csvFile, AddressOf builder.mndCSV_Activate)
+        ' The hidden report window that wrote the file stays open under Mono.
+        Application.OpenForms.OfType(Of ReportDisplay)().ToList().ForEach(Sub(hidden) hidden.Dispose())
+        Dim lines = File.ReadAllLines(csvFile)
+        Dim index = Array.IndexOf(lines(2).Split(","c), column)
+        Return lines.Skip(3).Select(Function(line) CDbl(line.Split(","c)(index))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub PlotDescriptionAsCSV_OfASampleWithTwoRecords_WritesBothRecords()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        ' The plot description method with the fields its summary reads.
+        Dim photos = Enumerable.Range(1, 10).SelectMany(Function(i) {"Photo" & i, "Photo" & i & "Az", "Photo" & i & "Comm"})
+        AddMethod("eafdb640-b0be-46c4-8063-53226c629134", "PlotDescription", {"SiteIndex", "SiteIndSpp"}, {"Index", "Landform", "VShape", "HShape", "Geol1", "Geol2", "SoilTex", "EType", "ESev",
+            "TreeC", "SeedC", "SapC", "PoleC", "MedC", "LTreeC", "VLTreeC", "ShrubC", "LShrubC", "MShrubC", "TShrubC", "GramC", "ForbC", "FernC", "MossC", "USpp1_GUID", "USpp2_GUID",
+            "MSpp1_GUID", "MSpp2_GUID", "LSpp1_GUID", "LSpp2_GUID", "PotForm", "CanopyC", "SHT", "CBH", "BVegGC", "BSoilGC", "RockGC", "GravelGC", "DuffGC", "MossGC", "WoodGC", "WaterGC",
+            "AshGC", "CharGC", "FSCVeg", "FSCSub", "FBFM", "FBFMCode", "FireID", "FLength", "SRate", "FBehavPic", "PVTId", "PhotoId", "Comment", "UV1", "UV2", "UV3"}.Concat(photos).ToArray(), {})
+        ' One sample record of the visit with two records, of stand heights 10 and 20 ft.
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [PlotDescription_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID) VALUES (@0, @1)", sampleGuid, visit.SampleEvent_GUID)
+        For Each height In {10, 20}
+            Execute("INSERT INTO [PlotDescription_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, SHT) VALUES (@0, @1, @2)", Guid.NewGuid(), sampleGuid, height)
+        Next
+
+        builder.chkBoxPlotDescription.Checked = True
+        Assert.Equal({10.0, 20.0}, SavedAsCSV(builder, "SHT").OrderBy(Function(height) height))
+        builder.ParentForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FireBehaviorAsCSV_InMetricUnits_WritesTheTemperatureOfTheEnglishMethodInCelsius()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        ' The fire behavior method entered in English units (the protocol has no metric one), with
+        ' the fields its summary reads.
+        AddMethod("861b7eb0-aa45-41d7-b861-ffb4ab1472f5", "FireBehavior", {"FireID"}, {"Index", "FDate", "FTime", "FName", "RefId", "LocDesc", "Lat", "Long", "UTMNorth", "UTMEast", "Datum",
+            "UTMZone", "GPSErr", "GPSErrUnits", "FBFM", "FBFMCode", "PrimFireCarr", "FuelCont", "Slope", "Aspect", "Elev", "CanCov", "DaysRain", "POI", "DryBulb", "WetBulb", "DewPoint", "RH",
+            "WindDir", "WindSp", "GustSp", "StabIdx", "Cloud", "FFShad", "W1Hr", "W10Hr", "W100Hr", "W1000HrSnd", "W1000HrRot", "Litter", "Duff", "Soil", "Moss", "FireType", "FireAct", "Srate",
+            "FireSprAz", "Flength", "FlameHt", "FDepth", "Spot", "SpotMin", "SpotMax", "Plume", "PlumeHt", "PlumeAz", "Comment", "UV1", "UV2", "UV3"}, {})
+        ' A dry bulb temperature of 68 F.
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [FireBehavior_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID) VALUES (@0, @1)", sampleGuid, visit.SampleEvent_GUID)
+        Execute("INSERT INTO [FireBehavior_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, DryBulb) VALUES (@0, @1, 68)", Guid.NewGuid(), sampleGuid)
+
+        builder.radMetric.Checked = True
+        builder.chkBoxFireBehavior.Checked = True
+        Assert.Equal(20.0, SavedAsCSV(builder, "DryBulb").Single(), 6)
+        builder.ParentForm.Close()
+    End Sub
+
 End Class

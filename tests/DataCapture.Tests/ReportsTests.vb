@@ -117,7 +117,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>Runs a menu job, typing the file name into the file dialog it opens and pressing its button.</summary>
-    Private Shared Sub AnsweringFileDialog(ByVal builder As Analysis_Builder, ByVal file As String, ByVal job As EventHandler)
+    Friend Shared Sub AnsweringFileDialog(ByVal builder As Analysis_Builder, ByVal file As String, ByVal job As EventHandler)
         Using user As New Timer With {.Interval = 200}
             AddHandler user.Tick, Sub()
                                       Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
