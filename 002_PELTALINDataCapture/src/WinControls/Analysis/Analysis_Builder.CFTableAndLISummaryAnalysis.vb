@@ -50,7 +50,7 @@ Partial Public Class Analysis_Builder
                         ' only the definition fields, so that plot stays in the summary even
                         ' though nothing was tallied. A sample with attribute records gets no such
                         ' row.
-                        If ThisDataTableAdapter.GetAttributeDataGivenSampleData(ThisSampleRow).Length = 0 And CBool(ThisSampleRow("Visited")) Then
+                        If ThisDataTableAdapter.GetAttributeDataGivenSampleData(ThisSampleRow).Length = 0 AndAlso CBool(ThisSampleRow("Visited")) Then
                             Dim ThisNewRow As PELTALINSummaryDataSet.CF_DataRow = WorkingDataset.CF_Data.NewCF_DataRow
 
                             With ThisNewRow
@@ -152,7 +152,7 @@ Partial Public Class Analysis_Builder
                         ' This follows the same placeholder rule as the cover frequency block:
                         ' only a visited sample with no attribute records gets a definition-only
                         ' row.
-                        If ThisDataTableAdapter.GetAttributeDataGivenSampleData(ThisSampleRow).Length = 0 And CBool(ThisSampleRow("Visited")) Then
+                        If ThisDataTableAdapter.GetAttributeDataGivenSampleData(ThisSampleRow).Length = 0 AndAlso CBool(ThisSampleRow("Visited")) Then
                             Dim ThisNewRow As PELTALINSummaryDataSet.CF_DataRow = WorkingDataset.CF_Data.NewCF_DataRow
                             With ThisNewRow
                                 If Not ThisDataDefinitionRow.IsStrataNull Then ThisNewRow.Strata = ThisDataDefinitionRow.Strata
