@@ -153,17 +153,17 @@ Partial Public Class Analysis_Builder
                     ' reads the entry first, and reading a missing key throws. The key is the two
                     ' strings joined with no separator, so Strata "A" with MonStatus "B" gives
                     ' "AB".
-                    If macPlotsInStrata.ContainsKey(s.Strata & s.MonStatus) = False Then
-                        macPlotsInStrata.Add(s.Strata & s.MonStatus, 0)
+                    If macPlotsInStrata.ContainsKey(StrataKey(s)) = False Then
+                        macPlotsInStrata.Add(StrataKey(s), 0)
                     End If
-                    If snagPlotsInStrata.ContainsKey(s.Strata & s.MonStatus) = False Then
-                        snagPlotsInStrata.Add(s.Strata & s.MonStatus, 0)
+                    If snagPlotsInStrata.ContainsKey(StrataKey(s)) = False Then
+                        snagPlotsInStrata.Add(StrataKey(s), 0)
                     End If
-                    If fuelPlotsInStrata.ContainsKey(s.Strata & s.MonStatus) = False Then
-                        fuelPlotsInStrata.Add(s.Strata & s.MonStatus, 0)
+                    If fuelPlotsInStrata.ContainsKey(StrataKey(s)) = False Then
+                        fuelPlotsInStrata.Add(StrataKey(s), 0)
                     End If
-                    If microPlotsInStrata.ContainsKey(s.Strata & s.MonStatus) = False Then
-                        microPlotsInStrata.Add(s.Strata & s.MonStatus, 0)
+                    If microPlotsInStrata.ContainsKey(StrataKey(s)) = False Then
+                        microPlotsInStrata.Add(StrataKey(s), 0)
                     End If
                 Next
 
@@ -185,10 +185,10 @@ Partial Public Class Analysis_Builder
                                 ' stratum with no sizes stays at 0, which later gives a count of
                                 ' 0.
                                 If Not IsDBNull(r("MacroPlotSize")) Then
-                                    macPlotsInStrata(s.Strata & s.MonStatus) += CDbl(r("MacroPlotSize"))
+                                    macPlotsInStrata(StrataKey(s)) += CDbl(r("MacroPlotSize"))
                                 End If
                                 If Not IsDBNull(r("SnagPlotSize")) Then
-                                    snagPlotsInStrata(s.Strata & s.MonStatus) += CDbl(r("SnagPlotSize"))
+                                    snagPlotsInStrata(StrataKey(s)) += CDbl(r("SnagPlotSize"))
                                 End If
                             End With
                         Next
@@ -201,7 +201,7 @@ Partial Public Class Analysis_Builder
                                     ' The diameter-class method's macroplot size goes into
                                     ' fuelPlotsInStrata, not macPlotsInStrata, so diameter-class
                                     ' counts are spread over their own total area.
-                                    fuelPlotsInStrata(s.Strata & s.MonStatus) += CDbl(r("MacroPlotSize"))
+                                    fuelPlotsInStrata(StrataKey(s)) += CDbl(r("MacroPlotSize"))
                                 End If
                             End With
                         Next
@@ -212,7 +212,7 @@ Partial Public Class Analysis_Builder
                             If Not IsDBNull(r("MicroPlotSize")) Then
                                 ' Microplot sizes from the height-class method are pooled
                                 ' separately and used only for height-class counts.
-                                microPlotsInStrata(s.Strata & s.MonStatus) += CDbl(r("MicroPlotSize"))
+                                microPlotsInStrata(StrataKey(s)) += CDbl(r("MicroPlotSize"))
                             End If
                         Next
                     Else
@@ -226,12 +226,12 @@ Partial Public Class Analysis_Builder
                                     ' This converts hectares to acres: 0.1 ha adds 0.247105 to the
                                     ' total. Imperial and metric events in one stratum share this
                                     ' single acre total.
-                                    macPlotsInStrata(s.Strata & s.MonStatus) += CDbl(med("MacroPlotSize")) * 2.47105
+                                    macPlotsInStrata(StrataKey(s)) += CDbl(med("MacroPlotSize")) * 2.47105
                                 End If
                                 If Not IsDBNull(med("SnagPlotSize")) Then
                                     ' Metric snag plot sizes are converted to acres the same way,
                                     ' so a 0.05 ha snag plot adds 0.1235525.
-                                    snagPlotsInStrata(s.Strata & s.MonStatus) += CDbl(med("SnagPlotSize")) * 2.47105
+                                    snagPlotsInStrata(StrataKey(s)) += CDbl(med("SnagPlotSize")) * 2.47105
                                 End If
                             End With
                         Next
@@ -243,7 +243,7 @@ Partial Public Class Analysis_Builder
                                 If Not IsDBNull(med("MacroPlotSize")) Then
                                     ' Metric diameter-class macroplot sizes are converted to acres
                                     ' before joining the fuel-plot total.
-                                    fuelPlotsInStrata(s.Strata & s.MonStatus) += CDbl(med("MacroPlotSize")) * 2.47105
+                                    fuelPlotsInStrata(StrataKey(s)) += CDbl(med("MacroPlotSize")) * 2.47105
                                 End If
                             End With
                         Next
@@ -255,7 +255,7 @@ Partial Public Class Analysis_Builder
                                 If Not IsDBNull(med("MicroPlotSize")) Then
                                     ' Metric microplot sizes are converted to acres: 0.001 ha adds
                                     ' 0.00247105 to the micro total.
-                                    microPlotsInStrata(s.Strata & s.MonStatus) += CDbl(med("MicroPlotSize")) * 2.47105
+                                    microPlotsInStrata(StrataKey(s)) += CDbl(med("MicroPlotSize")) * 2.47105
                                 End If
                             End With
                         Next
@@ -454,7 +454,7 @@ Partial Public Class Analysis_Builder
                                             ' A pooled area of zero means no macroplot size was
                                             ' recorded for this stratum and status. The count is
                                             ' then set to 0 instead of dividing by zero.
-                                            If macPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                            If macPlotsInStrata(StrataKey(s)) = 0 Then
                                                 .Tree_Count = 0
                                             Else
                                                 ' The count per tree is 1 / (pooled area / SubFrac).
@@ -462,20 +462,20 @@ Partial Public Class Analysis_Builder
                                                 ' SubFrac 1 each live tree counts as 1 / 0.3 =
                                                 ' 3.33333 trees per acre. SubFrac is read with no
                                                 ' null check, so it must hold a number.
-                                                .Tree_Count = Math.Round(1 / (macPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac"))), 5)
+                                                .Tree_Count = Math.Round(1 / (macPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac"))), 5)
                                             End If
 
                                             .History = 1
                                         ElseIf sp = "D" Then
                                             'if status is dead
 
-                                            If snagPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                            If snagPlotsInStrata(StrataKey(s)) = 0 Then
                                                 .Tree_Count = 0
                                             Else
                                                 ' Dead trees are spread over the pooled snag area
                                                 ' instead of the macroplot area. A snag total of 0.5
                                                 ' acres with SubFrac 1 gives 2 trees per acre.
-                                                .Tree_Count = Math.Round(1 / (snagPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac"))), 5)
+                                                .Tree_Count = Math.Round(1 / (snagPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac"))), 5)
                                             End If
 
                                             If Not IsDBNull(ax("DecayCl")) Then
@@ -1144,13 +1144,13 @@ Partial Public Class Analysis_Builder
                                     If Not IsDBNull(ax("Count")) Then
                                         ' A stratum with no diameter-class plot size recorded
                                         ' gives a count of 0.
-                                        If fuelPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                        If fuelPlotsInStrata(StrataKey(s)) = 0 Then
                                             .Tree_Count = 0
                                         Else
                                             ' In the pooled version, a fuel-plot total of 0.25
                                             ' acres with SubFrac 1 and Count 4 gives 16 trees per
                                             ' acre.
-                                            .Tree_Count = Math.Round(1 / fuelPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
+                                            .Tree_Count = Math.Round(1 / fuelPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
                                         End If
                                     End If
 
@@ -1321,13 +1321,13 @@ Partial Public Class Analysis_Builder
                                     If Not IsDBNull(ax("Count")) Then
                                         ' A stratum with no microplot size recorded gives a count
                                         ' of 0.
-                                        If microPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                        If microPlotsInStrata(StrataKey(s)) = 0 Then
                                             .Tree_Count = 0
                                         Else
                                             ' Pooled height-class counts divide by the micro
                                             ' total: 0.05 acres with SubFrac 1 and Count 1 gives
                                             ' 20.
-                                            .Tree_Count = Math.Round(1 / microPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
+                                            .Tree_Count = Math.Round(1 / microPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
                                         End If
                                     End If
 
@@ -1530,24 +1530,24 @@ Partial Public Class Analysis_Builder
 
                                         If sp <> "D" Then
                                             ' A zero pooled total gives a count of 0.
-                                            If macPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                            If macPlotsInStrata(StrataKey(s)) = 0 Then
                                                 .Tree_Count = 0
                                             Else
                                                 ' The pooled macroplot total already holds this
                                                 ' method's sizes converted to acres, so the count
                                                 ' needs no 0.4047 factor, unlike the per-plot branch
                                                 ' above.
-                                                .Tree_Count = Math.Round(1 / (macPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac"))), 5)
+                                                .Tree_Count = Math.Round(1 / (macPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac"))), 5)
                                             End If
 
                                             .History = 1
                                         ElseIf sp = "D" Then
-                                            If snagPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                            If snagPlotsInStrata(StrataKey(s)) = 0 Then
                                                 .Tree_Count = 0
                                             Else
                                                 ' The pooled snag total is also already in acres, so
                                                 ' no per-hectare factor is applied here.
-                                                .Tree_Count = Math.Round(1 / (snagPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac"))), 5)
+                                                .Tree_Count = Math.Round(1 / (snagPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac"))), 5)
                                             End If
 
                                             If Not IsDBNull(ax("DecayCl")) Then
@@ -2161,7 +2161,7 @@ Partial Public Class Analysis_Builder
                                     End If
                                 Else
                                     If Not IsDBNull(ax("Count")) Then
-                                        If fuelPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                        If fuelPlotsInStrata(StrataKey(s)) = 0 Then
                                             .Tree_Count = 0
                                         Else
                                             ' There is no 0.4047 factor here, unlike the per-plot
@@ -2169,7 +2169,7 @@ Partial Public Class Analysis_Builder
                                             ' plot sizes multiplied by 2.47105, so the total is in
                                             ' acres and 1 / total is already per acre. Adding the
                                             ' factor here would convert twice.
-                                            .Tree_Count = Math.Round(1 / fuelPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
+                                            .Tree_Count = Math.Round(1 / fuelPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
                                         End If
                                     End If
 
@@ -2333,14 +2333,14 @@ Partial Public Class Analysis_Builder
                                     End If
                                 Else
                                     If Not IsDBNull(ax("Count")) Then
-                                        If microPlotsInStrata(s.Strata & s.MonStatus) = 0 Then
+                                        If microPlotsInStrata(StrataKey(s)) = 0 Then
                                             .Tree_Count = 0
                                         Else
                                             ' microPlotsInStrata already holds metric microplot
                                             ' sizes converted to acres, so no per-hectare factor
                                             ' is applied. A pooled 0.02 acres with SubFrac 1 and
                                             ' Count 2 gives 100 trees per acre.
-                                            .Tree_Count = Math.Round(1 / microPlotsInStrata(s.Strata & s.MonStatus) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
+                                            .Tree_Count = Math.Round(1 / microPlotsInStrata(StrataKey(s)) / CDbl(ax("SubFrac")) * CInt(ax("Count")), 5)
                                         End If
                                     End If
 
