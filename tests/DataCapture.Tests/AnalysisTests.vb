@@ -255,4 +255,30 @@ Public Class AnalysisTests
         builder.ParentForm.Close()
     End Sub
 
+    <Fact>
+    Public Sub FVSExport_OfATreeWithNoStatusAfterADeadTree_WritesBothTrees()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        AddTwoLiveTrees(visit)
+        Execute("UPDATE [Trees_Attribute] SET Status = 'D' WHERE TagNo = 1")
+        Execute("UPDATE [Trees_Attribute] SET Status = NULL, CrwnCl = 'CUS' WHERE TagNo = 2")
+        builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.tabFVS
+        Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
+        builder.txtFileDirectory.Text = dbFile
+        builder.cboVariant.SelectedItem = "KT"
+        builder.cboForest.SelectedItem = "103 - Bitterroot"
+        builder.cboHabitatType.Text = "260 - PSME/PHMA"
+        builder.radFVSOneStand.Checked = True
+
+        AnsweringMessages(builder, AddressOf builder.btnFVSExport.PerformClick)
+
+        Using connection As New SQLiteConnection("Data Source=" & dbFile & ";Version=3;")
+            connection.Open()
+            Using command As New SQLiteCommand("SELECT COUNT(*) FROM FVS_TreeInit WHERE Stand_ID = 'OneStand'", connection)
+                Assert.Equal(2L, CLng(command.ExecuteScalar()))
+            End Using
+        End Using
+        builder.ParentForm.Close()
+    End Sub
+
 End Class
