@@ -445,6 +445,7 @@ Namespace WinControls.Analysis
                 End If
 
             Catch ex As Exception
+                ErrMsg = True
                 ExceptionHandling.LogExceptionInFunction(ex, False)
             End Try
 
