@@ -16,8 +16,8 @@ Partial Public Class Analysis_Builder
     ''' <summary>
     ''' Builds ARSPoints_PointSum from ARSPoints_Data. Each point can add up to ten summary rows:
     ''' the top canopy, five lower canopies, soil surface, foliar cover, basal cover and bare
-    ''' ground. ErrMsg is True only when a duplicate point stopped the run. An exception is logged
-    ''' and not rethrown, so the caller then sees ErrMsg as False.
+    ''' ground. ErrMsg is True when a duplicate point or an exception stopped the run. An exception
+    ''' is logged and not rethrown.
     ''' </summary>
     Private Sub FillARSPoints_PointSumDataTable(ByRef WorkingDataset As DataAccessModule.PELTALINDataAccess.PELTALINSummaryDataSet,
                                           ByVal groupColumns As List(Of String), ByRef ErrMsg As Boolean)
@@ -235,6 +235,7 @@ Partial Public Class Analysis_Builder
             Next
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            ErrMsg = True
         End Try
     End Sub
 
