@@ -26,8 +26,8 @@ Namespace WinControls.Analysis
         ''' Adds one ARSPoints_Data row for every attribute row of every plot, first for one
         ''' point-intercept method and then for a second. Heights from the first method are copied
         ''' unchanged, and heights from the second are divided by 2.54. Any exception is logged and
-        ''' not rethrown. Rows added before the failure stay in the table, and the later steps are
-        ''' skipped.
+        ''' passed on to the caller. Rows added before the failure stay in the table, and the later
+        ''' steps are skipped.
         ''' </summary>
         Private Sub FillARSPoints_DataTable(ByRef WorkingDataset As PELTALINDataAccess.PELTALINSummaryDataSet)
 
@@ -266,9 +266,9 @@ Namespace WinControls.Analysis
                 End If
 
             Catch ex As Exception
-                ' The second argument is False, and the exception is not rethrown, so the caller
-                ' gets no sign of failure apart from a partly filled table.
+                ' The exception is logged and then passed on to the caller.
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 #End Region
