@@ -320,24 +320,24 @@ Partial Public Class Analysis_Builder
                         'dump the current sum
                         'CALCULATE DERIVED VALUES
                         'Quad
-                        If (NTran = 0 Or NQuadTran = 0) Then
+                        If (NTran = 0 Or NQuadTran = 0 Or PlotCount = 0) Then
                         Else : sum.Quad = (totalQuadCount / (NTran * NQuadTran)) / (PlotCount)
                         End If
 
                         'Number Quadrats per acre/ha
                         'catch errors when quad size is 0
-                        If NTran <> 0 And NQuadTran <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
+                        If NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
                             ' Example: totalQuadArea 120 over 2 x 10 quadrats of area 2 is 3 per
                             ' square unit; with PlotCount 3 that is 1 per square unit per plot.
                             ' PlotCount comes from the first row of the group, like NTran.
                             sum.SqFtm = (totalQuadArea / (NTran * NQuadTran) / (QuadLen * QuadWid)) / (PlotCount)
-                        ElseIf NTran <> 0 And NQuadTran <> 0 And Area <> 0 Then
+                        ElseIf NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                             sum.SqFtm = (totalQuadArea / (NTran * NQuadTran) / Area) / (PlotCount)
                         End If
 
-                        If NTran <> 0 And NQuadTran <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
+                        If NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
                             sum.AcreHa = ((totalQuadArea / (NTran * NQuadTran) / (QuadLen * QuadWid)) * 43560) / (PlotCount)
-                        ElseIf NTran <> 0 And NQuadTran <> 0 And Area <> 0 Then
+                        ElseIf NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                             sum.AcreHa = ((totalQuadArea / (NTran * NQuadTran) / Area) * 43560) / (PlotCount)
                         End If
 
@@ -414,20 +414,20 @@ Partial Public Class Analysis_Builder
 
                 'CALCULATE DERIVED VALUES
                 'Quad
-                If (NTran = 0 Or NQuadTran = 0) Then
+                If (NTran = 0 Or NQuadTran = 0 Or PlotCount = 0) Then
                 Else : sum.Quad = (totalQuadCount / (NTran * NQuadTran)) / (PlotCount)
                 End If
                 'Number Quadrats per acre/ha
                 'catch errors when quad size is 0
-                If NTran <> 0 And NQuadTran <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
+                If NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
                     sum.SqFtm = (totalQuadArea / (NTran * NQuadTran) / (QuadLen * QuadWid)) / (PlotCount)
-                ElseIf NTran <> 0 And NQuadTran <> 0 And Area <> 0 Then
+                ElseIf NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                     sum.SqFtm = (totalQuadArea / (NTran * NQuadTran) / Area) / (PlotCount)
                 End If
 
-                If NTran <> 0 And NQuadTran <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
+                If NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And QuadLen <> 0 And QuadWid <> 0 Then
                     sum.AcreHa = ((totalQuadArea / (NTran * NQuadTran) / (QuadLen * QuadWid)) * 43560) / (PlotCount)
-                ElseIf NTran <> 0 And NQuadTran <> 0 And Area <> 0 Then
+                ElseIf NTran <> 0 And NQuadTran <> 0 And PlotCount <> 0 And Area <> 0 Then
                     sum.AcreHa = ((totalQuadArea / (NTran * NQuadTran) / Area) * 43560) / (PlotCount)
                 End If
 
