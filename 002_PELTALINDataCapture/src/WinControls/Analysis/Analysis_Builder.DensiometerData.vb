@@ -304,14 +304,13 @@ Namespace WinControls.Analysis
                         If blnIsGroup = False Then
                             ' If we hit the start of a new group, then finish out our last row and
                             '   add it to the dataset
-                            If dataRowCounter = 0 Then
+                            If dataRowCounter = 0 Or NumPlots = 0.0 Then
                             Else
-                                ' NumPlots is a Double, so a null or zero PlotCount gives Infinity
-                                ' or NaN here, not an exception.
+                                ' A null or zero PlotCount leaves DenAvg and Cover null.
                                 currentRow.DenAvg = quadScoreSum / NumPlots
 
                             End If
-                            If dataRowCounter = 0 Then
+                            If dataRowCounter = 0 Or NumPlots = 0.0 Then
                             Else
                                 currentRow.Cover = CovSum / NumPlots
                             End If
@@ -376,12 +375,12 @@ Namespace WinControls.Analysis
                 If currentRow IsNot Nothing Then
 
 
-                    If dataRowCounter = 0 Then
+                    If dataRowCounter = 0 Or NumPlots = 0.0 Then
                     Else
                         currentRow.DenAvg = quadScoreSum / NumPlots
                     End If
 
-                    If dataRowCounter = 0 Then
+                    If dataRowCounter = 0 Or NumPlots = 0.0 Then
                     Else
                         currentRow.Cover = CovSum / NumPlots
                     End If
