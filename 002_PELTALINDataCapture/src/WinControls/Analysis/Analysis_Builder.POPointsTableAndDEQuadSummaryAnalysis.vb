@@ -53,6 +53,7 @@ Partial Public Class Analysis_Builder
                                 If Not datadefrow.IsPlotCountNull Then rowSummary.PlotCount = datadefrow.PlotCount
                                 If Not datadefrow.IsRegUnitNull Then rowSummary.RegUnit = datadefrow.RegUnit
                                 If Not datadefrow.IsProjUnitNull Then rowSummary.ProjUnit = datadefrow.ProjUnit
+                                If Not datadefrow.IsMacroplot_GUIDNull Then rowSummary.Macroplot_GUID = datadefrow.Macroplot_GUID
                                 If Not datadefrow.IsMacroplotNull Then rowSummary.Macroplot = datadefrow.Macroplot
                                 If Not datadefrow.IsMonStatusNull Then rowSummary.MonStatus = datadefrow.MonStatus
                                 If Not datadefrow.IsMonStatusOrdNull Then rowSummary.MonStatusOrd = datadefrow.MonStatusOrd
@@ -161,6 +162,7 @@ Partial Public Class Analysis_Builder
                                 If Not datadefrow.IsPlotCountNull Then rowSummary.PlotCount = datadefrow.PlotCount
                                 If Not datadefrow.IsRegUnitNull Then rowSummary.RegUnit = datadefrow.RegUnit
                                 If Not datadefrow.IsProjUnitNull Then rowSummary.ProjUnit = datadefrow.ProjUnit
+                                If Not datadefrow.IsMacroplot_GUIDNull Then rowSummary.Macroplot_GUID = datadefrow.Macroplot_GUID
                                 If Not datadefrow.IsMacroplotNull Then rowSummary.Macroplot = datadefrow.Macroplot
                                 If Not datadefrow.IsMonStatusNull Then rowSummary.MonStatus = datadefrow.MonStatus
                                 If Not datadefrow.IsMonStatusOrdNull Then rowSummary.MonStatusOrd = datadefrow.MonStatusOrd
