@@ -50,8 +50,8 @@ Namespace WinControls.Analysis
                                 ' whatever the data_definition defines for this design)
 
                                 Dim newrow As PELTALINSummaryDataSet.DEQuad_DataRow
-                                ' This row carries only plot-definition fields. Macroplot_GUID,
-                                ' sizes, species and counts stay null.
+                                ' This row carries only plot-definition fields. Sizes, species
+                                ' and counts stay null.
                                 newrow = WorkingDataset.DEQuad_Data.NewDEQuad_DataRow
                                 With newrow
 
@@ -69,6 +69,10 @@ Namespace WinControls.Analysis
 
                                     If row.IsProjUnitNull = False Then
                                         newrow.ProjUnit = row.ProjUnit
+                                    End If
+
+                                    If row.IsMacroplot_GUIDNull = False Then
+                                        newrow.Macroplot_GUID = row.Macroplot_GUID
                                     End If
 
                                     If row.IsMacroplotNull = False Then
@@ -250,6 +254,10 @@ Namespace WinControls.Analysis
 
                                     If row.IsProjUnitNull = False Then
                                         newrow.ProjUnit = row.ProjUnit
+                                    End If
+
+                                    If row.IsMacroplot_GUIDNull = False Then
+                                        newrow.Macroplot_GUID = row.Macroplot_GUID
                                     End If
 
                                     If row.IsMacroplotNull = False Then
