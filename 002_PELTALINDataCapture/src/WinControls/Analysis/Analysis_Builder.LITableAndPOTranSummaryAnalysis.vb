@@ -175,9 +175,10 @@ Partial Public Class Analysis_Builder
             Else
             End If
         Catch ex As Exception
-            ' The exception is logged and not rethrown. Rows added before the failure stay in
-            ' WorkingDataset, so a caller can receive a partly filled LI_Data.
+            ' The exception is logged and rethrown, so the caller does not go on with the
+            ' rows added to LI_Data before the failure.
             Call ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
@@ -229,9 +230,10 @@ Partial Public Class Analysis_Builder
             End If
 
         Catch ex As Exception
-            ' Logged without rethrowing. Tables filled before the failure keep their rows, and
-            ' heights may be unconverted if the failure came before or during the loop.
+            ' Logged and passed on to the caller. Tables filled before the failure keep their
+            ' rows, and heights may be unconverted if the failure came before or during the loop.
             Call ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
