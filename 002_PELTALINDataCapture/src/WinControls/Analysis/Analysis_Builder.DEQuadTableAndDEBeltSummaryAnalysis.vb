@@ -467,9 +467,10 @@ Namespace WinControls.Analysis
                 End If
 
             Catch ex As Exception
-                ' A failure is logged and swallowed. Any step after the
+                ' A failure is logged and passed on to the caller. Any step after the
                 ' failing one, including the metric conversion, is skipped.
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
 
         End Sub
