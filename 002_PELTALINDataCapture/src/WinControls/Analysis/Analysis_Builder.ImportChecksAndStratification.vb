@@ -117,6 +117,7 @@ Partial Public Class Analysis_Builder
             Return True
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Return True
         End Try
     End Function
 
