@@ -281,4 +281,43 @@ Public Class AnalysisTests
         builder.ParentForm.Close()
     End Sub
 
+    ''' <summary>Plots stratified by UV 1 into "Unit1" (visited under status order 12) and "Unit11" (order 2): each stratum holds one plot.</summary>
+    <Fact>
+    Public Sub StratifiedTreesReport_OfStrataWhoseNameAndStatusOrderReadAlike_CountsEachStratumPlot()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        data.MonitoringStatus(0).MonitoringStatus_Order = 12
+        data.MacroPlot(0).MacroPlot_UV1 = "Unit1"
+        Dim status = data.MonitoringStatus.NewMonitoringStatusRow()
+        status.MonitoringStatus_GUID = Guid.NewGuid() : status.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID
+        status.MonitoringStatus_Name = "PostBurn" : status.MonitoringStatus_Order = 2
+        data.MonitoringStatus.AddMonitoringStatusRow(status)
+        Dim plot = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 2" : plot.MacroPlot_UV1 = "Unit11"
+        plot.MacroPlot_RegistrationUnit_GUID = data.MacroPlot(0).MacroPlot_RegistrationUnit_GUID
+        data.MacroPlot.AddMacroPlotRow(plot)
+        data.MM_ProjectUnit_MacroPlot.AddMM_ProjectUnit_MacroPlotRow(projectUnit, plot)
+        Dim visit2 = data.SampleEvent.NewSampleEventRow()
+        visit2.SampleEvent_GUID = Guid.NewGuid() : visit2.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : visit2.SampleEvent_Date = New Date(2021, 7, 1)
+        data.SampleEvent.AddSampleEventRow(visit2)
+        data.MM_MonitoringStatus_SampleEvent.AddMM_MonitoringStatus_SampleEventRow(status, visit2, projectUnit.ProjectUnit_GUID, plot.MacroPlot_GUID.ToString)
+        AddTwoLiveTrees(visit)
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [Trees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, MacroPlotSize, SnagPlotSize) VALUES (@0, @1, 0.1, 0.1)", sampleGuid, visit2.SampleEvent_GUID)
+        Execute("INSERT INTO [Trees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, SubFrac, DBH) VALUES (@0, @1, 1, 'L', 1, 10)", Guid.NewGuid(), sampleGuid)
+        Dim builder = ShowBuilder(projectUnit)
+        builder.cboStratification.SelectedItem = "UV 1"
+        builder.chkBoxTrees.Checked = True
+        builder.mndReportsReport_Activate(Nothing, EventArgs.Empty)
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim viewer = shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single()
+        Dim strata = CType(viewer.LocalReport.DataSources(0).Value, DataTable)
+        Assert.Equal({"Unit1", "Unit11"}, strata.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Strata"))).OrderBy(Function(n) n))
+        Assert.All(strata.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(1, CInt(r("PlotCount"))))
+        shown.Close()
+        builder.ParentForm.Close()
+    End Sub
+
 End Class
