@@ -190,4 +190,19 @@ Public Class ReportsTests
         builder.ParentForm.Close()
     End Sub
 
+    <Fact>
+    Public Sub SizeClassFile_WithALineOfTooFewFields_StillLoadsTheLinesAfterIt()
+        Dim builder = TreeProject()
+        builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.SizeClassReport
+        builder.SCW_Load_Species()
+        builder.SCW_Load_Controls()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "SizeClass_" & Guid.NewGuid().ToString("N") & ".scf")
+        IO.File.WriteAllLines(file, {"#Size_Class_File", "DBH, 0, 10, Small, V - All Live, A - All, Y", "Sapling, 0, 1", "Seedling, 0, 1, Tiny, x, A - All, Y"})
+
+        AnsweringFileDialog(builder, file, AddressOf builder.mndProjImport_Activate)
+        Assert.Equal("Small", builder.dgv_SizeClass.Rows(0).Cells(3).Value)
+        Assert.Equal("Tiny", builder.dgv_Seedling.Rows(0).Cells(2).Value)
+        builder.ParentForm.Close()
+    End Sub
+
 End Class
