@@ -61,10 +61,10 @@ Partial Public Class Analysis_Builder
                     For Each SumDataRow As DataRow In VegDTTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(SumRow.SampleEvent_GUID))
                         ' A visited sample with no attribute rows still gets one row here, so the
                         ' plot and visit stay in the analysis. Only plot-level fields are copied,
-                        ' so the sample sizes and weights stay null on it. "And" evaluates both
-                        ' sides, so CBool(Visited) runs for every sample; a DBNull Visited throws
+                        ' so the sample sizes and weights stay null on it. "AndAlso" reads Visited
+                        ' only for a sample with no attribute rows; a DBNull Visited there throws
                         ' and is caught at the bottom, which ends the whole fill.
-                        If VegDTTableAdapter.GetAttributeDataGivenSampleData(SumDataRow).Length = 0 And CBool(SumDataRow("Visited")) Then
+                        If VegDTTableAdapter.GetAttributeDataGivenSampleData(SumDataRow).Length = 0 AndAlso CBool(SumDataRow("Visited")) Then
                             RowToAdd = WorkingDataset.Biomass_Data.NewBiomass_DataRow
                             With RowToAdd
                                 If Not SumRow.IsStrataNull Then .Strata = SumRow.Strata
@@ -129,7 +129,7 @@ Partial Public Class Analysis_Builder
 
                 For Each SumRow As PELTALINDataAccess.PELTALINSummaryDataSet.DataDefinitionRow In WorkingDataset.DataDefinition
                     For Each SumDataRow As DataRow In VegDTTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(SumRow.SampleEvent_GUID))
-                        If VegDTTableAdapter.GetAttributeDataGivenSampleData(SumDataRow).Length = 0 And CBool(SumDataRow("Visited")) Then
+                        If VegDTTableAdapter.GetAttributeDataGivenSampleData(SumDataRow).Length = 0 AndAlso CBool(SumDataRow("Visited")) Then
                             RowToAdd = WorkingDataset.Biomass_Data.NewBiomass_DataRow
                             With RowToAdd
                                 If Not SumRow.IsStrataNull Then .Strata = SumRow.Strata
