@@ -64,7 +64,7 @@ Namespace WinControls.Analysis
                         For Each aBeltDataTableRow As DataRow In aMethodTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(aDataDefinitionRow.SampleEvent_GUID))
                             'look up attributes assoc with this event
                             'if there are no attributes for this belt and visited then 0
-                            If aMethodTableAdapter.GetAttributeDataGivenSampleData(aBeltDataTableRow).Length = 0 And CBool(aBeltDataTableRow.Item("Visited")) Then
+                            If aMethodTableAdapter.GetAttributeDataGivenSampleData(aBeltDataTableRow).Length = 0 AndAlso CBool(aBeltDataTableRow.Item("Visited")) Then
                                 'DE tran 0 plants area observation record
                                 Dim aBiomass_DataRow As PELTALINSummaryDataSet.DEBelt_DataRow = WorkingDataset.DEBelt_Data.NewDEBelt_DataRow
 
@@ -240,7 +240,7 @@ Namespace WinControls.Analysis
                         For Each aBeltDataTableRow As DataRow In aMethodTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(aDataDefinitionRow.SampleEvent_GUID))
                             'look up attributes assoc with this event
                             'if there are no attributes for this belt and visited then 0
-                            If aMethodTableAdapter.GetAttributeDataGivenSampleData(aBeltDataTableRow).Length = 0 And CBool(aBeltDataTableRow.Item("Visited")) Then
+                            If aMethodTableAdapter.GetAttributeDataGivenSampleData(aBeltDataTableRow).Length = 0 AndAlso CBool(aBeltDataTableRow.Item("Visited")) Then
                                 'DE tran 0 plants area observation record
                                 Dim aBiomass_DataRow As PELTALINSummaryDataSet.DEBelt_DataRow = WorkingDataset.DEBelt_Data.NewDEBelt_DataRow
 
