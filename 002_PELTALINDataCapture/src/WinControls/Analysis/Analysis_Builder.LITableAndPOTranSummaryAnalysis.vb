@@ -45,7 +45,7 @@ Partial Public Class Analysis_Builder
                         ' A visited sample with nothing recorded still gets a row with only
                         ' plot-level fields, so the plot appears in the summary. An unvisited
                         ' sample with no records gets no row.
-                        If da.GetAttributeDataGivenSampleData(SampData).Length = 0 And CType(SampData("Visited"), Boolean) Then
+                        If da.GetAttributeDataGivenSampleData(SampData).Length = 0 AndAlso CType(SampData("Visited"), Boolean) Then
                             LI_DataRow = WorkingDataset.LI_Data.NewLI_DataRow
 
                             With LI_DataRow
@@ -119,7 +119,7 @@ Partial Public Class Analysis_Builder
                 da = My.Application.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance, Method, SampleEventList, My.Application.CurrentPELTALINDataInstance)
                 For Each PELTALINDataDef As PELTALINSummaryDataSet.DataDefinitionRow In WorkingDataset.DataDefinition.Rows
                     For Each SampData As DataRow In da.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(PELTALINDataDef.SampleEvent_GUID))
-                        If da.GetAttributeDataGivenSampleData(SampData).Length = 0 And CType(SampData("Visited"), Boolean) Then
+                        If da.GetAttributeDataGivenSampleData(SampData).Length = 0 AndAlso CType(SampData("Visited"), Boolean) Then
                             LI_DataRow = WorkingDataset.LI_Data.NewLI_DataRow
                             With LI_DataRow
                                 If Not PELTALINDataDef.IsStrataNull Then LI_DataRow.Strata = PELTALINDataDef.Strata
