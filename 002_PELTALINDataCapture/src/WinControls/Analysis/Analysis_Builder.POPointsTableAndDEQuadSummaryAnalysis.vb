@@ -44,7 +44,7 @@ Partial Public Class Analysis_Builder
                         ' A visited sample row with no attribute records still gets one row
                         ' carrying only the plot fields, so the visit is counted. Unvisited rows
                         ' with no attributes produce nothing.
-                        If daTable.GetAttributeDataGivenSampleData(datatablerow).Length = 0 And CBool(datatablerow.Item("Visited")) = True Then
+                        If daTable.GetAttributeDataGivenSampleData(datatablerow).Length = 0 AndAlso CBool(datatablerow.Item("Visited")) = True Then
                             rowSummary = WorkingDataset.POPoints_Data.NewPOPoints_DataRow
 
                             With rowSummary
@@ -153,7 +153,7 @@ Partial Public Class Analysis_Builder
                 Dim rowSummary As PELTALINSummaryDataSet.POPoints_DataRow
                 For Each datadefrow As PELTALINSummaryDataSet.DataDefinitionRow In WorkingDataset.DataDefinition.Rows
                     For Each datatablerow As DataRow In daTable.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(datadefrow.SampleEvent_GUID))
-                        If daTable.GetAttributeDataGivenSampleData(datatablerow).Length = 0 And CBool(datatablerow.Item("Visited")) = True Then
+                        If daTable.GetAttributeDataGivenSampleData(datatablerow).Length = 0 AndAlso CBool(datatablerow.Item("Visited")) = True Then
                             rowSummary = WorkingDataset.POPoints_Data.NewPOPoints_DataRow
 
                             With rowSummary
