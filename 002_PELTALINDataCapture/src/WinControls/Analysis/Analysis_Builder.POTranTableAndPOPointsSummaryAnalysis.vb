@@ -52,7 +52,7 @@ Partial Public Class Analysis_Builder
                         ' A visited plot with no transect data still gets a row, so it is counted
                         ' in summaries rather than dropped. The row has no Transect, Item, Hits or
                         ' Height.
-                        If SampleDataTableAdapter.GetAttributeDataGivenSampleData(DataRow).Length = 0 And CBool(DataRow.Item("Visited")) Then
+                        If SampleDataTableAdapter.GetAttributeDataGivenSampleData(DataRow).Length = 0 AndAlso CBool(DataRow.Item("Visited")) Then
                             POTran_DataRow = WorkingDataset.POTran_Data.NewPOTran_DataRow
                             With POTran_DataRow
                                 If Not DataDefinitionRow.IsStrataNull Then POTran_DataRow.Strata = DataDefinitionRow.Strata
@@ -117,7 +117,7 @@ Partial Public Class Analysis_Builder
 
                     For Each DataRow As DataRow In SampleDataTableAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(DataDefinitionRow.SampleEvent_GUID))
 
-                        If SampleDataTableAdapter.GetAttributeDataGivenSampleData(DataRow).Length = 0 And CBool(DataRow.Item("Visited")) Then
+                        If SampleDataTableAdapter.GetAttributeDataGivenSampleData(DataRow).Length = 0 AndAlso CBool(DataRow.Item("Visited")) Then
                             POTran_DataRow = WorkingDataset.POTran_Data.NewPOTran_DataRow
                             With POTran_DataRow
                                 If Not DataDefinitionRow.IsStrataNull Then POTran_DataRow.Strata = DataDefinitionRow.Strata
