@@ -63,6 +63,7 @@ Partial Public Class Analysis_Builder
                                 If Not ThisDataDefinitionRow.IsPlotCountNull Then ThisNewRow.PlotCount = ThisDataDefinitionRow.PlotCount
                                 If Not ThisDataDefinitionRow.IsRegUnitNull Then ThisNewRow.RegUnit = ThisDataDefinitionRow.RegUnit
                                 If Not ThisDataDefinitionRow.IsProjUnitNull Then ThisNewRow.ProjUnit = ThisDataDefinitionRow.ProjUnit
+                                If Not ThisDataDefinitionRow.IsMacroplot_GUIDNull Then ThisNewRow.Macroplot_GUID = ThisDataDefinitionRow.Macroplot_GUID
                                 If Not ThisDataDefinitionRow.IsMacroplotNull Then ThisNewRow.Macroplot = ThisDataDefinitionRow.Macroplot
                                 If Not ThisDataDefinitionRow.IsMonStatusNull Then ThisNewRow.MonStatus = ThisDataDefinitionRow.MonStatus
                                 If Not ThisDataDefinitionRow.IsMonStatusOrdNull Then ThisNewRow.MonStatusOrd = ThisDataDefinitionRow.MonStatusOrd
@@ -159,6 +160,7 @@ Partial Public Class Analysis_Builder
                                 If Not ThisDataDefinitionRow.IsPlotCountNull Then ThisNewRow.PlotCount = ThisDataDefinitionRow.PlotCount
                                 If Not ThisDataDefinitionRow.IsRegUnitNull Then ThisNewRow.RegUnit = ThisDataDefinitionRow.RegUnit
                                 If Not ThisDataDefinitionRow.IsProjUnitNull Then ThisNewRow.ProjUnit = ThisDataDefinitionRow.ProjUnit
+                                If Not ThisDataDefinitionRow.IsMacroplot_GUIDNull Then ThisNewRow.Macroplot_GUID = ThisDataDefinitionRow.Macroplot_GUID
                                 If Not ThisDataDefinitionRow.IsMacroplotNull Then ThisNewRow.Macroplot = ThisDataDefinitionRow.Macroplot
                                 If Not ThisDataDefinitionRow.IsMonStatusNull Then ThisNewRow.MonStatus = ThisDataDefinitionRow.MonStatus
                                 If Not ThisDataDefinitionRow.IsMonStatusOrdNull Then ThisNewRow.MonStatusOrd = ThisDataDefinitionRow.MonStatusOrd
