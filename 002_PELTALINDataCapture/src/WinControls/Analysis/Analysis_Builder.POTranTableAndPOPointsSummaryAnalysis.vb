@@ -59,6 +59,7 @@ Partial Public Class Analysis_Builder
                                 If Not DataDefinitionRow.IsPlotCountNull Then POTran_DataRow.PlotCount = DataDefinitionRow.PlotCount
                                 If Not DataDefinitionRow.IsRegUnitNull Then POTran_DataRow.RegUnit = DataDefinitionRow.RegUnit
                                 If Not DataDefinitionRow.IsProjUnitNull Then POTran_DataRow.ProjUnit = DataDefinitionRow.ProjUnit
+                                If Not DataDefinitionRow.IsMacroplot_GUIDNull Then POTran_DataRow.Macroplot_GUID = DataDefinitionRow.Macroplot_GUID
                                 If Not DataDefinitionRow.IsMacroplotNull Then POTran_DataRow.Macroplot = DataDefinitionRow.Macroplot
                                 If Not DataDefinitionRow.IsMonStatusNull Then POTran_DataRow.MonStatus = DataDefinitionRow.MonStatus
                                 If Not DataDefinitionRow.IsMonStatusOrdNull Then POTran_DataRow.MonStatusOrd = DataDefinitionRow.MonStatusOrd
@@ -124,6 +125,7 @@ Partial Public Class Analysis_Builder
                                 If Not DataDefinitionRow.IsPlotCountNull Then POTran_DataRow.PlotCount = DataDefinitionRow.PlotCount
                                 If Not DataDefinitionRow.IsRegUnitNull Then POTran_DataRow.RegUnit = DataDefinitionRow.RegUnit
                                 If Not DataDefinitionRow.IsProjUnitNull Then POTran_DataRow.ProjUnit = DataDefinitionRow.ProjUnit
+                                If Not DataDefinitionRow.IsMacroplot_GUIDNull Then POTran_DataRow.Macroplot_GUID = DataDefinitionRow.Macroplot_GUID
                                 If Not DataDefinitionRow.IsMacroplotNull Then POTran_DataRow.Macroplot = DataDefinitionRow.Macroplot
                                 If Not DataDefinitionRow.IsMonStatusNull Then POTran_DataRow.MonStatus = DataDefinitionRow.MonStatus
                                 If Not DataDefinitionRow.IsMonStatusOrdNull Then POTran_DataRow.MonStatusOrd = DataDefinitionRow.MonStatusOrd
