@@ -71,6 +71,7 @@ Partial Public Class Analysis_Builder
                                 If Not SumRow.IsPlotCountNull Then .PlotCount = SumRow.PlotCount
                                 If Not SumRow.IsRegUnitNull Then .RegUnit = SumRow.RegUnit
                                 If Not SumRow.IsProjUnitNull Then .ProjUnit = SumRow.ProjUnit
+                                If Not SumRow.IsMacroplot_GUIDNull Then .Macroplot_GUID = SumRow.Macroplot_GUID
                                 If Not SumRow.IsMacroplotNull Then .Macroplot = SumRow.Macroplot
                                 If Not SumRow.IsMonStatusNull Then .MonStatus = SumRow.MonStatus
                                 If Not SumRow.IsMonStatusOrdNull Then .MonStatusOrd = SumRow.MonStatusOrd
@@ -136,6 +137,7 @@ Partial Public Class Analysis_Builder
                                 If Not SumRow.IsPlotCountNull Then .PlotCount = SumRow.PlotCount
                                 If Not SumRow.IsRegUnitNull Then .RegUnit = SumRow.RegUnit
                                 If Not SumRow.IsProjUnitNull Then .ProjUnit = SumRow.ProjUnit
+                                If Not SumRow.IsMacroplot_GUIDNull Then .Macroplot_GUID = SumRow.Macroplot_GUID
                                 If Not SumRow.IsMacroplotNull Then .Macroplot = SumRow.Macroplot
                                 If Not SumRow.IsMonStatusNull Then .MonStatus = SumRow.MonStatus
                                 If Not SumRow.IsMonStatusOrdNull Then .MonStatusOrd = SumRow.MonStatusOrd
