@@ -229,9 +229,10 @@ Partial Public Class Analysis_Builder
             End If
 
         Catch ex As Exception
-            ' As in the transect fill, errors are only logged. Tables filled before the failure
+            ' Errors are logged and passed on to the caller. Tables filled before the failure
             ' keep their rows.
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
