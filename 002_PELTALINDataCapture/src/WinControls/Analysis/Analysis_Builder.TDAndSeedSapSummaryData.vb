@@ -492,6 +492,7 @@ Partial Public Class Analysis_Builder
         Try
 
             Dim GroupByList As List(Of String) = New List(Of String)
+            Dim SummaryFilled As Boolean = False
 
             WorkingDataset.DataDefinition.Clear()
             WorkingDataset.TDTree_Data.Clear()
@@ -531,6 +532,7 @@ Partial Public Class Analysis_Builder
                 If WorkingDataset.DataSumTD.Count = 0 Then
                     'FALSE = use the regular (not macroplot alone) DataSumTD table.
                     FillTD_DataSum(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
                     'Table was populated already no need to refill it.
@@ -545,6 +547,7 @@ Partial Public Class Analysis_Builder
 
                     'TRUE = use the Strata version (not macroplot alone) DataSumTD table.
                     FillTD_DataSumStrata(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
                     'table is already populated no need to refill it.
@@ -556,7 +559,7 @@ Partial Public Class Analysis_Builder
 
             If StrataReport = False Then
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     For Each row As PELTALINSummaryDataSet.DataSumTDRow In WorkingDataset.DataSumTD.Rows
                         If row.IsMatureNull = False Then
                             row.Mature *= 2.471
@@ -617,7 +620,7 @@ Partial Public Class Analysis_Builder
 
             Else  'Read in the strata level data.
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     For Each row As PELTALINSummaryDataSet.DataSumTD_StrataRow In WorkingDataset.DataSumTD_Strata.Rows
                         If row.IsMatureNull = False Then
                             row.Mature *= 2.471
@@ -695,6 +698,7 @@ Partial Public Class Analysis_Builder
         Try
 
             Dim GroupByList As List(Of String) = New List(Of String)
+            Dim SummaryFilled As Boolean = False
 
             WorkingDataset.DataDefinition.Clear()
             WorkingDataset.TDTree_Data.Clear()
@@ -736,6 +740,7 @@ Partial Public Class Analysis_Builder
                 If WorkingDataset.DataSumTDSpp.Count = 0 Then
                     'FALSE = use the regular (not macroplot alone) DataSumTDSpp table.
                     FillTDSpp_DataSum(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
                     'Table was already filled so no need to refill it.
@@ -749,6 +754,7 @@ Partial Public Class Analysis_Builder
 
                     'TRUE = use the Strata version (not macroplot alone) DataSumTDSpp table.
                     FillTDSpp_DataSumStrata(WorkingDataset, GroupByList)
+                    SummaryFilled = True
 
                 Else
 
@@ -760,7 +766,7 @@ Partial Public Class Analysis_Builder
 
             If StrataReport = False Then
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     ' This loop converts the same columns as the other builds except DBH2Sum,
                     ' which keeps its stored units in both branches here.
                     For Each row As PELTALINSummaryDataSet.DataSumTDSppRow In WorkingDataset.DataSumTDSpp.Rows
@@ -820,7 +826,7 @@ Partial Public Class Analysis_Builder
 
             Else  'Read in the strata level data.
 
-                If Me.radMetric.Checked = True Then
+                If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     For Each row As PELTALINSummaryDataSet.DataSumTDSpp_StrataRow In WorkingDataset.DataSumTDSpp_Strata.Rows
                         If row.IsMatureNull = False Then
                             row.Mature *= 2.471
