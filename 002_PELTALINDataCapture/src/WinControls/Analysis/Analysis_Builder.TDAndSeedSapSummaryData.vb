@@ -180,7 +180,7 @@ Partial Public Class Analysis_Builder
                             row.QMD *= 2.54
                         End If
                         If row.IsDBH2SumNull = False Then
-                            row.DBH2Sum *= 2.54
+                            row.DBH2Sum *= 2.54 * 2.54
                         End If
                         If row.IsBASaplingNull = False Then
                             ' Sapling basal area uses the same factor as BA.
@@ -243,7 +243,7 @@ Partial Public Class Analysis_Builder
                             row.QMD *= 2.54
                         End If
                         If row.IsDBH2SumNull = False Then
-                            row.DBH2Sum *= 2.54
+                            row.DBH2Sum *= 2.54 * 2.54
                         End If
                         If row.IsBASaplingNull = False Then
                             row.BASapling *= 0.229568
@@ -351,7 +351,7 @@ Partial Public Class Analysis_Builder
 
                 If Me.radMetric.Checked = True AndAlso SummaryFilled Then
                     ' Same unit factors as in FillTDSummaryData: 2.471 for densities, 0.229568 for
-                    ' basal areas, 0.3048 for heights and 2.54 for QMD and DBH2Sum.
+                    ' basal areas, 0.3048 for heights, 2.54 for QMD and its square for DBH2Sum.
                     For Each row As PELTALINSummaryDataSet.DataSumTDSppRow In WorkingDataset.DataSumTDSpp.Rows
                         If row.IsMatureNull = False Then
                             row.Mature *= 2.471
@@ -402,7 +402,7 @@ Partial Public Class Analysis_Builder
                             row.QMD *= 2.54
                         End If
                         If row.IsDBH2SumNull = False Then
-                            row.DBH2Sum *= 2.54
+                            row.DBH2Sum *= 2.54 * 2.54
                         End If
                         If row.IsBASaplingNull = False Then
                             row.BASapling *= 0.229568
@@ -463,7 +463,7 @@ Partial Public Class Analysis_Builder
                             row.QMD *= 2.54
                         End If
                         If row.IsDBH2SumNull = False Then
-                            row.DBH2Sum *= 2.54
+                            row.DBH2Sum *= 2.54 * 2.54
                         End If
                         If row.IsBASaplingNull = False Then
                             row.BASapling *= 0.229568
@@ -610,7 +610,7 @@ Partial Public Class Analysis_Builder
                             row.QMD *= 2.54
                         End If
                         If row.IsDBH2SumNull = False Then
-                            row.DBH2Sum *= 2.54
+                            row.DBH2Sum *= 2.54 * 2.54
                         End If
                         If row.IsBASaplingNull = False Then
                             row.BASapling *= 0.229568
@@ -671,7 +671,7 @@ Partial Public Class Analysis_Builder
                             row.QMD *= 2.54
                         End If
                         If row.IsDBH2SumNull = False Then
-                            row.DBH2Sum *= 2.54
+                            row.DBH2Sum *= 2.54 * 2.54
                         End If
                         If row.IsBASaplingNull = False Then
                             row.BASapling *= 0.229568
