@@ -207,7 +207,7 @@ Namespace WinControls.Analysis
                             If hunhrplotCount > 0 Then newDataSumRow.HunHr = sumfromhuhr / fineplotCount
                             If finewoodplotCount > 0 Then newDataSumRow.FineWood = sumfromfinewd / fineplotCount
                             ' Every large-wood column divides by coarseplotCount, the rows with a
-                            ' ThSound value. This covers each decay and size class and each sound
+                            ' ThSound or ThRotten value. This covers each decay and size class and each sound
                             ' or rotten diameter band. A row with ThSound but no entry for a class
                             ' adds nothing to that class yet still counts. With three such rows
                             ' and one class value of 6, the class average is 6 / 3 = 2.
@@ -504,8 +504,8 @@ Namespace WinControls.Analysis
                         fineplotCount = fineplotCount + 1
                     End If
 
-                    ' Only ThSound advances coarseplotCount, the divisor for all large-wood
-                    ' averages. ThRotten and the class and band columns do not.
+                    ' A row with ThSound or ThRotten advances coarseplotCount once, the divisor
+                    ' for all large-wood averages. The class and band columns do not.
                     If Not DSRow.IsNull("ThSound") Then
                         sumfromthsnd += CDbl(DSRow("ThSound"))
                         sumfromtotwd += CDbl(DSRow("ThSound"))
@@ -523,6 +523,7 @@ Namespace WinControls.Analysis
                         thrttnplotCount = thrttnplotCount + 1
                         totwdplotCount = totwdplotCount + 1
                         totplotCount = totplotCount + 1
+                        If DSRow.IsNull("ThSound") Then coarseplotCount = coarseplotCount + 1
                     End If
 
                     If Not DSRow.IsNull("ThousandHourDc1Sz1") Then
