@@ -303,7 +303,7 @@ Partial Public Class Analysis_Builder
                     'we have a new sort group and the next dataSumExpDuffLitt row is made
                     If Not GroupsEqual Then
 
-                        If Not (LitterCount = 0) Then
+                        If Not (LitterCount = 0 Or PlotCount = 0) Then
                             ' Layer means are divided first by the layer's row count and then by
                             ' PlotCount. For example, a load sum of 18.15 over 2 rows with a
                             ' PlotCount of 3 gives 3.025.
@@ -313,28 +313,28 @@ Partial Public Class Analysis_Builder
                             TotalBD += LitterBD / LitterCount
                             TotalDepth += LitterDepth / LitterCount
                         End If
-                        If Not (LiveMossCount = 0) Then
+                        If Not (LiveMossCount = 0 Or PlotCount = 0) Then
                             LastDataSumExpDuffLittRow.LiveMoss = LiveMossBD / LiveMossCount / PlotCount
                             LastDataSumExpDuffLittRow.LiveMossDep = LiveMossDepth / LiveMossCount / PlotCount
                             'BD Samp & Total BD Calc
                             TotalBD += LiveMossBD / LiveMossCount
                             TotalDepth += LiveMossDepth / LiveMossCount
                         End If
-                        If Not (DeadMossCount = 0) Then
+                        If Not (DeadMossCount = 0 Or PlotCount = 0) Then
                             LastDataSumExpDuffLittRow.DeadMoss = DeadMossBD / DeadMossCount / PlotCount
                             LastDataSumExpDuffLittRow.DeadMossDep = DeadMossDepth / DeadMossCount / PlotCount
                             'BD Samp & Total BD Calc
                             TotalBD += DeadMossBD / DeadMossCount
                             TotalDepth += DeadMossDepth / DeadMossCount
                         End If
-                        If Not (UpperDuffCount = 0) Then
+                        If Not (UpperDuffCount = 0 Or PlotCount = 0) Then
                             LastDataSumExpDuffLittRow.UpperDuff = UpperDuffBD / UpperDuffCount / PlotCount
                             LastDataSumExpDuffLittRow.UppDuffDep = UpperDuffDepth / UpperDuffCount / PlotCount
                             'BD Samp & Total BD Calc
                             TotalBD += UpperDuffBD / UpperDuffCount
                             TotalDepth += UpperDuffDepth / UpperDuffCount
                         End If
-                        If Not (LowerDuffCount = 0) Then
+                        If Not (LowerDuffCount = 0 Or PlotCount = 0) Then
                             LastDataSumExpDuffLittRow.LowerDuff = LowerDuffBD / LowerDuffCount / PlotCount
                             LastDataSumExpDuffLittRow.LowDuffDep = LowerDuffDepth / LowerDuffCount / PlotCount
                             'BD Samp & Total BD Calc
@@ -342,19 +342,19 @@ Partial Public Class Analysis_Builder
                             TotalDepth += LowerDuffDepth / LowerDuffCount
                         End If
                         'BD Samp & Total BD Calc
-                        If Not (LichenCount = 0) Then
+                        If Not (LichenCount = 0 Or PlotCount = 0) Then
                             LastDataSumExpDuffLittRow.Lichen = LichenBD / LichenCount / PlotCount
                             LastDataSumExpDuffLittRow.LichenDep = LichenDepth / LichenCount / PlotCount
                             'BD Samp & Total BD Calc
                             TotalBD += LichenBD / LichenCount
                             TotalDepth += LichenDepth / LichenCount
                         End If
-                        If TreeCount > 0 Then
+                        If TreeCount > 0 And PlotCount > 0 Then
                             LastDataSumExpDuffLittRow.Total = TotalBD / PlotCount
                             LastDataSumExpDuffLittRow.TotalDep = TotalDepth / PlotCount
                         End If
                         ' The fuel bed sum is divided by PlotCount only, not by FuelBedCount.
-                        If FuelBedCount > 0 Then LastDataSumExpDuffLittRow.FuelBedDep = FuelBedDepth / PlotCount
+                        If FuelBedCount > 0 And PlotCount > 0 Then LastDataSumExpDuffLittRow.FuelBedDep = FuelBedDepth / PlotCount
                         'add row to the DataTable
                         WorkingDataset.DataSumExpDuffLitt_Strata.AddDataSumExpDuffLitt_StrataRow(LastDataSumExpDuffLittRow)
                     End If
@@ -372,9 +372,8 @@ Partial Public Class Analysis_Builder
                     LitterDepth = 0.0 : LiveMossDepth = 0.0 : DeadMossDepth = 0.0 : UpperDuffDepth = 0.0 : LowerDuffDepth = 0.0 : LichenDepth = 0.0 : TotalDepth = 0.0 : FuelBedDepth = 0.0
                     LitterBD = 0.0 : LiveMossBD = 0.0 : DeadMossBD = 0.0 : UpperDuffBD = 0.0 : LowerDuffBD = 0.0 : LichenBD = 0.0 : TotalBD = 0.0
                     LitterCount = 0 : LiveMossCount = 0 : DeadMossCount = 0 : UpperDuffCount = 0 : LowerDuffCount = 0 : LichenCount = 0 : TreeCount = 0 : FuelBedCount = 0
-                    ' PlotCount is read only from the first row of each group. A null gives 0. In
-                    ' VB, "/" on Integers yields a Double, so a PlotCount of 0 makes the divisions
-                    ' below return Infinity or NaN instead of raising an error.
+                    ' PlotCount is read only from the first row of each group. A null gives 0, and
+                    ' the values that divide by it are then left unset rather than Infinity or NaN.
                     If row.IsNull("PlotCount") Then
                         PlotCount = 0
                     Else
@@ -429,35 +428,35 @@ Partial Public Class Analysis_Builder
 
             ' Close the final group. With no source rows nothing is added.
             If LastDataSumExpDuffLittRow IsNot Nothing Then
-                If Not (LitterCount = 0) Then
+                If Not (LitterCount = 0 Or PlotCount = 0) Then
                     LastDataSumExpDuffLittRow.Litter = LitterBD / LitterCount / PlotCount
                     LastDataSumExpDuffLittRow.LittDep = LitterDepth / LitterCount / PlotCount
                     'BD Samp & Total BD Calc
                     TotalBD += LitterBD / LitterCount
                     TotalDepth += LitterDepth / LitterCount
                 End If
-                If Not (LiveMossCount = 0) Then
+                If Not (LiveMossCount = 0 Or PlotCount = 0) Then
                     LastDataSumExpDuffLittRow.LiveMoss = LiveMossBD / LiveMossCount / PlotCount
                     LastDataSumExpDuffLittRow.LiveMossDep = LiveMossDepth / LiveMossCount / PlotCount
                     'BD Samp & Total BD Calc
                     TotalBD += LiveMossBD / LiveMossCount
                     TotalDepth += LiveMossDepth / LiveMossCount
                 End If
-                If Not (DeadMossCount = 0) Then
+                If Not (DeadMossCount = 0 Or PlotCount = 0) Then
                     LastDataSumExpDuffLittRow.DeadMoss = DeadMossBD / DeadMossCount / PlotCount
                     LastDataSumExpDuffLittRow.DeadMossDep = DeadMossDepth / DeadMossCount / PlotCount
                     'BD Samp & Total BD Calc
                     TotalBD += DeadMossBD / DeadMossCount
                     TotalDepth += DeadMossDepth / DeadMossCount
                 End If
-                If Not (UpperDuffCount = 0) Then
+                If Not (UpperDuffCount = 0 Or PlotCount = 0) Then
                     LastDataSumExpDuffLittRow.UpperDuff = UpperDuffBD / UpperDuffCount / PlotCount
                     LastDataSumExpDuffLittRow.UppDuffDep = UpperDuffDepth / UpperDuffCount / PlotCount
                     'BD Samp & Total BD Calc
                     TotalBD += UpperDuffBD / UpperDuffCount
                     TotalDepth += UpperDuffDepth / UpperDuffCount
                 End If
-                If Not (LowerDuffCount = 0) Then
+                If Not (LowerDuffCount = 0 Or PlotCount = 0) Then
                     LastDataSumExpDuffLittRow.LowerDuff = LowerDuffBD / LowerDuffCount / PlotCount
                     LastDataSumExpDuffLittRow.LowDuffDep = LowerDuffDepth / LowerDuffCount / PlotCount
                     'BD Samp & Total BD Calc
@@ -465,18 +464,18 @@ Partial Public Class Analysis_Builder
                     TotalDepth += LowerDuffDepth / LowerDuffCount
                 End If
                 'BD Samp & Total BD Calc
-                If Not (LichenCount = 0) Then
+                If Not (LichenCount = 0 Or PlotCount = 0) Then
                     LastDataSumExpDuffLittRow.Lichen = LichenBD / LichenCount / PlotCount
                     LastDataSumExpDuffLittRow.LichenDep = LichenDepth / LichenCount / PlotCount
                     'BD Samp & Total BD Calc
                     TotalBD += LichenBD / LichenCount
                     TotalDepth += LichenDepth / LichenCount
                 End If
-                If TreeCount > 0 Then
+                If TreeCount > 0 And PlotCount > 0 Then
                     LastDataSumExpDuffLittRow.Total = TotalBD / PlotCount
                     LastDataSumExpDuffLittRow.TotalDep = TotalDepth / PlotCount
                 End If
-                If FuelBedCount > 0 Then LastDataSumExpDuffLittRow.FuelBedDep = FuelBedDepth / PlotCount
+                If FuelBedCount > 0 And PlotCount > 0 Then LastDataSumExpDuffLittRow.FuelBedDep = FuelBedDepth / PlotCount
                 'add row to the DataTable
                 WorkingDataset.DataSumExpDuffLitt_Strata.AddDataSumExpDuffLitt_StrataRow(LastDataSumExpDuffLittRow)
             End If
