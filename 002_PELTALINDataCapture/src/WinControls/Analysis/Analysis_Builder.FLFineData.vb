@@ -244,9 +244,10 @@ Namespace WinControls.Analysis
                 Next
 
             Catch ex As Exception
-                ' Exceptions are logged without being rethrown. Rows added before the failure stay
-                ' in the working dataset.
+                ' Exceptions are logged and passed on to the caller, so a partly filled
+                ' FLFine_Data is not used as if it were complete.
                 LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
