@@ -320,4 +320,37 @@ Public Class AnalysisTests
         builder.ParentForm.Close()
     End Sub
 
+    <Fact>
+    Public Sub SurfaceFuelsReport_WithASecondPlotWhoseTransectCountIsBlank_ShowsTheFineFuelsOfTheFirst()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        ' Plot 2, visited the same day under the same status.
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        Dim plot = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 2" : plot.MacroPlot_RegistrationUnit_GUID = projectUnit.ProjectUnit_RegistrationUnitGUID
+        data.MacroPlot.AddMacroPlotRow(plot)
+        data.MM_ProjectUnit_MacroPlot.AddMM_ProjectUnit_MacroPlotRow(projectUnit, plot)
+        Dim visit2 = data.SampleEvent.NewSampleEventRow()
+        visit2.SampleEvent_GUID = Guid.NewGuid() : visit2.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : visit2.SampleEvent_Date = visit.SampleEvent_Date
+        data.SampleEvent.AddSampleEventRow(visit2)
+        data.MM_MonitoringStatus_SampleEvent.AddMM_MonitoringStatus_SampleEventRow(data.MonitoringStatus(0), visit2, projectUnit.ProjectUnit_GUID, plot.MacroPlot_GUID.ToString)
+        Dim builder = ShowBuilder(projectUnit)
+        AddFineFuels(visit)
+        ' Plot 2's one-hour pieces were counted, its number of transects left blank.
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [FineFuels_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, OneHrTranLen, TenHrTranLen, HunHrTranLen) VALUES (@0, @1, 6, 6, 12)", sampleGuid, visit2.SampleEvent_GUID)
+        Execute("INSERT INTO [FineFuels_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, Transect, Slope, OneHr, FWDFuConSt) VALUES (@0, @1, 1, 0, 4, 'Default')", Guid.NewGuid(), sampleGuid)
+
+        builder.chkBoxSurfaceFuels.Checked = True
+        AnsweringMessages(builder, Sub() builder.mndReportsReport_Activate(Nothing, EventArgs.Empty))
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim viewer = shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single()
+        Dim fuels = CType(viewer.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumFLDataTable)
+        ' 11.64 x 10 pieces x QMD 0.1 x SG 0.5 / 6 ft of transect.
+        Assert.Equal(0.97, fuels.Single(Function(row) row.Macroplot = "Plot 1").OneHr, 6)
+        shown.Close()
+        builder.ParentForm.Close()
+    End Sub
+
 End Class
