@@ -324,16 +324,7 @@ Public Class AnalysisTests
     Public Sub SurfaceFuelsReport_WithASecondPlotWhoseTransectCountIsBlank_ShowsTheFineFuelsOfTheFirst()
         Dim visit As PELTALINDataSet.SampleEventRow = Nothing
         Dim projectUnit = NewProject(visit)
-        ' Plot 2, visited the same day under the same status.
-        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
-        Dim plot = data.MacroPlot.NewMacroPlotRow()
-        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 2" : plot.MacroPlot_RegistrationUnit_GUID = projectUnit.ProjectUnit_RegistrationUnitGUID
-        data.MacroPlot.AddMacroPlotRow(plot)
-        data.MM_ProjectUnit_MacroPlot.AddMM_ProjectUnit_MacroPlotRow(projectUnit, plot)
-        Dim visit2 = data.SampleEvent.NewSampleEventRow()
-        visit2.SampleEvent_GUID = Guid.NewGuid() : visit2.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : visit2.SampleEvent_Date = visit.SampleEvent_Date
-        data.SampleEvent.AddSampleEventRow(visit2)
-        data.MM_MonitoringStatus_SampleEvent.AddMM_MonitoringStatus_SampleEventRow(data.MonitoringStatus(0), visit2, projectUnit.ProjectUnit_GUID, plot.MacroPlot_GUID.ToString)
+        Dim visit2 = AddPlot2(projectUnit, visit)
         Dim builder = ShowBuilder(projectUnit)
         AddFineFuels(visit)
         ' Plot 2's one-hour pieces were counted, its number of transects left blank.
@@ -352,5 +343,51 @@ Public Class AnalysisTests
         shown.Close()
         builder.ParentForm.Close()
     End Sub
+
+    <Fact>
+    Public Sub StratifiedAlaskaSurfaceFuelsReport_OfTwoPlotsWithTwoLayers_TotalsTheLoadsAndDepthsOfItsLayers()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        Dim visit2 = AddPlot2(projectUnit, visit)
+        Dim builder = ShowBuilder(projectUnit)
+        AddMethod("2655ea3b-f727-48c2-994b-f9b97792cb53", "AlaskaFuels", {"NumTran"}, {"Index", "Transect", "SampLoc", "LittDep", "LiveMoss", "DeadMoss", "UppDuffDep", "LowDuffDep", "LichDep", "FuelBedDep", "ExpDLFuConSt"}, {"ExpDLFuConSt"})
+        App.CurrentPELTALINDataInstance.DataSet.FuelConstants_ExpDL.AddFuelConstants_ExpDLRow("Default", 1, 1, 1, 2, 2, 1)
+        ' On each plot one transect with 1 in of litter and 1 in of upper duff.
+        For Each plotVisit In {visit, visit2}
+            Dim sampleGuid As Guid = Guid.NewGuid()
+            Execute("INSERT INTO [AlaskaFuels_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, NumTran) VALUES (@0, @1, 1)", sampleGuid, plotVisit.SampleEvent_GUID)
+            Execute("INSERT INTO [AlaskaFuels_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, Transect, LittDep, UppDuffDep, ExpDLFuConSt) VALUES (@0, @1, 1, 1, 1, 'Default')", Guid.NewGuid(), sampleGuid)
+        Next
+
+        builder.cboStratification.SelectedItem = "All Selected Macroplots"
+        builder.chkBoxSurfaceFuelsAK.Checked = True
+        AnsweringMessages(builder, Sub() builder.mndReportsReport_Activate(Nothing, EventArgs.Empty))
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim viewer = shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single()
+        ' The stratum table holds a row for each plot, its share of the stratum.
+        Dim shares = CType(viewer.LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSumExpDuffLitt_StrataDataTable)
+        Assert.NotEmpty(shares)
+        For Each share In shares
+            Assert.Equal(share.Litter + share.UpperDuff, share.Total, 6)
+            Assert.Equal(share.LittDep + share.UppDuffDep, share.TotalDep, 6)
+        Next
+        shown.Close()
+        builder.ParentForm.Close()
+    End Sub
+
+    ''' <summary>Plot 2 of the project unit, visited on the day of the given visit under the same status.</summary>
+    Private Shared Function AddPlot2(ByVal projectUnit As PELTALINDataSet.ProjectUnitRow, ByVal visit As PELTALINDataSet.SampleEventRow) As PELTALINDataSet.SampleEventRow
+        Dim data As PELTALINDataSet = App.CurrentPELTALINDataInstance.DataSet
+        Dim plot = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "Plot 2" : plot.MacroPlot_RegistrationUnit_GUID = projectUnit.ProjectUnit_RegistrationUnitGUID
+        data.MacroPlot.AddMacroPlotRow(plot)
+        data.MM_ProjectUnit_MacroPlot.AddMM_ProjectUnit_MacroPlotRow(projectUnit, plot)
+        Dim visit2 = data.SampleEvent.NewSampleEventRow()
+        visit2.SampleEvent_GUID = Guid.NewGuid() : visit2.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : visit2.SampleEvent_Date = visit.SampleEvent_Date
+        data.SampleEvent.AddSampleEventRow(visit2)
+        data.MM_MonitoringStatus_SampleEvent.AddMM_MonitoringStatus_SampleEventRow(data.MonitoringStatus(0), visit2, projectUnit.ProjectUnit_GUID, plot.MacroPlot_GUID.ToString)
+        Return visit2
+    End Function
 
 End Class
