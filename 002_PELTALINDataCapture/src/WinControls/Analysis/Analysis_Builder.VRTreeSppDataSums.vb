@@ -389,7 +389,7 @@ Partial Public Class Analysis_Builder
           If boolNewRow = False Then
             '+++++++++++++++++++ SAVE ROW ++++++++++++++++++++++++
 
-            If dblBAF = 0 Then
+            If dblBAF = 0 Or intPlotCount = 0 Then
             Else
               ' PlotCount comes from the first row of the group. Every row in a group is taken to
               ' carry the same count.
@@ -403,10 +403,10 @@ Partial Public Class Analysis_Builder
               dsPeltalinSummaryDestRow.DBH2SumCount = dblTreeTPAQMD
               ' DBH2Sum and DBH2SumCount are stored as sums across all plots, not as per-plot
               ' means. This lets them be combined again into a QMD.
-              dsPeltalinSummaryDestRow.Mature = dblMature / intPlotCount
+              If intPlotCount <> 0 Then dsPeltalinSummaryDestRow.Mature = dblMature / intPlotCount
             End If
 
-            If dblSnag = 0 Then
+            If dblSnag = 0 Or intPlotCount = 0 Then
             Else
               ' With three plots and a snag weight sum of 55, Snag = 55 / 3 ≈ 18.3 per plot.
               dsPeltalinSummaryDestRow.Snag = dblSnag / intPlotCount
@@ -587,7 +587,7 @@ Partial Public Class Analysis_Builder
       If dsPeltalinSummaryDestRow IsNot Nothing Then
         '+++++++++++++++++++ SAVE ROW ++++++++++++++++++++++++
 
-        If dblBAF = 0 Then
+        If dblBAF = 0 Or intPlotCount = 0 Then
         Else
           ' The last group is divided by its own PlotCount, taken from its first row.
           dsPeltalinSummaryDestRow.BA = dblBAFTPA / intPlotCount
@@ -598,10 +598,10 @@ Partial Public Class Analysis_Builder
           dsPeltalinSummaryDestRow.QMD = Math.Pow((DBH2SumTPACount / dblTreeTPAQMD), (1 / 2))
           dsPeltalinSummaryDestRow.DBH2Sum = DBH2SumTPACount
           dsPeltalinSummaryDestRow.DBH2SumCount = dblTreeTPAQMD
-          dsPeltalinSummaryDestRow.Mature = dblMature / intPlotCount
+          If intPlotCount <> 0 Then dsPeltalinSummaryDestRow.Mature = dblMature / intPlotCount
         End If
 
-        If dblSnag = 0 Then
+        If dblSnag = 0 Or intPlotCount = 0 Then
         Else
           dsPeltalinSummaryDestRow.Snag = dblSnag / intPlotCount
         End If
