@@ -347,7 +347,7 @@ Partial Public Class Analysis_Builder
                         End If
                     Next
                     If create = False Then
-                        If sumBAF = 0 Then
+                        If sumBAF = 0 Or macroplotCount = 0 Then
 
                         Else
                             ' Same rules as FillVRTree_DataSum, except BA, Mature and Snag are
@@ -362,9 +362,9 @@ Partial Public Class Analysis_Builder
                             newSumRow.QMD = (sumDBH2MultiNuliStems / sumTreeBADBH2) ^ (1 / 2)
                             newSumRow.DBH2Sum = sumDBH2MultiNuliStems
                             newSumRow.DBH2SumCount = sumTreeBADBH2
-                            newSumRow.Mature = (maturetreecount / macroplotCount)
+                            If macroplotCount <> 0 Then newSumRow.Mature = (maturetreecount / macroplotCount)
                         End If
-                        If sumSnags = 0 Then
+                        If sumSnags = 0 Or macroplotCount = 0 Then
 
                         Else
                             newSumRow.Snag = sumSnags / macroplotCount
@@ -504,7 +504,7 @@ Partial Public Class Analysis_Builder
             ' Closes the final stratum on the same terms as the loop, dividing by the PlotCount of
             ' that stratum's first row.
             If Not newSumRow Is Nothing Then
-                If sumBAF = 0 Then
+                If sumBAF = 0 Or macroplotCount = 0 Then
 
                 Else
                     newSumRow.BA = sumBA / macroplotCount
@@ -516,9 +516,9 @@ Partial Public Class Analysis_Builder
                     newSumRow.QMD = (sumDBH2MultiNuliStems / sumTreeBADBH2) ^ (1 / 2)
                     newSumRow.DBH2Sum = sumDBH2MultiNuliStems
                     newSumRow.DBH2SumCount = sumTreeBADBH2
-                    newSumRow.Mature = (maturetreecount / macroplotCount)
+                    If macroplotCount <> 0 Then newSumRow.Mature = (maturetreecount / macroplotCount)
                 End If
-                If sumSnags = 0 Then
+                If sumSnags = 0 Or macroplotCount = 0 Then
 
                 Else
                     newSumRow.Snag = sumSnags / macroplotCount
