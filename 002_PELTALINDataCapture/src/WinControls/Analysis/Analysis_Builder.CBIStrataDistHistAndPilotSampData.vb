@@ -69,14 +69,16 @@ Namespace WinControls.Analysis
                             ' The divisor is the PlotCount of the group's first record, not the
                             ' number of records added up. Example: three plot means 2, 3 and 4
                             ' with PlotCount 3 give 9 / 3 = 3.
-                            TotalRecordRow.Sub_Mean = aggSub_Mean / aggCount
-                            TotalRecordRow.Herb_Mean = aggHerb_Mean / aggCount
-                            TotalRecordRow.TallShr_Mean = aggTallShr_Mean / aggCount
-                            TotalRecordRow.IntTr_Mean = aggIntTr_Mean / aggCount
-                            TotalRecordRow.BigTr_Mean = aggBigTr_Mean / aggCount
-                            TotalRecordRow.Sum_US_Mean = aggSum_US_Mean / aggCount
-                            TotalRecordRow.Sum_OS_Mean = aggSum_OS_Mean / aggCount
-                            TotalRecordRow.Sum_PT_Mean = aggSum_PT_Mean / aggCount
+                            If aggCount <> 0 Then
+                                TotalRecordRow.Sub_Mean = aggSub_Mean / aggCount
+                                TotalRecordRow.Herb_Mean = aggHerb_Mean / aggCount
+                                TotalRecordRow.TallShr_Mean = aggTallShr_Mean / aggCount
+                                TotalRecordRow.IntTr_Mean = aggIntTr_Mean / aggCount
+                                TotalRecordRow.BigTr_Mean = aggBigTr_Mean / aggCount
+                                TotalRecordRow.Sum_US_Mean = aggSum_US_Mean / aggCount
+                                TotalRecordRow.Sum_OS_Mean = aggSum_OS_Mean / aggCount
+                                TotalRecordRow.Sum_PT_Mean = aggSum_PT_Mean / aggCount
+                            End If
                             WorkingDataset.DataSumCBI_Strata.AddDataSumCBI_StrataRow(TotalRecordRow)
                         End If
                     End If
@@ -97,8 +99,8 @@ Namespace WinControls.Analysis
                         aggSum_US_Mean = 0
                         aggSum_OS_Mean = 0
                         aggSum_PT_Mean = 0
-                        ' A null PlotCount makes the divisor 0. Double division then gives
-                        ' Infinity, or NaN when the sum is also 0.
+                        ' A null PlotCount makes the divisor 0, and the group's means are then
+                        ' left unset.
                         If record.IsNull("PlotCount") Then
                             aggCount = 0
                         Else
@@ -122,14 +124,16 @@ Namespace WinControls.Analysis
                 ' Closes the last open group, which the loop never flushes. An empty table leaves
                 ' TotalRecordRow as Nothing and adds no row.
                 If TotalRecordRow IsNot Nothing Then
-                    TotalRecordRow.Sub_Mean = aggSub_Mean / aggCount
-                    TotalRecordRow.Herb_Mean = aggHerb_Mean / aggCount
-                    TotalRecordRow.TallShr_Mean = aggTallShr_Mean / aggCount
-                    TotalRecordRow.IntTr_Mean = aggIntTr_Mean / aggCount
-                    TotalRecordRow.BigTr_Mean = aggBigTr_Mean / aggCount
-                    TotalRecordRow.Sum_US_Mean = aggSum_US_Mean / aggCount
-                    TotalRecordRow.Sum_OS_Mean = aggSum_OS_Mean / aggCount
-                    TotalRecordRow.Sum_PT_Mean = aggSum_PT_Mean / aggCount
+                    If aggCount <> 0 Then
+                        TotalRecordRow.Sub_Mean = aggSub_Mean / aggCount
+                        TotalRecordRow.Herb_Mean = aggHerb_Mean / aggCount
+                        TotalRecordRow.TallShr_Mean = aggTallShr_Mean / aggCount
+                        TotalRecordRow.IntTr_Mean = aggIntTr_Mean / aggCount
+                        TotalRecordRow.BigTr_Mean = aggBigTr_Mean / aggCount
+                        TotalRecordRow.Sum_US_Mean = aggSum_US_Mean / aggCount
+                        TotalRecordRow.Sum_OS_Mean = aggSum_OS_Mean / aggCount
+                        TotalRecordRow.Sum_PT_Mean = aggSum_PT_Mean / aggCount
+                    End If
                     WorkingDataset.DataSumCBI_Strata.AddDataSumCBI_StrataRow(TotalRecordRow)
                 End If
             Catch ex As Exception
