@@ -451,6 +451,8 @@ Partial Public Class Analysis_Builder
 
     Catch ex As Exception
       PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+      ' A summary left partial and unconverted by the failure is not shown.
+      WorkingDataset.DataSumFA_Logs.Clear()
     End Try
 
   End Sub
