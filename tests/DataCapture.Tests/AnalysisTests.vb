@@ -390,4 +390,30 @@ Public Class AnalysisTests
         Return visit2
     End Function
 
+    ''' <summary>Plot 1 in stratum "Unit1" has variable radius trees but no fixed-area trees: with the tree report checked too, the plot count of that stratum comes from the tree method and is 0.</summary>
+    <Fact>
+    Public Sub StratifiedVariableRadiusReport_BesideTheTreeReport_LeavesTheBasalAreaOfAStratumWithNoCountedPlotUnset()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        App.CurrentPELTALINDataInstance.DataSet.MacroPlot(0).MacroPlot_UV1 = "Unit1"
+        AddMethod("9e9edf7b-c2cf-4a61-9b81-caf8226a68ea", "Trees", {"MacroPlotSize", "SnagPlotSize"}, {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "SubFrac", "DBH"}, {"Status", "CrwnCl"})
+        AddMethod("3875d0a0-727a-44e3-8e9c-bdf924028a05", "VRTrees", {"BAF"}, {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "DBH", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "NuLiStems"}, {"Status", "CrwnCl"})
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [VRTrees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, BAF) VALUES (@0, @1, 10)", sampleGuid, visit.SampleEvent_GUID)
+        Execute("INSERT INTO [VRTrees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, DBH, NuLiStems) VALUES (@0, @1, 1, 'L', 10, 1)", Guid.NewGuid(), sampleGuid)
+        Dim builder = ShowBuilder(projectUnit)
+        builder.cboStratification.SelectedItem = "UV 1"
+        builder.chkBoxTrees.Checked = True
+        builder.chkBoxTreesVariableRadius.Checked = True
+        AnsweringMessages(builder, Sub() builder.mndReportsReport_Activate(Nothing, EventArgs.Empty))
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().ToList()
+        Dim strata = shown.Select(Function(r) r.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single().LocalReport.DataSources(0).Value).OfType(Of PELTALINSummaryDataSet.DataSum_VRTree_StrataDataTable)().Single()
+        Assert.Equal(0, strata.Single().PlotCount)
+        Assert.True(strata.Single().IsBANull)
+        Assert.True(strata.Single().IsMatureNull)
+        shown.ForEach(Sub(r) r.Close())
+        builder.ParentForm.Close()
+    End Sub
+
 End Class
