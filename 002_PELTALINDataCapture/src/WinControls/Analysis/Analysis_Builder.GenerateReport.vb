@@ -149,11 +149,11 @@ Namespace WinControls.Analysis
                             show("FALogsFuelConstants", ds.CWDFuelConstants_FA_Logs, ds.CWDFuelConstants_FA_Logs)
                     End Select
                 Next
-                _FuelConstantReport = False
                 If reportCount = 0 Then MsgBox("No Summary Report Selected.     ", MsgBoxStyle.Exclamation, "Summary Report")
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
             Finally
+                _FuelConstantReport = False
                 Cursor = Cursors.Default
             End Try
         End Sub
