@@ -524,9 +524,10 @@ Partial Public Class Analysis_Builder
             End If
 
         Catch ex As Exception
-            ' Any failure is logged and swallowed, so the caller gets no exception. Rows already
-            ' added before the failure stay in TDTree_Data.
+            ' Any failure is logged and passed on to the caller. Rows already added before the
+            ' failure stay in TDTree_Data.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
