@@ -272,9 +272,10 @@ Namespace WinControls.Analysis
                     Next
                 End If
             Catch ex As Exception
-                ' The exception is logged and not rethrown. Rows added before the failure stay in
-                ' TDSapling_Data, and the caller is not told that the fill stopped early.
+                ' The exception is logged and passed on to the caller. Rows added before the
+                ' failure stay in TDSapling_Data.
                 LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         ''' <summary>
@@ -441,9 +442,10 @@ Namespace WinControls.Analysis
                     WorkingDataset.DataSumTD_Temp.AddDataSumTD_TempRow(drSumNew)
                 End If
             Catch ex As Exception
-                ' Here too the exception is only logged, so groups already added to DataSumTD_Temp
-                ' remain and later groups are missing.
+                ' Here too the exception is logged and passed on; groups already added to
+                ' DataSumTD_Temp remain.
                 LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
 
