@@ -197,8 +197,9 @@ Namespace WinControls.Analysis
                 Next
 
             Catch ex As Exception
-                ' Errors are logged and not rethrown, so the tables may be left partly filled.
+                ' Errors are logged and rethrown, so the caller does not go on with partly filled tables.
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Sub
         ''' <summary>
