@@ -498,8 +498,12 @@ Partial Public Class Analysis_Builder
                         InOrOut = "Report"
                     End If
 
-                    Dim r As Integer = Report_Creator(_CSVData, InOrOut)
-                    Cursor = Cursors.Default
+                    Dim r As Integer
+                    Try
+                        r = Report_Creator(_CSVData, InOrOut)
+                    Finally
+                        Cursor = Cursors.Default
+                    End Try
                     ' When Report_Creator returns 0, Exit Function returns the default value of 0.
                     If r = 0 Then Exit Function
                 End If

@@ -113,7 +113,12 @@ Partial Public Class Analysis_Builder
         ' Cleared first so the selected list holds only the species of the newly chosen pick list.
         Me.lb_SpeciesSelected.Items.Clear()
         Dim ds_SD As New PELTALINDataAccess.PELTALINSummaryDataSet
-        Call Report_Creator(ds_SD, "LoadOnly")
+        Try
+            Call Report_Creator(ds_SD, "LoadOnly")
+        Catch ex As Exception
+            ' The fill that failed has logged it.
+            Return
+        End Try
 
         Me.lb_SpeciesMaster.Items.Clear()
         Dim dt_SP As DataTable

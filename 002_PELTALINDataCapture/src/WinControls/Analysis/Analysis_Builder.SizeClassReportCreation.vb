@@ -365,7 +365,12 @@ Namespace WinControls.Analysis
          'Get a dataset containing a datatable containing all available species
          '*********************************************************************
          ds_SC = New PELTALINSummaryDataSet
-         Report_Creator(ds_SC, "LoadOnly")
+         Try
+            Report_Creator(ds_SC, "LoadOnly")
+         Catch ex As Exception
+            ' The fill that failed has logged it; the lists are left as they were.
+            Return 0
+         End Try
 
          '**********************************************************************
          'Load the Species list box
