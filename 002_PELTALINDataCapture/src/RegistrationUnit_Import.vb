@@ -70,6 +70,7 @@ Public Class RegistrationUnit_Import
             rbAddUnit.Tag = rvRegUnit
 
             rbAddUnit.Padding = New Padding(5, 3, 5, 3)
+            rbAddUnit.AutoCheck = False
             AddHandler rbAddUnit.Click, AddressOf RegUnitChecked
 
             ' The GUID is checked before the name, so a unit that matches on both gets only the
@@ -103,6 +104,8 @@ Public Class RegistrationUnit_Import
 
         'When clicked, check that all project units underneath this registraion unit.
         Dim thisRegUnit As RadioButton = CType(sender, RadioButton)
+        ' Mono's click toggles a button that does not check itself; .NET leaves that to this handler.
+        If Type.GetType("Mono.Runtime") Is Nothing Then thisRegUnit.Checked = Not thisRegUnit.Checked
 
         If thisRegUnit.Checked Then
             'Check all child project units
