@@ -55,10 +55,14 @@ Public Class FuelConstants_CWD_Builder
     Private Sub dtgFuelConstants_CWD_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dtgFuelConstants_CWD.DefaultValuesNeeded
         Try
             With My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD
-                ' The suffix is the table's row count, which includes the hidden Default row. With
-                ' Default plus two sets, the new name is "NewConstants_3". The name is not checked
-                ' here, so a clash surfaces later as a ConstraintException in DataError.
-                e.Row.Cells(.CWDFuConStColumn.ColumnName).Value = "NewConstants_" & .Rows.Count.ToString
+                ' The suffix starts at the table's row count, which includes the hidden Default row,
+                ' and is raised until the name is not already in use. With Default plus two sets,
+                ' the new name is "NewConstants_3" when that name is free.
+                Dim suffix As Integer = .Rows.Count
+                Do While .FindByCWDFuConSt("NewConstants_" & suffix.ToString) IsNot Nothing
+                    suffix += 1
+                Loop
+                e.Row.Cells(.CWDFuConStColumn.ColumnName).Value = "NewConstants_" & suffix.ToString
                 If Not _DefaultRow Is Nothing Then
                     e.Row.Cells(.SGTh1Column.ColumnName).Value = _DefaultRow.SGTh1
                     e.Row.Cells(.SGTh2Column.ColumnName).Value = _DefaultRow.SGTh2
