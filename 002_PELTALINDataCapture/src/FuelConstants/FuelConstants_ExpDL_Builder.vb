@@ -65,10 +65,14 @@ Public Class FuelConstants_ExpDL_Builder
         Try
             With My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_ExpDL
 
-                ' The count includes the hidden "Default" row, so a table holding Default plus two
-                ' sets yields "NewConstant_3". The number can repeat an existing name, and the
-                ' uniqueness message in DataError covers that case.
-                e.Row.Cells(.ExpDLFuConStColumn.ColumnName).Value = "NewConstant_" + .Rows.Count.ToString
+                ' The number starts at the row count, which includes the hidden "Default" row, and
+                ' is raised until the name is not already in use: a table holding Default plus two
+                ' sets yields "NewConstant_3" when that name is free.
+                Dim suffix As Integer = .Rows.Count
+                Do While .FindByExpDLFuConSt("NewConstant_" + suffix.ToString) IsNot Nothing
+                    suffix += 1
+                Loop
+                e.Row.Cells(.ExpDLFuConStColumn.ColumnName).Value = "NewConstant_" + suffix.ToString
 
                 ' _DefaultRow is Nothing when the table had no "Default" row at construction. New
                 ' rows then start at zero.
