@@ -54,10 +54,14 @@ Public Class FuelConstants_FWD_Builder
         Try
 
             With My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD
-                ' Rows.Count includes the hidden Default row, so with Default plus two custom sets
-                ' the new name is NewConstants_3. If that name already exists, the unique key
-                ' rejects it and DataError shows the uniqueness message.
-                e.Row.Cells(.FWDFuConStColumn.ColumnName).Value = "NewConstants_" & .Rows.Count.ToString
+                ' The number starts at Rows.Count, which includes the hidden Default row, and is
+                ' raised until the name is not already in use: with Default plus two custom sets the
+                ' new name is NewConstants_3 when that name is free.
+                Dim suffix As Integer = .Rows.Count
+                Do While .FindByFWDFuConSt("NewConstants_" & suffix.ToString) IsNot Nothing
+                    suffix += 1
+                Loop
+                e.Row.Cells(.FWDFuConStColumn.ColumnName).Value = "NewConstants_" & suffix.ToString
 
                 ' Without a Default row, new sets start at zero in every constant.
                 If Not _DefaultRow Is Nothing Then
