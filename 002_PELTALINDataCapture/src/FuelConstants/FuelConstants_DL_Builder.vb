@@ -47,6 +47,7 @@ Public Class FuelConstants_DL_Builder
 
     Private _DefaultRow As FuelConstants_DLRow
     Private _changesSaved As Boolean = False
+    Private _endEditFailed As Boolean = False
 
 #End Region
 
@@ -131,11 +132,13 @@ Public Class FuelConstants_DL_Builder
 
     Protected Overrides Sub EndEdit()
         Try
+            _endEditFailed = False
             ' Commits the row being edited to the table so Save_Records sees it in GetChanges.
             FuelConstants_DL_BindingSource.EndEdit()
 
 
         Catch ex As Exception
+            _endEditFailed = True
             ExceptionHandling.LogExceptionInFunction(ex, False)
 
         End Try
@@ -143,6 +146,15 @@ Public Class FuelConstants_DL_Builder
 
     Protected Overrides Function Save_Records() As Boolean
         Try
+            ' A pending row that could not be committed blocks the save.
+            If _endEditFailed Then
+                MessageBox.Show("The form has errors." & System.Environment.NewLine & _
+                                "Changes cannot be saved until all the errors on the form have been resolved.", _
+                                "Fuel Constants | Duff Litter has Errors", _
+                                MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
+            End If
+
             'Check for pending changes and errors in the table before saving
             If My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.GetChanges Is Nothing = False AndAlso _
                 My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.GetChanges.Rows.Count > 0 Then
