@@ -16,6 +16,7 @@ Public Class FuelConstants_Veg_Builder
 
     Private _DefaultRow As FuelConstants_VegRow
     Private _changesSaved As Boolean = False
+    Private _endEditFailed As Boolean = False
 
 #End Region '\\ Fields and Objects
 
@@ -119,14 +120,22 @@ Public Class FuelConstants_Veg_Builder
 
     Protected Overloads Overrides Sub EndEdit()
         Try
+            _endEditFailed = False
             FuelConstants_Veg_BindingSource.EndEdit()
         Catch ex As Exception
+            _endEditFailed = True
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
     End Sub
 
     Protected Overrides Function Save_Records() As Boolean
         Try
+            ' A pending row that could not be committed blocks the save.
+            If _endEditFailed Then
+                MessageBox.Show("The form has errors." & System.Environment.NewLine() & "Changes cannot be saved until all the errors on the form have been resolved.", "Fuel Constants | Vegetation has Errors", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
+            End If
+
             ' GetChanges returns Nothing when the table has no changes, so it is checked before
             ' reading Rows.
             If Not My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg.GetChanges Is Nothing AndAlso My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg.GetChanges.Rows.Count > 0 Then
