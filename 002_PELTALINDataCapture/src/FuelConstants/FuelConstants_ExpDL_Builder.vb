@@ -159,11 +159,13 @@ Public Class FuelConstants_ExpDL_Builder
 
     Protected Overrides Sub EndEdit()
         Try
+            _endEditFailed = False
             ' This pushes any edit still open in the grid into the DataTable, where GetChanges can
             ' see it.
             Me.FuelConstants_ExpDL_BindingSource.EndEdit()
 
         Catch ex As Exception
+            _endEditFailed = True
             PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
 
         End Try
@@ -171,6 +173,14 @@ Public Class FuelConstants_ExpDL_Builder
     Protected Overrides Function Save_Records() As Boolean
 
         Try
+            ' A pending row that could not be committed blocks the save.
+            If _endEditFailed Then
+                MessageBox.Show("The form has errors." + Environment.NewLine + _
+                 "Changes cannot be saved until all the errors on the form have been resolved.", "Fuel Constants | Exp DL has Errors", _
+                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
+            End If
+
             'Check if the data table needs to be updated.
             If My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_ExpDL.GetChanges Is Nothing = False Then
 
@@ -223,6 +233,7 @@ Public Class FuelConstants_ExpDL_Builder
         End Try
     End Function
     Private _changesSaved As Boolean = False
+    Private _endEditFailed As Boolean = False
     Public ReadOnly Property ChangesSaved() As Boolean
         Get
             Return _changesSaved
