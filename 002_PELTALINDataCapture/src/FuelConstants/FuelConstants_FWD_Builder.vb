@@ -11,6 +11,7 @@ Public Class FuelConstants_FWD_Builder
 
     Private _DefaultRow As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.FuelConstants_FWDRow
     Private _changesSaved As Boolean = False
+    Private _endEditFailed As Boolean = False
 
     Public Sub New()
         MyBase.New(My.Application.CurrentPELTALINDataInstance.DataSet, My.Application.gbl_CurrentSolutionName)
@@ -128,9 +129,11 @@ Public Class FuelConstants_FWD_Builder
 
     Protected Overrides Sub EndEdit()
         Try
+            _endEditFailed = False
             ' Commits the pending grid edit to the table, so GetChanges and HasErrors can see it.
             FuelConstants_FWD_BindingSource.EndEdit()
         Catch ex As Exception
+            _endEditFailed = True
             LogExceptionInFunction(ex, False)
         End Try
 
@@ -138,6 +141,14 @@ Public Class FuelConstants_FWD_Builder
 
     Protected Overrides Function Save_Records() As Boolean
         Try
+            ' A pending row that could not be committed blocks the save.
+            If _endEditFailed Then
+                MessageBox.Show("The form has errors." & System.Environment.NewLine & _
+                                  "Changes cannot be saved until all the errors on the form have been resolved.", _
+                                  "Fuel Constants | Fine Woody Debris has Errors", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
+            End If
+
             ' GetChanges returns Nothing when the table has no changes, so it is checked before
             ' Rows.Count is read.
             If Not My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.GetChanges() Is Nothing AndAlso _
