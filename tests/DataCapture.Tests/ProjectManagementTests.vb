@@ -428,4 +428,39 @@ Public Class ProjectManagementTests
         Assert.Empty(data.ProjectUnit.Where(Function(u) u.RowState <> DataRowState.Detached))
     End Sub
 
+    <Fact>
+    Public Sub BatchMacroPlot_NewUnit_NoToDuplicatesThenSavingAgain_AddsTheUnitOnce()
+        Dim data = NewProject(withUnit:=True)
+        Dim plot = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_Name = "BP001" : plot.MacroPlot_RegistrationUnit_GUID = App.gbl_RegistrationUnitGUID : plot.MacroPlot_DateIn = New Date(2020, 1, 1)
+        data.MacroPlot.AddMacroPlotRow(plot)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        ' No to the duplicate names on the first save, Yes on the second.
+        Dim answers As New Queue(Of String)({"No", "Yes"})
+        Dim saves As Integer = 0
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim messages = AsUser(host,
+                Function(f)
+                    Dim batch = TryCast(f, MacroPlot_BatchBuilder)
+                    If batch Is Nothing Then Return answers.Count > 0 AndAlso Pressing(answers.Dequeue())(f)
+                    If saves = 0 Then
+                        ' The user types the name of a new unit.
+                        batch.cbProjectUnits.SelectedIndex = -1
+                        batch.cbProjectUnits.Text = "Burn 8"
+                        batch.txtNumPlots.Text = "1"
+                        batch.txtName.Text = "BP"
+                    End If
+                    If saves < 2 Then
+                        saves += 1
+                        batch.BeginInvoke(New MethodInvoker(AddressOf batch.btnSave.PerformClick))
+                    End If
+                    Return True
+                End Function,
+                Sub() ClickMenu(master, "New", "Batch Macro Plot"))
+            Assert.Equal({"Macro plots created!"}, messages)
+        End Using
+        Assert.Equal({"Burn 7", "Burn 8"}, Reopened().ProjectUnit.Select(Function(u) u.ProjectUnit_Name).OrderBy(Function(n) n))
+    End Sub
+
 End Class
