@@ -463,4 +463,31 @@ Public Class ProjectManagementTests
         Assert.Equal({"Burn 7", "Burn 8"}, Reopened().ProjectUnit.Select(Function(u) u.ProjectUnit_Name).OrderBy(Function(n) n))
     End Sub
 
+    <Fact>
+    Public Sub ChangeMonitoringStatuses_OnAUnitWithoutStatuses_SaveAndCloseCloses()
+        Dim data = NewProject(withUnit:=True, withVisit:=True)
+        data.MM_MonitoringStatus_SampleEvent.Single().Delete()
+        For Each status In data.MonitoringStatus.ToList()
+            status.Delete()
+        Next
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        Dim stayedOpen As Boolean = False
+        Using host As New Form
+            Dim master = ShowPane(host)
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim messages = AsUser(host,
+                Function(f)
+                    Dim changer = TryCast(f, MonitoringStatus_Changer)
+                    If changer Is Nothing Then Return False
+                    ClickMenu(changer, "&Save && Close")
+                    stayedOpen = changer.Visible
+                    If stayedOpen Then changer.Close()
+                    Return True
+                End Function,
+                Sub() ClickMenu(master, "Utilities", "Change Monitoring Statuses"))
+            Assert.Empty(messages)
+        End Using
+        Assert.False(stayedOpen)
+    End Sub
+
 End Class
