@@ -235,23 +235,8 @@ Public Class AnalysisTests
         Dim visit As PELTALINDataSet.SampleEventRow = Nothing
         Dim builder = ShowBuilder(NewProject(visit))
         AddTwoLiveTrees(visit)
-        builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.tabFVS
-        Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
-        builder.txtFileDirectory.Text = dbFile
-        builder.cboVariant.SelectedItem = "KT"
-        builder.cboForest.SelectedItem = "103 - Bitterroot"
-        builder.cboHabitatType.Text = "260 - PSME/PHMA"
-        builder.radFVSOneStand.Checked = True
-
-        AnsweringMessages(builder, AddressOf builder.btnFVSExport.PerformClick)
-
         ' A tree with no species is written as "None", with no scientific name.
-        Using connection As New SQLiteConnection("Data Source=" & dbFile & ";Version=3;")
-            connection.Open()
-            Using command As New SQLiteCommand("SELECT COUNT(*) FROM FVS_TreeInit WHERE Stand_ID = 'OneStand' AND Species = 'None' AND SciName IS NULL", connection)
-                Assert.Equal(2L, CLng(command.ExecuteScalar()))
-            End Using
-        End Using
+        Assert.Equal(2L, ExportedFVSTrees(builder, "AND Species = 'None' AND SciName IS NULL"))
         builder.ParentForm.Close()
     End Sub
 
@@ -262,6 +247,12 @@ Public Class AnalysisTests
         AddTwoLiveTrees(visit)
         Execute("UPDATE [Trees_Attribute] SET Status = 'D' WHERE TagNo = 1")
         Execute("UPDATE [Trees_Attribute] SET Status = NULL, CrwnCl = 'CUS' WHERE TagNo = 2")
+        Assert.Equal(2L, ExportedFVSTrees(builder, ""))
+        builder.ParentForm.Close()
+    End Sub
+
+    ''' <summary>Exports the visit as one stand into a new FVS file and counts its trees that meet the condition.</summary>
+    Private Shared Function ExportedFVSTrees(ByVal builder As Analysis_Builder, ByVal condition As String) As Long
         builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.tabFVS
         Dim dbFile As String = Path.Combine(Path.GetTempPath(), "FVS_" & Guid.NewGuid().ToString("N") & ".db")
         builder.txtFileDirectory.Text = dbFile
@@ -269,17 +260,14 @@ Public Class AnalysisTests
         builder.cboForest.SelectedItem = "103 - Bitterroot"
         builder.cboHabitatType.Text = "260 - PSME/PHMA"
         builder.radFVSOneStand.Checked = True
-
         AnsweringMessages(builder, AddressOf builder.btnFVSExport.PerformClick)
-
         Using connection As New SQLiteConnection("Data Source=" & dbFile & ";Version=3;")
             connection.Open()
-            Using command As New SQLiteCommand("SELECT COUNT(*) FROM FVS_TreeInit WHERE Stand_ID = 'OneStand'", connection)
-                Assert.Equal(2L, CLng(command.ExecuteScalar()))
+            Using command As New SQLiteCommand("SELECT COUNT(*) FROM FVS_TreeInit WHERE Stand_ID = 'OneStand' " & condition, connection)
+                Return CLng(command.ExecuteScalar())
             End Using
         End Using
-        builder.ParentForm.Close()
-    End Sub
+    End Function
 
     ''' <summary>Plots stratified by UV 1 into "Unit1" (visited under status order 12) and "Unit11" (order 2): each stratum holds one plot.</summary>
     <Fact>
