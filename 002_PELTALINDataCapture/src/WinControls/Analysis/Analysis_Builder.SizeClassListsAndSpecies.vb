@@ -185,9 +185,9 @@ Namespace WinControls.Analysis
                 returncode = 0
             Else
                 lb_SpeciesSelected.SelectedIndex = 0
-                ' The loop runs at most 51 times, so at most 51 species move per call. It stops
+                ' The loop runs once per selected species, so every species moves per call. It stops
                 ' early once SCW_SpeciesRemove finds nothing selected.
-                For i_Count = 0 To 50
+                For i_Count = 0 To lb_SpeciesSelected.Items.Count - 1
                     Dim i_Removed As Int32 = SCW_SpeciesRemove()
                     If i_Removed = 0 Then Exit For
                 Next i_Count
@@ -298,9 +298,9 @@ Namespace WinControls.Analysis
                 returncode = 0
             Else
                 lb_SpeciesMaster.SelectedIndex = 0
-                ' At most 51 species move per call; the loop stops when SCW_Species_Move finds
+                ' Every master species moves per call; the loop stops when SCW_Species_Move finds
                 ' nothing selected.
-                For i_Count = 0 To 50
+                For i_Count = 0 To lb_SpeciesMaster.Items.Count - 1
                     Dim i_Moved As Int32 = SCW_Species_Move()
                     If i_Moved = 0 Then Exit For
                 Next i_Count

@@ -236,8 +236,9 @@ Namespace WinControls.Analysis
 
          Dim i As Int32
          ' sr_Species is a "$End"-terminated list, and FindSpecies stops at the sentinel. The
-         ' array must already hold at least Items.Count + 1 slots, because the slot after the last
+         ' array is sized to at least Items.Count + 1 slots, because the slot after the last
          ' species is written too.
+         ReDim sr_Species(Math.Max(100, lb_SpeciesSelected.Items.Count))
          sr_Species(0) = "$End"
 
          For i = 0 To lb_SpeciesSelected.Items.Count - 1
@@ -279,9 +280,8 @@ Namespace WinControls.Analysis
          'species selected for the Size Class Report
          '**************************************************************
          Dim i As Int32
-         ' At most 101 entries (indexes 0 to 100) are searched, so a species stored past index 100
-         ' is reported as not found (-1).
-         For i = 0 To 100
+         ' Every entry up to the "$End" sentinel is searched.
+         For i = 0 To UBound(sr_Species)
             If sr_Species(i) = "$End" Then
                Return -1
             End If
