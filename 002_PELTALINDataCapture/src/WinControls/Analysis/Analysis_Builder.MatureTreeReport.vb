@@ -137,7 +137,7 @@ Partial Public Class Analysis_Builder
         End If
 
         ir_RecNew.DBH = 0
-        If mtc.dN_Plots > 0 Then
+        If mtc.dN_Plots > 0 AndAlso dr_DNbr > 0 Then
             ir_RecNew.DBH = dr_D / dr_DNbr
             If isOutputMetric() = True Then
                 Inch_to_Centimeter(ir_RecNew.DBH)
@@ -145,18 +145,16 @@ Partial Public Class Analysis_Builder
         End If
 
         ir_RecNew.DBH2Sum = 0
-        If mtc.dN_Plots > 0 Then
+        If mtc.dN_Plots > 0 AndAlso dr_DrcM2Nbr > 0 Then
             ir_RecNew.DBH2Sum = dr_DrcM2 / dr_DrcM2Nbr
             If isOutputMetric() = True Then
+                Inch_to_Centimeter(ir_RecNew.DBH2Sum)
                 Inch_to_Centimeter(ir_RecNew.DBH2Sum)
             End If
         End If
 
         If mtc.dN_Plots > 0 Then
-            ir_RecNew.QMD = Math.Sqrt(ir_RecNew.DBH2Sum) / mtc.dN_Plots
-            If isOutputMetric() = True Then
-                Inch_to_Centimeter(ir_RecNew.QMD)
-            End If
+            ir_RecNew.QMD = Math.Sqrt(ir_RecNew.DBH2Sum)
         End If
 
         ' When no tree in any class had a height, Height is not assigned and the CSV cell is empty
@@ -262,7 +260,7 @@ Partial Public Class Analysis_Builder
             End If
 
             ir_RecNew.DBH = 0.0#
-            If mtc.dN_Plots > 0.0# Then
+            If mtc.dN_Plots > 0.0# AndAlso mtc.drN_Dia(I) > 0.0# Then
                 ir_RecNew.DBH = mtc.dr_Dia(I) / mtc.drN_Dia(I)
                 If isOutputMetric() = True Then
                     Inch_to_Centimeter(ir_RecNew.DBH)
@@ -270,7 +268,7 @@ Partial Public Class Analysis_Builder
             End If
 
             ir_RecNew.DBH2Sum = 0.0#
-            If mtc.dN_Plots > 0.0# Then
+            If mtc.dN_Plots > 0.0# AndAlso mtc.drN_D2(I) > 0.0# Then
                 ir_RecNew.DBH2Sum = mtc.dr_D2(I) / mtc.drN_D2(I)
                 If isOutputMetric() = True Then
                     Inch_to_Centimeter(ir_RecNew.DBH2Sum)
@@ -280,7 +278,6 @@ Partial Public Class Analysis_Builder
             ir_RecNew.QMD = 0.0#
             If mtc.dN_Plots > 0.0# Then
                 ir_RecNew.QMD = Math.Sqrt(ir_RecNew.DBH2Sum)
-                ir_RecNew.QMD = ir_RecNew.QMD / mtc.dN_Plots
                 If isOutputMetric() = True Then
                     Inch_to_Centimeter(ir_RecNew.QMD)
                 End If
