@@ -601,6 +601,7 @@ Partial Public Class Analysis_Builder
             Return 0
         End If
 
+        Try
         ' Macroplot holds the group key joined with the class name, so this sort keeps each
         ' group's classes together.
         WorkingDataset.DataSum_CTR.DefaultView.Sort = "Macroplot ASC, MonStatus ASC"
@@ -655,7 +656,9 @@ Partial Public Class Analysis_Builder
 
         Next
 
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
         Return 0
     End Function
     Public Function Sapling_CheckOverlap() As Boolean
