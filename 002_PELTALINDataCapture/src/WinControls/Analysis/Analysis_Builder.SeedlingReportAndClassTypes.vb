@@ -115,6 +115,7 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
                 s_StrMac = ""
             Else
                 s_StrMac = i_Row.Item("Macroplot")
+                s_Str = ""
                 If Not i_Row.IsNull("Strata") Then
                     s_Str = i_Row.Item("Strata")
                 End If
@@ -123,7 +124,8 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
 
         s_MonStatus = i_Row.Item("MonStatus")
         i_MonStatusOrd = i_Row.Item("MonStatusOrd")
-        s_ClsMac = i_Row.Item("MacroPlot")
+        s_ClsMac = ""
+        If Not i_Row.IsNull("MacroPlot") Then s_ClsMac = i_Row.Item("MacroPlot")
 
         d_MicroPlotSize = -1
         If Not i_Row.IsNull("MicroPlotSize") Then d_MicroPlotSize = i_Row.Item("MicroPlotSize")
@@ -662,6 +664,7 @@ Private Function Seedling_CSV(ByRef WorkingDataset As PELTALINSummaryDataSet) As
 
     ' Opening with this constructor overwrites any existing file of that name.
     Dim fs_CSVSave As New IO.StreamWriter(s_SaveFileName)
+    Try
 
     Dim rowView As DataView
     Dim tb As DataTable
@@ -752,7 +755,9 @@ Private Function Seedling_CSV(ByRef WorkingDataset As PELTALINSummaryDataSet) As
         End If
     Next
 
-    fs_CSVSave.Close()
+    Finally
+        fs_CSVSave.Close()
+    End Try
 
     Return 0
 
