@@ -205,16 +205,18 @@ Partial Public Class Analysis_Builder
 
                 'Now complete calculations for new row.
                 If (Not row.IsNull("PileShp") And Not row.IsNull("PileCnt")) Then
+                    pileVol = 0
+                    pileCoverArea = 0
                     ' Each shape code fills pileVol from widths and lengths only, and
                     ' pileCoverArea from a formula that also uses height. The ground fraction
                     ' later uses pileVol, and mass and load use pileCoverArea. Example for HS with
                     ' Width1 4, Height1 2 and PileCnt 1: pileVol 3.1416·2² = 12.57, and
-                    ' pileCoverArea 4·(3.1416·2·16)/6 = 67.02.
+                    ' pileCoverArea (3.1416·2·16)/6 = 16.76.
                     If CStr(row("PileShp")) = "HS" Then
                         If (Not row.IsNull("Width1") And Not row.IsNull("Height1")) Then
                             'hemisphere
                             pileVol = 3.1416 * (CDbl(row("Width1")) / 2) ^ 2 * CDbl(row("PileCnt"))
-                            pileCoverArea = 4 * (3.1416 * CDbl(row("Height1")) * (CDbl(row("Width1")) ^ 2)) / 6 * CDbl(row("PileCnt"))
+                            pileCoverArea = (3.1416 * CDbl(row("Height1")) * (CDbl(row("Width1")) ^ 2)) / 6 * CDbl(row("PileCnt"))
                         End If
                     End If
                     If CStr(row("PileShp")) = "PA" Then
@@ -292,8 +294,10 @@ Partial Public Class Analysis_Builder
                             pileMassTon = BoleVol * (CDbl(row("SpecGrav")) / 0.016026)
                             machinePileMass_AccumArea = machinePileMass_AccumArea + (pileMassTon / 2000)
                             machinePileMassCount += 1
-                            machinePileLoad_AccumArea = machinePileLoad_AccumArea + ((pileMassTon / 2000) / CDbl(row("NumPilesAc")))
-                            machinePileLoadCount += 1
+                            If CDbl(row("NumPilesAc")) > 0 Then
+                                machinePileLoad_AccumArea = machinePileLoad_AccumArea + ((pileMassTon / 2000) / CDbl(row("NumPilesAc")))
+                                machinePileLoadCount += 1
+                            End If
                         End If
 
                     Else
@@ -327,13 +331,19 @@ Partial Public Class Analysis_Builder
                             ' e^4.4281·0.00110231 ≈ 0.0923.
                             If CStr(row("PileComp")) = "Conifer" Then
                                 handPileMass_AccumArea = handPileMass_AccumArea + (Math.Exp(4.4281 + 0.8028 * Math.Log(FuelLoadTemp)) * 0.00110231)
-                                handPileLoad_AccumArea = handPileLoad_AccumArea + (Math.Exp(4.4281 + 0.8028 * Math.Log(FuelLoadTemp)) * 0.00110231 / CDbl(row("NumPilesAc")))
+                                If CDbl(row("NumPilesAc")) > 0 Then
+                                    handPileLoad_AccumArea = handPileLoad_AccumArea + (Math.Exp(4.4281 + 0.8028 * Math.Log(FuelLoadTemp)) * 0.00110231 / CDbl(row("NumPilesAc")))
+                                End If
                             Else
                                 handPileMass_AccumArea = handPileMass_AccumArea + (Math.Exp(3.0393 + 1.3129 * Math.Log(FuelLoadTemp)) * 0.00110231)
-                                handPileLoad_AccumArea = handPileLoad_AccumArea + (Math.Exp(3.0393 + 1.3129 * Math.Log(FuelLoadTemp)) * 0.00110231 / CDbl(row("NumPilesAc")))
+                                If CDbl(row("NumPilesAc")) > 0 Then
+                                    handPileLoad_AccumArea = handPileLoad_AccumArea + (Math.Exp(3.0393 + 1.3129 * Math.Log(FuelLoadTemp)) * 0.00110231 / CDbl(row("NumPilesAc")))
+                                End If
                             End If
                             handPileMassCount += 1
-                            handPileLoadCount += 1
+                            If CDbl(row("NumPilesAc")) > 0 Then
+                                handPileLoadCount += 1
+                            End If
                         End If
                     End If
                 End If
