@@ -51,12 +51,13 @@ Namespace WinControls.Analysis
                 Dim uniquePlots As New Dictionary(Of String, Double)
                 For Each r2 As DataRow In table.Rows
                     With r2
-                        ' Each PlotID is counted once across the whole table. It adds one to the
-                        ' Strata and MonStatus of the first sorted row that carries it. Rows
+                        ' Each PlotID is counted once per Strata and MonStatus pair. It adds one
+                        ' to that pair the first time the pair and plot occur together. Rows
                         ' missing Strata, MonStatus or PlotId add nothing.
                         If Not IsDBNull(r2.Item("Strata")) And Not IsDBNull(r2.Item("MonStatus")) And Not IsDBNull(r2.Item("PlotId")) Then
-                            If Not uniquePlots.ContainsKey(r2.Item("PlotID")) Then
-                                uniquePlots.Add(r2.Item("PlotID"), 1)
+                            Dim plotKey As String = r2.Item("Strata") & "|" & r2.Item("MonStatus") & "|" & r2.Item("PlotID")
+                            If Not uniquePlots.ContainsKey(plotKey) Then
+                                uniquePlots.Add(plotKey, 1)
                                 stratumPlotCount(r2.Item("Strata") & r2.Item("MonStatus")) = stratumPlotCount(r2.Item("Strata") & r2.Item("MonStatus")) + 1
                             End If
                         End If
