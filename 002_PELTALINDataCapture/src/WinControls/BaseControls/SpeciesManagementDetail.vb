@@ -140,6 +140,7 @@ Public Class SpeciesManagementDetail
             ' unchanged.
             If MyBase.VerifySwitch() = True Then
                 MyBase.SetBuilderControl(New LocalSpecies_Builder())
+                Return True
             Else
                 Return False
             End If
@@ -373,10 +374,10 @@ Public Class SpeciesManagementDetail
                                                             "This file cannot be imported.", "Import Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Return
             End If
-            ' The file is refused only when both its schema version and its schema name differ
-            ' from the running ones, so a match on either lets it through. Like treats the running
+            ' The file is refused when either its schema version or its schema name differs
+            ' from the running ones, so both must match to let it through. Like treats the running
             ' values as patterns, so characters such as *, ? or # in them act as wildcards.
-            If Not CStr(importRow(PELTALINDataSet.Schema_Version.Schema_VersionColumn.ColumnName)) Like SchemaVersion_Row.Schema_Version And Not CStr(importRow(PELTALINDataSet.Schema_Version.Schema_NameColumn.ColumnName)) Like SchemaVersion_Row.Schema_Name Then
+            If Not CStr(importRow(PELTALINDataSet.Schema_Version.Schema_VersionColumn.ColumnName)) Like SchemaVersion_Row.Schema_Version Or Not CStr(importRow(PELTALINDataSet.Schema_Version.Schema_NameColumn.ColumnName)) Like SchemaVersion_Row.Schema_Name Then
                 System.Windows.Forms.MessageBox.Show("The file you are importing appears to be from a different PELTALIN version." & Environment.NewLine & _
                                                  "Current Running Version : " & CType(PELTALINDataSet.Schema_Version.Rows(0), PELTALINDataSet.Schema_VersionRow).Schema_Name & " > " & CType(PELTALINDataSet.Schema_Version.Rows(0), PELTALINDataSet.Schema_VersionRow).Schema_Version & Environment.NewLine & _
                                                  "Import File Version : " & CStr(importRow(PELTALINDataSet.Schema_Version.Schema_NameColumn.ColumnName)) & " > " & CStr(importRow(PELTALINDataSet.Schema_Version.Schema_VersionColumn.ColumnName)) & Environment.NewLine & _
@@ -470,7 +471,7 @@ Public Class SpeciesManagementDetail
                             newRow(col.ColumnName) = row(col.ColumnName)
                         End If
                     Next
-                    PELTALINDataSet.LocalSpecies.Rows.Add(newRow)
+                    Dim lsNewRow As DataRow = newRow
                     If Not TypeOf (row(PELTALINDataSet.LocalSpecies.LocalSpecies_AuxSpeciesGUIDColumn.ColumnName)) Is DBNull Then
                         numUsers += 1
                         numAlreadyUsers -= 1
@@ -489,6 +490,7 @@ Public Class SpeciesManagementDetail
                         numPlants += 1
                         numAlreadyPlants -= 1
                     End If
+                    PELTALINDataSet.LocalSpecies.Rows.Add(lsNewRow)
                 End If
             Next
 
@@ -516,7 +518,7 @@ Public Class SpeciesManagementDetail
 
             intDupSymbols = 0
             For Each row In rowArray
-                strSymbol = row("Symbol").ToString
+                strSymbol = row(PELTALINDataSet.MM_LocalSpecies_SpeciesPickList.MM_SpeciesPickList_GUIDColumn.ColumnName).ToString & row("Symbol").ToString
 
                 If lsSymbols.Contains(strSymbol) Then
                     intDupSymbols += 1
