@@ -104,6 +104,8 @@ Public Class SpeciesManagementMaster
 
             End If
         Catch ex As Exception
+            _LoadingList = False
+            Windows.Forms.Cursor.Current = Cursors.Default
             LogExceptionInFormLoad(ex, False)
         End Try
     End Sub
@@ -474,6 +476,11 @@ Public Class SpeciesManagementMaster
 
                         End If
                     End If
+                Else
+                    Me._IsControlLoaded = False
+                    Me.rdoEditLocalSpecies.Checked = Not Me.rdoEditLocalSpecies.Checked
+                    Me.rdoEditPicklists.Checked = Not Me.rdoEditLocalSpecies.Checked
+                    Me._IsControlLoaded = True
                 End If
             End If
         Catch ex As Exception
