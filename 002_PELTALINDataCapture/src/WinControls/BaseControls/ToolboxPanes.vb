@@ -16,7 +16,12 @@ Public Class ToolboxDetail
     Public Sub SetToolboxControl(ByVal ctrl As Control)
         Try
             'Put the control into the panel.
+            Dim oldControls(Me.pnlBase.Controls.Count - 1) As Control
+            Me.pnlBase.Controls.CopyTo(oldControls, 0)
             Me.pnlBase.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                If oldControl IsNot ctrl Then oldControl.Dispose()
+            Next
             ctrl.Dock = DockStyle.Fill
             Me.pnlBase.Controls.Add(ctrl)
             ctrl.BringToFront()
