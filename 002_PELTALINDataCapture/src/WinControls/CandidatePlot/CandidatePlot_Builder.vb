@@ -191,7 +191,7 @@ Public Class CandidatePlot_Builder
                 'It is okay to have a minus sign in the first position.
             Else
                 'Determine whether the keystroke is a number from the top of the keyboard.
-                If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) Then
+                If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) OrElse e.Shift Then
                     'Determine whether the keystroke is a number from the keypad.
                     If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                         'Determine whether the keystroke is a backspace.
@@ -224,7 +224,7 @@ Public Class CandidatePlot_Builder
             _NonNumberEntered = False
 
             'Determine whether the keystroke is a number from the top of the keyboard.
-            If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) Then
+            If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) OrElse e.Shift Then
                 'Determine whether the keystroke is a number from the keypad.
                 If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                     'Determine whether the keystroke is a backspace.
