@@ -379,12 +379,12 @@ Namespace WinControls.DataEntry
                     ' AbstractBuilderControl. Each page built above holds exactly one control.
                     DirectCast(tabMethodTabControl.SelectedTab.Controls(0), PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl).Start()
                 End If
-                ' Any nonzero wParam turns painting back on. This comes after all pages are in
-                ' place and the selected control has started.
-                SendMessage(Me.Handle, WM_SETREDRAW, New IntPtr(-1), IntPtr.Zero)
             Catch ex As Exception
                 LogExceptionInFormLoad(ex)
             Finally
+                ' Any nonzero wParam turns painting back on. This runs whether loading finished or
+                ' failed.
+                SendMessage(Me.Handle, WM_SETREDRAW, New IntPtr(-1), IntPtr.Zero)
                 Cursor.Current = _SaveControlCursor
             End Try
         End Sub
@@ -547,7 +547,7 @@ Namespace WinControls.DataEntry
         Public Overrides Function VerifyClose(ByVal _UserAccessLevel As PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl.UserAccessLevel) As Boolean
             Try
                 If HasChanges() Then
-                    If My.Application.gbl_UserAccessLevel >= PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl.UserAccessLevel.FullControl Then
+                    If _UserAccessLevel < PELTALIN.ClassLibrary.WinControls.AbstractBuilderControl.UserAccessLevel.FullControl Then
                         Return False
                     ElseIf Not Me.Focused Then
                         Me.Focus()
