@@ -660,29 +660,21 @@ Public Class DataEntry_CBIProtocolEntryControl
 
             'Clear all records
             ClearTable(Me._CBIfTableAdapter.MethodAttributeDataTable)
-            ' AcceptChanges right after ClearTable takes the deleted rows out of the table and
-            ' drops their pending delete. The table is empty before the import fills it, and the
-            ' rows that were cleared are not sent as deletes on the next save.
-            Me._CBIfTableAdapter.MethodAttributeDataTable.AcceptChanges()
+            ' The cleared rows stay in the table marked Deleted and are sent as deletes on the
+            ' next save. Select() leaves them out when a section is checked for rows below.
             ClearTable(Me._CBIeTableAdapter.MethodAttributeDataTable)
-            Me._CBIeTableAdapter.MethodAttributeDataTable.AcceptChanges()
             ClearTable(Me._CBIdTableAdapter.MethodAttributeDataTable)
-            Me._CBIdTableAdapter.MethodAttributeDataTable.AcceptChanges()
             ClearTable(Me._CBIcTableAdapter.MethodAttributeDataTable)
-            Me._CBIcTableAdapter.MethodAttributeDataTable.AcceptChanges()
             ClearTable(Me._CBIbTableAdapter.MethodAttributeDataTable)
-            Me._CBIbTableAdapter.MethodAttributeDataTable.AcceptChanges()
             ClearTable(Me._CBIaTableAdapter.MethodAttributeDataTable)
-            Me._CBIaTableAdapter.MethodAttributeDataTable.AcceptChanges()
             ClearTable(Me._CBIInfoTableAdapter.MethodAttributeDataTable)
-            Me._CBIInfoTableAdapter.MethodAttributeDataTable.AcceptChanges()
 
             ' Populate with records from the imported file
             ' Note: Columns with lists show up an index in the CSV file.
             Dim isValidF As Boolean = CsvImportExport.ImportCsv(Me._CBIfMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIfTableAdapter, iPath, 19, 0) 'Column count starts at 0.Skip number row and spacer row
             ' A section the file left empty gets one blank row, so its controls still have a row
             ' to bind to. The same rule follows each import below.
-            If Me._CBIfTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIfTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIfTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIfTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
@@ -691,32 +683,32 @@ Public Class DataEntry_CBIProtocolEntryControl
             Dim iCtl As Control = iAttrBoxTable.Controls.Item(0)
 
             Dim isValidE As Boolean = CsvImportExport.ImportCsv(Me._CBIeMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIeTableAdapter, iPath, 16, 3)
-            If Me._CBIeTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIeTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIeTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIeTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
             Dim isValidD As Boolean = CsvImportExport.ImportCsv(Me._CBIdMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIdTableAdapter, iPath, 13, 6)
-            If Me._CBIdTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIdTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIdTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIdTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
             Dim isValidC As Boolean = CsvImportExport.ImportCsv(Me._CBIcMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIcTableAdapter, iPath, 10, 9)
-            If Me._CBIcTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIcTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIcTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIcTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
             Dim isValidB As Boolean = CsvImportExport.ImportCsv(Me._CBIbMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIbTableAdapter, iPath, 7, 12)
-            If Me._CBIbTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIbTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIbTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIbTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
             Dim isValidA As Boolean = CsvImportExport.ImportCsv(Me._CBIaMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIaTableAdapter, iPath, 4, 15)
-            If Me._CBIaTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIaTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIaTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIaTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
             Dim isValidInfo As Boolean = CsvImportExport.ImportCsv(Me._CBIInfoMethodRow.Method_GUID, My.Application.CurrentPELTALINDataInstance, Me._CBIInfoTableAdapter, iPath, 1, 18)
-            If Me._CBIInfoTableAdapter.MethodAttributeDataTable.Rows.Count = 0 Then
+            If Me._CBIInfoTableAdapter.MethodAttributeDataTable.Select().Length = 0 Then
                 Me._CBIInfoTableAdapter.MethodAttributeDataTable.Rows.Add(Me._CBIInfoTableAdapter.MethodAttributeDataTable.NewRow)
             End If
 
@@ -973,19 +965,20 @@ Public Class DataEntry_CBIProtocolEntryControl
     End Sub
 
     ''' <summary>
-    ''' Only the Visited column is examined. Every section sets the error on the same check box, so
-    ''' the last row checked, in the F section, decides what is shown, and an empty error text
-    ''' clears the icon.
+    ''' Only the Visited column is examined. Every section sets the error on the same check box.
+    ''' The icon is cleared first and only a non-empty error text is set, so the last row with an
+    ''' error decides what is shown.
     ''' </summary>
     Private Sub ShowErrors()
         Try
             'Show errors at each record by attempting to set it
+            ErrorProvider.SetError(Me.chkVisited, "")
             With Me._CBIInfoTableAdapter.SampleAttributeDataTable
                 For Each iDRV As DataRowView In _CBIInfoSampleBindingSource
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -995,7 +988,7 @@ Public Class DataEntry_CBIProtocolEntryControl
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -1005,7 +998,7 @@ Public Class DataEntry_CBIProtocolEntryControl
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -1015,7 +1008,7 @@ Public Class DataEntry_CBIProtocolEntryControl
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -1025,7 +1018,7 @@ Public Class DataEntry_CBIProtocolEntryControl
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -1035,7 +1028,7 @@ Public Class DataEntry_CBIProtocolEntryControl
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -1045,7 +1038,7 @@ Public Class DataEntry_CBIProtocolEntryControl
                     For Each iColumn As DataColumn In iDRV.Row.Table.Columns
                         Select Case iColumn.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
+                                If iDRV.Row.GetColumnError(iColumn) <> "" Then ErrorProvider.SetError(Me.chkVisited, iDRV.Row.GetColumnError(iColumn))
                         End Select
                     Next
                 Next
@@ -1219,37 +1212,37 @@ Public Class DataEntry_CBIProtocolEntryControl
             'Mark the record as visited because a table adapter filled a table.
             If _CBIInfoTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIInfoTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIInfoTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIInfoTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIInfoTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIInfoTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _CBIaTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIaTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIaTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIaTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIaTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIaTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _CBIbTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIbTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIbTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIbTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIbTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIbTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _CBIcTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIcTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIcTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIcTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIcTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIcTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _CBIdTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIdTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIdTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIdTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIdTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIdTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _CBIeTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIeTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIeTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIeTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIeTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIeTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _CBIfTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                 AndAlso _CBIfTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                AndAlso CBool(_CBIfTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                AndAlso (IsDBNull(_CBIfTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(_CBIfTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False) Then
                 _CBIfTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
 
@@ -1448,20 +1441,20 @@ Public Class DataEntry_CBIProtocolEntryControl
                 ClearTable(Me._CBIaTableAdapter.SampleAttributeDataTable)
                 ClearTable(Me._CBIInfoTableAdapter.MethodAttributeDataTable)
                 ClearTable(Me._CBIInfoTableAdapter.SampleAttributeDataTable)
-                Me.Save_Changes() 'Cannot use Me.save_Changes_without_dialog after clear records is called because visited was set to empty.
+                Dim iSaved As Boolean = Me.Save_Changes() 'Cannot use Me.save_Changes_without_dialog after clear records is called because visited was set to empty.
                 'Set the btnBeginCollection to unchecked
                 btnBeginCollection.Checked = False
                 ' Setting the state raises CheckStateChanged, which sets the caption to No and
                 ' ends edits on the sources.
                 chkVisited.CheckState = CheckState.Unchecked
                 'Get data adapters to think everything is new
-                SetNewSavePoint()
+                If iSaved Then SetNewSavePoint()
                 'Get all of the combo box grid no limit to list text to show up as normal black instead of yellow.  Otherwise it will show it as yellow text and cause confusion to user and ultimately validation error
                 ResetComboGridNotLimitToListAttributeControls(Me)
                 'Disable the controls 
                 Me.gbxCBIa.Enabled = False
-                ' The steps from the save point down to here run whether or not the save above
-                ' succeeded.
+                ' Apart from the save point, the steps down to here run whether or not the save
+                ' above succeeded.
                 Me.gbxCBIb.Enabled = False
                 Me.gbxCBIc.Enabled = False
                 Me.gbxCBId.Enabled = False
