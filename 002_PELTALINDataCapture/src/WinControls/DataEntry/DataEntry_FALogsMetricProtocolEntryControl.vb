@@ -657,7 +657,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
 
             ' A single live sample row is marked visited on save. The deleted-state test comes
             ' first because reading a field of a deleted row throws in ADO.NET.
-            If Me._FALogsTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+            If Me._FALogsTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                 Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
 
             End If
@@ -809,11 +809,12 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
 
                 ClearTable(Me._FALogsTableAdapter.SampleAttributeDataTable)
 
-                Save_Changes()
-                ' The button and checkbox are reset to match the now empty tables.
-                Me.btnBeginCollection.Checked = False
-                Me.chkVisited.CheckState = CheckState.Unchecked
-                MyBase.SetNewSavePoint()
+                If Save_Changes() Then
+                    ' The button and checkbox are reset to match the now empty tables.
+                    Me.btnBeginCollection.Checked = False
+                    Me.chkVisited.CheckState = CheckState.Unchecked
+                    MyBase.SetNewSavePoint()
+                End If
             End If
 
         Catch ex As Exception
