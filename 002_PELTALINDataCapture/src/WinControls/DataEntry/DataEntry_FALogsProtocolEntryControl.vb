@@ -298,7 +298,7 @@ Public Class DataEntry_FALogsProtocolEntryControl
 
             If saveOk Then
 
-                Dim cwdConstant As New FuelConstants.FuelConstants_CWD_Builder
+                Using cwdConstant As New FuelConstants.FuelConstants_CWD_Builder
                 cwdConstant.ShowDialog()
 
                 If cwdConstant.ChangesSaved Then
@@ -339,6 +339,8 @@ Public Class DataEntry_FALogsProtocolEntryControl
                     End If
 
                 End If
+
+                End Using
 
             End If
         Catch ex As Exception
@@ -526,7 +528,11 @@ Public Class DataEntry_FALogsProtocolEntryControl
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If Me._FALogsTableAdapter Is Nothing Then Return ' Mono validates the box of a tab never shown (never loaded) when its window closes
         If Not Me._FALogsSampleBindingSource.Current Is Nothing Then
-            CType(Me._FALogsSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.CheckState
+            If Me.chkVisited.CheckState = CheckState.Indeterminate Then
+                CType(Me._FALogsSampleBindingSource.Current, DataRowView).Item("Visited") = DBNull.Value
+            Else
+                CType(Me._FALogsSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.Checked
+            End If
         End If
         ShowErrors()
     End Sub
@@ -665,7 +671,7 @@ Public Class DataEntry_FALogsProtocolEntryControl
             ' value is overwritten.
             If Me._FALogsTableAdapter.SampleAttributeDataTable.Rows.Count = 1 Then
                 If Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                    If CType(Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"), Boolean) = False Then
+                    If IsDBNull(Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse CType(Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"), Boolean) = False Then
                         Me._FALogsTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                 End If
@@ -796,13 +802,14 @@ Public Class DataEntry_FALogsProtocolEntryControl
             If result = MsgBoxResult.Yes Then
                 Me.ClearTable(Me._FALogsTableAdapter.MethodAttributeDataTable)
                 Me.ClearTable(Me._FALogsTableAdapter.SampleAttributeDataTable)
-                Me.Save_Changes()
+                If Me.Save_Changes() Then
                 Me.btnBeginCollection.Checked = False
                 ' Raises CheckStateChanged, which sets the caption back to "No".
                 Me.chkVisited.CheckState = CheckState.Unchecked
                 ' The second savepoint follows the control resets, so those resets do not count as
                 ' pending changes.
                 Me.SetNewSavePoint()
+                End If
             End If
 
         Catch ex As Exception
