@@ -288,7 +288,11 @@ Partial Public Class DataEntry_FireBehaviorMetricProtocolEntryControl
         If Not Me._FBInfoMetricSampleBindingSource.Current Is Nothing Then
             ' The check state is written into the row before ShowErrors, so the column error
             ' reflects the value just entered.
-            CType(Me._FBInfoMetricSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.CheckState
+            If Me.chkVisited.CheckState = CheckState.Indeterminate Then
+                CType(Me._FBInfoMetricSampleBindingSource.Current, DataRowView).Item("Visited") = DBNull.Value
+            Else
+                CType(Me._FBInfoMetricSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.Checked
+            End If
         End If
         Me.ShowErrors()
 
@@ -360,7 +364,8 @@ Partial Public Class DataEntry_FireBehaviorMetricProtocolEntryControl
                 ' Visited = True, so saving collected data also records the visit.
                 If (_FBInfoMetricTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
                    AndAlso _FBInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
-                   AndAlso Not CType(_FBInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) _
+                   AndAlso (IsDBNull(_FBInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) _
+                   OrElse Not CType(_FBInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean)) _
                    ) Then
                     _FBInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
                 End If
@@ -505,10 +510,12 @@ Partial Public Class DataEntry_FireBehaviorMetricProtocolEntryControl
                 ' Both tables are cleared before saving, so the deletes go out in one save. Begin
                 ' Collection and the Visited box are then reset to match the empty tables.
                 ClearTable(_FBInfoMetricTableAdapter.SampleAttributeDataTable)
-                Save_Changes()
+                Dim Saved As Boolean = Save_Changes()
                 Me.btnBeginCollection.Checked = False
                 chkVisited.CheckState = CheckState.Unchecked
-                Me.SetNewSavePoint()
+                If Saved Then
+                    Me.SetNewSavePoint()
+                End If
             End If
 
         Catch ex As Exception
