@@ -234,7 +234,11 @@ Partial Public Class DataEntry_FireBehaviorProtocolEntryControl
     ''' </summary>
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If _FBInfoSampleBindingSource.Current IsNot Nothing Then
-            CType(_FBInfoSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            If chkVisited.CheckState = CheckState.Indeterminate Then
+                CType(_FBInfoSampleBindingSource.Current, DataRowView)("Visited") = DBNull.Value
+            Else
+                CType(_FBInfoSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.Checked
+            End If
         End If
         ShowErrors()
     End Sub
@@ -279,7 +283,8 @@ Partial Public Class DataEntry_FireBehaviorProtocolEntryControl
                 ' If the sample attribute has been checked visited, try to update the database
                 If _FBInfoTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _
                   _FBInfoTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso _
-                  CBool(_FBInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False Then
+                  (IsDBNull(_FBInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse _
+                  CBool(_FBInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False) Then
 
                     ' A single sample row that is still unvisited is saved as visited, because it
                     ' exists only once collection has begun.
@@ -406,12 +411,12 @@ Partial Public Class DataEntry_FireBehaviorProtocolEntryControl
                 ' deletion until Save_Changes pushes them to the database.
                 ClearTable(_FBInfoTableAdapter.MethodAttributeDataTable)
                 ClearTable(_FBInfoTableAdapter.SampleAttributeDataTable)
-                Save_Changes()
+                Dim saved As Boolean = Save_Changes()
                 ' The button and checkbox are reset by hand because an empty table leaves no
                 ' current row for the binding handlers to sync from.
                 btnBeginCollection.Checked = False
                 chkVisited.CheckState = CheckState.Unchecked
-                SetNewSavePoint()
+                If saved Then SetNewSavePoint()
 
             End If
 
