@@ -892,9 +892,8 @@ Public Class DataEntry_PhotoProtocolEntryControl
     ''' </summary>
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If _PhotoSampleBindingSource.Current IsNot Nothing Then
-            ' The CheckState enum value is stored: Unchecked is 0, Checked is 1 and Indeterminate
-            ' is 2.
-            CType(_PhotoSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.CheckState
+            ' Unchecked is stored as False, Checked as True and Indeterminate as DBNull.
+            CType(_PhotoSampleBindingSource.Current, DataRowView).Item("Visited") = If(Me.chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(Me.chkVisited.Checked))
         End If
         ' Errors are refreshed after the write so the icon reflects the value just stored.
         ShowErrors()
