@@ -235,7 +235,7 @@ Namespace WinControls.DataEntry
             If Not _PDInfoMetricSampleBindingSource.Current Is Nothing Then
                 ' The state is written to the row before ShowErrors so the error icon reflects the
                 ' value just entered.
-                DirectCast(_PDInfoMetricSampleBindingSource.Current, DataRowView).Item("Visited") = chkVisited.CheckState()
+                DirectCast(_PDInfoMetricSampleBindingSource.Current, DataRowView).Item("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
             End If
             ShowErrors()
         End Sub
@@ -293,7 +293,7 @@ Namespace WinControls.DataEntry
                 Dim utcdate As Date = DateTime.UtcNow
                 ' Saving with exactly one live sample row always stores Visited as True, so a
                 ' saved entry counts as a visited plot even if the box was left at No.
-                If _PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows.Count() = 1 AndAlso _PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(_PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                If _PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows.Count() = 1 AndAlso _PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(_PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                     _PDInfoMetricTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                 End If
                 ' All tables share one UTC timestamp for this save, and a new save point is set
@@ -413,10 +413,11 @@ Namespace WinControls.DataEntry
                     ' one pass; the toggle and checkbox are reset only after that.
                     ClearTable(_PDInfoMetricTableAdapter.MethodAttributeDataTable)
                     ClearTable(_PDInfoMetricTableAdapter.SampleAttributeDataTable)
-                    Save_Changes()
-                    btnBeginCollection.Checked = False
-                    chkVisited.CheckState = CheckState.Unchecked
-                    SetNewSavePoint()
+                    If Save_Changes() Then
+                        btnBeginCollection.Checked = False
+                        chkVisited.CheckState = CheckState.Unchecked
+                        SetNewSavePoint()
+                    End If
                 End If
             Catch expt As Exception
                 ExceptionHandling.LogExceptionInHandler(expt, False)
