@@ -221,7 +221,11 @@ Partial Public Class DataEntry_PlotDescriptionProtocolEntryControl
         If Not _PDInfoSampleBindingSource.Current Is Nothing Then
             ' The row is updated before ShowErrors so the column errors reflect the value just
             ' chosen.
-            DirectCast(_PDInfoSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.CheckState
+            If Me.chkVisited.CheckState = CheckState.Indeterminate Then
+                DirectCast(_PDInfoSampleBindingSource.Current, DataRowView)("Visited") = DBNull.Value
+            Else
+                DirectCast(_PDInfoSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.Checked
+            End If
         End If
         ShowErrors()
     End Sub
@@ -273,7 +277,7 @@ Partial Public Class DataEntry_PlotDescriptionProtocolEntryControl
                 ' When the only sample row is live, saving marks the plot as visited.
                 If _PDInfoTableAdapter.SampleAttributeDataTable.Rows.Count = 1 Then
                     If _PDInfoTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                        If Not CBool(_PDInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                        If IsDBNull(_PDInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_PDInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
                             _PDInfoTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                         End If
                     End If
@@ -392,13 +396,13 @@ Partial Public Class DataEntry_PlotDescriptionProtocolEntryControl
                 If MsgBox("Are you sure you want to delete all method and sample attributes associated with this protocol on this sample event? Click Yes to permanently delete the method and sample attributes or No to make no change.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Delete All Data?") = MsgBoxResult.Yes Then
                     ClearTable(_PDInfoTableAdapter.MethodAttributeDataTable)
                     ClearTable(_PDInfoTableAdapter.SampleAttributeDataTable)
-                    Save_Changes()
+                    Dim saved As Boolean = Save_Changes()
                     btnBeginCollection.Checked = False
                     chkVisited.CheckState = CheckState.Unchecked
 
                     ' The save point is taken after the button and checkbox are reset, so those
                     ' resets do not show as unsaved changes.
-                    MyBase.SetNewSavePoint()
+                    If saved Then MyBase.SetNewSavePoint()
                 End If
             Catch ex As Exception
                 LogExceptionInHandler(ex, False)
