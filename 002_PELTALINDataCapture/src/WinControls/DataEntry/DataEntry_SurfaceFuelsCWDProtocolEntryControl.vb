@@ -762,7 +762,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
                 ' A single live sample row with Visited false is switched to True, so saving
                 ' collected data also records the visit. Assigning the value marks the row
                 ' modified, so the change is part of the saved delta.
-                If CBool(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
+                If IsDBNull(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse CBool(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) = False Then
                     'If the audit changes disable it on data entry, then enabling it
                     'in data capture will changing all the data.
                     'Change the entry so the delta changes
