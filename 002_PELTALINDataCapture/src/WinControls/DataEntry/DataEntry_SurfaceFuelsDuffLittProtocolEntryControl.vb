@@ -330,6 +330,8 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
             End If
         Catch ex As Exception
             LogExceptionInHandler(ex, False)
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
         End Try
     End Sub
 
@@ -502,7 +504,7 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
 
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If _DuffLittSampleBindingSource.Current IsNot Nothing Then
-            CType(_DuffLittSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_DuffLittSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         ShowErrors()
     End Sub
@@ -609,7 +611,8 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
                     'ensure that if the visit notation has been made to the method, that the sampleattribute is 'Visited'= true
                     If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _
                         Not _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState = DataRowState.Deleted AndAlso _
-                        Not CType(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"), Boolean) Then
+                        (IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse _
+                        Not CType(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"), Boolean)) Then
 
                         _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
@@ -742,10 +745,11 @@ Public Class DataEntry_SurfaceFuelsDuffLittProtocolEntryControl
                 If MsgBox("Are you sure you want to delete all method and sample attributes associated with this protocol on this sample event? Click Yes to permanently delete the method and sample attributes or No to make no change.", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, "Delete All Data?") = MsgBoxResult.Yes Then
                     ClearTable(_DuffLittTableAdapter.MethodAttributeDataTable)
                     ClearTable(_DuffLittTableAdapter.SampleAttributeDataTable)
-                    Save_Changes()
-                    btnBeginCollection.Checked = False
-                    chkVisited.CheckState = CheckState.Unchecked
-                    SetNewSavePoint()
+                    If Save_Changes() Then
+                        btnBeginCollection.Checked = False
+                        chkVisited.CheckState = CheckState.Unchecked
+                        SetNewSavePoint()
+                    End If
                 End If
             Catch ex As Exception
                 LogExceptionInHandler(ex, False)
