@@ -452,7 +452,7 @@ Namespace WinControls.DataEntry
             If _SurfaceFuelsExpDuffLittSampleBindingSource.Current IsNot Nothing Then
                 ' The checkbox is not data bound. This is the point where its state is written
                 ' into the Visited column of the current sample row.
-                DirectCast(_SurfaceFuelsExpDuffLittSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.CheckState
+                DirectCast(_SurfaceFuelsExpDuffLittSampleBindingSource.Current, DataRowView)("Visited") = If(Me.chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(Me.chkVisited.Checked))
             End If
             ShowErrors()
         End Sub
@@ -572,7 +572,7 @@ Namespace WinControls.DataEntry
                 Dim saveTime As DateTime = DateTime.UtcNow
 
                 'If any data has been entered for this method for this sample event for this sample, set Visited to Yes.
-                If _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(_SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                If _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(_SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                     _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                 End If
 
