@@ -302,7 +302,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
 
             If Me.Save_Changes = True Then
 
-                Dim FuelConstants As New FuelConstants.FuelConstants_ExpDL_Builder
+                Using FuelConstants As New FuelConstants.FuelConstants_ExpDL_Builder
 
                 FuelConstants.ShowDialog()
 
@@ -341,6 +341,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
                     End If
 
                 End If
+                End Using
 
             End If
 
@@ -674,9 +675,8 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
                 ' current values can't be read.
                 If _SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState = DataRowState.Deleted = False Then
                     ' An unvisited sample row is marked visited on save. Saving implies the plot
-                    ' was visited. A DBNull Visited makes CBool throw; that is logged by the outer
-                    ' Catch and the function returns False.
-                    If CBool(Me._SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False Then
+                    ' was visited. A DBNull Visited is treated as not visited.
+                    If IsDBNull(Me._SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse CBool(Me._SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False Then
                         Me._SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                 End If
@@ -808,7 +808,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
                 ClearTable(_SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable)
 
                 'Save the changes (delete them).
-                Save_Changes()
+                If Not Save_Changes() Then Return
 
                 'end the data collection and reset the visited checkbox
                 Me.btnBeginCollection.Checked = False
