@@ -93,7 +93,8 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
                 ' visited.
                 If _FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso
                      _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso
-                    Not CType(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"), Boolean) Then
+                    (IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse
+                     Not CType(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"), Boolean)) Then
 
                     _FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                 End If
