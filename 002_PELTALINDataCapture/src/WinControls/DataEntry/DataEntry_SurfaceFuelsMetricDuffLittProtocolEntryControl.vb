@@ -298,7 +298,7 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
             If Save_Changes() Then
                 ' The dialog opens only after a successful save, because the reload below clears
                 ' the method rows and would drop any unsaved edits.
-                Dim c As New FuelConstants.FuelConstants_DL_Builder
+                Using c As New FuelConstants.FuelConstants_DL_Builder
                 c.ShowDialog()
 
                 ' if the batch of data was actually saved, reload the method attribute data
@@ -334,6 +334,7 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
                     End If
 
                 End If
+                End Using
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
@@ -495,7 +496,7 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
         If Me._DuffLittSampleBindingSource.Current IsNot Nothing Then
             ' The CheckState is written into the row before ShowErrors runs, so the Visited error
             ' is checked against the new value.
-            CType(Me._DuffLittSampleBindingSource.Current, DataRowView).Item("Visited") = chkVisited.CheckState
+            CType(Me._DuffLittSampleBindingSource.Current, DataRowView).Item("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         ShowErrors()
     End Sub
@@ -679,7 +680,8 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
             ' data for this visit marks the visit as made even if the box was left at No.
             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso
                      _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso
-                     CBool(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False Then
+                     (IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse
+                     CBool(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False) Then
                 _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
             End If
 
@@ -826,14 +828,14 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
                     ClearTable(_DuffLittTableAdapter.SampleAttributeDataTable)
 
                     'Commit the deletion
-                    Save_Changes()
+                    Dim deleteSaved As Boolean = Save_Changes()
                     ' These are reset after the save so the next entry begins a new collection and
                     ' creates a fresh sample row.
                     btnBeginCollection.Checked = False
                     chkVisited.CheckState = CheckState.Unchecked
 
                     'Set the save point to prevent prompting to save the delete
-                    SetNewSavePoint()
+                    If deleteSaved Then SetNewSavePoint()
                 End If
                 Cursor.Current = TempCursor
             Catch ex As Exception
