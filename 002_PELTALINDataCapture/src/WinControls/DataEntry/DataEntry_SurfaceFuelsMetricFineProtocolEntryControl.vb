@@ -691,7 +691,7 @@ Namespace WinControls.DataEntry
                     ' A save with exactly one live sample row marks that row as visited, whatever
                     ' the checkbox showed. Saved sample data is therefore always recorded as a
                     ' visit.
-                    If _FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                    If _FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                         _FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                     ' With no sample row, or only one marked for deletion, the checkbox is reset
@@ -814,15 +814,16 @@ Namespace WinControls.DataEntry
                 Cursor.Current = Cursors.WaitCursor
                 Me.tbrDetail.Focus()
                 ' The default button is No. Method rows are cleared before sample rows and the
-                ' deletions are saved. The toggle and the Visited box are then reset before a new
-                ' save point is taken.
+                ' deletions are saved. When the save succeeds, the toggle and the Visited box are
+                ' then reset before a new save point is taken.
                 If MsgBox("Are you sure you want to delete all method and sample attributes associated with this protocol on this sample event? Click Yes to permanently delete the method and sample attributes or No to make no change.", MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Delete All Data?") = MsgBoxResult.Yes Then
                     Me.ClearTable(_FineTableAdapter.MethodAttributeDataTable)
                     Me.ClearTable(_FineTableAdapter.SampleAttributeDataTable)
-                    Me.Save_Changes()
-                    btnBeginCollection.Checked = False
-                    Me.chkVisited.CheckState = CheckState.Unchecked
-                    SetNewSavePoint()
+                    If Me.Save_Changes() Then
+                        btnBeginCollection.Checked = False
+                        Me.chkVisited.CheckState = CheckState.Unchecked
+                        SetNewSavePoint()
+                    End If
                 End If
                 Cursor.Current = holdCursor
             Catch ex As Exception
