@@ -621,8 +621,9 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
         Handles mnbFuelConstantsFWD_Edit.Activate
         Try
             ' The dialog is modal, so this panel waits until the constants editor closes.
-            Dim frmFuelConstantEdit As New FuelConstants_FWD_Builder
-            frmFuelConstantEdit.ShowDialog()
+            Using frmFuelConstantEdit As New FuelConstants_FWD_Builder
+                frmFuelConstantEdit.ShowDialog()
+            End Using
 
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
@@ -632,8 +633,9 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
     Private Sub mnbFuelContstantsCWD_Edit_Activate(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles mnbFuelContstantsCWD_Edit.Activate
         Try
-            Dim frmFuelConstantEdit As New FuelConstants_CWD_Builder
-            frmFuelConstantEdit.ShowDialog()
+            Using frmFuelConstantEdit As New FuelConstants_CWD_Builder
+                frmFuelConstantEdit.ShowDialog()
+            End Using
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
         End Try
@@ -642,8 +644,9 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
     Private Sub mnbFuelConstantsDL_Edit_Activate(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles mnbFuelConstantsDL_Edit.Activate
         Try
-            Dim frmFuelConstantEdit As New FuelConstants_DL_Builder
-            frmFuelConstantEdit.ShowDialog()
+            Using frmFuelConstantEdit As New FuelConstants_DL_Builder
+                frmFuelConstantEdit.ShowDialog()
+            End Using
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
         End Try
@@ -856,19 +859,18 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
     End Sub
 
     ''' <summary>
-    ''' The CheckState value itself is assigned to all three current rows: Unchecked 0, Checked 1,
-    ''' Indeterminate 2. Indeterminate is therefore never written as DBNull here. A source with no
-    ''' current row is skipped.
+    ''' The checkbox value is assigned to all three current rows: Unchecked as False, Checked as
+    ''' True, Indeterminate as DBNull. A source with no current row is skipped.
     ''' </summary>
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If _FineSampleBindingSource.Current IsNot Nothing Then
-            CType(_FineSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_FineSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If _1000HrSampleBindingSource.Current IsNot Nothing Then
-            CType(_1000HrSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_1000HrSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If _DuffLittSampleBindingSource.Current IsNot Nothing Then
-            CType(_DuffLittSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_DuffLittSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
 
         ShowErrors()
@@ -1089,17 +1091,17 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
 
 
             ' Rule from the note above: a sample row that exists means the method was visited. A
-            ' single live row whose Visited is False is forced to True before the write. When a
+            ' single live row whose Visited is False or null is forced to True before the write. When a
             ' table holds two or more rows, nothing is forced.
-            If Me._FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(Me._FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) Then
+            If Me._FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(Me._FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse Not CBool(Me._FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"))) Then
                 Me._FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
 
-            If Me._1000HrTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) Then
+            If Me._1000HrTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse Not CBool(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"))) Then
                 Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
 
-            If Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso Not CBool(Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) Then
+            If Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse Not CBool(Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"))) Then
                 Me._DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
 
@@ -1265,15 +1267,17 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
 
                 ' At this point the rows only carry Deleted marks; this save is what writes the
                 ' deletion.
-                Save_Changes()
+                Dim saved As Boolean = Save_Changes()
 
                 ' Unchecking lets the next edit begin collection again.
                 btnBeginCollection.Checked = False
                 ' The checkbox is shown as not visited, matching the cleared tables.
                 chkVisited.CheckState = CheckState.Unchecked
 
-                ' The save point is taken after the resets, whether or not Save_Changes succeeded.
-                Me.SetNewSavePoint()
+                ' The save point is taken after the resets, only when Save_Changes succeeded.
+                If saved Then
+                    Me.SetNewSavePoint()
+                End If
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
