@@ -975,19 +975,19 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
     End Sub
 
     ''' <summary>
-    ''' Writes the CheckState value itself into Visited on every sample row that exists: Unchecked
-    ''' 0, Checked 1, Indeterminate 2. e.Cancel is never set, so focus always moves on. The errors
+    ''' Writes the CheckState value into Visited on every sample row that exists: Unchecked
+    ''' 0, Checked 1, Indeterminate DBNull. e.Cancel is never set, so focus always moves on. The errors
     ''' are then re-shown.
     ''' </summary>
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If _FineSampleBindingSource.Current IsNot Nothing Then
-            CType(_FineSampleBindingSource.Current, DataRowView).Item("Visited") = chkVisited.CheckState
+            CType(_FineSampleBindingSource.Current, DataRowView).Item("Visited") = IIf(chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, chkVisited.CheckState)
         End If
         If _1000HrSampleBindingSource.Current IsNot Nothing Then
-            CType(_1000HrSampleBindingSource.Current, DataRowView).Item("Visited") = chkVisited.CheckState
+            CType(_1000HrSampleBindingSource.Current, DataRowView).Item("Visited") = IIf(chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, chkVisited.CheckState)
         End If
         If _DuffLittSampleBindingSource.Current IsNot Nothing Then
-            CType(_DuffLittSampleBindingSource.Current, DataRowView).Item("Visited") = chkVisited.CheckState
+            CType(_DuffLittSampleBindingSource.Current, DataRowView).Item("Visited") = IIf(chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, chkVisited.CheckState)
         End If
 
         ShowErrors()
@@ -1146,14 +1146,14 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
     End Property
 
     ''' <summary>
-    ''' Removes the current row from each of the three method grids, not only the grid on the
-    ''' visible tab. Each panel's first child is taken to be its method control. A grid with no
+    ''' Removes the current row from the method grid on the visible tab only. Each panel's first
+    ''' child is taken to be its method control. A grid with no
     ''' current row is skipped.
     ''' </summary>
     Public Overrides Function Delete_Records() As Boolean
         Try
             Dim FineControl As Control = pnlFine.Controls(0)
-            If TypeOf (FineControl) Is DataEntryControl Then
+            If TypeOf (FineControl) Is DataEntryControl AndAlso tabCtrlSurfaceFuelsMetric.SelectedTab.Name = FWD.Name Then
                 If CType(FineControl, DataEntryControl).MethodAttributeDataGridView IsNot Nothing _
                     AndAlso CType(FineControl, DataEntryControl).MethodAttributeDataGridView.CurrentRow IsNot Nothing Then
                     CType(FineControl, DataEntryControl).MethodAttributeDataGridView.Rows.Remove(CType(FineControl, DataEntryControl).MethodAttributeDataGridView.CurrentRow)
@@ -1161,7 +1161,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
             End If
 
             Dim CWDControl As Control = pnl1000Hr.Controls(0)
-            If TypeOf (CWDControl) Is DataEntryControl Then
+            If TypeOf (CWDControl) Is DataEntryControl AndAlso tabCtrlSurfaceFuelsMetric.SelectedTab.Name = CWD.Name Then
                 If CType(CWDControl, DataEntryControl).MethodAttributeDataGridView IsNot Nothing _
                     AndAlso CType(CWDControl, DataEntryControl).MethodAttributeDataGridView.CurrentRow IsNot Nothing Then
                     CType(CWDControl, DataEntryControl).MethodAttributeDataGridView.Rows.Remove(CType(CWDControl, DataEntryControl).MethodAttributeDataGridView.CurrentRow)
@@ -1169,7 +1169,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
             End If
 
             Dim DLControl As Control = pnlDuffLitt.Controls(0)
-            If TypeOf (DLControl) Is DataEntryControl Then
+            If TypeOf (DLControl) Is DataEntryControl AndAlso tabCtrlSurfaceFuelsMetric.SelectedTab.Name = DuffLitt.Name Then
                 If CType(DLControl, DataEntryControl).MethodAttributeDataGridView IsNot Nothing _
                     AndAlso CType(DLControl, DataEntryControl).MethodAttributeDataGridView.CurrentRow IsNot Nothing Then
                     CType(DLControl, DataEntryControl).MethodAttributeDataGridView.Rows.Remove(CType(DLControl, DataEntryControl).MethodAttributeDataGridView.CurrentRow)
@@ -1210,10 +1210,10 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                 AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
 
                 ' Only a single-row sample table is forced to Visited = True. Rows(0) is taken as
-                ' the sample record. A DBNull Visited makes the Boolean cast throw, and the outer
-                ' handler then logs it and Save_Changes returns False.
+                ' the sample record. A DBNull Visited is also set to True.
                 If _FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
-                    AndAlso CType(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) = False Then
+                    AndAlso (IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) _
+                    OrElse CType(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) = False) Then
                     _FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
                 End If
             End If
@@ -1222,7 +1222,8 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                 AndAlso _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
 
                 If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
-                    AndAlso CType(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) = False Then
+                    AndAlso (IsDBNull(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) _
+                    OrElse CType(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) = False) Then
                     _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
                 End If
             End If
@@ -1231,7 +1232,8 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                 AndAlso _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
 
                 If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
-                    AndAlso CType(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) = False Then
+                    AndAlso (IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) _
+                    OrElse CType(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"), Boolean) = False) Then
                     _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
                 End If
             End If
@@ -1239,23 +1241,25 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
             ' Checking for MethodAttributeRecords to protect client pocket pc users from deleting attributes entered in the field when 0 trans sampled
             If _FineTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                 AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                ' This only warns; the save still goes on. The cast to Integer throws when NumTran
-                ' is DBNull, which ends the save through the outer handler.
-                If CType(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran"), Integer) = 0 AndAlso _FineTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                ' This only warns; the save still goes on. A DBNull NumTran gives no warning.
+                If Not IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran")) _
+                    AndAlso CType(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran"), Integer) = 0 AndAlso _FineTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but Surface Fuels - Fine Num. Tran. = 0")
                 End If
             End If
 
             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                 AndAlso _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                If CType(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran"), Integer) = 0 AndAlso _1000HrTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                If Not IsDBNull(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran")) _
+                    AndAlso CType(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran"), Integer) = 0 AndAlso _1000HrTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but Surface Fuels - CWD Num. Tran. = 0")
                 End If
             End If
 
             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                 AndAlso _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                If CType(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran"), Integer) = 0 AndAlso _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
+                If Not IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran")) _
+                    AndAlso CType(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("NumTran"), Integer) = 0 AndAlso _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but Surface Fuels - Duff/Litt Num. Tran. = 0")
                 End If
             End If
@@ -1494,11 +1498,12 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                 ClearTable(_FineTableAdapter.MethodAttributeDataTable)
                 ClearTable(_FineTableAdapter.SampleAttributeDataTable)
                 ' Save changes so record can't be re-populated by its own code
-                Save_Changes()
-                ' Cleared after the save so the next edit or import starts collection again.
-                btnBeginCollection.Checked = False
-                Me.chkVisited.CheckState = CheckState.Unchecked
-                SetNewSavePoint()
+                If Save_Changes() Then
+                    ' Cleared after the save so the next edit or import starts collection again.
+                    btnBeginCollection.Checked = False
+                    Me.chkVisited.CheckState = CheckState.Unchecked
+                    SetNewSavePoint()
+                End If
             End If
 
         Catch ex As Exception
