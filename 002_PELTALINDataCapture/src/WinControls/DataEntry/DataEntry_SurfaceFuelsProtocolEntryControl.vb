@@ -416,6 +416,7 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
 
             Dim CustomFormBuilder As New FuelConstants.FuelConstants_FWD_Builder()
             CustomFormBuilder.ShowDialog()
+            CustomFormBuilder.Dispose()
 
         Catch ex As Exception
             LogExceptionInHandler(ex, False)
@@ -426,6 +427,7 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
         Try
             Dim CustomFormBuilder As New FuelConstants.FuelConstants_CWD_Builder()
             CustomFormBuilder.ShowDialog()
+            CustomFormBuilder.Dispose()
 
         Catch ex As Exception
             LogExceptionInHandler(ex, False)
@@ -437,6 +439,7 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
 
             Dim CustomFormBuilder As New FuelConstants.FuelConstants_DL_Builder()
             CustomFormBuilder.ShowDialog()
+            CustomFormBuilder.Dispose()
 
         Catch ex As Exception
             LogExceptionInHandler(ex, False)
@@ -567,16 +570,19 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
 
         Try
 
+            ErrorProvider.SetError(chkVisited, "")
             With _FineTableAdapter.SampleAttributeDataTable
 
-                ' All three loops set the error on the same checkbox, and an empty error text
-                ' clears it. As a result, only the last row visited across the three tables
-                ' decides what error the checkbox shows.
+                ' All three loops set the error on the same checkbox. It is cleared once above and
+                ' only a non-empty error text is set, so an error on any row across the three
+                ' tables stays shown.
                 For Each bindrow As DataRowView In Me._FineSampleBindingSource
                     For Each col As DataColumn In bindrow.Row.Table.Columns
                         Select Case col.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(chkVisited, bindrow.Row.GetColumnError(col))
+                                If bindrow.Row.GetColumnError(col) <> "" Then
+                                    ErrorProvider.SetError(chkVisited, bindrow.Row.GetColumnError(col))
+                                End If
                         End Select
 
                     Next
@@ -588,7 +594,9 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
                     For Each col As DataColumn In bindrow.Row.Table.Columns
                         Select Case col.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(chkVisited, bindrow.Row.GetColumnError(col))
+                                If bindrow.Row.GetColumnError(col) <> "" Then
+                                    ErrorProvider.SetError(chkVisited, bindrow.Row.GetColumnError(col))
+                                End If
                         End Select
 
                     Next
@@ -600,7 +608,9 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
                     For Each col As DataColumn In bindrow.Row.Table.Columns
                         Select Case col.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(chkVisited, bindrow.Row.GetColumnError(col))
+                                If bindrow.Row.GetColumnError(col) <> "" Then
+                                    ErrorProvider.SetError(chkVisited, bindrow.Row.GetColumnError(col))
+                                End If
                         End Select
 
                     Next
@@ -668,17 +678,17 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
 
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If Me._FineSampleBindingSource.Current IsNot Nothing Then
-            ' CheckState is written as its enum value: Unchecked is 0, Checked is 1 and
-            ' Indeterminate is 2. Each of the three current sample rows receives the same value.
-            DirectCast(Me._FineSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            ' Checked and Unchecked are written as True and False, and Indeterminate is written as
+            ' DBNull. Each of the three current sample rows receives the same value.
+            DirectCast(Me._FineSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, CObj(chkVisited.Checked))
         End If
 
         If Me._1000HrSampleBindingSource.Current IsNot Nothing Then
-            DirectCast(Me._1000HrSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            DirectCast(Me._1000HrSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, CObj(chkVisited.Checked))
         End If
 
         If Me._DuffLittSampleBindingSource.Current IsNot Nothing Then
-            DirectCast(Me._DuffLittSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            DirectCast(Me._DuffLittSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, CObj(chkVisited.Checked))
         End If
 
         ' Errors are refreshed right after the write, so the checkbox shows any column error the
@@ -908,15 +918,15 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
             ' not deleted. The RowState test is required because ClearTable leaves loaded rows
             ' marked Deleted, and the Item value of a deleted row cannot be read or written.
             If _FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> System.Data.DataRowState.Deleted AndAlso
-              Not CBool(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) Then
+              (IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse Not CBool(_FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"))) Then
                 _FineTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> System.Data.DataRowState.Deleted AndAlso
-                          Not CBool(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) Then
+                          (IsDBNull(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse Not CBool(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"))) Then
                 _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> System.Data.DataRowState.Deleted AndAlso
-                          Not CBool(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) Then
+                          (IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited")) OrElse Not CBool(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited"))) Then
                 _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
             End If
 
@@ -1076,11 +1086,13 @@ Public Class DataEntry_SurfaceFuelsProtocolEntryControl
 
                 ' The save runs while the tables hold only deleted rows, so it also unchecks
                 ' chkVisited. The toggle and checkbox are then reset, and a new save point is
-                ' taken after those changes.
-                Me.Save_Changes()
+                ' taken after those changes when the save succeeded.
+                Dim saved As Boolean = Me.Save_Changes()
                 btnBeginCollection.Checked = False
                 Me.chkVisited.CheckState = CheckState.Unchecked
-                SetNewSavePoint()
+                If saved Then
+                    SetNewSavePoint()
+                End If
 
 
             End If
