@@ -625,7 +625,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
         Handles mnbFuelConstantsFWD_Edit.Activate
         Try
             If Save_Changes() Then
-                Dim objFuelConstants As New PELTALIN.DataCapture.FuelConstants.FuelConstants_FWD_Builder
+                Using objFuelConstants As New PELTALIN.DataCapture.FuelConstants.FuelConstants_FWD_Builder
                 objFuelConstants.ShowDialog()
                 If objFuelConstants.ChangesSaved Then
 
@@ -665,6 +665,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                     End If
 
                 End If
+                End Using
             End If
 
         Catch ex As Exception
@@ -680,7 +681,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
         Handles mnbFuelContstantsCWD_Edit.Activate
         Try
             If Save_Changes() Then
-                Dim objFuelConstants As New PELTALIN.DataCapture.FuelConstants.FuelConstants_CWD_Builder
+                Using objFuelConstants As New PELTALIN.DataCapture.FuelConstants.FuelConstants_CWD_Builder
                 objFuelConstants.ShowDialog()
                 If objFuelConstants.ChangesSaved Then
                     _1000HrTableAdapter.MethodAttributeDataTable.Rows.Clear()
@@ -711,6 +712,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                         End Try
                     End If
                 End If
+                End Using
             End If
 
         Catch ex As Exception
@@ -726,7 +728,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
         Handles mnbFuelConstantsDL_Edit.Activate
         Try
             If Save_Changes() Then
-                Dim objFuelConstants As New PELTALIN.DataCapture.FuelConstants.FuelConstants_DL_Builder
+                Using objFuelConstants As New PELTALIN.DataCapture.FuelConstants.FuelConstants_DL_Builder
                 objFuelConstants.ShowDialog()
                 If objFuelConstants.ChangesSaved Then
                     _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Clear()
@@ -757,6 +759,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                         End Try
                     End If
                 End If
+                End Using
             End If
 
         Catch ex As Exception
@@ -1062,13 +1065,13 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
         Handles chkVisited.Validating
         If _FineSampleBindingSource.Current IsNot Nothing Then
 
-            CType(_FineSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_FineSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If _1000HrSampleBindingSource.Current IsNot Nothing Then
-            CType(_1000HrSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_1000HrSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If _DuffLittSampleBindingSource.Current IsNot Nothing Then
-            CType(_DuffLittSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_DuffLittSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
 
         ShowErrors()
@@ -1243,7 +1246,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
     End Property
 
     ''' <summary>
-    ''' Removes the current row from each of the three grids in one call, whatever tab is showing.
+    ''' Removes the current row from the grid on the tab that is showing.
     ''' Each panel's first child is expected to be the DataEntryControl added at load.
     ''' </summary>
     Public Overrides Function Delete_Records() As Boolean
@@ -1251,7 +1254,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
 
 
             'If record is in a parent table.
-            If TypeOf pnlFine.Controls(0) Is PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl AndAlso
+            If tabCtrlSurfaceFuels.SelectedTab.Name = FWD.Name AndAlso TypeOf pnlFine.Controls(0) Is PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl AndAlso
                 DirectCast(pnlFine.Controls(0), PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView _
                 IsNot Nothing AndAlso
                 CType(pnlFine.Controls(0), PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView. _
@@ -1263,7 +1266,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
             End If
 
             'If record is in a parent table.
-            If TypeOf pnl1000Hr.Controls(0) Is PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl AndAlso
+            If tabCtrlSurfaceFuels.SelectedTab.Name = CWD.Name AndAlso TypeOf pnl1000Hr.Controls(0) Is PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl AndAlso
                 DirectCast(pnl1000Hr.Controls(0), PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView IsNot Nothing AndAlso
                 CType(pnl1000Hr.Controls(0), PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView. _
                 CurrentRow IsNot Nothing Then
@@ -1274,7 +1277,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
             End If
 
             'If record is in a parent table.
-            If TypeOf pnlDuffLitt.Controls(0) Is PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl AndAlso
+            If tabCtrlSurfaceFuels.SelectedTab.Name = DuffLitt.Name AndAlso TypeOf pnlDuffLitt.Controls(0) Is PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl AndAlso
                 DirectCast(pnlDuffLitt.Controls(0), PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView IsNot Nothing AndAlso
                 CType(pnlDuffLitt.Controls(0), PELTALIN.ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView. _
                 CurrentRow IsNot Nothing Then
@@ -1315,21 +1318,21 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
             If _FineTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                    AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
                    AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
-                   AndAlso Not CBool(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                   AndAlso (IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                 _FineTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
             End If
             'See if a visited record exists
             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                    AndAlso _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
                    AndAlso _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
-                   AndAlso Not CBool(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                   AndAlso (IsDBNull(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                 _1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
             End If
             'See if a visited record exists
             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                    AndAlso _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted _
                    AndAlso _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count = 1 _
-                   AndAlso Not CBool(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                   AndAlso (IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                 _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
             End If
 
@@ -1595,7 +1598,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
                 ClearTable(_FineTableAdapter.SampleAttributeDataTable)
 
 
-                Save_Changes()
+                If Not Save_Changes() Then Exit Sub
 
 
                 'Uncheck the Begin Collection button
