@@ -255,7 +255,7 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
             If Save_Changes() Then
 
                 ' pop up window 
-                Dim _FormFuelConstants As New FuelConstants.FuelConstants_Veg_Builder()
+                Using _FormFuelConstants As New FuelConstants.FuelConstants_Veg_Builder()
 
                 _FormFuelConstants.ShowDialog()
 
@@ -292,6 +292,7 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
                     End If
 
                 End If
+                End Using
             End If
 
         Catch ex As Exception
@@ -455,7 +456,11 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
         If Me._SurfaceFuelsVegetationSampleBindingSource.Current IsNot Nothing Then
             ' The check box state is written straight into the current row; ShowErrors then
             ' refreshes the error marks.
-            DirectCast(Me._SurfaceFuelsVegetationSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.CheckState
+            If Me.chkVisited.CheckState = CheckState.Indeterminate Then
+                DirectCast(Me._SurfaceFuelsVegetationSampleBindingSource.Current, DataRowView).Item("Visited") = DBNull.Value
+            Else
+                DirectCast(Me._SurfaceFuelsVegetationSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.Checked
+            End If
         End If
 
         ShowErrors()
@@ -585,7 +590,7 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
                 If _SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
                     ' When exactly one live sample row exists, a save stores Visited as True even
                     ' if the box showed No.
-                    If Not CBool(_SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                    If IsDBNull(_SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
                         _SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                 End If
@@ -709,14 +714,15 @@ Partial Public Class DataEntry_SurfaceFuelsVegetationProtocolEntryControl
                       MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Delete All Data?") = MsgBoxResult.Yes Then
 
                 ' Both tables are cleared and saved in one step; the begin button and the Visited
-                ' box are reset afterwards to match the empty tables.
+                ' box are reset afterwards, once the save succeeds, to match the empty tables.
                 ClearTable(Me._SurfaceFuelsVegetationTableAdapter.MethodAttributeDataTable)
                 ClearTable(Me._SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable)
 
-                Save_Changes()
-                btnBeginCollection.Checked = False
-                chkVisited.CheckState = CheckState.Unchecked
-                SetNewSavePoint()
+                If Save_Changes() Then
+                    btnBeginCollection.Checked = False
+                    chkVisited.CheckState = CheckState.Unchecked
+                    SetNewSavePoint()
+                End If
             End If
         Catch ex As Exception
             LogExceptionInHandler(ex, False)
