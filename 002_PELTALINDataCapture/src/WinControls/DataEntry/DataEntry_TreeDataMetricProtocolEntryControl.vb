@@ -572,17 +572,20 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
 
     ''' <summary>
     ''' All three tables report their Visited error onto the same chkVisited, so each SetError
-    ''' overwrites the last. Loops run Height, then Individual, then Diameter. The last Diameter
-    ''' row's error therefore wins, and an empty error there clears any error set earlier.
+    ''' overwrites the last. Loops run Height, then Individual, then Diameter. The error is cleared
+    ''' first and only non-empty errors are set, so the last row that has an error wins.
     ''' </summary>
     Private Sub ShowErrors()
         Try
+            Me.ErrorProvider.SetError(Me.chkVisited, "")
             With Me._HeightTableAdapter.SampleAttributeDataTable
                 For Each rowView As DataRowView In Me._HeightSampleBindingSource
                     For Each column As DataColumn In rowView.Row.Table.Columns
                         Select Case (column.ColumnName)
                             Case "Visited"
-                                Me.ErrorProvider.SetError(Me.chkVisited, rowView.Row.GetColumnError(column))
+                                If rowView.Row.GetColumnError(column) <> "" Then
+                                    Me.ErrorProvider.SetError(Me.chkVisited, rowView.Row.GetColumnError(column))
+                                End If
                         End Select
                     Next
                 Next
@@ -593,7 +596,9 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
                     For Each column As DataColumn In rowView.Row.Table.Columns
                         Select Case (column.ColumnName)
                             Case "Visited"
-                                Me.ErrorProvider.SetError(Me.chkVisited, rowView.Row.GetColumnError(column))
+                                If rowView.Row.GetColumnError(column) <> "" Then
+                                    Me.ErrorProvider.SetError(Me.chkVisited, rowView.Row.GetColumnError(column))
+                                End If
                         End Select
                     Next
                 Next
@@ -604,7 +609,9 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
                     For Each column As DataColumn In rowView.Row.Table.Columns
                         Select Case (column.ColumnName)
                             Case "Visited"
-                                Me.ErrorProvider.SetError(Me.chkVisited, rowView.Row.GetColumnError(column))
+                                If rowView.Row.GetColumnError(column) <> "" Then
+                                    Me.ErrorProvider.SetError(Me.chkVisited, rowView.Row.GetColumnError(column))
+                                End If
                         End Select
                     Next
                 Next
@@ -715,8 +722,8 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
 
     ''' <summary>
     ''' Removes the current row from each of the three method grids that has one, not just from the
-    ''' grid the user is in. An empty panel makes Controls(0) throw, and the catch logs it. There is
-    ''' no Return, so the result is always False.
+    ''' grid the user is in. An empty panel makes Controls(0) throw, and the catch logs it. It
+    ''' returns True when all three grids were handled.
     ''' </summary>
     Public Overrides Function Delete_Records() As Boolean
         Try
@@ -731,6 +738,7 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
             If TypeOf Me.pnlHeight.Controls(0) Is DataEntryControl AndAlso CType(Me.pnlHeight.Controls(0), DataEntryControl).MethodAttributeDataGridView IsNot Nothing AndAlso CType(Me.pnlHeight.Controls(0), DataEntryControl).MethodAttributeDataGridView.CurrentRow IsNot Nothing Then
                 CType(Me.pnlHeight.Controls(0), DataEntryControl).MethodAttributeDataGridView.Rows.Remove(CType(Me.pnlHeight.Controls(0), DataEntryControl).MethodAttributeDataGridView.CurrentRow)
             End If
+            Return True
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
@@ -760,21 +768,20 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
                 If Me._IndividualTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._IndividualTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
                     ' Visited is forced to True only when the table holds exactly one row that is
                     ' not deleted. Tables with several rows keep their values. A DBNull Visited
-                    ' makes CBool throw; the catch logs it and the function returns False without
-                    ' saving.
-                    If Not CBool(Me._IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                    ' is also set to True.
+                    If IsDBNull(Me._IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(Me._IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
                         Me._IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                 End If
 
                 If Me._DiameterTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._DiameterTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                    If Not CBool(Me._DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                    If IsDBNull(Me._DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(Me._DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
                         Me._DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                 End If
 
                 If Me._HeightTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso Me._HeightTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                    If Not CBool(Me._HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+                    If IsDBNull(Me._HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(Me._HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
                         Me._HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
                     End If
                 End If
@@ -911,7 +918,7 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
     ''' <summary>
     ''' Deletes every method and sample attribute row for this visit, then saves. With all sample
     ''' rows deleted, Save_Changes skips the Visited default and clears chkVisited. The toggle is
-    ''' unchecked and a save point is set whatever Save_Changes returns.
+    ''' unchecked and a save point is set only when Save_Changes succeeds.
     ''' </summary>
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         Try
@@ -940,15 +947,16 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
                 Call ClearTable(_IndividualTableAdapter.SampleAttributeDataTable)
 
                 'SAVE---------------------------------------------------------------------------
-                Call Save_Changes()
+                If Save_Changes() Then
 
-                Me.btnBeginCollection.Checked = False
+                    Me.btnBeginCollection.Checked = False
 
-                '--Set Visited Check Box
-                chkVisited.CheckState = CheckState.Unchecked
+                    '--Set Visited Check Box
+                    chkVisited.CheckState = CheckState.Unchecked
 
-                'Set a New Save Point in the data form
-                Call SetNewSavePoint()
+                    'Set a New Save Point in the data form
+                    Call SetNewSavePoint()
+                End If
             End If
             Cursor.Current = mouseCursor
         Catch ex As Exception
