@@ -526,18 +526,19 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
     ''' row가 Modify되었을때 row에 Errors가 있는지 반영한다.
     ''' </summary>
     Private Sub ShowErrors()
-        ' Every loop writes the Visited error to the same chkVisited, so the last row read wins,
-        ' and the diameter table is read last. For example, a height row with an error followed by
-        ' a diameter row without one leaves no mark shown.
+        ' The mark on chkVisited is cleared first, and each loop sets it only for a row that has a
+        ' Visited error, so a row without one never hides an error found in another table.
         Try
             Dim table As Data.DataTable
+
+            Me.ErrorProvider.SetError(chkVisited, "")
 
             table = _HeightTableAdapter.SampleAttributeDataTable
             For Each rowView As System.Data.DataRowView In _HeightSampleBindingSource
                 For Each column As Data.DataColumn In rowView.Row.Table.Columns
                     Select Case column.ColumnName
                         Case "Visited"
-                            Me.ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(column))
+                            If rowView.Row.GetColumnError(column) <> "" Then Me.ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(column))
                     End Select
                 Next
             Next
@@ -548,7 +549,7 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
                 For Each column As Data.DataColumn In rowView.Row.Table.Columns
                     Select Case column.ColumnName
                         Case "Visited"
-                            Me.ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(column))
+                            If rowView.Row.GetColumnError(column) <> "" Then Me.ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(column))
                     End Select
                 Next
             Next
@@ -559,7 +560,7 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
                 For Each column As Data.DataColumn In rowView.Row.Table.Columns
                     Select Case column.ColumnName
                         Case "Visited"
-                            Me.ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(column))
+                            If rowView.Row.GetColumnError(column) <> "" Then Me.ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(column))
                     End Select
                 Next
             Next
@@ -573,11 +574,11 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
 
 #Region "Visited CheckBox"
     ''' <summary>
-    ''' This handler is wired to CheckedChanged, which fires only when Checked flips. Checked is
-    ''' True for both Checked and Indeterminate, so a move between those two states does not run
-    ''' this handler and the caption keeps its old text.
+    ''' This handler is wired to CheckStateChanged, which fires on every change of CheckState,
+    ''' including a move between Checked and Indeterminate, so the caption always follows the
+    ''' state.
     ''' </summary>
-    Private Sub chkVisited_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkVisited.CheckedChanged
+    Private Sub chkVisited_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkVisited.CheckStateChanged
         Try
             Select Case chkVisited.CheckState
                 Case Windows.Forms.CheckState.Checked
@@ -714,9 +715,9 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
             ' warning does not stop the save.
             If _IndividualTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso
                _IndividualTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso
-               Not CBool(_IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then
+               (IsDBNull(_IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then
                 _IndividualTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
-                If CType(_IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("MacroplotSize"), Single) = 0 And
+                If Not IsDBNull(_IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("MacroplotSize")) AndAlso CType(_IndividualTableAdapter.SampleAttributeDataTable.Rows(0)("MacroplotSize"), Single) = 0 And
                    _IndividualTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but MacroplotSize = 0")
                 End If
@@ -724,12 +725,12 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
 
             If _DiameterTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso
                _DiameterTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso
-               Not CBool(_DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then _
+               (IsDBNull(_DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_DiameterTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then _
                _DiameterTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
 
             If _HeightTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso
                _HeightTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso
-               Not CBool(_HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) Then _
+               (IsDBNull(_HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse Not CBool(_HeightTableAdapter.SampleAttributeDataTable.Rows(0)("Visited"))) Then _
                _HeightTableAdapter.SampleAttributeDataTable.Rows(0).Item("Visited") = True
 
             ' When every table is empty or holds only one deleted row, the Visited box is cleared.
@@ -871,15 +872,15 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
                 ClearTable(_DiameterTableAdapter.MethodAttributeDataTable)
                 ClearTable(_DiameterTableAdapter.SampleAttributeDataTable)
 
-                Save_Changes()
+                Dim saved As Boolean = Save_Changes()
 
                 ' Clearing the flag lets the next entry seed blank rows again.
                 Me.btnBeginCollection.Checked = False
                 chkVisited.CheckState = CheckState.Unchecked
 
                 ' The save point is reset after the flag and the Visited box change. This happens
-                ' whether or not Save_Changes returned True.
-                MyBase.SetNewSavePoint()
+                ' only when Save_Changes returned True.
+                If saved Then MyBase.SetNewSavePoint()
 
             End If
         Catch ex As Exception
