@@ -34,6 +34,18 @@ Partial Public Class Macroplot_Builder
             ' form.
             ShowErrors()
 
+            ' A numeric box whose text does not parse holds DBNull in the row, so the text is
+            ' checked here before anything is written.
+            If Not NumericTextIsValid(txtElevation) OrElse Not NumericTextIsValid(txtAzimuth) _
+            OrElse Not NumericTextIsValid(txtAspect) OrElse Not NumericTextIsValid(txtSlopeHill) _
+            OrElse Not NumericTextIsValid(txtSlopeTransect) OrElse Not NumericTextIsValid(txtUTMX) _
+            OrElse Not NumericTextIsValid(txtUTMY) OrElse Not NumericTextIsValid(txtPrecision) _
+            OrElse Not NumericTextIsValid(txtPDOP) OrElse Not NumericTextIsValid(txtDD_Long) _
+            OrElse Not NumericTextIsValid(txtDD_Lat) Then
+                MsgBox("A numeric field contains a value that is not a number.", , "MacroPlot")
+                Return False
+            End If
+
             ' Row errors block the save even when nothing has changed, because this check comes
             ' before HasChanges.
             If _MacroPlotRow.HasErrors Then
@@ -139,6 +151,15 @@ Partial Public Class Macroplot_Builder
             Return False
         End If
         Return result
+    End Function
+
+    ''' <summary>
+    ''' True when the box is empty or its text parses as a Double, the same rule the Validated
+    ''' handlers use.
+    ''' </summary>
+    Private Function NumericTextIsValid(ByVal box As System.Windows.Forms.TextBox) As Boolean
+        Dim value As Double
+        Return String.IsNullOrEmpty(box.Text) OrElse Double.TryParse(box.Text, value)
     End Function
 
     ''' <summary>
