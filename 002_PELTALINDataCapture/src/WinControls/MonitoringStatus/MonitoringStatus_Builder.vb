@@ -11,7 +11,7 @@ Namespace WinControls.MonitoringStatus
         Public ReadOnly Property MonitoringStatusRow() As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow
             Get
                 ' Callers get Nothing once the row has been deleted or detached from its table.
-                If Not _MonitoringStatusRow.RowState = DataRowState.Deleted AndAlso Not _MonitoringStatusRow.RowState = DataRowState.Detached Then
+                If _MonitoringStatusRow IsNot Nothing AndAlso Not _MonitoringStatusRow.RowState = DataRowState.Deleted AndAlso Not _MonitoringStatusRow.RowState = DataRowState.Detached Then
                     Return _MonitoringStatusRow
                 Else
                     Return Nothing
