@@ -466,7 +466,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
 
                     Dim row_CurrentItem As DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow = CType(Me.lstvMonitoringStatus.SelectedItems(0).Tag, DataAccessModule.PELTALINDataAccess.PELTALINDataSet.MonitoringStatusRow)
 
-                    If Me._ProjectUnitRow.ProjectUnit_Name.Length > 0 Then
+                    If row_CurrentItem(My.Application.CurrentPELTALINDataInstance.DataSet.MonitoringStatus.MonitoringStatus_NameColumn).ToString.Length > 0 Then
                         str_ConfirmDeletion = "Are you sure you would like to delete the monitoring status '" & row_CurrentItem.MonitoringStatus_Name & "'?"
                     Else
                         str_ConfirmDeletion = "Are you sure you would like to delete this monitoring status?"
@@ -815,9 +815,10 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
             Dim rej_CandidatePlot As DataCapture.WinControls.CandidatePlotReject.CandidatePlot_Reject
             rej_CandidatePlot = New DataCapture.WinControls.CandidatePlotReject.CandidatePlot_Reject(row_CurrentItem)
             rej_CandidatePlot.ShowDialog()
-            ' The dialog's result is not examined; Accept is cleared once the dialog closes,
-            ' whatever its result.
-            row_CurrentItem.CandidatePlot_Accept = False
+            ' Accept is cleared only when the plot is marked rejected once the dialog closes.
+            If row_CurrentItem.CandidatePlot_Reject Then
+                row_CurrentItem.CandidatePlot_Accept = False
+            End If
             FillCandidatePlotList()
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
@@ -1459,6 +1460,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
             ' The lists are refilled only while the row is still attached to its table.
             If Me._ProjectUnitRow.RowState <> DataRowState.Detached Then
 
+                FillCandidatePlotList()
                 FillMonitoringStatusList()
                 FillMacroplotList()
                 FillMetadataList()
