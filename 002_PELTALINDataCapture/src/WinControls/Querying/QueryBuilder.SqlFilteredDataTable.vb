@@ -297,6 +297,10 @@ Partial Public Class QueryBuilder
             Else
                 strSampleAttDBSelectFields &= " JOIN MM_ProjectUnit_MacroPlot mmpm ON mmpm.MM_MacroPlot_GUID = mp.MacroPlot_GUID "
                 strSampleAttDBSelectFields &= " JOIN ProjectUnit pu ON mmpm.MM_ProjectUnit_GUID = pu.ProjectUnit_GUID "
+                If Me.lstFilterMonitoringStatus_MonitoringStatus.SelectedItems.Count > 0 Then
+                    strSampleAttDBSelectFields &= " JOIN MM_MonitoringStatus_SampleEvent mmms ON mmms.MM_SampleEvent_GUID = se.SampleEvent_GUID "
+                    strSampleAttDBSelectFields &= " JOIN MonitoringStatus ms ON ms.MonitoringStatus_ProjectUnit_GUID = pu.ProjectUnit_GUID AND ms.MonitoringStatus_GUID = mmms.MM_MonitoringStatus_GUID "
+                End If
 
                 If strSampleEventWhere <> "" Then
                     strWhereClause &= strSampleEventWhere
@@ -358,7 +362,7 @@ Partial Public Class QueryBuilder
                     strAggregateParameters &= " , NULL [CalcArea] "
                     _SqlselectDataTypeString &= ",CalcArea"
 
-                    strWhereClause_Classification &= " , [" & cboCalcAreaLength.SelectedValue.ToString & "]"
+                    strWhereClause_Classification &= " , [" & cboCalcAreaLength.SelectedValue.ToString & "] , [" & cboCalcAreaWidth.SelectedValue.ToString & "] , [" & cboCalcAreaNumTran.SelectedValue.ToString & "] , [" & cboCalcAreaNumQuadTran.SelectedValue.ToString & "]"
 
                 ElseIf (cboCalcAreaLength.SelectedValue IsNot Nothing) And (cboCalcAreaWidth.SelectedValue IsNot Nothing) And (cboCalcAreaNumTran.SelectedValue IsNot Nothing) Then
 
@@ -382,7 +386,7 @@ Partial Public Class QueryBuilder
                     strAggregateParameters &= " , NULL [CalcArea] "
                     _SqlselectDataTypeString &= ",CalcArea"
 
-                    strWhereClause_Classification &= " , [" & cboCalcAreaLength.SelectedValue.ToString & "]"
+                    strWhereClause_Classification &= " , [" & cboCalcAreaLength.SelectedValue.ToString & "] , [" & cboCalcAreaWidth.SelectedValue.ToString & "] , [" & cboCalcAreaNumTran.SelectedValue.ToString & "]"
 
                 ElseIf (cboCalcAreaLength.SelectedValue IsNot Nothing) And (cboCalcAreaWidth.SelectedValue IsNot Nothing) Then
 
@@ -401,7 +405,7 @@ Partial Public Class QueryBuilder
                     strAggregateParameters &= " , NULL [CalcArea] "
                     _SqlselectDataTypeString &= ",CalcArea"
 
-                    strWhereClause_Classification &= " , [" & cboCalcAreaLength.SelectedValue.ToString & "]"
+                    strWhereClause_Classification &= " , [" & cboCalcAreaLength.SelectedValue.ToString & "] , [" & cboCalcAreaWidth.SelectedValue.ToString & "]"
 
                 End If
             End If
@@ -505,7 +509,7 @@ Partial Public Class QueryBuilder
             strAttTypeValues &= " JOIN MM_ProjectUnit_MacroPlot mmpm ON mmpm.MM_MacroPlot_GUID = mp.MacroPlot_GUID "
             strAttTypeValues &= " JOIN ProjectUnit pu ON mmpm.MM_ProjectUnit_GUID = pu.ProjectUnit_GUID "
 
-            If (myProjectUnitRow IsNot Nothing) Then
+            If (myProjectUnitRow IsNot Nothing) OrElse Me.lstFilterMonitoringStatus_MonitoringStatus.SelectedItems.Count > 0 Then
                 strAttTypeValues &= " JOIN MM_MonitoringStatus_SampleEvent mmms ON mmms.MM_SampleEvent_GUID = se.SampleEvent_GUID "
                 strAttTypeValues &= " JOIN MonitoringStatus ms ON ms.MonitoringStatus_ProjectUnit_GUID = pu.ProjectUnit_GUID AND ms.MonitoringStatus_GUID = mmms.MM_MonitoringStatus_GUID "
             End If
@@ -817,8 +821,8 @@ Partial Public Class QueryBuilder
 
                 ' The guid column is renamed only when the target name is not already taken,
                 ' because two columns cannot share a name.
-                If ResultsDataTable.Columns.Contains("LocalSpecies_PreferedLifeform_GUID") AndAlso Not ResultsDataTable.Columns.Contains("Prefered_LifeForm") Then
-                    ResultsDataTable.Columns("LocalSpecies_PreferedLifeform_GUID").ColumnName = "Prefered_LifeForm"
+                If ResultsDataTable.Columns.Contains("LocalSpecies_PreferedLifeform_GUID") AndAlso Not ResultsDataTable.Columns.Contains("Preferred_Lifeform") Then
+                    ResultsDataTable.Columns("LocalSpecies_PreferedLifeform_GUID").ColumnName = "Preferred_Lifeform"
                 End If
 
                 'now do autogroup query
