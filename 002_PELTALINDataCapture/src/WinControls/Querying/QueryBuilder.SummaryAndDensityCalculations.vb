@@ -243,7 +243,7 @@ Partial Public Class QueryBuilder
             Else
                 ' Non-numeric text throws FormatException here, before any column is added. The
                 ' catch below then returns an empty table.
-                conversion = CType(Me.cboDensityConversion.Text, System.Double)
+                conversion = Double.Parse(Me.cboDensityConversion.Text)
                 calcfieldname = "Density"
             End If
             ' The column is added with no type, so it holds strings. If the table already has a
@@ -269,7 +269,7 @@ Partial Public Class QueryBuilder
                 ' 43560 = 522.72. Without MA1 that factor drops out. Results are rounded to 2
                 ' places. Rows that fail the checks, including a zero or negative area or factor,
                 ' keep DBNull.
-                If Me.cboDensityCount.Text <> "" And eaufield = Me.cboDensityMA1.Text Then
+                If Me.cboDensityCount.Text <> "" And Me.cboDensityMA1.Text <> "" And eaufield = Me.cboDensityMA1.Text Then
                     If IsDBNull(row(Me.cboDensityCount.Text)) = False And IsNumeric(row(Me.cboDensityCount.Text)) And IsDBNull(row(Me.cboDensityMA1.Text)) = False And IsNumeric(row(Me.cboDensityMA1.Text)) And eausize > 0 And conversion > 0 Then
                         row(calcfieldname) = System.Math.Round(CDbl(row(Me.cboDensityCount.Text)) / (eausize * CDbl(row(Me.cboDensityMA1.Text))) * conversion, 2)
                     End If
@@ -290,7 +290,7 @@ Partial Public Class QueryBuilder
                 ' Once any grouping is chosen, only rows that got a density and have a null area
                 ' value are kept.
                 For Each row As DataRow In tempTable.Rows
-                    If IsDBNull(row(calcfieldname)) = False And IsDBNull(row(Me.cboDensityArea.Text)) = True Then
+                    If IsDBNull(row(calcfieldname)) = False AndAlso IsDBNull(row(Me.cboDensityArea.Text)) = True Then
                         summaryTable.ImportRow(row)
                     End If
                 Next
