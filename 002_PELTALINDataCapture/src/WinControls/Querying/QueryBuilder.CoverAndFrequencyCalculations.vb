@@ -114,7 +114,7 @@ Partial Public Class QueryBuilder
                         ' Outside the no-grouping case, only rows that got a Cover but have no
                         ' subsample value are kept. Rows that carry the subsample value serve only
                         ' as divisors.
-                        If (Not IsDBNull(row("Cover"))) And IsDBNull(row(cboCoverSubSamp.Text)) Then
+                        If (Not IsDBNull(row("Cover"))) And (cboCoverSubSamp.Text = "" OrElse IsDBNull(row(cboCoverSubSamp.Text))) Then
                             coverTable.ImportRow(row)
                         End If
                     Next
@@ -162,7 +162,7 @@ Partial Public Class QueryBuilder
                     Next
                 Else
                     For Each row As DataRow In tempTable.Rows
-                        If (Not IsDBNull(row("Cover"))) And IsDBNull(row(cboCoverSubSamp.Text)) Then
+                        If (Not IsDBNull(row("Cover"))) And (cboCoverSubSamp.Text = "" OrElse IsDBNull(row(cboCoverSubSamp.Text))) Then
                             coverTable.ImportRow(row)
                         End If
                     Next
@@ -308,7 +308,7 @@ Partial Public Class QueryBuilder
                     End If
                 End If
                 If Me.cboFrequencyField.Text <> "" Then
-                    If (Not IsDBNull(row(cboFrequencyField.Text))) And IsNumeric(row(cboFrequencyField.Text)) Then
+                    If (Not IsDBNull(row(cboFrequencyField.Text))) And IsNumeric(row(cboFrequencyField.Text)) And subsamples <> 0 Then
                         ' Example: a field value of 4 over 10 subsamples gives 4 / 10 * 100 = 40.
                         row("Frequency") = Math.Round(((CDbl(row(cboFrequencyField.Text))) / subsamples) * 100, 2)
                     End If
@@ -324,7 +324,7 @@ Partial Public Class QueryBuilder
                 For Each row As DataRow In tempTable.Rows
                     ' Outside the no-grouping case, only rows with a Frequency and no subsample
                     ' value are kept.
-                    If (Not IsDBNull(row("Frequency"))) And IsDBNull(row(Me.cboFrequencySubSamp.Text)) Then
+                    If (Not IsDBNull(row("Frequency"))) And (Me.cboFrequencySubSamp.Text = "" OrElse IsDBNull(row(Me.cboFrequencySubSamp.Text))) Then
                         frequencyTable.ImportRow(row)
                     End If
                 Next
