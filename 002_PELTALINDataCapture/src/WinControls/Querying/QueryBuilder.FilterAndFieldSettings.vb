@@ -62,11 +62,10 @@ Namespace WinControls.Querying
             ' stays selected, so the caller must clear the list first to get exactly the stored
             ' set.
             For Each r As DataRow In table.Rows
-                ' FindString is a case-insensitive prefix match that returns the first item
-                ' starting with the text. A stored type that is the start of a longer item name
-                ' can select that longer item instead. Names that match nothing are skipped.
-                If lstFilterMacroplot_Type.FindString(CStr(r("Type"))) >= 0 Then
-                    lstFilterMacroplot_Type.SelectedIndices.Add(lstFilterMacroplot_Type.FindString(CStr(r("Type"))))
+                ' FindStringExact needs the whole name to match, ignoring case, so a stored type
+                ' never selects a longer item name. Names that match nothing are skipped.
+                If lstFilterMacroplot_Type.FindStringExact(CStr(r("Type"))) >= 0 Then
+                    lstFilterMacroplot_Type.SelectedIndices.Add(lstFilterMacroplot_Type.FindStringExact(CStr(r("Type"))))
                 End If
             Next
         End Sub
@@ -74,10 +73,10 @@ Namespace WinControls.Querying
 #Region "Setting: MacroPlot Purpose"
         Public Sub SetMacroPlotPurposes(ByVal table As DataTable)
             For Each r As DataRow In table.Rows
-                ' The same prefix matching applies here as for plot types: the first purpose that
-                ' starts with the stored text is selected.
-                If lstFilterMacroplot_Purpose.FindString(CStr(r("Purpose"))) >= 0 Then
-                    lstFilterMacroplot_Purpose.SelectedIndices.Add(lstFilterMacroplot_Purpose.FindString(CStr(r("Purpose"))))
+                ' The same whole-name matching applies here as for plot types: only the purpose
+                ' whose name equals the stored text is selected.
+                If lstFilterMacroplot_Purpose.FindStringExact(CStr(r("Purpose"))) >= 0 Then
+                    lstFilterMacroplot_Purpose.SelectedIndices.Add(lstFilterMacroplot_Purpose.FindStringExact(CStr(r("Purpose"))))
                 End If
             Next
         End Sub
