@@ -396,11 +396,11 @@ Partial Public Class QueryBuilder
 
             If _dataColumn.ColumnName.Contains("DBH^2") Then
                 ' Compute at 445 uses the column name without brackets, so "^" cannot appear in
-                ' it. This renames the column in the caller's source table. Both tables must still
-                ' have a column named "DBH^2" at this point, and the grouped table only has one if
-                ' DBH^2 is a group-by column.
-                _dtSource.Columns("DBH^2").ColumnName = "DBH_SQ"
-                _dtGroup.Columns("DBH^2").ColumnName = "DBH_SQ"
+                ' it. This renames the column in the caller's source table. Each table is renamed
+                ' only while it still has a column named "DBH^2", and the grouped table only has
+                ' one if DBH^2 is a group-by column.
+                If _dtSource.Columns.Contains("DBH^2") Then _dtSource.Columns("DBH^2").ColumnName = "DBH_SQ"
+                If _dtGroup.Columns.Contains("DBH^2") Then _dtGroup.Columns("DBH^2").ColumnName = "DBH_SQ"
             End If
             _dtGroup.Columns.Add(_dataColumn)
 
@@ -416,7 +416,7 @@ Partial Public Class QueryBuilder
 
             While j < _groupByColumnNames.Count
 
-                If j > 0 Then
+                If j > 0 AndAlso _filterExpression <> String.Empty Then
                     _filterExpression += _AndString
                 End If
                 If _groupByColumnNames(j).ToString = "DBH^2" Then
@@ -439,12 +439,14 @@ Partial Public Class QueryBuilder
                         ' The operator is " AND " (five characters) but only four are cut, so the
                         ' trailing space stays. For example, "A = 1 AND " becomes "A = 1 ", and
                         ' the next value can be appended after it.
-                        _filterExpression = _filterExpression.Substring(0, (_filterExpression.Length - 4))
+                        If _filterExpression.Length >= 4 Then
+                            _filterExpression = _filterExpression.Substring(0, (_filterExpression.Length - 4))
+                        End If
                     End If
 
                 Else
                     If _dtGroup.Rows(i)(_groupByColumnNames(j)).ToString <> "" Then
-                        _filterExpression += (_groupByColumnNames(j) & " = '" & _dtGroup.Rows(i)(_groupByColumnNames(j)).ToString & "'")
+                        _filterExpression += (_groupByColumnNames(j) & " = '" & _dtGroup.Rows(i)(_groupByColumnNames(j)).ToString.Replace("'", "''") & "'")
                     Else
                         ' The guard keeps Substring from getting a negative length when the filter
                         ' is still empty.
