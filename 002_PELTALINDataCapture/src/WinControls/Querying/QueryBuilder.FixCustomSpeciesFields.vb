@@ -72,32 +72,32 @@ Partial Public Class QueryBuilder
 
 
                         'base the query on whether or not the GUID is null
-                        If Not r("USpp1_GUID") Is Nothing Then
+                        If .Columns.Contains("USpp1_GUID") Then
                             If Not IsDBNull(r("USpp1_GUID")) Then
                                 queryString &= "'" & CType(r("USpp1_GUID"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("USpp2_GUID") Is Nothing Then
+                        If .Columns.Contains("USpp2_GUID") Then
                             If Not IsDBNull(r("USpp2_GUID")) Then
                                 queryString &= "'" & CType(r("USpp2_GUID"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("MSpp1_GUID") Is Nothing Then
+                        If .Columns.Contains("MSpp1_GUID") Then
                             If Not IsDBNull(r("MSpp1_GUID")) Then
                                 queryString &= "'" & CType(r("MSpp1_GUID"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("MSpp2_GUID") Is Nothing Then
+                        If .Columns.Contains("MSpp2_GUID") Then
                             If Not IsDBNull(r("MSpp2_GUID")) Then
                                 queryString &= "'" & CType(r("MSpp2_GUID"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LSpp1_GUID") Is Nothing Then
+                        If .Columns.Contains("LSpp1_GUID") Then
                             If Not IsDBNull(r("LSpp1_GUID")) Then
                                 queryString &= "'" & CType(r("LSpp1_GUID"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LSpp2_GUID") Is Nothing Then
+                        If .Columns.Contains("LSpp2_GUID") Then
                             If Not IsDBNull(r("LSpp2_GUID")) Then
                                 queryString &= "'" & CType(r("LSpp2_GUID"), Guid).ToString & "',"
                             End If
@@ -123,42 +123,42 @@ Partial Public Class QueryBuilder
                         ' GUID is not in LocalSpecies keeps DBNull in its label column.
                         For Each localSpeciesRow As DataRow In localSpecies_Results
 
-                            If Not IsDBNull(r("USpp1_GUID")) AndAlso _
+                            If .Columns.Contains("USpp1_GUID") AndAlso Not IsDBNull(r("USpp1_GUID")) AndAlso _
                                 Not IsDBNull(CType(r("USpp1_GUID"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("USpp1_GUID"), Guid) Then
 
                                 r("USpp1") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("USpp2_GUID")) AndAlso _
+                            If .Columns.Contains("USpp2_GUID") AndAlso Not IsDBNull(r("USpp2_GUID")) AndAlso _
                                 Not IsDBNull(CType(r("USpp2_GUID"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("USpp2_GUID"), Guid) Then
 
                                 r("USpp2") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("MSpp1_GUID")) AndAlso _
+                            If .Columns.Contains("MSpp1_GUID") AndAlso Not IsDBNull(r("MSpp1_GUID")) AndAlso _
                                 Not IsDBNull(CType(r("MSpp1_GUID"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("MSpp1_GUID"), Guid) Then
 
                                 r("MSpp1") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("MSpp2_GUID")) AndAlso _
+                            If .Columns.Contains("MSpp2_GUID") AndAlso Not IsDBNull(r("MSpp2_GUID")) AndAlso _
                                 Not IsDBNull(CType(r("MSpp2_GUID"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("MSpp2_GUID"), Guid) Then
 
                                 r("MSpp2") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LSpp1_GUID")) AndAlso _
+                            If .Columns.Contains("LSpp1_GUID") AndAlso Not IsDBNull(r("LSpp1_GUID")) AndAlso _
                                 Not IsDBNull(CType(r("LSpp1_GUID"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LSpp1_GUID"), Guid) Then
 
                                 r("LSpp1") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LSpp2_GUID")) AndAlso _
+                            If .Columns.Contains("LSpp2_GUID") AndAlso Not IsDBNull(r("LSpp2_GUID")) AndAlso _
                                 Not IsDBNull(CType(r("LSpp2_GUID"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LSpp2_GUID"), Guid) Then
 
@@ -170,14 +170,14 @@ Partial Public Class QueryBuilder
                     Next
 
                     'remove the GUID field from display
-                    .Columns.Remove("USpp1_GUID")
+                    If .Columns.Contains("USpp1_GUID") Then .Columns.Remove("USpp1_GUID")
                     ' The GUID columns are removed only after all rows are done, because the
                     ' matching loop reads them for every row.
-                    .Columns.Remove("USpp2_GUID")
-                    .Columns.Remove("MSpp1_GUID")
-                    .Columns.Remove("MSpp2_GUID")
-                    .Columns.Remove("LSpp1_GUID")
-                    .Columns.Remove("LSpp2_GUID")
+                    If .Columns.Contains("USpp2_GUID") Then .Columns.Remove("USpp2_GUID")
+                    If .Columns.Contains("MSpp1_GUID") Then .Columns.Remove("MSpp1_GUID")
+                    If .Columns.Contains("MSpp2_GUID") Then .Columns.Remove("MSpp2_GUID")
+                    If .Columns.Contains("LSpp1_GUID") Then .Columns.Remove("LSpp1_GUID")
+                    If .Columns.Contains("LSpp2_GUID") Then .Columns.Remove("LSpp2_GUID")
                     ' Dropped when the query returned its own LocalSpecies_Symbol column, so only
                     ' the new label columns show the symbols.
                     If tempTable.Columns.Contains("LocalSpecies_Symbol") Then .Columns.Remove("LocalSpecies_Symbol")
@@ -242,37 +242,37 @@ Partial Public Class QueryBuilder
                         Dim queryString As String = ""
 
                         'base the query on whether or not the GUID is null
-                        If Not r("TopCan") Is Nothing Then
+                        If .Columns.Contains("TopCan") Then
                             If Not IsDBNull(r("TopCan")) Then
                                 queryString &= "'" & CType(r("TopCan"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LowCan1") Is Nothing Then
+                        If .Columns.Contains("LowCan1") Then
                             If Not IsDBNull(r("LowCan1")) Then
                                 queryString &= "'" & CType(r("LowCan1"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LowCan2") Is Nothing Then
+                        If .Columns.Contains("LowCan2") Then
                             If Not IsDBNull(r("LowCan2")) Then
                                 queryString &= "'" & CType(r("LowCan2"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LowCan3") Is Nothing Then
+                        If .Columns.Contains("LowCan3") Then
                             If Not IsDBNull(r("LowCan3")) Then
                                 queryString &= "'" & CType(r("LowCan3"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LowCan4") Is Nothing Then
+                        If .Columns.Contains("LowCan4") Then
                             If Not IsDBNull(r("LowCan4")) Then
                                 queryString &= "'" & CType(r("LowCan4"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("LowCan5") Is Nothing Then
+                        If .Columns.Contains("LowCan5") Then
                             If Not IsDBNull(r("LowCan5")) Then
                                 queryString &= "'" & CType(r("LowCan5"), Guid).ToString & "',"
                             End If
                         End If
-                        If Not r("SoilSurf") Is Nothing Then
+                        If .Columns.Contains("SoilSurf") Then
                             If Not IsDBNull(r("SoilSurf")) Then
                                 queryString &= "'" & CType(r("SoilSurf"), Guid).ToString & "',"
                             End If
@@ -292,49 +292,49 @@ Partial Public Class QueryBuilder
                         ' with no matching species keeps DBNull in its display column.
                         For Each localSpeciesRow As DataRow In localSpecies_Results
 
-                            If Not IsDBNull(r("TopCan")) AndAlso _
+                            If .Columns.Contains("TopCan") AndAlso Not IsDBNull(r("TopCan")) AndAlso _
                                 Not IsDBNull(CType(r("TopCan"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("TopCan"), Guid) Then
 
                                 r("Top Canopy") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LowCan1")) AndAlso _
+                            If .Columns.Contains("LowCan1") AndAlso Not IsDBNull(r("LowCan1")) AndAlso _
                                 Not IsDBNull(CType(r("LowCan1"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LowCan1"), Guid) Then
 
                                 r("Low Canopy 1") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LowCan2")) AndAlso _
+                            If .Columns.Contains("LowCan2") AndAlso Not IsDBNull(r("LowCan2")) AndAlso _
                                 Not IsDBNull(CType(r("LowCan2"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LowCan2"), Guid) Then
 
                                 r("Low Canopy 2") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LowCan3")) AndAlso _
+                            If .Columns.Contains("LowCan3") AndAlso Not IsDBNull(r("LowCan3")) AndAlso _
                                 Not IsDBNull(CType(r("LowCan3"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LowCan3"), Guid) Then
 
                                 r("Low Canopy 3") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LowCan4")) AndAlso _
+                            If .Columns.Contains("LowCan4") AndAlso Not IsDBNull(r("LowCan4")) AndAlso _
                                 Not IsDBNull(CType(r("LowCan4"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LowCan4"), Guid) Then
 
                                 r("Low Canopy 4") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("LowCan5")) AndAlso _
+                            If .Columns.Contains("LowCan5") AndAlso Not IsDBNull(r("LowCan5")) AndAlso _
                                 Not IsDBNull(CType(r("LowCan5"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("LowCan5"), Guid) Then
 
                                 r("Low Canopy 5") = localSpeciesRow("LocalSpecies_Symbol")
                             End If
 
-                            If Not IsDBNull(r("SoilSurf")) AndAlso _
+                            If .Columns.Contains("SoilSurf") AndAlso Not IsDBNull(r("SoilSurf")) AndAlso _
                                 Not IsDBNull(CType(r("SoilSurf"), Guid)) AndAlso _
                                 CType(localSpeciesRow("LocalSpecies_GUID"), Guid) = CType(r("SoilSurf"), Guid) Then
 
