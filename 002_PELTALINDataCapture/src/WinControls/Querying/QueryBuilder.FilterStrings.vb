@@ -460,14 +460,14 @@ Namespace WinControls.Querying
                 ' chosen day is excluded, while later times that day pass.
                 If dtpSampleEvent_MinDate.Checked Then
                     sb.Append("(SampleEvent_Date > #")
-                    sb.Append(Me.dtpSampleEvent_MinDate.Value.ToShortDateString)
+                    sb.Append(Me.dtpSampleEvent_MinDate.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     sb.Append("#) AND ")
                 End If
 
-                ' Also strict: only events before midnight of the chosen day pass.
+                ' Also strict, against midnight of the following day: events on the chosen day pass.
                 If dtpSampleEvent_MaxDate.Checked Then
                     sb.Append("(SampleEvent_Date < #")
-                    sb.Append(Me.dtpSampleEvent_MaxDate.Value.ToShortDateString)
+                    sb.Append(Me.dtpSampleEvent_MaxDate.Value.Date.AddDays(1).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     sb.Append("#) AND ")
                 End If
 
