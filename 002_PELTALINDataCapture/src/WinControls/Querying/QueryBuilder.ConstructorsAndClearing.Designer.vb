@@ -76,8 +76,8 @@ Partial Class QueryBuilder
     End Sub
 
     Public Sub clear()
+        Dim wasLoaded As Boolean = _IsLoaded
         Try
-            Dim wasLoaded As Boolean = _IsLoaded
             If _IsLoaded Then
                 _IsLoaded = False
                 Cursor.Current = Cursors.WaitCursor
@@ -93,6 +93,11 @@ Partial Class QueryBuilder
             End If
         Catch ex As Exception
             PELTALIN.ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+        Finally
+            If wasLoaded Then
+                _IsLoaded = wasLoaded
+                Cursor.Current = Cursors.Default
+            End If
         End Try
     End Sub
 
