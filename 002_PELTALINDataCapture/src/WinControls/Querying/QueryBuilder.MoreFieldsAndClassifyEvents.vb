@@ -81,7 +81,7 @@ Partial Public Class QueryBuilder
             moreFields.Add(macroPlotPrefix & My.Application.CurrentPELTALINDataInstance.DataSet.MacroPlot.MacroPlot_NameColumn.ColumnName)
             moreFields.Add(macroPlotPrefix & My.Application.CurrentPELTALINDataInstance.DataSet.MacroPlot.MacroPlot_GUIDColumn.ColumnName)
             For Each cbx As CheckBox In Me.pnlMacroplotFields.Controls
-                If cbx.Checked Or GetAll Then moreFields.Add(CStr(cbx.Tag))
+                If cbx.Checked Or GetAll Then moreFields.Add(macroPlotPrefix & CStr(cbx.Tag))
             Next
 
             'CalcArea columns
@@ -460,7 +460,8 @@ Partial Public Class QueryBuilder
 
     Private Sub cboClassifyField_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboClassifyField.SelectedIndexChanged
         'Clean up blank rows 
-        For Each row As DataGridViewRow In dtgClasses.Rows
+        For rowIndex As Integer = dtgClasses.Rows.Count - 1 To 0 Step -1
+            Dim row As DataGridViewRow = dtgClasses.Rows(rowIndex)
             ' A row counts as blank when any one of its cells holds an empty string. Cells whose
             ' value is Nothing never mark a row blank.
             Dim isblank As Boolean = False
