@@ -332,7 +332,7 @@ Partial Public Class QueryBuilder
                     'Only create SUM calculations for long and float data type method attribute fields.
                     If (mar.LU_DataTypeRow.LU_DataType_Name = "Long" Or _
                        mar.LU_DataTypeRow.LU_DataType_Name = "Float") And _
-                       mar.GetMethodAttributeCodeRows.Length >= 0 And _
+                       mar.GetMethodAttributeCodeRows.Length = 0 And _
                        _ClassifyDataTable.Select(GetFilterStringByGuid(_ClassifyGUIDcolumnName, mar.MethodAtt_GUID)).Length = 0 Then
                         guidList.Add(mar.MethodAtt_GUID)
                     End If
