@@ -390,7 +390,7 @@ Partial Public Class QueryBuilder
     Private Function FixLSParentFieldForQuery(ByVal BadString As String) As String
         BadString = BadString.Replace("LSparent_SymbolKey", "MasterSpecies.MasterSpecies_SymbolKey AS LSparent_SymbolKey")
         BadString = BadString.Replace("LSparent_Synonym_SymbolKey", "MasterSpecies.MasterSpecies_Synonym_SymbolKey AS LSparent_Synonym_SymbolKey")
-        BadString = BadString.Replace("LSparent_Symbol", "ISNULL(MasterSpecies.MasterSpecies_Symbol,AuxSpecies.AuxSpecies_Symbol) AS LSparent_Symbol")
+        BadString = System.Text.RegularExpressions.Regex.Replace(BadString, "\bLSparent_Symbol\b", "ISNULL(MasterSpecies.MasterSpecies_Symbol,AuxSpecies.AuxSpecies_Symbol) AS LSparent_Symbol")
         BadString = BadString.Replace("LSparent_DefaultLifeFormGUID", "ISNULL(MasterSpecies.MasterSpecies_DefaultLifeFormGUID,AuxSpecies.AuxSpecies_DefaultLifeFormGUID) AS LSparent_DefaultLifeFormGUID")
         BadString = BadString.Replace("LSparent_ScientificName", "ISNULL(MasterSpecies.MasterSpecies_ScientificName, AuxSpecies.AuxSpecies_ScientificName) AS LSparent_ScientificName")
         BadString = BadString.Replace("LSparent_CommonName", "MasterSpecies.MasterSpecies_CommonName AS LSparent_CommonName")
