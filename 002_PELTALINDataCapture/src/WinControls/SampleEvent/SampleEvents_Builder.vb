@@ -822,6 +822,10 @@ Public Class SampleEvents_Builder
         End If
 
         ' The dialog needs this visit's project unit GUID.
+        If Me._ProjectUnitRow Is Nothing Then
+            MsgBox("No project unit is selected for this sample event.")
+            Return
+        End If
         Dim dlg As New PreviousSampleEvents(prev, Me._ProjectUnitRow.ProjectUnit_GUID)
 
         dlg.ShowDialog()
