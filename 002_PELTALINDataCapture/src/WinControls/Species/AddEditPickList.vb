@@ -34,6 +34,7 @@ Public Class AddEditPickList
         ' The row must be set before Load, because BindControls binds the text boxes straight to
         ' this row, not to the binding source.
         _PickListRowToModify = PickListRowToModify
+        _PickListRowToModify.BeginEdit()
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
@@ -54,6 +55,7 @@ Public Class AddEditPickList
             Else
                 ' False covers both a refused update and an exception, since the function then
                 ' returns the Boolean default.
+                _PickListRowToModify.EndEdit()
                 If Me.Save_Changes() Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                     Me.Close()
@@ -144,7 +146,7 @@ Public Class AddEditPickList
             _PickListRowToModify.SpeciesPickList_UV3 = ""
 
             ' The row joins the table at once, before any save, so a cancelled new list must be
-            ' deleted again in btnCancel_Click.
+            ' deleted again when the dialog closes without saving.
             My.Application.CurrentPELTALINDataInstance.DataSet.SpeciesPickList.AddSpeciesPickListRow(_PickListRowToModify)
             e.NewObject = _PickListRowToModify
         Catch ex As Exception
@@ -157,10 +159,26 @@ Public Class AddEditPickList
         Try
             If _IsNewRow = True Then
                 ' Deleting a row that was only added removes it from the table entirely. Existing
-                ' rows are left as they are.
+                ' rows have their edits discarded.
                 _PickListRowToModify.Delete()
+            Else
+                _PickListRowToModify.CancelEdit()
             End If
 
+        Catch ex As Exception
+            LogExceptionInHandler(ex, False)
+        End Try
+    End Sub
+
+    Private Sub AddEditPickList_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Try
+            If Me.DialogResult <> Windows.Forms.DialogResult.OK AndAlso _PickListRowToModify IsNot Nothing Then
+                If _IsNewRow Then
+                    If _PickListRowToModify.RowState <> DataRowState.Detached Then _PickListRowToModify.Delete()
+                Else
+                    _PickListRowToModify.CancelEdit()
+                End If
+            End If
         Catch ex As Exception
             LogExceptionInHandler(ex, False)
         End Try
