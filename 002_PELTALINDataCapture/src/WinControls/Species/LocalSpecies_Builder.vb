@@ -782,7 +782,7 @@ Public Class LocalSpecies_Builder
                         RespondToRowChanged()
 
                         ' Save these changes to the database
-                        Save_Changes()
+                        Return Save_Changes()
                     Case Windows.Forms.DialogResult.No
                         Return False
                 End Select
