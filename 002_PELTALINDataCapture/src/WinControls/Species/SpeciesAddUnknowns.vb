@@ -11,8 +11,8 @@ Public Class SpeciesAddUnknowns
     Private _CountNonNumberEntered As Boolean = False
     Private _StartNonNumberEntered As Boolean = False
     ''' <summary>
-    ''' Highest three-digit suffix among existing UNK_ local symbols, never below 1; set on load and
-    ''' used as the lower bound for Start.
+    ''' Highest three-digit suffix among existing UNK_ local symbols, 0 when there is none; set on
+    ''' load, and Start must be above it.
     ''' </summary>
     Private f_maxNum As Integer
 
@@ -29,7 +29,7 @@ Public Class SpeciesAddUnknowns
         Try
 
             f_StartNumber = 0
-            f_maxNum = 1
+            f_maxNum = 0
             For Each ls As PELTALINDataAccess.PELTALINDataSet.LocalSpeciesRow In My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.Rows
                 ' Mid takes the three characters after "UNK_", so UNK_012 yields 12; symbols whose
                 ' suffix isn't numeric are ignored.
@@ -40,7 +40,7 @@ Public Class SpeciesAddUnknowns
                 End If
             Next
             ' With UNK_007 and UNK_012 present this suggests 13; with no unknowns it suggests 2.
-            Me.txtStartNumber.Text = CStr(f_maxNum + 1)
+            Me.txtStartNumber.Text = CStr(Math.Max(f_maxNum, 1) + 1)
             Me.txtCount.Text = "100"
 
         Catch ex As Exception
@@ -65,13 +65,13 @@ Public Class SpeciesAddUnknowns
                 f_Count = CInt(Me.txtCount.Text)
 
                 ' Additional tests
-                If f_Start < f_maxNum Then
+                If f_Start <= f_maxNum Then
                     Throw New Exception("Start must be greater than the highest existing unknow (UNK_" & CStr(f_maxNum).PadLeft(3, "0"c) & ")")
                 End If
                 If f_Count < 1 Or f_Count > 999 Then
                     Throw New Exception("Count must be between 1 and 999")
                 End If
-                If f_Start + f_Count > 999 Then
+                If f_Start + f_Count - 1 > 999 Then
                     Throw New Exception("This would result in an unknown with a number higher than 999")
                 End If
 
@@ -169,6 +169,7 @@ Public Class SpeciesAddUnknowns
 
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
@@ -193,6 +194,7 @@ Public Class SpeciesAddUnknowns
 
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Function
@@ -218,6 +220,7 @@ Public Class SpeciesAddUnknowns
             My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.AddLocalSpeciesRow(f_LSRow)
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
@@ -238,14 +241,14 @@ Public Class SpeciesAddUnknowns
             Else
                 f_Start = CInt(Me.txtStartNumber.Text)
                 f_Count = CInt(Me.txtCount.Text)
-                If f_Start < f_maxNum Then
+                If f_Start <= f_maxNum Then
                     f_msg.Append("Start must be greater than the highest existing unknow (UNK_" _
                                  & CStr(f_maxNum).PadLeft(3, "0"c) & ")" & vbCrLf)
                 End If
                 If f_Count < 1 Or f_Count > 999 Then
                     f_msg.Append("Count must be between 1 and 999" & vbCrLf)
                 End If
-                If f_Start + f_Count > 999 Then
+                If f_Start + f_Count - 1 > 999 Then
                     f_msg.Append("This would result in an unknown with a number higher than 999" & vbCrLf)
                 End If
             End If
