@@ -237,6 +237,8 @@ Public Class SpeciesPickList_Builder
             For Each MM_LocalSpecies_SpeciesPickListRow As MM_LocalSpecies_SpeciesPickListRow In _
                 My.Application.CurrentPELTALINDataInstance.DataSet.MM_LocalSpecies_SpeciesPickList.Rows
 
+                If MM_LocalSpecies_SpeciesPickListRow.RowState = DataRowState.Deleted Then Continue For
+
                 If (MM_LocalSpecies_SpeciesPickListRow.MM_SpeciesPickList_GUID = SpeciesPickListRow.SpeciesPickList_GUID) Then
                     mmRow = My.Application.CurrentPELTALINDataInstance.DataSet.MM_LocalSpecies_SpeciesPickList.NewMM_LocalSpecies_SpeciesPickListRow()
 
@@ -276,6 +278,8 @@ Public Class SpeciesPickList_Builder
             If Not _SpeciesPickListRow Is Nothing Then
                 For Each MM_LocalSpecies_SpeciesPickListRow As MM_LocalSpecies_SpeciesPickListRow In _
                         My.Application.CurrentPELTALINDataInstance.DataSet.MM_LocalSpecies_SpeciesPickList.Rows
+
+                    If MM_LocalSpecies_SpeciesPickListRow.RowState = DataRowState.Deleted Then Continue For
 
                     If MM_LocalSpecies_SpeciesPickListRow.MM_SpeciesPickList_GUID = _SpeciesPickListRow.SpeciesPickList_GUID Then
                         _AssignedLocalSpeciesGuids.Add(MM_LocalSpecies_SpeciesPickListRow.MM_LocalSpecies_GUID)
@@ -396,6 +400,7 @@ Public Class SpeciesPickList_Builder
 
             If _SpeciesPickListRow.HasErrors Then
                 MessageBox.Show("The form has errors." & Environment.NewLine & "Save cannot be committed until all the errors on the form have been resolved.", "SpeciesPickList", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
             End If
 
             If Me.HasChanges Then
