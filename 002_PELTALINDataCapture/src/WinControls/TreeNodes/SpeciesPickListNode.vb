@@ -130,7 +130,7 @@ Namespace WinControls.TreeNodes
             Try
                 ' Text is reassigned only when it differs, so an unchanged name does not touch the
                 ' control.
-                If Not IsDBNull(_DataRow.SpeciesPickList_Name) Then
+                If Not _DataRow.IsNull("SpeciesPickList_Name") Then
                     'Set the node text
                     If Me.Text <> _DataRow.SpeciesPickList_Name Then
                         Me.Text = _DataRow.SpeciesPickList_Name
