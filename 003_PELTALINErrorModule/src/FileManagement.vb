@@ -222,6 +222,7 @@ Friend Class FileManagement
                        End If
                        GzipFile.Close()
                    End Using
+                   ToStream.SetLength(ToStream.Position)
                End Using
                BackupFileSuccess = True
            Catch err As IOException
@@ -258,7 +259,7 @@ Friend MustInherit Class GZipFileTools
         gzOut.Close()
         gzOut.Dispose()
         stream.Position = 0
-        Dim gdata As Byte() = New Byte(CType(stream.Length, Int32)) {}
+        Dim gdata As Byte() = New Byte(CType(stream.Length, Int32) - 1) {}
         stream.Read(gdata, 0, gdata.Length)
 
         stream.Close()
@@ -281,7 +282,7 @@ Friend MustInherit Class GZipFileTools
         Dim stream As New MemoryStream(body)
         Dim gzIn As New GZipStream(stream, CompressionMode.Decompress)
         Dim gzLen(3) As Byte
-        stream.Position = stream.Length - 5
+        stream.Position = stream.Length - 4
         stream.Read(gzLen, 0, 4)
         stream.Position = 0
 
