@@ -72,6 +72,7 @@ Public Class FieldCoordinationControl
 
             _Rows.Add(ElementRow)
             Me.lstSelectedSampleEvents.Items.Add(lviSampleEvent)
+            Return True
 
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
@@ -147,7 +148,7 @@ Public Class FieldCoordinationControl
     Private Sub mnbNewPDA_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbNewPDA.Activate
 
         Try
-            Dim frmPDASetup As New PDASetup
+            Using frmPDASetup As New PDASetup
             Using rapi As New RAPI
                 If rapi.DevicePresent = False Then
                     MsgBox("No PDA Synchronized", MsgBoxStyle.Information, "No PDA")
@@ -164,6 +165,7 @@ Public Class FieldCoordinationControl
                 End If
             End Using
             frmPDASetup.ShowDialog()
+            End Using
 
 
         Catch ex As Exception
