@@ -547,6 +547,7 @@ Public Class GenerateExportDataSet
 
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Sub
@@ -624,6 +625,7 @@ Public Class GenerateExportDataSet
 
         Catch ex As Exception
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
     End Sub
 
