@@ -216,6 +216,7 @@ Public Class PDASetup
                     ' Answering No throws, so the outer Catch reports the failed CAB and closes
                     ' the form.
                     If checkPDAStatus() = False Then
+                        MyRapi.Disconnect()
                         Throw New Exception("Error Installing NETCFv2.wm.armv4i.cab " & vbCrLf & "Try again. Make sure you have responded to all dialogs on the PDA before you click 'Continue...'.")
                     Else
                         iRap = 1
@@ -257,6 +258,7 @@ Public Class PDASetup
                 ' This step prompts after 30 polls, and again every 29 polls after each Yes.
                 If iRap = 30 Then
                     If checkPDAStatus() = False Then
+                        MyRapi.Disconnect()
                         Throw New Exception("Error Installing sqlce.ppc3.arm.CAB" & vbCrLf & "Try again. Make sure you have responded to all dialogs on the PDA before you click 'Continue...'.")
                     Else
                         iRap = 1
@@ -382,6 +384,7 @@ Public Class PDASetup
                 iRap += 1
                 If iRap = 30 Then
                     If checkPDAStatus() = False Then
+                        MyRapi.Disconnect()
                         Throw New Exception("Error Installing PDA_IO_Cab.CAB" & vbCrLf & "Try again. Make sure you have responded to all dialogs on the PDA before you click 'Continue...'.")
                     Else
                         iRap = 1
