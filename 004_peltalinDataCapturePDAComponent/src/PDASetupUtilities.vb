@@ -25,6 +25,7 @@ Public Class PDASetupUtilities
     ''' <remarks></remarks>
     Public Shared Sub RetrieveDataFromPDA(ByVal PELTALINDataInstance As PELTALINDataInstance)
         Dim ofdLogFile As OpenFileDialog
+        Dim PDAConnection As New RAPI
 
         'Given the Registration Unit's GUID Tries to Retrieve the data from the PDA, Throws Exceptions on any errors
         Try
@@ -37,7 +38,6 @@ Public Class PDASetupUtilities
             ' outer Catch logs it.
             Dim strRegistrationUnitGUID As Guid = DirectCast(PELTALINDataInstance.DataSet.RegistrationUnit.Rows(0), PELTALINDataSet.RegistrationUnitRow).RegistrationUnit_GUID
             Dim strDefaultFileName As String = strRegistrationUnitGUID.ToString
-            Dim PDAConnection As New RAPI
             Dim timedOut As Integer
             Dim strOperationGUID As String
             Dim DS As DataSet
@@ -65,14 +65,15 @@ Public Class PDASetupUtilities
                 timedOut = 0
                 While (PDAConnection.DeviceFileExists("My Documents\PELTALIN\Temp\Complete.txt"))
                     wait(1)
-                    ' A timeout thrown here is caught by the empty Catch below, so the import
-                    ' carries on even if the stale completion file cannot be removed.
+                    ' A timeout thrown here is passed on by the Catch below, so the import
+                    ' stops if the stale completion file cannot be removed.
                     If timedOut > 90 Then
                         Throw New Exception("Erorr Deleting Complete.txt on Device")
                     End If
                     timedOut += 1
                 End While
             Catch
+                Throw
             End Try
 
             'Run the program on the device to get data
@@ -149,10 +150,12 @@ Public Class PDASetupUtilities
 
             ' The list then holds every method of those protocols, not only the two fixed ones, so
             ' any of them triggers the overwrite or append question.
-            For Each mm_Protocol_MethodRow As PMDataSet.MM_Protocol_MethodRow In PELTALINDataInstance.ProtocolDataInstance.DataSet.MM_Protocol_Method.Select("CONVERT(MM_Protocol_GUID,'System.String') IN (" & protocolsToTransfer & ")")
-                MethodsToTransfer &= "'" & mm_Protocol_MethodRow.MM_Method_GUID.ToString & "',"
-                methods.Add(mm_Protocol_MethodRow.MM_Method_GUID)
-            Next
+            If protocolsToTransfer <> "" Then
+                For Each mm_Protocol_MethodRow As PMDataSet.MM_Protocol_MethodRow In PELTALINDataInstance.ProtocolDataInstance.DataSet.MM_Protocol_Method.Select("CONVERT(MM_Protocol_GUID,'System.String') IN (" & protocolsToTransfer & ")")
+                    MethodsToTransfer &= "'" & mm_Protocol_MethodRow.MM_Method_GUID.ToString & "',"
+                    methods.Add(mm_Protocol_MethodRow.MM_Method_GUID)
+                Next
+            End If
 
             'Load row in adding sample data that is not in the database [add]
             'Update row in sample data [Update]
@@ -340,6 +343,8 @@ Public Class PDASetupUtilities
         Catch ex As Exception
             ' Every failure above ends here and is logged, and the success message is not shown.
             LogExceptionInHandler(ex, False)
+        Finally
+            If PDAConnection.Connected Then PDAConnection.Disconnect()
         End Try
 
 
@@ -482,8 +487,8 @@ Public Class PDASetupUtilities
         Dim strWorkingDirectory As String = strAppDataPath.Substring(0, strAppDataPath.LastIndexOf("\")) & "\PDALogs"
         Directory.CreateDirectory(strWorkingDirectory)
 
+        Dim PDAConnection As New RAPI
         Try
-            Dim PDAConnection As New RAPI
             Dim strDefaultFileName As String = DirectCast(PELTALINDataInstance.DataSet.RegistrationUnit.Rows(0), PELTALINDataSet.RegistrationUnitRow).RegistrationUnit_GUID.ToString
             PDAConnection.Connect(True)
             'shows whether there is a database on the pda before we attempt to delete the one on the PDA.
@@ -558,7 +563,7 @@ Public Class PDASetupUtilities
             pbProgressBar = New PELTALIN.Utilities.ProgressBar
             pbProgressBar.Show()
 
-            XMLTools.WriteDatasetXMLFile(ExportDataSet, strWorkingDirectory & sbFileName.ToString)
+            XMLTools.WriteDatasetXMLFile(ExportDataSet, strWorkingDirectory & "\" & sbFileName.ToString)
 
             Dim timedOut As Integer = 0
             Try
@@ -570,7 +575,7 @@ Public Class PDASetupUtilities
                 LogWarning(ex)
             End Try
 
-            PDAConnection.CopyFileToDevice(strWorkingDirectory & sbFileName.ToString, "My Documents\PELTALIN\Temp\" & sbFileName.ToString)
+            PDAConnection.CopyFileToDevice(strWorkingDirectory & "\" & sbFileName.ToString, "My Documents\PELTALIN\Temp\" & sbFileName.ToString)
             ' The device program receives the name of the input file that was just copied to its
             ' Temp folder.
             PDAConnection.CreateProcess("\Program Files\PELTALIN_PDA\PDA_IO.exe", sbFileName.ToString)
@@ -615,6 +620,7 @@ Public Class PDASetupUtilities
             LogExceptionInFunction(ex, False)
         Finally
             If pbProgressBar IsNot Nothing Then pbProgressBar.Dispose()
+            If PDAConnection.Connected Then PDAConnection.Disconnect()
         End Try
     End Sub
 
@@ -717,9 +723,9 @@ Public Class PDASetupUtilities
             End If
 
             'delete the temporary files in the offline folder
-            File.Delete(WorkingDirectory & "Complete.txt")
-            File.Delete(WorkingDirectory & RegistrationUnitGUID & "_Log.txt")
-            File.Delete(WorkingDirectory & FileName)
+            File.Delete(Path.Combine(WorkingDirectory, "Complete.txt"))
+            File.Delete(Path.Combine(WorkingDirectory, RegistrationUnitGUID & "_Log.txt"))
+            File.Delete(Path.Combine(WorkingDirectory, FileName))
 
 
             PDAConnection.Disconnect()

@@ -27,6 +27,8 @@ namespace OpenNETCF.Desktop.Communication
 
         public bool DevicePresent { get { return !string.IsNullOrEmpty(Root); } }
 
+        public bool Connected { get { return connected; } }
+
         public void Connect(bool waitForConnect)
         {
             if (!DevicePresent) throw new IOException("No device is connected (RAPI_DEVICE_FOLDER is not set).");
