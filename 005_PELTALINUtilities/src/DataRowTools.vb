@@ -48,7 +48,7 @@ Public Module DataRowTools
                 ' Fill the row with data
                 For Each Column As DataColumn In .Columns
                     ' PrimaryKey(0) requires the table to have a primary key; with none, the
-                    ' lookup throws and the error is only logged. The key column must accept a
+                    ' lookup throws and the error is logged and rethrown. The key column must accept a
                     ' Guid.
                     If Column.ColumnName Like .PrimaryKey(0).ColumnName Then
                         ' We don't copy the primary key
@@ -74,8 +74,9 @@ Public Module DataRowTools
                 Return CType(NewRow(.PrimaryKey(0)), Guid)
             End With
         Catch ex As Exception
-            ' The error is logged, not rethrown, so the caller receives no exception.
+            ' The error is logged and then rethrown to the caller.
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         End Try
 
     End Function
@@ -117,6 +118,7 @@ Public Module DataRowTools
                 If Not DestinationDataRow.Table.Equals(SourceDataRow.Table) Then Exit Sub
 
                 ' Check each column for equality 
+                DestinationDataRow.BeginEdit()
                 For Each column As DataColumn In DestinationDataRow.Table.Columns
                     ' Values are compared with Equals, so two DBNull values match, while boxed
                     ' numbers of different types, such as Integer 1 and Long 1, count as
@@ -125,9 +127,12 @@ Public Module DataRowTools
                         DestinationDataRow(column) = SourceDataRow(column)
                     End If
                 Next
+                DestinationDataRow.EndEdit()
 
             Catch ex As Exception
+                If DestinationDataRow IsNot Nothing Then DestinationDataRow.CancelEdit()
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
 
         End Sub
@@ -165,13 +170,14 @@ Public Module DataRowTools
                 Dim NewClone As itemType = CType(TableToAddTheClonedRowTo.NewRow, itemType)
                 For Each column As DataColumn In RowToClone.Table.Columns
                     ' Columns are matched by name, so every source column must exist in the target
-                    ' table. Otherwise the error is logged and Nothing is returned. The clone is
+                    ' table. Otherwise the error is logged and rethrown. The clone is
                     ' not added to the target table.
                     NewClone(column.ColumnName.ToString) = RowToClone(column)
                 Next
                 Return NewClone
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Function
 
@@ -210,6 +216,7 @@ Public Module DataRowTools
                 Return True
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInFunction(ex, False)
+                Throw
             End Try
         End Function
 
