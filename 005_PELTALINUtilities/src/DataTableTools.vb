@@ -139,10 +139,12 @@ Public Module DataTableTools
                                 ' Rows.Find looks up by primary key, so the Method table needs
                                 ' its GUID column as primary key.
                                 Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(dr.Item("SampleAtt_Method_GUID"))
-                                If Not methodrow Is Nothing AndAlso Not methodrow.Item("Method_Name") Is Nothing Then
+                                If Not methodrow Is Nothing AndAlso Not IsDBNull(methodrow.Item("Method_Name")) Then
                                     AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                 ElseIf Not methodrow Is Nothing Then
                                     AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), System.Guid).ToString & " ")
+                                Else
+                                    AllErrors.Add("Method " & dr.Item("SampleAtt_Method_GUID").ToString & " ")
                                 End If
                                 If Not IsDBNull(dr.Item("SampleAtt_FieldName")) Then
                                     AllErrors(AllErrors.Count - 1) &= " - Attribute " & CStr(dr.Item("SampleAtt_FieldName")) & " - "
@@ -159,8 +161,8 @@ Public Module DataTableTools
                                 AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                             Else
                                 Dim sampleattributerow As DataRow = table.DataSet.Tables("SampleAttribute").Rows.Find(dr.Item("SampleAttributeCode_SampleAttribute_GUID"))
-                                If IsDBNull(sampleattributerow.Item("SampleAtt_Method_GUID")) Then
-                                    AllErrors.Add(sampleattributerow.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
+                                If sampleattributerow Is Nothing OrElse IsDBNull(sampleattributerow.Item("SampleAtt_Method_GUID")) Then
+                                    AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                                 Else
                                     Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(sampleattributerow.Item("SampleAtt_Method_GUID"))
                                     If Not methodrow Is Nothing AndAlso Not methodrow.Item("Method_Name") Is Nothing Then
@@ -207,7 +209,7 @@ Public Module DataTableTools
                             Else
                                 Dim methodattributerow As DataRow = table.DataSet.Tables("MethodAttribute").Rows.Find(dr.Item("MethodAttributeCode_MethodAttribute_GUID"))
                                 If IsDBNull(methodattributerow.Item("MethodAtt_Method_GUID")) Then
-                                    AllErrors.Add(methodattributerow.Item(table.PrimaryKey(0)).ToString & " " & methodattributerow.GetColumnError(dc.ColumnName))
+                                    AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                                 Else
                                     Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(methodattributerow.Item("MethodAtt_Method_GUID"))
                                     If Not methodrow Is Nothing AndAlso Not methodrow.Item("Method_Name") Is Nothing Then
