@@ -6,7 +6,7 @@ Namespace GenericParsing
                 Return String.Empty
             End If
             Dim str As String = value.ToString
-            If str.Contains(",") Then
+            If str.Contains(",") OrElse str.Contains("""") OrElse str.Contains(vbCr) OrElse str.Contains(vbLf) Then
                 Return ("""" & str.Replace("""", """""") & """")
             End If
             Return str
