@@ -45,7 +45,13 @@ Public Class DataGridViewExtender
       End If
     End Get
     Set(ByVal value As DataGridView)
-      If mDataGridView IsNot Nothing Then RemoveHandler mDataGridView.CellMouseClick, AddressOf mDataGridView_CellMouseClick
+      If mDataGridView IsNot Nothing Then
+        RemoveHandler mDataGridView.CellMouseClick, AddressOf mDataGridView_CellMouseClick
+        RemoveHandler mDataGridView.ColumnAdded, AddressOf mDataGridView_ColumnAdded
+        RemoveHandler mDataGridView.ColumnDisplayIndexChanged, AddressOf mDataGridView_ColumnDisplayIndexChanged
+        RemoveHandler mDataGridView.ColumnWidthChanged, AddressOf mDataGridView_ColumnWidthChanged
+        RemoveHandler mDataGridView.DataBindingComplete, AddressOf mDataGridView_DataBindingComplete
+      End If
       mDataGridView = value
       If mDataGridView IsNot Nothing Then
         AddHandler mDataGridView.CellMouseClick, AddressOf mDataGridView_CellMouseClick
@@ -667,7 +673,7 @@ Public Class DataGridViewExtender
     End If
 
     mDataGridView.TopLeftHeaderCell.Value = "View"
-    mDataGridView.TopLeftHeaderCell.ValueType = Type.GetType("String")
+    mDataGridView.TopLeftHeaderCell.ValueType = GetType(String)
 
     mDataGridView.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
 
