@@ -199,15 +199,15 @@ Namespace Utils
                                                 Dim found As Boolean = False
                                                 Dim values As New System.Text.StringBuilder("(")
 
-                                                ' i counts every code, active or not. It controls
-                                                ' only where the separators go in the listed values.
+                                                ' i counts every code, active or not. A separator is
+                                                ' added only after a code already in the listed values.
                                                 Dim i As Integer = 0
                                                 For Each limitingListCode As PMDataSet.MethodAttributeCodeRow In listCodeRows
                                                     i += 1
                                                     ' Inactive codes never match and are left out of the
                                                     ' list in the message.
                                                     If limitingListCode.MethodAttributeCode_Active Then
-                                                        If i > 1 Then values.Append(", ")
+                                                        If values.Length > 1 Then values.Append(", ")
                                                         values.Append(limitingListCode.MethodAttributeCode_Code.Trim)
                                                         ' The match ignores case and blanks around the code.
                                                         ' For example, "ab " matches a code stored as "AB".
