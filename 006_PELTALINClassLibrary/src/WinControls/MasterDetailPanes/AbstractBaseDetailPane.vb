@@ -94,6 +94,7 @@ Public Class AbstractBaseDetailPane
             RemoveEventHandlers()
             pnlBase.Controls.Remove(_BuilderControl)
             _BuilderControl.Dispose()
+            _BuilderControl = Nothing
         End If
     End Sub
 
