@@ -114,6 +114,7 @@ Public Class AbstractAttributeControl
         End If
       Catch ex As Exception
         ex.LogExceptionInFunction()
+        Throw
       End Try
     End Get
   End Property
