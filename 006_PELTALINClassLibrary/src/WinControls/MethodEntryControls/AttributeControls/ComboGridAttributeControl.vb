@@ -109,7 +109,7 @@ Partial Public Class ComboGridAttributeControl
             ' When bound, _DataSource must be a DataView; any other type throws here and the rest
             ' of Load is skipped (the error is logged). For tables other than species, the box
             ' shows the stored value, because species values are GUIDs that are shown as symbols.
-            If Not _BindingSource Is Nothing AndAlso CType(_DataSource, DataView).Table.TableName <> "LocalSpeciesDataTable" Then
+            If Not _BindingSource Is Nothing AndAlso CType(_DataSource, DataView).Table.TableName <> "LocalSpecies" Then
                 txtDisplay.Text = Me.SelectedValue
             End If
 
@@ -199,7 +199,7 @@ Partial Public Class ComboGridAttributeControl
                 If FilterResults Then
                     .DataSource = _DataView
                 Else
-                    _DataView.RowFilter = CType(_DataSource, DataView).RowFilter & GetAdditionalSpeciesPickListFilterString()
+                    _DataView.RowFilter = JoinRowFilter(CType(_DataSource, DataView).RowFilter, GetAdditionalSpeciesPickListFilterString())
                     .DataSource = _DataView
                 End If
                 .ValueMember = ValueMember
@@ -330,9 +330,9 @@ Partial Public Class ComboGridAttributeControl
             If TypeOf (_DataSource) Is DataView Then
 
                 If _DisplayMember Is Nothing Then
-                    _DataView.RowFilter = CType(_DataSource, DataView).RowFilter & GetAdditionalSpeciesPickListFilterString()
+                    _DataView.RowFilter = JoinRowFilter(CType(_DataSource, DataView).RowFilter, GetAdditionalSpeciesPickListFilterString())
                 Else
-                    _DataView.RowFilter = CType(_DataSource, DataView).RowFilter & " AND " & _DisplayMember & " LIKE '" & txtDisplay.Text.Replace("'", "''") & "%' " & GetAdditionalSpeciesPickListFilterString()
+                    _DataView.RowFilter = JoinRowFilter(CType(_DataSource, DataView).RowFilter, " AND " & _DisplayMember & " LIKE '" & txtDisplay.Text.Replace("'", "''") & "%' " & GetAdditionalSpeciesPickListFilterString())
                 End If
                 DebugWindow.AddDebugLine("RowFilter: " & _DataView.RowFilter)
 
@@ -388,6 +388,14 @@ Partial Public Class ComboGridAttributeControl
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
     End Sub
+    ''' <summary>
+    ''' Appends AdditionalFilter to BaseFilter; a leading " AND " is dropped when BaseFilter is empty.
+    ''' </summary>
+    Private Function JoinRowFilter(ByVal BaseFilter As String, ByVal AdditionalFilter As String) As String
+        Dim strFilter As String = BaseFilter & AdditionalFilter
+        If String.IsNullOrEmpty(BaseFilter) AndAlso strFilter.StartsWith(" AND ") Then strFilter = strFilter.Substring(5)
+        Return strFilter
+    End Function
     ''' <summary>
     ''' Applies only to a LocalSpeciesDataTable. It walks up the parents to the first
     ''' ComboGridAttributeSpeciesPickListInterface and returns " AND " plus a GUID filter for the
@@ -606,7 +614,7 @@ Public Property DataSource() As Object
                     ' The table must be set before the filter, because the species filter helper
                     ' reads _DataView.Table.
                     _DataView.Table = CType(_DataSource, DataView).Table
-                    _DataView.RowFilter = CType(_DataSource, DataView).RowFilter & GetAdditionalSpeciesPickListFilterString()
+                    _DataView.RowFilter = JoinRowFilter(CType(_DataSource, DataView).RowFilter, GetAdditionalSpeciesPickListFilterString())
                     _DataView.Sort = CType(_DataSource, DataView).Sort
                     Me.txtDisplay.DataSource = _DataSource
                 End If
