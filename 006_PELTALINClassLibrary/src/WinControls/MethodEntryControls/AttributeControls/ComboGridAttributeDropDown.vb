@@ -40,7 +40,7 @@ Public Class ComboGridAttributeDropDown
             ' clicks are ignored. Only a single left click counts.
             If _Loaded = True And e.Button = MouseButtons.Left And e.Clicks = 1 Then
                 ' Clicks on empty grid area give ColumnIndex -1 and leave the popup open.
-                If dgvDropDownGrid.HitTest(e.X, e.Y).ColumnIndex > -1 Then
+                If dgvDropDownGrid.HitTest(e.X, e.Y).ColumnIndex > -1 AndAlso dgvDropDownGrid.HitTest(e.X, e.Y).RowIndex > -1 Then
                     ' Raised before Close so the handler still reads the selected row.
                     RaiseEvent SelectedValueChanged(Me, Me.SelectedValue)
                     Me.Close()
