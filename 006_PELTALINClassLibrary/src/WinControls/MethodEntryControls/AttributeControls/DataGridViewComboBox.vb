@@ -72,7 +72,7 @@ Public Class DataGridViewComboBox
         Get
             If dtgControlGrid.SelectedRows.Count = 1 Then
                 ' Returns "" unless exactly one row is selected.
-                Return dtgControlGrid.SelectedRows(0).Cells(_displayMember).Value.ToString
+                Return Convert.ToString(dtgControlGrid.SelectedRows(0).Cells(_displayMember).Value)
             Else
                 Return ""
             End If
