@@ -12,15 +12,14 @@ Public Class DecimalTextBox
     Protected _DecimalPlaces As Integer = 0
 
     Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        MyBase.OnKeyPress(e)
-
         If (e.KeyChar >= "0"c And e.KeyChar <= "9"c) Or e.KeyChar = "."c Or e.KeyChar = vbBack Or e.KeyChar = "-"c Then
 
             If e.KeyChar = "-"c Then
-                If (Me.SelectionStart <> 0) And (Me.Text.IndexOf("-"c) <= 0) Then
+                If (Me.SelectionStart <> 0) Or (Me.Text.IndexOf("-"c) >= 0 And Me.SelectedText.IndexOf("-"c) < 0) Then
                     e.Handled = True
                     Exit Sub
                 End If
+                MyBase.OnKeyPress(e)
             ElseIf e.KeyChar = "."c Then
 
                 ' A point is accepted only if DecimalPlaces is above 0 and either the text has no
@@ -32,7 +31,7 @@ Public Class DecimalTextBox
                     e.Handled = True
                     Exit Sub
                 End If
-            ElseIf e.KeyChar >= "0"c And e.KeyChar <= "9"c And Me.Text.IndexOf("."c) > 0 And Me.SelectionStart > Me.Text.IndexOf("."c) And Me.SelectionLength = 0 Then
+            ElseIf e.KeyChar >= "0"c And e.KeyChar <= "9"c And Me.Text.IndexOf("."c) >= 0 And Me.SelectionStart > Me.Text.IndexOf("."c) And Me.SelectionLength = 0 Then
 
                 ' For example, with DecimalPlaces 2, "1.2" gives 3 - 1 = 2, which is not above 2,
                 ' so the digit is allowed. "1.25" gives 4 - 1 = 3, so a further digit is refused.
