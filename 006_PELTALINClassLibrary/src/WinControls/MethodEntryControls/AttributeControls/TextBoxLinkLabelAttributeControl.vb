@@ -55,6 +55,8 @@ Public Class TextBoxLinkLabelAttributeControl
 
     Private Sub txtAttributeText_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAttributeText.TextChanged
         Try
+            ' An empty list with an empty box has nothing to store, so no row is added.
+            If _BindingSource.Count = 0 AndAlso txtAttributeText.Text = "" Then Exit Sub
             If _BindingSource.Position >= 0 Then
 
                 If _BindingSource.Current Is Nothing And _BindingSource.Count = 0 Then
