@@ -20,10 +20,10 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
             ' Use the default row value when Value property is null.
             Dim s As String = Me.Value.ToString()
             Dim cellValue As Decimal = 0
-            If Decimal.TryParse(s, cellValue) Then
+            If TypeOf Me.Value Is DateTime Then
                 ctl.Value = CType(Me.Value, DateTime)
             Else
-                ' When the value's text does not parse as a decimal number, the picker starts at
+                ' When the value is not a date, the picker starts at
                 ' the current date and time.
                 ctl.Value = DateTime.Now
             End If
