@@ -121,7 +121,7 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
                     ' value O'Neil give Code = 'O''Neil'.
                     rowFilter = ValueMember & " = '" & value.ToString.Replace("'", "''") & "'"
                 Else
-                    rowFilter = DirectCast(Me.DataSource, DataView).RowFilter & " AND " & ValueMember & " = '" & value.ToString.Replace("'", "''") & "'"
+                    rowFilter = "(" & DirectCast(Me.DataSource, DataView).RowFilter & ") AND " & ValueMember & " = '" & value.ToString.Replace("'", "''") & "'"
                 End If
                 ' A separate view on the same table leaves the filter on the shared DataSource
                 ' untouched.
