@@ -47,10 +47,12 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
             End Get
             Set(ByVal value As System.Windows.Forms.DataGridViewCell)
                 Try
-                    ' A null template is let through. Any other rejected type throws, the throw is
-                    ' caught and logged, and the current template stays in place.
-                    If value IsNot Nothing AndAlso _
-                    Not value.GetType().IsAssignableFrom(GetType(DataGridViewPickCell)) Then
+                    ' A null template is let through, and so is the first one: Mono's combo column
+                    ' constructor sets a plain combo cell before this constructor sets the pick cell.
+                    ' Any other rejected type throws, the throw is caught and logged, and the current
+                    ' template stays in place.
+                    If value IsNot Nothing AndAlso MyBase.CellTemplate IsNot Nothing AndAlso _
+                    Not GetType(DataGridViewPickCell).IsAssignableFrom(value.GetType()) Then
                         Throw New InvalidCastException("Must be a DataGridViewPickCell")
                     End If
 
