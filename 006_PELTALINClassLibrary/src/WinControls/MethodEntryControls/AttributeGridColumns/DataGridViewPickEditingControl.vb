@@ -48,9 +48,9 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
         Public Function EditingControlWantsInputKey(ByVal key As System.Windows.Forms.Keys, ByVal dataGridViewWantsInputKey As Boolean) As Boolean Implements IDataGridViewEditingControl.EditingControlWantsInputKey
             Try
                 ' The whole key value is compared, so a key with a modifier, e.g. Shift+Down, goes
-                ' to the combo. Plain arrows and Enter are left to the grid for moving between
-                ' cells and committing. Keys.Return and Keys.Enter are the same value.
-                If key = Keys.Down Or key = Keys.Up Or key = Keys.Left Or key = Keys.Right Or key = Keys.Return Or key = Keys.Enter Then
+                ' to the combo. Plain arrows, Enter, Escape and Tab are left to the grid for moving
+                ' between cells, committing and cancelling. Keys.Return and Keys.Enter are the same value.
+                If key = Keys.Down Or key = Keys.Up Or key = Keys.Left Or key = Keys.Right Or key = Keys.Return Or key = Keys.Enter Or key = Keys.Escape Or key = Keys.Tab Then
                     Return False
                 Else
                     Return True
