@@ -47,7 +47,7 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
 
                     ' Text that is not a number, such as the empty text of a DBNull, starts the
                     ' control at 0.
-                    Dim strText As String = Me.Value.ToString
+                    Dim strText As String = Convert.ToString(Me.Value)
                     Dim nValue As Decimal = New Decimal
                     If Decimal.TryParse(strText, nValue) Then
                         ctl.Value = CDec(Me.Value)
