@@ -47,7 +47,7 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
                     ' Same rule as the pick column: null is let through, and any other rejected
                     ' type throws into the catch and is logged, leaving the template unchanged.
                     If value IsNot Nothing AndAlso _
-                    Not value.GetType().IsAssignableFrom(GetType(NumericUpDownCell)) Then
+                    Not GetType(NumericUpDownCell).IsAssignableFrom(value.GetType()) Then
                         Throw New InvalidCastException("Must be a NumericUpDownCell")
                     End If
 
