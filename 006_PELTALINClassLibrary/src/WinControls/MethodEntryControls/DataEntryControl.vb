@@ -72,7 +72,7 @@ Public Class DataEntryControl
             If _AttributeType = MethodDataEntryLauncher.AttributeType.MethodAttribute Then AddHandler _TableAdapter.MethodAttributeDataTable.TableNewRow, AddressOf MethodGrid_AddingNew
             _BindingSource.DataSource = AttributeDataTable
             _BindingSource.DataMember = ""
-            If _AttributeType = MethodDataEntryLauncher.AttributeType.MethodAttribute AndAlso Not Me.MethodRow.Method_SingleRecord Then
+            If _AttributeType = MethodDataEntryLauncher.AttributeType.MethodAttribute AndAlso (Me.MethodRow.IsMethod_SingleRecordNull OrElse Not Me.MethodRow.Method_SingleRecord) Then
                 ' Only multi-record method attributes are sorted, which requires an Index column
                 ' in the bound table.
                 _BindingSource.Sort = "Index"
@@ -290,11 +290,12 @@ Public Class DataEntryControl
 
                     If e.FormattedValue IsNot Nothing Then
                         Dim formattedvalue As String = e.FormattedValue.ToString
-                        Dim sf As New System.Drawing.StringFormat
-                        sf.LineAlignment = StringAlignment.Center
-                        sf.Alignment = StringAlignment.Near
-                        Using brush As New SolidBrush(e.CellStyle.ForeColor)
-                            e.Graphics.DrawString(formattedvalue, e.CellStyle.Font, brush, cellbounds, sf)
+                        Using sf As New System.Drawing.StringFormat
+                            sf.LineAlignment = StringAlignment.Center
+                            sf.Alignment = StringAlignment.Near
+                            Using brush As New SolidBrush(e.CellStyle.ForeColor)
+                                e.Graphics.DrawString(formattedvalue, e.CellStyle.Font, brush, cellbounds, sf)
+                            End Using
                         End Using
 
                         ' The button is drawn inside the cell, shrunk 1 pixel top and bottom when
@@ -832,7 +833,11 @@ Public Class DataEntryControl
             If AttributeType = MethodDataEntryLauncher.AttributeType.MethodAttribute Then
                 AttributeDataTable = PMDatainstance.DataSet.MethodAttribute
                 AttributeFieldName = DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).MethodAtt_FieldName.ToString
-                AttributeCaption = DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).MethodAtt_Caption.ToString
+                If Not DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).IsMethodAtt_CaptionNull Then
+                    AttributeCaption = DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).MethodAtt_Caption.ToString
+                Else
+                    AttributeCaption = "null"
+                End If
                 ' AttributeCalculation stays Nothing when the row has no calculation, which the
                 ' check before the data type Select relies on.
                 If Not DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).IsMethodAtt_CalculationNull Then AttributeCalculation = DirectCast(AttributeRow, PMDataSet.MethodAttributeRow).MethodAtt_Calculation
@@ -843,7 +848,11 @@ Public Class DataEntryControl
             Else
                 AttributeDataTable = PMDatainstance.DataSet.SampleAttribute
                 AttributeFieldName = DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).SampleAtt_FieldName.ToString
-                AttributeCaption = DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).SampleAtt_Caption.ToString
+                If Not DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).IsSampleAtt_CaptionNull Then
+                    AttributeCaption = DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).SampleAtt_Caption.ToString
+                Else
+                    AttributeCaption = "null"
+                End If
                 If Not DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).IsSampleAtt_CalculationNull Then AttributeCalculation = DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).SampleAtt_Calculation
                 DataTypeGuid = DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).SampleAtt_DataType_GUID
                 myAttributeGuid = DirectCast(AttributeRow, PMDataSet.SampleAttributeRow).SampleAtt_GUID
