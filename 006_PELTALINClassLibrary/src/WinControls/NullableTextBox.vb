@@ -6,7 +6,7 @@ Namespace WinControls
 
 #Region "Constructor"
 
-        Dim f_notLoaded As Boolean = True
+        Dim f_loaded As Boolean
 
         ''' <summary>
         ''' Reads empty text as Nothing and writes Nothing as empty, so callers can pass null values
@@ -15,7 +15,7 @@ Namespace WinControls
         Public Overrides Property Text() As String
             Get
                 Try
-                    If f_notLoaded Then Return ""
+                    If Not f_loaded Then Return ""
                     If MyBase.Text = "" Then Return Nothing
                     Return MyBase.Text
                 Catch ex As Exception
@@ -25,7 +25,7 @@ Namespace WinControls
             Set(ByVal value As String)
                 Try
 
-                    If Not f_notLoaded Then
+                    If f_loaded Then
                         If value Is Nothing Then MyBase.Text = "" Else MyBase.Text = value
                     End If
 
@@ -37,7 +37,7 @@ Namespace WinControls
 
         Sub New()
             MyBase.New()
-            f_notLoaded = False
+            f_loaded = True
         End Sub
 
 #End Region
