@@ -293,7 +293,7 @@ Public Class ProjectNavigationImportTreeView
 
     ''' <summary>
     ''' Gives a newly added node the state of a node with the same primary key found elsewhere. Its
-    ''' children and ancestors then follow that state.
+    ''' children then follow that state, and its ancestors are checked when it is checked.
     ''' </summary>
     Private Sub CheckNewNodeIfCheckedElsewhere(ByRef treeNodes As TreeNodeCollection, ByRef newNode As DataRowImportTreeNode)
         Try
@@ -313,7 +313,7 @@ Public Class ProjectNavigationImportTreeView
                             If newNode.Nodes.Count > 0 Then
                                 CheckAllChildNodes(newNode.Nodes, newNode.Checked, newNode.Check1, newNode.Check2, newNode.Check3)
                             End If
-                            CheckParentNodes(newNode)
+                            If newNode.Checked Then CheckParentNodes(newNode)
                             Return
                         End If
                     End If
