@@ -23,12 +23,20 @@ Public Module DebugWindow
     Public Sub AddDebugLine(ByVal line As String)
         Try
             If Not frmDebugForm Is Nothing Then
+                If frmDebugForm.IsDisposed Then
+                    System.Diagnostics.Debug.WriteLine(line)
+                    Return
+                End If
+                If frmDebugForm.InvokeRequired Then
+                    frmDebugForm.BeginInvoke(New Action(Of String)(AddressOf AddDebugLine), line)
+                    Return
+                End If
                 ' New lines are prepended, newest on top. This relies on the text box being the
                 ' first control. It does nothing until initialize runs.
                 CType(frmDebugForm.Controls.Item(0), Windows.Forms.TextBox).Text = line & vbCrLf & CType(frmDebugForm.Controls.Item(0), Windows.Forms.TextBox).Text
             End If
         Catch ex As Exception
-            MsgBox(" oops ")
+            System.Diagnostics.Debug.WriteLine(line & vbCrLf & ex.ToString())
         End Try
     End Sub
 End Module
