@@ -16,7 +16,7 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
             Set(ByVal value As DataGridViewCell)
                 ' Nothing is accepted. Any other template must pass this type check, or
                 ' InvalidCastException is thrown.
-                If Not (value Is Nothing) AndAlso Not value.GetType().IsAssignableFrom(GetType(CalendarCell)) Then
+                If Not (value Is Nothing) AndAlso Not GetType(CalendarCell).IsAssignableFrom(value.GetType()) Then
                     Throw New InvalidCastException("Must be a CalendarCell")
                 End If
                 MyBase.CellTemplate = value
