@@ -164,6 +164,27 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub DebugLines_AfterTheDebugWindowIsClosed_ShowNoMessage()
+        OnMainWindow(
+            Sub(mainWindow, folder)
+                mainWindow.mnuDebugWindow.PerformClick()
+                PELTALIN.ClassLibrary.WinForms.DebugWindow.frmDebugForm.Close()
+                Dim shown As New List(Of String)
+                Using user As New Timer With {.Interval = 200}
+                    AddHandler user.Tick, Sub()
+                                              Dim top As Form = Application.OpenForms.Cast(Of Form).Last()
+                                              If top Is mainWindow Then Return
+                                              shown.Add(top.Text)
+                                              top.Close()
+                                          End Sub
+                    user.Start()
+                    PELTALIN.ClassLibrary.WinForms.DebugWindow.AddDebugLine("Show Opening Dropdown")
+                End Using
+                Assert.Empty(shown)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DatabaseBackupAndDeleteUsers_AreOfferedOnTheServerEditionsOnly()
         OnMainWindow(
             Sub(mainWindow, folder)
