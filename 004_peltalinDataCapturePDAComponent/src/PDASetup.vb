@@ -302,6 +302,7 @@ Public Class PDASetup
                 ' the other steps.
                 If iRap = 30 Then
                     If checkPDAStatus() = False Then
+                        MyRapi.Disconnect()
                         Throw New Exception("Error Installing OpenNETCF.SDF.PPC3.ARM.CAB" & vbCrLf & "Try again. Make sure you have responded to all dialogs on the PDA before you click 'Continue...'.")
                     Else
                         iRap = 1
@@ -344,6 +345,7 @@ Public Class PDASetup
                 iRap += 1
                 If iRap = 30 Then
                     If checkPDAStatus() = False Then
+                        MyRapi.Disconnect()
                         Throw New Exception("Error Installing sqlce30.ppc.wce5.armv4i.CAB" & vbCrLf & "Try again. Make sure you have responded to all dialogs on the PDA before you click 'Continue...'.")
                     Else
                         iRap = 1
