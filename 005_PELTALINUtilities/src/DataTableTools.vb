@@ -165,7 +165,7 @@ Public Module DataTableTools
                                     AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                                 Else
                                     Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(sampleattributerow.Item("SampleAtt_Method_GUID"))
-                                    If Not methodrow Is Nothing AndAlso Not methodrow.Item("Method_Name") Is Nothing Then
+                                    If Not methodrow Is Nothing AndAlso Not IsDBNull(methodrow.Item("Method_Name")) Then
                                         AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                     ElseIf Not methodrow Is Nothing Then
                                         AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), System.Guid).ToString & " ")
@@ -190,7 +190,7 @@ Public Module DataTableTools
                                 AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                             Else
                                 Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(dr.Item("MethodAtt_Method_GUID"))
-                                If Not methodrow Is Nothing AndAlso Not methodrow.Item("Method_Name") Is Nothing Then
+                                If Not methodrow Is Nothing AndAlso Not IsDBNull(methodrow.Item("Method_Name")) Then
                                     AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                 ElseIf Not methodrow Is Nothing Then
                                     AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), System.Guid).ToString & " ")
@@ -212,7 +212,7 @@ Public Module DataTableTools
                                     AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                                 Else
                                     Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(methodattributerow.Item("MethodAtt_Method_GUID"))
-                                    If Not methodrow Is Nothing AndAlso Not methodrow.Item("Method_Name") Is Nothing Then
+                                    If Not methodrow Is Nothing AndAlso Not IsDBNull(methodrow.Item("Method_Name")) Then
                                         AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                     ElseIf Not methodrow Is Nothing Then
                                         AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), Guid).ToString & " ")
