@@ -169,6 +169,8 @@ Public Module DataTableTools
                                         AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                     ElseIf Not methodrow Is Nothing Then
                                         AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), System.Guid).ToString & " ")
+                                    Else
+                                        AllErrors.Add("Method " & sampleattributerow.Item("SampleAtt_Method_GUID").ToString & " ")
                                     End If
                                     If Not IsDBNull(sampleattributerow.Item("SampleAtt_FieldName")) Then
                                         AllErrors(AllErrors.Count - 1) &= " - Attribute " & CStr(sampleattributerow.Item("SampleAtt_FieldName")) & " - "
@@ -194,6 +196,8 @@ Public Module DataTableTools
                                     AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                 ElseIf Not methodrow Is Nothing Then
                                     AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), System.Guid).ToString & " ")
+                                Else
+                                    AllErrors.Add("Method " & dr.Item("MethodAtt_Method_GUID").ToString & " ")
                                 End If
                                 If Not IsDBNull(dr.Item("MethodAtt_FieldName")) Then
                                     AllErrors(AllErrors.Count - 1) &= " - Attribute " & CStr(dr.Item("MethodAtt_FieldName")) & " - "
@@ -216,6 +220,8 @@ Public Module DataTableTools
                                         AllErrors.Add("Method " & CStr(methodrow.Item("Method_Name")) & " ")
                                     ElseIf Not methodrow Is Nothing Then
                                         AllErrors.Add("Method " & CType(methodrow.Item("Method_GUID"), Guid).ToString & " ")
+                                    Else
+                                        AllErrors.Add("Method " & methodattributerow.Item("MethodAtt_Method_GUID").ToString & " ")
                                     End If
                                     If Not IsDBNull(methodattributerow.Item("MethodAtt_FieldName")) Then
                                         AllErrors(AllErrors.Count - 1) &= " - Attribute " & CStr(methodattributerow.Item("MethodAtt_FieldName")) & " - "
