@@ -212,7 +212,7 @@ Public Module DataTableTools
                                 AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                             Else
                                 Dim methodattributerow As DataRow = table.DataSet.Tables("MethodAttribute").Rows.Find(dr.Item("MethodAttributeCode_MethodAttribute_GUID"))
-                                If IsDBNull(methodattributerow.Item("MethodAtt_Method_GUID")) Then
+                                If methodattributerow Is Nothing OrElse IsDBNull(methodattributerow.Item("MethodAtt_Method_GUID")) Then
                                     AllErrors.Add(dr.Item(table.PrimaryKey(0)).ToString & " " & dr.GetColumnError(dc.ColumnName))
                                 Else
                                     Dim methodrow As DataRow = table.DataSet.Tables("Method").Rows.Find(methodattributerow.Item("MethodAtt_Method_GUID"))
