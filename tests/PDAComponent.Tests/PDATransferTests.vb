@@ -107,6 +107,25 @@ Public Class PDATransferTests
         Assert.False(File.Exists(DeviceFile(unitGuid & ".sdf")))
     End Sub
 
+    <Fact>
+    Public Sub Export_LeavesNoLocalWorkingFiles()
+        ExportToDevice()
+        Dim unitGuid As String = Instance.DataSet.RegistrationUnit(0).RegistrationUnit_GUID.ToString()
+        Dim appData As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "PELTALIN")
+        Assert.True(File.Exists(DeviceFile(unitGuid & ".sdf")))
+        Assert.False(File.Exists(Path.Combine(appData, "PDALogs", "Complete.txt")))
+        Assert.Empty(Directory.GetFiles(appData, "*" & unitGuid & "_IN.dat", SearchOption.AllDirectories))
+    End Sub
+
+    <Fact>
+    Public Sub Import_RunsWhenNoProtocolHoldsATreeMethod()
+        ExportToDevice()
+        Instance.ProtocolDataInstance.DataSet.MM_Protocol_Method.Clear()
+        Dim unitGuid As String = Instance.DataSet.RegistrationUnit(0).RegistrationUnit_GUID.ToString()
+        ClosingDialogs(Sub() PDASetupUtilities.RetrieveDataFromPDA(Instance))
+        Assert.False(File.Exists(DeviceFile(unitGuid & ".sdf")))
+    End Sub
+
     ' Closes the modal message boxes the import shows on this thread (its closing report).
     Private Shared Sub ClosingDialogs(action As Action)
         Using closer As New Windows.Forms.Timer With {.Interval = 200}
