@@ -119,4 +119,49 @@ Public Class FilterStringTests
             IO.File.Delete(file)
         End Try
     End Sub
+
+    ' The protocol tables GetDataTableErrors labels through: methods, their sample attributes and codes.
+    Private Shared Function AttributeSet() As DataSet
+        Dim ds As New DataSet()
+        Dim method As DataTable = ds.Tables.Add("Method")
+        method.Columns.Add("Method_GUID", GetType(Guid)) : method.Columns.Add("Method_Name", GetType(String))
+        method.PrimaryKey = {method.Columns(0)}
+        Dim att As DataTable = ds.Tables.Add("SampleAttribute")
+        att.Columns.Add("SampleAtt_GUID", GetType(Guid)) : att.Columns.Add("SampleAtt_Method_GUID", GetType(Guid)) : att.Columns.Add("SampleAtt_FieldName", GetType(String))
+        att.PrimaryKey = {att.Columns(0)}
+        Dim code As DataTable = ds.Tables.Add("SampleAttributeCode")
+        code.Columns.Add("SampleAttributeCode_GUID", GetType(Guid)) : code.Columns.Add("SampleAttributeCode_SampleAttribute_GUID", GetType(Guid)) : code.Columns.Add("SampleAttributeCode_Code", GetType(String))
+        code.PrimaryKey = {code.Columns(0)}
+        Return ds
+    End Function
+
+    <Fact>
+    Public Sub DataTableErrors_LabelAnAttributeWhoseMethodHasNoName()
+        Dim ds As DataSet = AttributeSet()
+        ds.Tables("Method").Rows.Add(UnitA, DBNull.Value)
+        Dim row As DataRow = ds.Tables("SampleAttribute").Rows.Add(Guid.NewGuid(), UnitA, "Depth")
+        row.SetColumnError("SampleAtt_FieldName", "Value required")
+        Assert.Equal({"Method " & UnitA.ToString & "  - Attribute Depth - Value required"}, DataTableTools.GetDataTableErrors(ds.Tables("SampleAttribute")))
+    End Sub
+
+    <Fact>
+    Public Sub DataTableErrors_LabelACodeWhoseAttributeHasNoMethod()
+        Dim ds As DataSet = AttributeSet()
+        Dim attribute As Guid = Guid.NewGuid(), code As Guid = Guid.NewGuid()
+        ds.Tables("SampleAttribute").Rows.Add(attribute, DBNull.Value, "Depth")
+        Dim row As DataRow = ds.Tables("SampleAttributeCode").Rows.Add(code, attribute, "D")
+        row.SetColumnError("SampleAttributeCode_Code", "Code required")
+        Assert.Equal({code.ToString & " Code required"}, DataTableTools.GetDataTableErrors(ds.Tables("SampleAttributeCode")))
+    End Sub
+
+    <Fact>
+    Public Sub ValueToCsv_QuotesALineBreakSoTheLineReadsBackWhole()
+        Dim csv As New GenericParsing.ExportUtilities
+        Dim line As String = csv.ValueToCsv("Plot 1") & "," & csv.ValueToCsv("first" & vbCrLf & "second") & "," & csv.ValueToCsv("end")
+        Using parser As New FileIO.TextFieldParser(New StringReader(line))
+            parser.SetDelimiters(",")
+            parser.HasFieldsEnclosedInQuotes = True
+            Assert.Equal({"Plot 1", "first" & vbCrLf & "second", "end"}, parser.ReadFields())
+        End Using
+    End Sub
 End Class
