@@ -44,4 +44,26 @@ Public Class ExceptionHandlingTests
         Assert.StartsWith("WARNING: ", line)
         Assert.EndsWith(" " & marker, line)
     End Sub
+
+    <Fact>
+    Public Sub LogBackup_ReadsBackAfterAShorterBackupReplacesALongerOne()
+        Dim errorModule As Reflection.Assembly = GetType(ExceptionHandling).Assembly
+        Dim writeBackup As Reflection.MethodInfo = errorModule.GetType("PELTALIN.ErrorModule.FileManagement").GetMethod("WriteBackupFileData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim decompress As Reflection.MethodInfo = errorModule.GetType("PELTALIN.ErrorModule.GZipFileTools").GetMethod("Decompress")
+        Dim logName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & "Log.txt")
+        Try
+            ' 6 KB of random bytes does not compress; 2 MB less 1 KB of blanks after it hits the 2 MB
+            ' cap, so the rewritten backup is shorter than the one it replaces.
+            Dim first(6 * 1024 - 1) As Byte
+            Dim random As New Random(7) : random.NextBytes(first)
+            Dim second(2047 * 1024 - 1) As Byte
+            writeBackup.Invoke(Nothing, {first, logName})
+            writeBackup.Invoke(Nothing, {second, logName})
+            Dim content As Byte() = CType(decompress.Invoke(Nothing, {File.ReadAllBytes(logName & ".gz")}), Byte())
+            Assert.NotNull(content)
+            Assert.Equal(first.Skip(first.Length - 1024).Concat(second).ToArray(), content)
+        Finally
+            File.Delete(logName & ".gz")
+        End Try
+    End Sub
 End Class
