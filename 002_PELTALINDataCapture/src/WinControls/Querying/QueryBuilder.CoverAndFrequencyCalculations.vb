@@ -89,7 +89,7 @@ Partial Public Class QueryBuilder
                             cover = row(cboCoverSubSamp.Text)
                         End If
                     End If
-                    If cboCoverField.Text <> "" And FieldOfInterest = cboCoverMA1.Text Then
+                    If cboCoverField.Text <> "" And cboCoverMA1.Text <> "" And FieldOfInterest = cboCoverMA1.Text Then
                         If (Not IsDBNull(row("Unique_Hits"))) And IsNumeric(row("Unique_Hits")) And (Not IsDBNull(row(cboCoverMA1.Text))) And IsNumeric(row(cboCoverMA1.Text)) Then
                             ' Example: 3 unique hits, subsample value 12 and multiplier 0.5 give 3
                             ' / 12 * 0.5 * 100 = 12.5.
@@ -139,7 +139,7 @@ Partial Public Class QueryBuilder
                             FieldOfInterest = "None"
                         End If
                     End If
-                    If cboCoverField.Text <> "" And FieldOfInterest = cboCoverMA1.Text Then
+                    If cboCoverField.Text <> "" And cboCoverMA1.Text <> "" And FieldOfInterest = cboCoverMA1.Text Then
                         ' sum_Cover is divided without the * 100 scaling: 240 / 12 * 0.5 = 10. Any
                         ' other field with value 3 gives 3 / 12 * 0.5 * 100 = 12.5.
                         If cboCoverField.Text = "sum_Cover" And (Not IsDBNull(row(cboCoverField.Text))) And IsNumeric(row(cboCoverField.Text)) And (Not IsDBNull(row(cboCoverMA1.Text))) And IsNumeric(row(cboCoverMA1.Text)) Then
