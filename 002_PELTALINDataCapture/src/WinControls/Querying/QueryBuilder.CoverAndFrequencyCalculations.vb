@@ -76,8 +76,8 @@ Partial Public Class QueryBuilder
                 ' This looks for rows in the temp table (data from group by) where the ID of the subsample data is not null.
                 For Each row As DataRow In groupedTempTable.Rows
                     ' cover is declared outside the loop. A row whose subsample value is null or
-                    ' non-numeric divides by the last numeric value seen in an earlier row, or by
-                    ' 0 before any such row. Row order therefore decides each divisor.
+                    ' non-numeric divides by the last numeric value seen in an earlier row, and gets
+                    ' no Cover before any such row. Row order therefore decides each divisor.
                     If cboCoverSubSamp.Text <> "" And cboCoverMA1.Text <> "" Then
                         FieldOfInterest = cboCoverMA1.Text
                         If (Not IsDBNull(row(cboCoverSubSamp.Text))) And IsNumeric(row(cboCoverSubSamp.Text)) Then
@@ -89,13 +89,13 @@ Partial Public Class QueryBuilder
                             cover = row(cboCoverSubSamp.Text)
                         End If
                     End If
-                    If cboCoverField.Text <> "" And cboCoverMA1.Text <> "" And FieldOfInterest = cboCoverMA1.Text Then
+                    If cboCoverField.Text <> "" And cboCoverMA1.Text <> "" And FieldOfInterest = cboCoverMA1.Text And cover <> 0 Then
                         If (Not IsDBNull(row("Unique_Hits"))) And IsNumeric(row("Unique_Hits")) And (Not IsDBNull(row(cboCoverMA1.Text))) And IsNumeric(row(cboCoverMA1.Text)) Then
                             ' Example: 3 unique hits, subsample value 12 and multiplier 0.5 give 3
                             ' / 12 * 0.5 * 100 = 12.5.
                             row("Cover") = Math.Round((CDbl(row("Unique_Hits")) / cover) * (CDbl(row(cboCoverMA1.Text))) * 100, 2)
                         End If
-                    ElseIf cboCoverField.Text <> "" And FieldOfInterest = "None" Then
+                    ElseIf cboCoverField.Text <> "" And FieldOfInterest = "None" And cover <> 0 Then
                         If (Not IsDBNull(row("Unique_Hits"))) And IsNumeric(row("Unique_Hits")) Then
                             row("Cover") = Math.Round((CDbl(row("Unique_Hits")) / cover) * 100, 2)
                         End If
@@ -139,7 +139,7 @@ Partial Public Class QueryBuilder
                             FieldOfInterest = "None"
                         End If
                     End If
-                    If cboCoverField.Text <> "" And cboCoverMA1.Text <> "" And FieldOfInterest = cboCoverMA1.Text Then
+                    If cboCoverField.Text <> "" And cboCoverMA1.Text <> "" And FieldOfInterest = cboCoverMA1.Text And cover <> 0 Then
                         ' sum_Cover is divided without the * 100 scaling: 240 / 12 * 0.5 = 10. Any
                         ' other field with value 3 gives 3 / 12 * 0.5 * 100 = 12.5.
                         If cboCoverField.Text = "sum_Cover" And (Not IsDBNull(row(cboCoverField.Text))) And IsNumeric(row(cboCoverField.Text)) And (Not IsDBNull(row(cboCoverMA1.Text))) And IsNumeric(row(cboCoverMA1.Text)) Then
@@ -147,7 +147,7 @@ Partial Public Class QueryBuilder
                         ElseIf (Not IsDBNull(row(cboCoverField.Text))) And IsNumeric(row(cboCoverField.Text)) And (Not IsDBNull(row(cboCoverMA1.Text))) And IsNumeric(row(cboCoverMA1.Text)) Then
                             row("Cover") = Math.Round((CDbl(row(cboCoverField.Text)) / cover) * (CDbl(row(cboCoverMA1.Text))) * 100, 2)
                         End If
-                    ElseIf cboCoverField.Text <> "" And FieldOfInterest = "None" Then
+                    ElseIf cboCoverField.Text <> "" And FieldOfInterest = "None" And cover <> 0 Then
                         If cboCoverField.Text = "sum_Cover" And (Not IsDBNull(row(cboCoverField.Text))) And IsNumeric(row(cboCoverField.Text)) Then
                             row("Cover") = Math.Round((CDbl(row(cboCoverField.Text)) / cover), 2)
                         ElseIf (Not IsDBNull(row(cboCoverField.Text))) And IsNumeric(row(cboCoverField.Text)) Then
