@@ -97,7 +97,7 @@ Partial Public Class QueryBuilder
 
                 'basal area calculations
                 '-----------------------------------------------------------
-                If cboBasalAreaField.Text <> "" And ErrorLocation = cboBasalAreaMA1.Text Then
+                If cboBasalAreaField.Text <> "" And cboBasalAreaMA1.Text <> "" And ErrorLocation = cboBasalAreaMA1.Text Then
                     If IsDBNull(row(cboBasalAreaField.Text)) = False And IsNumeric(row(cboBasalAreaField.Text)) = True And IsDBNull(row(cboBasalAreaMA1.Text)) = False And IsNumeric(row(cboBasalAreaMA1.Text)) = True Then
                         'the radius and the area factor must exceed zero to perform the calculation
                         If radius > 0 And area > 0 Then
