@@ -134,7 +134,7 @@ Partial Public Class QueryBuilder
                 For Each row As DataRow In tempTable.Rows
                     ' Tree rows are those that have a computed basal area and a null plot-area
                     ' field.
-                    If IsDBNull(row(tempString)) = False And IsDBNull(row(cboBasalAreaPlotArea.Text)) = True Then BasalAreaTable.ImportRow(row)
+                    If IsDBNull(row(tempString)) = False AndAlso IsDBNull(row(cboBasalAreaPlotArea.Text)) = True Then BasalAreaTable.ImportRow(row)
                 Next
             End If
 
