@@ -548,7 +548,7 @@ Partial Public Class QueryBuilder
                     ' wood                     basal 5 cm
 
 
-                    dtGroup.Rows(i).Item(commaSeparator(j)) = dt.Compute(typeOfCalculation & "(" & commaSeparator(j) & ")", groupByColumnNames & " = '" & dtGroup.Rows(i).Item(groupByColumnNames).ToString & "'")
+                    dtGroup.Rows(i).Item(commaSeparator(j)) = dt.Compute(typeOfCalculation & "(" & commaSeparator(j) & ")", groupByColumnNames & " = '" & dtGroup.Rows(i).Item(groupByColumnNames).ToString.Replace("'", "''") & "'")
                 End If
 
             Next
