@@ -272,4 +272,37 @@ Public Class QueryToolboxTests
         Assert.Equal({5.5, 3, 2, 9.5, 1.9}, totals.ItemArray.Select(Function(v) CDbl(v)))
     End Sub
 
+    <Fact>
+    Public Sub QueryBuilder_LatestDateFilter_KeepsTheVisitOfThatDay()
+        Dim protocolGuid As Guid
+        NewProjectWithTree(protocolGuid)
+        Using form As New Form With {.Size = New Size(1200, 900)}
+            Dim builder As New QueryBuilder(New TD.SandBar.ComboBoxItem) With {.Dock = DockStyle.Fill}
+            form.Controls.Add(builder)
+            form.Show()
+            builder.cboProtocol.SelectedValue = protocolGuid
+            builder.lstFilterMethod_Method.SelectedIndex = 0
+            builder.dtpSampleEvent_MaxDate.Value = New Date(2020, 7, 1)
+            builder.dtpSampleEvent_MaxDate.Checked = True
+            builder.QueryData()
+            ' The visit of 1 July 2020 is on the latest day chosen, so its sample row and tree row show.
+            Assert.Equal(2, builder.dtgFilter.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueryBuilder_ShowsTheSymbolOfTheOnlyUpperSpeciesSlot()
+        Dim data As PELTALINDataSet = NewProjectWithTree(Nothing)
+        ' A result whose only species slot is USpp1_GUID, without the other five slots.
+        Dim results As New DataTable
+        results.Columns.Add("MacroPlot_Name", GetType(String))
+        results.Columns.Add("USpp1_GUID", GetType(Guid))
+        results.Rows.Add("Plot 1", data.LocalSpecies(0).LocalSpecies_GUID)
+        Using builder As New QueryBuilder(New TD.SandBar.ComboBoxItem)
+            Dim fixedResults = CType(GetType(QueryBuilder).GetMethod("FixCustomSpeciesFields", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(builder, {results}), DataTable)
+            Assert.NotNull(fixedResults)
+            Assert.Equal("PIPO", fixedResults.Rows(0)("USpp1"))
+        End Using
+    End Sub
+
 End Class
