@@ -305,4 +305,61 @@ Public Class QueryToolboxTests
         End Using
     End Sub
 
+    ''' <summary>Runs a private calculation step of the query builder on the given result table.</summary>
+    Private Shared Function Calculate(ByVal builder As QueryBuilder, ByVal stepName As String, ByVal results As DataTable) As DataTable
+        Return CType(GetType(QueryBuilder).GetMethod(stepName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(builder, {results}), DataTable)
+    End Function
+
+    <Fact>
+    Public Sub QueryBuilder_DensityWithOnlyACountFieldWhileGroupingBySpecies_KeepsTheResult()
+        NewProjectWithTree(Nothing)
+        Dim results As New DataTable
+        results.Columns.Add("MacroPlot_Name", GetType(String))
+        results.Columns.Add("Height", GetType(Double))
+        results.Rows.Add("Plot 1", 12.5)
+        Using builder As New QueryBuilder(New TD.SandBar.ComboBoxItem)
+            builder.radSpeciesGroupBy.Checked = True
+            builder.cboDensityConversion.SelectedIndex = 0
+            builder.cboDensityCount.Text = "Height"
+            Dim density As DataTable = Calculate(builder, "DensityCalculations", results)
+            Assert.NotNull(density)
+            Assert.True(density.Columns.Contains("Density_acres"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueryBuilder_FrequencyBeforeAnySubsampleCount_IsLeftEmpty()
+        NewProjectWithTree(Nothing)
+        Dim results As New DataTable
+        results.Columns.Add("MacroPlot_Name", GetType(String))
+        results.Columns.Add("Hits", GetType(Double))
+        results.Columns.Add("sum_Quadrats", GetType(Double))
+        results.Rows.Add("Plot 1", 4, DBNull.Value)
+        results.Rows.Add("Plot 1", DBNull.Value, 10)
+        Using builder As New QueryBuilder(New TD.SandBar.ComboBoxItem)
+            builder.radSpeciesNothingGroupBy.Checked = True
+            builder.cboFrequencyField.Text = "Hits"
+            builder.cboFrequencySubSamp.Text = "sum_Quadrats"
+            Dim frequency As DataTable = Calculate(builder, "FrequencyCalculations", results)
+            ' The first row comes before the row with the number of quadrats, so it has nothing to divide by.
+            Assert.True(frequency.Rows(0).IsNull("Frequency"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueryBuilder_CoverWithoutSubsampleFieldWhileGroupingBySpecies_KeepsTheResult()
+        NewProjectWithTree(Nothing)
+        Dim results As New DataTable
+        results.Columns.Add("MacroPlot_Name", GetType(String))
+        results.Columns.Add("Hits", GetType(Double))
+        results.Columns.Add("Height", GetType(Double))
+        results.Rows.Add("Plot 1", 4, 12.5)
+        Using builder As New QueryBuilder(New TD.SandBar.ComboBoxItem)
+            builder.radSpeciesGroupBy.Checked = True
+            builder.cboCoverField.Text = "Hits"
+            builder.cboCoverMA1.Text = "Height"
+            Assert.NotNull(Calculate(builder, "CoverCalculations", results))
+        End Using
+    End Sub
+
 End Class
