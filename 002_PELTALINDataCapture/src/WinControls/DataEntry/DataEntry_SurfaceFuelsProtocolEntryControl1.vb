@@ -1337,10 +1337,11 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
             End If
 
             ' This check only shows a message box. The save carries on even when Num. Tran. is 0
-            ' and grid rows exist.
+            ' and grid rows exist. A null Num. Tran. gives no message.
             If _FineTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                     AndAlso _FineTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                If CInt(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) = 0 _
+                If Not IsDBNull(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) _
+                    AndAlso CInt(_FineTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) = 0 _
                     AndAlso _FineTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but Surface Fuels - Fine Num. Tran. = 0")
                 End If
@@ -1348,7 +1349,8 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
 
             If _1000HrTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                     AndAlso _1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                If CInt(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) = 0 _
+                If Not IsDBNull(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) _
+                    AndAlso CInt(_1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) = 0 _
                     AndAlso _1000HrTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but Surface Fuels - CWD Num. Tran. = 0")
                 End If
@@ -1356,7 +1358,8 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
 
             If _DuffLittTableAdapter.SampleAttributeDataTable.Rows.Count > 0 _
                     AndAlso _DuffLittTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted Then
-                If CInt(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) = 0 _
+                If Not IsDBNull(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) _
+                    AndAlso CInt(_DuffLittTableAdapter.SampleAttributeDataTable.Rows(0)("NumTran")) = 0 _
                     AndAlso _DuffLittTableAdapter.MethodAttributeDataTable.Rows.Count > 0 Then
                     MessageBox.Show("Method attributes have been entered but Surface Fuels - Duff/Litt Num. Tran. = 0")
                 End If
