@@ -913,16 +913,17 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
             _FineTableAdapter.ShowErrors()
             _1000HrTableAdapter.ShowErrors()
             _DuffLittTableAdapter.ShowErrors()
+            ErrorProvider.SetError(chkVisited, "")
 
-            ' All three sample sources write the same chkVisited error. The Duff/Litt source runs
-            ' last, so its last row decides what is shown. SetError with the empty string returned
-            ' for a clean column clears an error set by an earlier table.
+            ' All three sample sources write the same chkVisited error. It is cleared once above and
+            ' only a non-empty error is set, so a clean row does not hide an error set by an earlier
+            ' table.
             For Each rowView As DataRowView In _FineSampleBindingSource
                 For Each C As DataColumn In rowView.Row.Table.Columns
 
                     Select Case C.ColumnName
                         Case "Visited"
-                            ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(C))
+                            If rowView.Row.GetColumnError(C) <> "" Then ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(C))
                         Case Else
                     End Select
                 Next
@@ -932,7 +933,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
 
                     Select Case C.ColumnName
                         Case "Visited"
-                            ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(C))
+                            If rowView.Row.GetColumnError(C) <> "" Then ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(C))
                         Case Else
                     End Select
                 Next
@@ -943,7 +944,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
 
                     Select Case C.ColumnName
                         Case "Visited"
-                            ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(C))
+                            If rowView.Row.GetColumnError(C) <> "" Then ErrorProvider.SetError(chkVisited, rowView.Row.GetColumnError(C))
                         Case Else
                     End Select
                 Next
