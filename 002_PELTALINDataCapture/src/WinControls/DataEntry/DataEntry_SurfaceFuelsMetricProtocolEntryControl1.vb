@@ -839,14 +839,15 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
             _FineTableAdapter.ShowErrors()
             _1000HrTableAdapter.ShowErrors()
             _DuffLittTableAdapter.ShowErrors()
+            ErrorProvider.SetError(chkVisited, "")
 
-            ' SetError replaces the previous text. With rows in all three tables, the Duff/Litt
-            ' row's Visited error, which may be empty, is what the checkbox finally shows.
+            ' SetError replaces the previous text, so the error is cleared once above and only a
+            ' non-empty Visited error is set; a clean later row does not hide an earlier error.
             For Each RowView As DataRowView In _FineSampleBindingSource
                 For Each col As DataColumn In RowView.Row.Table.Columns
                     Select Case col.ColumnName
                         Case "Visited"
-                            ErrorProvider.SetError(chkVisited, RowView.Row.GetColumnError(col))
+                            If RowView.Row.GetColumnError(col) <> "" Then ErrorProvider.SetError(chkVisited, RowView.Row.GetColumnError(col))
                     End Select
                 Next
             Next
@@ -854,7 +855,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                 For Each col As DataColumn In RowView.Row.Table.Columns
                     Select Case col.ColumnName
                         Case "Visited"
-                            ErrorProvider.SetError(chkVisited, RowView.Row.GetColumnError(col))
+                            If RowView.Row.GetColumnError(col) <> "" Then ErrorProvider.SetError(chkVisited, RowView.Row.GetColumnError(col))
                     End Select
                 Next
             Next
@@ -862,7 +863,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                 For Each col As DataColumn In RowView.Row.Table.Columns
                     Select Case col.ColumnName
                         Case "Visited"
-                            ErrorProvider.SetError(chkVisited, RowView.Row.GetColumnError(col))
+                            If RowView.Row.GetColumnError(col) <> "" Then ErrorProvider.SetError(chkVisited, RowView.Row.GetColumnError(col))
                     End Select
                 Next
             Next
