@@ -766,17 +766,18 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
 
     ''' <summary>
     ''' Only the Visited column's error is shown, and all three tables write it onto the same
-    ''' checkbox. The last row visited, from the duff and litter source, wins. An empty error string
-    ''' clears the icon, so a clean later row hides an error found in an earlier table.
+    ''' checkbox. The icon is cleared first and only a non-empty error string is set, so a clean
+    ''' later row does not hide an error found in an earlier table.
     ''' </summary>
     Private Sub ShowErrors()
         Try
+            ErrorProvider.SetError(chkVisited, "")
             With _FineTableAdapter.SampleAttributeDataTable
                 For Each row As DataRowView In _FineSampleBindingSource
                     For Each col As DataColumn In row.Row.Table.Columns
                         Select Case col.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(chkVisited, row.Row.GetColumnError(col))
+                                If row.Row.GetColumnError(col) <> "" Then ErrorProvider.SetError(chkVisited, row.Row.GetColumnError(col))
                         End Select
                     Next
                 Next
@@ -786,7 +787,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
                     For Each col As DataColumn In row.Row.Table.Columns
                         Select Case col.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(chkVisited, row.Row.GetColumnError(col))
+                                If row.Row.GetColumnError(col) <> "" Then ErrorProvider.SetError(chkVisited, row.Row.GetColumnError(col))
                         End Select
                     Next
                 Next
@@ -796,7 +797,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
                     For Each col As DataColumn In row.Row.Table.Columns
                         Select Case col.ColumnName
                             Case "Visited"
-                                ErrorProvider.SetError(chkVisited, row.Row.GetColumnError(col))
+                                If row.Row.GetColumnError(col) <> "" Then ErrorProvider.SetError(chkVisited, row.Row.GetColumnError(col))
                         End Select
                     Next
                 Next
