@@ -622,11 +622,11 @@ Public Class DataEntry_TreeDataMetricProtocolEntryControl
     End Sub
 
     ''' <summary>
-    ''' Bound to CheckedChanged, not CheckStateChanged. A move between Checked and Indeterminate
-    ''' leaves Checked = True, so that move does not run this handler. ThreeState is not set, so
-    ''' only code, not a user click, puts the box in Indeterminate.
+    ''' Bound to CheckStateChanged, so a move between Checked and Indeterminate also runs this
+    ''' handler. ThreeState is not set, so only code, not a user click, puts the box in
+    ''' Indeterminate.
     ''' </summary>
-    Private Sub chkVisited_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkVisited.CheckedChanged
+    Private Sub chkVisited_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkVisited.CheckStateChanged
         Try
             Select Case Me.chkVisited.CheckState
                 Case CheckState.Checked
