@@ -663,8 +663,7 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
         Try
             ' Removes the current row in each of the three method grids, not only in the focused
             ' one. An empty panel makes Controls(0) throw; the exception is logged and the later
-            ' grids are skipped. No return value is assigned, so the result is False in every
-            ' path.
+            ' grids are skipped. True is returned when all three grids were handled.
             If TypeOf (pnlIndividuals.Controls(0)) Is ClassLibrary.WinControls.MethodEntryControls.DataEntryControl Then
                 If CType(pnlIndividuals.Controls(0), ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView IsNot Nothing AndAlso _
                    CType(pnlIndividuals.Controls(0), ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView.CurrentRow IsNot Nothing Then
@@ -685,6 +684,7 @@ Public Class DataEntry_TreeDataProtocolMethodEntryControl
                     CType(pnlHeight.Controls(0), ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView.Rows.Remove(CType(pnlHeight.Controls(0), ClassLibrary.WinControls.MethodEntryControls.DataEntryControl).MethodAttributeDataGridView.CurrentRow)
                 End If
             End If
+            Return True
 
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex)
