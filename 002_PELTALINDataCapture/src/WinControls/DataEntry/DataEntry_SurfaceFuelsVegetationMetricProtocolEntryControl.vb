@@ -280,7 +280,7 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
             ' Unsaved edits are saved first. If the save is refused, the constants editor never
             ' opens.
             If Me.Save_Changes() Then
-                Dim FloraFuelConForm As New PELTALIN.DataCapture.FuelConstants.FuelConstants_Veg_Builder
+                Using FloraFuelConForm As New PELTALIN.DataCapture.FuelConstants.FuelConstants_Veg_Builder
 
                 FloraFuelConForm.ShowDialog()
 
@@ -316,6 +316,7 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                 Else
                     Exit Sub
                 End If
+                End Using
             Else
                 Exit Sub
             End If
