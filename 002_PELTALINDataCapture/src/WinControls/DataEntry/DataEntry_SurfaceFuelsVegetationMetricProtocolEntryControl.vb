@@ -502,8 +502,8 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
         'as it happens before the error is attached to the control by the binding.
         If _SurfaceFuelsVegetationSampleBindingSource.Current IsNot Nothing Then
             ' The box state is written straight into the current row before ShowErrors, so the
-            ' Visited error shown matches the box.
-            CType(_SurfaceFuelsVegetationSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.CheckState
+            ' Visited error shown matches the box. Indeterminate is written as DBNull.
+            CType(_SurfaceFuelsVegetationSampleBindingSource.Current, DataRowView)("Visited") = If(Me.chkVisited.CheckState = CheckState.Indeterminate, DBNull.Value, CObj(Me.chkVisited.Checked))
         End If
         Me.ShowErrors()
     End Sub
