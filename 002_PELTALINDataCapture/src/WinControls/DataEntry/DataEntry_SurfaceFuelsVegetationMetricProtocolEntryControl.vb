@@ -628,11 +628,11 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
             'If the sample attribute was added automatically through the begin colleciton process then set the
             'visited flag to true automatically.
             Dim vSampAttrDT As DataTable = _SurfaceFuelsVegetationTableAdapter.SampleAttributeDataTable
-            ' Exactly one sample row that is not deleted and has Visited set to False is forced to
+            ' Exactly one sample row that is not deleted and has Visited set to False or null is forced to
             ' True before saving, so a sample begun by adding a row is saved as visited. With two
             ' or more rows, or when the single row is marked deleted (as after DELETE VISIT), the
             ' flag is left alone.
-            If vSampAttrDT.Rows.Count = 1 AndAlso vSampAttrDT.Rows(0).RowState <> DataRowState.Deleted AndAlso CType(vSampAttrDT.Rows(0)("Visited"), Boolean) = False Then
+            If vSampAttrDT.Rows.Count = 1 AndAlso vSampAttrDT.Rows(0).RowState <> DataRowState.Deleted AndAlso (IsDBNull(vSampAttrDT.Rows(0)("Visited")) OrElse CType(vSampAttrDT.Rows(0)("Visited"), Boolean) = False) Then
                 vSampAttrDT.Rows(0)("Visited") = True
             End If
             If _SurfaceFuelsVegetationTableAdapter.updateDataTables(False, My.Application.gbl_AuditingEnabled, vUpdateUTCDate) Then
