@@ -756,12 +756,13 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                 ' The tables are cleared before saving so that the save sends the deletions. The
                 ' single-row Visited rule in Save_Changes does not fire here because the remaining
                 ' row is marked Deleted.
-                Me.Save_Changes()
-                ' Afterwards the control is back in its not-started state: begin collection off,
-                ' Visited showing "No", and a fresh save point.
-                Me.btnBeginCollection.Checked = False
-                Me.chkVisited.CheckState = CheckState.Unchecked
-                Me.SetNewSavePoint()
+                If Me.Save_Changes() Then
+                    ' Afterwards the control is back in its not-started state: begin collection off,
+                    ' Visited showing "No", and a fresh save point.
+                    Me.btnBeginCollection.Checked = False
+                    Me.chkVisited.CheckState = CheckState.Unchecked
+                    Me.SetNewSavePoint()
+                End If
             End If
         Catch ex As Exception
             LogExceptionInHandler(ex)
