@@ -341,4 +341,28 @@ Public Class DataEntryTests
         Assert.Equal({1, 2}, copied.MethodAttributeDataTable.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Num"))).OrderBy(Function(n) n))
     End Sub
 
+    <Fact>
+    Public Sub TreeDataTab_VisitWhoseStoredVisitedIsNull_SavesTheTreesEnteredThere()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Tree Data")
+        ' The visit's single-tree sample row is stored with Visited left empty.
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
+        Dim individuals = pm.DataSet.Method.Single(Function(m) m.Method_Name = "Tree Data - Individual")
+        Dim stored = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, individuals, visit, App.CurrentPELTALINDataInstance)
+        Dim sample As DataRow = stored.SampleAttributeDataTable.NewRow()
+        sample("Visited") = DBNull.Value
+        stored.SampleAttributeDataTable.Rows.Add(sample)
+        Assert.True(stored.updateDataTables())
+        AnsweringMessages(
+            Sub()
+                Dim trees = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_TreeDataProtocolMethodEntryControl)(visit)
+                Dim row As DataRow = GridTable(trees.pnlIndividuals).NewRow()
+                row("Num") = 1 : row("Note") = "pine"
+                GridTable(trees.pnlIndividuals).Rows.Add(row)
+                Dim again = SavedAndReopened(trees, visit)
+                Assert.Equal({"1=pine"}, ShownRows(again.pnlIndividuals, "Num", "Note"))
+                again.FindForm().Close()
+            End Sub)
+    End Sub
+
 End Class
