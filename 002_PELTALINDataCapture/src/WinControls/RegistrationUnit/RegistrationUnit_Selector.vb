@@ -136,6 +136,7 @@ Public Class RegistrationUnit_Selector
             LogExceptionInHandler(ex, False)
         Finally
             Me.TopMost = True
+            TempForm.Dispose()
         End Try
     End Sub
     Private Sub btnEditRegUnit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditRegUnit.Click
@@ -173,6 +174,7 @@ Public Class RegistrationUnit_Selector
 
                     Case Windows.Forms.DialogResult.Cancel
                 End Select
+                TempForm.Dispose()
             Else
                 lblNoRegUnitNotification.Visible = True
             End If
@@ -226,10 +228,13 @@ Public Class RegistrationUnit_Selector
                 'bring selector to front so user isn't confused. It works ok on my machine, but different tests gave different results. 
                 Me.BringToFront()
             End If
+            TempForm.Dispose()
 
         Catch ex As Exception
             'Log the exception
             LogExceptionInHandler(ex, False)
+        Finally
+            OpenFileDBox.Dispose()
         End Try
     End Sub
 
@@ -305,6 +310,8 @@ Public Class RegistrationUnit_Selector
             _LoadingList = False
             'Log the exception
             LogExceptionInHandler(ex, False)
+        Finally
+            SaveFileXml.Dispose()
         End Try
     End Sub
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
@@ -435,7 +442,7 @@ Public Class RegistrationUnit_Selector
             Threading.Thread.Sleep(250)
         Loop
 
-        _LoadingList = True
+        _LoadingList = False
         TempProgressBar.Close()
 
     End Sub
