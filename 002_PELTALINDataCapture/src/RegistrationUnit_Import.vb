@@ -240,7 +240,7 @@ Public Class RegistrationUnit_Import
             p.Refresh()
             System.Threading.Thread.Sleep(250)
         Loop
-        _LoadingList = True
+        _LoadingList = False
         p.Close()
     End Sub
 
