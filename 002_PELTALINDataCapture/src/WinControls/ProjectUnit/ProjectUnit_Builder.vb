@@ -299,7 +299,7 @@ Public Class ProjectUnit_Builder : Inherits PELTALIN.ClassLibrary.WinControls.Ab
             Me._NonNumberEntered = False
 
             'Determine if a decimal or a number was typed
-            If e.KeyCode < System.Windows.Forms.Keys.D0 OrElse e.KeyCode > System.Windows.Forms.Keys.D9 Then
+            If e.KeyCode < System.Windows.Forms.Keys.D0 OrElse e.KeyCode > System.Windows.Forms.Keys.D9 OrElse e.Shift Then
 
                 If e.KeyCode < System.Windows.Forms.Keys.NumPad0 OrElse e.KeyCode > System.Windows.Forms.Keys.NumPad9 Then
 
