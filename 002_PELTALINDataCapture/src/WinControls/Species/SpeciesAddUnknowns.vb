@@ -93,7 +93,7 @@ Public Class SpeciesAddUnknowns
             _StartNonNumberEntered = False
             ' D0 to D9 are the top-row digit keys and NumPad0 to NumPad9 the keypad digits; any
             ' other key except Backspace is flagged.
-            If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+            If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 OrElse e.Shift Then
                 If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                     If e.KeyCode <> Keys.Back Then
                         _StartNonNumberEntered = True
@@ -124,7 +124,7 @@ Public Class SpeciesAddUnknowns
     Private Sub txtCount_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCount.KeyDown
         Try
             _CountNonNumberEntered = False
-            If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 Then
+            If e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 OrElse e.Shift Then
                 If e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9 Then
                     If e.KeyCode <> Keys.Back Then
                         _CountNonNumberEntered = True
