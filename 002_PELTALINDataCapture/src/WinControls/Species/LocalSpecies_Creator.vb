@@ -69,7 +69,7 @@ Public Class LocalSpecies_Creator
             ' The flag is reset on every key. KeyPress follows KeyDown for the same key and reads
             ' this value.
             _TSNNonNumberEntered = False
-            If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) Then
+            If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) OrElse e.Shift Then
                 If (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) Then
                     'backspace is Keys.Back
                     If e.KeyCode <> Keys.Back Then
