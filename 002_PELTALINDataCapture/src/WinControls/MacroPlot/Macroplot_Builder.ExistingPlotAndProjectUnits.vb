@@ -327,7 +327,7 @@ Namespace WinControls.MacroPlot
         ' in front of "45.2" is allowed, but typing it after "4" is not.
         If CType(sender, TextBox).SelectionStart = 0 And (e.KeyCode = Keys.OemMinus Or e.KeyCode = Keys.Subtract) Then
           ' allow the entry of a minus sign at the beginning
-        ElseIf (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) AndAlso (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) Then ' Allow only numeric keys
+        ElseIf (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 OrElse e.Shift) AndAlso (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) Then ' Allow only numeric keys
 
           If e.KeyCode <> Keys.Back Then ' Allow backspace
 
