@@ -273,6 +273,53 @@ Public Class SpeciesTests
         Assert.Equal(2L, CLng(run("SELECT COUNT(*) FROM [Cover_Attribute] WHERE Spp_GUID = @p0", {species("ABCO")})))
     End Sub
 
+    <Fact>
+    Public Sub ImportedSpeciesFile_LinksTheSpeciesInEachOfItsNewPickLists()
+        Dim data As PELTALINDataSet = NewProject()
+        AddFromMasterList("PIPO")
+        For Each name As String In {"Trees", "Conifers"}
+            data.MM_LocalSpecies_SpeciesPickList.AddMM_LocalSpecies_SpeciesPickListRow(data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), name, Nothing, Nothing, Nothing, Nothing, App.gbl_RegistrationUnitRow), data.LocalSpecies.Single())
+        Next
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Species_" & Guid.NewGuid().ToString("N") & ".xml")
+        Using mainWindow As New DataCaptureBase
+            mainWindow.Show()
+            mainWindow.mainNavigationbar.SelectedTab = mainWindow.nvpSpeciesManagement
+            Application.DoEvents()
+            AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbExport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
+            ' Both pick lists of the file are new to the project once the project's own are renamed.
+            For Each pickList In data.SpeciesPickList.ToList()
+                pickList.SpeciesPickList_Name &= " (old)"
+            Next
+            AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbImport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
+        End Using
+        Dim imported = Saved().SpeciesPickList.Where(Function(pickList) Not pickList.SpeciesPickList_Name.EndsWith(" (old)")).ToList()
+        Assert.Equal(2, imported.Count)
+        Assert.All(imported, Sub(pickList) Assert.Single(pickList.GetMM_LocalSpecies_SpeciesPickListRows()))
+    End Sub
+
+    <Fact>
+    Public Sub ImportedSpeciesFile_OfAnotherSchemaVersion_IsRefused()
+        Dim data As PELTALINDataSet = NewProject()
+        AddFromMasterList("PIPO")
+        Dim pickList = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees", Nothing, Nothing, Nothing, Nothing, App.gbl_RegistrationUnitRow)
+        data.MM_LocalSpecies_SpeciesPickList.AddMM_LocalSpecies_SpeciesPickListRow(pickList, data.LocalSpecies.Single())
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Species_" & Guid.NewGuid().ToString("N") & ".xml")
+        Using mainWindow As New DataCaptureBase
+            mainWindow.Show()
+            mainWindow.mainNavigationbar.SelectedTab = mainWindow.nvpSpeciesManagement
+            Application.DoEvents()
+            AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbExport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
+            ' The file keeps the schema name but comes from an older schema version.
+            Dim exported As New DataSet
+            exported.ReadXml(file)
+            exported.Tables("Schema_Version").Rows(0)("Schema_Version") = "0.0.0.1"
+            exported.WriteXml(file, XmlWriteMode.WriteSchema)
+            pickList.SpeciesPickList_Name = "Shrubs"
+            AsUser(mainWindow, file, Sub() GetType(SpeciesManagementDetail).GetMethod("mnbImport_Activate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mainWindow.uctSpeciesManagementDetail, {Nothing, EventArgs.Empty}))
+        End Using
+        Assert.Equal({"Shrubs"}, data.SpeciesPickList.Select(Function(row) row.SpeciesPickList_Name))
+    End Sub
+
     Private Shared Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each child As Control In parent.Controls
