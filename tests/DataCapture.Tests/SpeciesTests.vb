@@ -320,6 +320,28 @@ Public Class SpeciesTests
         Assert.Equal({"Shrubs"}, data.SpeciesPickList.Select(Function(row) row.SpeciesPickList_Name))
     End Sub
 
+    <Fact>
+    Public Sub CancelInThePickListDialog_LeavesTheEditedListAsItWas()
+        Dim data As PELTALINDataSet = NewProject()
+        Dim pickList = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees", "", "", "", "", App.gbl_RegistrationUnitRow)
+        Using dialog As New AddEditPickList(pickList)
+            dialog.Show()
+            ProjectManagementTests.Type(dialog.Controls.Find("txtName", True)(0), "Shrubs")
+            Click(dialog, "btnCancel")
+        End Using
+        Assert.Equal("Trees", pickList.SpeciesPickList_Name)
+    End Sub
+
+    <Fact>
+    Public Sub NewPickListDialog_ClosedWithItsCloseBox_LeavesNoPickList()
+        Dim data As PELTALINDataSet = NewProject()
+        Using dialog As New AddEditPickList()
+            dialog.Show()
+            dialog.Close()
+        End Using
+        Assert.Empty(data.SpeciesPickList.Where(Function(row) row.RowState <> DataRowState.Deleted))
+    End Sub
+
     Private Shared Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each child As Control In parent.Controls
