@@ -490,4 +490,22 @@ Public Class ProjectManagementTests
         Assert.False(stayedOpen)
     End Sub
 
+    <Fact>
+    Public Sub CandidatePlot_RejectCancelled_StaysAccepted()
+        NewProject(withUnit:=True)
+        Using mainWindow As New WinForms.DataCaptureBase
+            mainWindow.Show()
+            Dim master = mainWindow.uctProjectManagementMaster
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim unit = CType(Detail(master).BuilderControl, WinControls.ProjectUnit.ProjectUnit_Builder)
+            unit.tabcProjectUnit.SelectedTab = unit.tabCandidatePlots
+            AsUser(mainWindow, Naming(Of WinControls.CandidatePlot.CandidatePlot_Builder)("CP-1"), Sub() ClickMenu(unit.tabCandidatePlots, "Add"))
+            Dim plot = CType(unit.lstvCandidatePlots.Items(0).Tag, PELTALINDataSet.CandidatePlotRow)
+            plot.CandidatePlot_Accept = True
+            unit.lstvCandidatePlots.Items(0).Selected = True
+            AsUser(mainWindow, Pressing("Cancel"), Sub() ClickMenu(unit.tabCandidatePlots, "Reject"))
+            Assert.True(plot.CandidatePlot_Accept)
+        End Using
+    End Sub
+
 End Class
