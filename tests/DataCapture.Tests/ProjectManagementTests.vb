@@ -508,4 +508,21 @@ Public Class ProjectManagementTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MacroPlot_WithAnElevationThatIsNoNumber_IsNotSaved()
+        NewProject(withUnit:=True, withVisit:=True)
+        Using host As New Form
+            Dim master = ShowPane(host)
+            Dim unitNode As TreeNode = master.trvProjectNavigation.Nodes(0)
+            CType(unitNode, ProjectUnitNode).CheckNode()
+            master.trvProjectNavigation.SelectedNode = unitNode.Nodes(0)
+            Dim plot = CType(Detail(master).BuilderControl, WinControls.MacroPlot.Macroplot_Builder)
+            plot.txtElevation.Text = "12a"
+            Dim saved As Boolean = True
+            Dim messages = AsUser(host, Function(f) False, Sub() saved = plot.Save_Changes())
+            Assert.False(saved)
+            Assert.Equal({"A numeric field contains a value that is not a number."}, messages)
+        End Using
+    End Sub
+
 End Class
