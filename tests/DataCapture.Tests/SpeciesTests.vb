@@ -342,6 +342,25 @@ Public Class SpeciesTests
         Assert.Empty(data.SpeciesPickList.Where(Function(row) row.RowState <> DataRowState.Deleted))
     End Sub
 
+    <Fact>
+    Public Sub CopiedPickList_GetsTheSpeciesStillLinkedToTheOriginal()
+        Dim data As PELTALINDataSet = NewProject()
+        AddFromMasterList("ABCO")
+        AddFromMasterList("PIPO")
+        Dim pickList = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees", Nothing, Nothing, Nothing, Nothing, App.gbl_RegistrationUnitRow)
+        For Each species In data.LocalSpecies.ToList()
+            data.MM_LocalSpecies_SpeciesPickList.AddMM_LocalSpecies_SpeciesPickListRow(pickList, species)
+        Next
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateLocalSpecies())
+        ' One species is taken off the list and not saved yet.
+        data.MM_LocalSpecies_SpeciesPickList(0).Delete()
+        Dim copy = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees 2", Nothing, Nothing, Nothing, Nothing, App.gbl_RegistrationUnitRow)
+        Using builder As New SpeciesPickList_Builder(pickList, False)
+            builder.CopyPicklistRecords(pickList, copy)
+        End Using
+        Assert.Single(copy.GetMM_LocalSpecies_SpeciesPickListRows())
+    End Sub
+
     Private Shared Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each child As Control In parent.Controls
