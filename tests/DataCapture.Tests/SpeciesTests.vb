@@ -361,6 +361,31 @@ Public Class SpeciesTests
         Assert.Single(copy.GetMM_LocalSpecies_SpeciesPickListRows())
     End Sub
 
+    <Fact>
+    Public Sub SwitchToLocalSpecies_CancelledAtTheSavePrompt_StaysOnThePickList()
+        Dim data As PELTALINDataSet = NewProject()
+        Dim pickList = data.SpeciesPickList.AddSpeciesPickListRow(Guid.NewGuid(), "Trees", "", "", "", "", App.gbl_RegistrationUnitRow)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateLocalSpecies())
+        Using mainWindow As New DataCaptureBase
+            mainWindow.Show()
+            mainWindow.mainNavigationbar.SelectedTab = mainWindow.nvpSpeciesManagement
+            Application.DoEvents()
+            Dim master = mainWindow.uctSpeciesManagementMaster
+            Dim rdoEditLocalSpecies = CType(master.Controls.Find("rdoEditLocalSpecies", True)(0), RadioButton)
+            Dim rdoEditPicklists = CType(master.Controls.Find("rdoEditPicklists", True)(0), RadioButton)
+            rdoEditPicklists.PerformClick()
+            pickList.SpeciesPickList_Name = "Shrubs"
+            ProjectManagementTests.AsUser(mainWindow, Function(f)
+                                                          Dim cancel = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Cancel")
+                                                          If cancel IsNot Nothing Then cancel.PerformClick()
+                                                          Return cancel IsNot Nothing
+                                                      End Function, Sub() rdoEditLocalSpecies.PerformClick())
+            Assert.True(rdoEditPicklists.Checked)
+            Assert.False(rdoEditLocalSpecies.Checked)
+            Assert.True(master.trvSpeciesLists.Enabled)
+        End Using
+    End Sub
+
     Private Shared Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each child As Control In parent.Controls
