@@ -214,7 +214,7 @@ Public MustInherit Class DataTableTableAdapter
 
             ' Only multi-record methods get the Index view. For single-record methods it stays
             ' Nothing, and new attribute rows get no Index.
-            If Me._MethodRow.Method_SingleRecord = False Then
+            If Me._MethodRow.IsMethod_SingleRecordNull OrElse Me._MethodRow.Method_SingleRecord = False Then
                 Dim indexfilter As String = ""
                 Me._MethodAttributeDataView = New DataView(Me._MethodAttributeDataTable, indexfilter, "Index ASC", DataViewRowState.CurrentRows)
 
@@ -259,7 +259,7 @@ Public MustInherit Class DataTableTableAdapter
                 Me.AddRelatedDataTableTableAdapter(Me._MethodRow.Method_GUID, Me)
             End If
 
-            If Me._MethodRow.Method_SingleRecord = False Then
+            If Me._MethodRow.IsMethod_SingleRecordNull OrElse Me._MethodRow.Method_SingleRecord = False Then
                 Dim indexfilter As String = ""
 
                 Me._MethodAttributeDataView = New DataView(Me._MethodAttributeDataTable, indexfilter, "Index ASC", DataViewRowState.CurrentRows)
