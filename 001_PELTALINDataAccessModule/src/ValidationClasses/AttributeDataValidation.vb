@@ -9,12 +9,12 @@ Namespace ValidationClasses
     Public Module AttributeDataValidation
 
         Public Sub ValidateAttributeValue(ByVal attributeRow As PMDataSet.SampleAttributeRow, ByVal e As DataColumnChangeEventArgs)
-            ValidateAttributeValue(e, attributeRow.SampleAtt_Caption, Not attributeRow.IsNull("SampleAtt_AllowNull") AndAlso Not attributeRow.SampleAtt_AllowNull, _
+            ValidateAttributeValue(e, attributeRow("SampleAtt_Caption").ToString, Not attributeRow.IsNull("SampleAtt_AllowNull") AndAlso Not attributeRow.SampleAtt_AllowNull, _
                                    attributeRow("SampleAtt_Value_Length"), attributeRow("SampleAtt_Value_Minimum"), attributeRow("SampleAtt_Value_Maximum"))
         End Sub
 
         Public Sub ValidateAttributeValue(ByVal attributeRow As PMDataSet.MethodAttributeRow, ByVal e As DataColumnChangeEventArgs)
-            ValidateAttributeValue(e, attributeRow.MethodAtt_Caption, Not attributeRow.IsNull("MethodAtt_AllowNull") AndAlso Not attributeRow.MethodAtt_AllowNull, _
+            ValidateAttributeValue(e, attributeRow("MethodAtt_Caption").ToString, Not attributeRow.IsNull("MethodAtt_AllowNull") AndAlso Not attributeRow.MethodAtt_AllowNull, _
                                    attributeRow("MethodAtt_Value_Length"), attributeRow("MethodAtt_Value_Minimum"), attributeRow("MethodAtt_Value_Maximum"))
         End Sub
 
