@@ -365,4 +365,35 @@ Public Class DataEntryTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MethodWithoutASingleRecordSetting_OpensWithItsGridOfRecords()
+        AnsweringMessages(
+            Sub()
+                Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+                AnalysisTests.NewProject(visit)
+                App.gbl_UserAccessLevel = PELTALIN.Utilities.UserAccessLevel.Administrator
+                AddProtocol(visit)
+                ' A protocol whose method leaves the single-record setting empty.
+                App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.Method.Single(Function(m) m.Method_Name = "Test Method").SetMethod_SingleRecordNull()
+                Dim entry = OpenVisit(visit)
+                Assert.Single(Descendants(entry).OfType(Of DataGridView)())
+                entry.FindForm().Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SampleFieldWithoutACaption_IsShownWithTheVisit()
+        AnsweringMessages(
+            Sub()
+                Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+                AnalysisTests.NewProject(visit)
+                App.gbl_UserAccessLevel = PELTALIN.Utilities.UserAccessLevel.Administrator
+                AddProtocol(visit)
+                App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.SampleAttribute.Single(Function(a) a.SampleAtt_FieldName = "Visited").SetSampleAtt_CaptionNull()
+                Dim entry = OpenVisit(visit)
+                Assert.IsAssignableFrom(Of CheckBox)(Box(entry, "Visited"))
+                entry.FindForm().Close()
+            End Sub)
+    End Sub
+
 End Class
