@@ -604,7 +604,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
             With DirectCast(_1000HrSampleBindingSource.Current, DataRowView)
                 ' Writes the check state into the current row on leaving. ShowErrors then re-runs
                 ' validation so any Visited error appears at once.
-                .Item("Visited") = chkVisited.CheckState
+                .Item("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
             End With
         End If
         ShowErrors()
