@@ -342,7 +342,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
             If Save_Changes() Then
                 ' Reached only after Save_Changes succeeded. Rows.Clear below removes rows instead
                 ' of marking them Deleted, so no pending edits are lost.
-                Dim FuelConstantsBuilder As New FuelConstants.FuelConstants_CWD_Builder
+                Using FuelConstantsBuilder As New FuelConstants.FuelConstants_CWD_Builder
                 FuelConstantsBuilder.ShowDialog()
                 If FuelConstantsBuilder.ChangesSaved Then
                     'We need to clear the table and reload it with any new constants
@@ -376,6 +376,7 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
                         End Try
                     End If
                 End If
+                End Using
             End If
 
         Catch ex As Exception
