@@ -912,14 +912,15 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
             ' DefaultButton2 makes No the default answer.
             If MsgBox("Are you sure you want to delete all method and sample attributes associated with this protocol on this sample event? Click Yes to permanently delete the method and sample attributes or No to make no change.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Delete All Data?") = MsgBoxResult.Yes Then
                 ' Rows are marked Deleted before saving, so the following Save_Changes writes the
-                ' removal. The checkbox and button are reset afterwards, and then a new save point
-                ' is taken.
+                ' removal. When it succeeds, the checkbox and button are reset afterwards, and then a
+                ' new save point is taken.
                 ClearTable(_1000HrTableAdapter.MethodAttributeDataTable)
                 ClearTable(_1000HrTableAdapter.SampleAttributeDataTable)
-                Save_Changes()
-                btnBeginCollection.Checked = False
-                chkVisited.CheckState = CheckState.Unchecked
-                SetNewSavePoint()
+                If Save_Changes() Then
+                    btnBeginCollection.Checked = False
+                    chkVisited.CheckState = CheckState.Unchecked
+                    SetNewSavePoint()
+                End If
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
