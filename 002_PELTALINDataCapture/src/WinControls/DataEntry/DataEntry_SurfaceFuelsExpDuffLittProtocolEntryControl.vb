@@ -530,7 +530,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
         ' The value is written only when there is a current row. ShowErrors then refreshes the
         ' error icons.
         If (Not (Me._SurfaceFuelsExpDuffLittSampleBindingSource.Current Is Nothing)) Then
-            CType(Me._SurfaceFuelsExpDuffLittSampleBindingSource.Current, DataRowView).Item("Visited") = Me.chkVisited.CheckState
+            CType(Me._SurfaceFuelsExpDuffLittSampleBindingSource.Current, DataRowView).Item("Visited") = If(Me.chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(Me.chkVisited.Checked))
         End If
         ShowErrors()
     End Sub
