@@ -749,7 +749,7 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
         If Me._FineSampleBindingSource.Current IsNot Nothing Then
             ' chkVisited has no data binding, so its CheckState is written into the Visited column
             ' by hand.
-            CType(Me._FineSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.CheckState
+            CType(Me._FineSampleBindingSource.Current, DataRowView)("Visited") = If(Me.chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(Me.chkVisited.Checked))
         End If
         Me.ShowErrors()
     End Sub
