@@ -548,6 +548,8 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
+        Finally
+            If fccBuilder IsNot Nothing Then fccBuilder.Dispose()
         End Try
     End Sub
     Private Sub mnbFuelContstantsCWD_Edit_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnbFuelContstantsCWD_Edit.Activate
