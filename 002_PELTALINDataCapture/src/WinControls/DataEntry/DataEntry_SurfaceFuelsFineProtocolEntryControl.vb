@@ -926,12 +926,13 @@ Partial Public Class DataEntry_SurfaceFuelsFineProtocolEntryControl
                     ClearTable(Me._FineTableAdapter.SampleAttributeDataTable)
                     ' Saving here writes the deletions. The deleted sample row is skipped by the
                     ' Visited rule in Save_Changes.
-                    Save_Changes()
-                    Me.btnBeginCollection.Checked = False
-                    chkVisited.CheckState = CheckState.Unchecked
-                    ' The save point is taken after the button and checkbox are reset, so those
-                    ' resets are not reported as unsaved changes.
-                    SetNewSavePoint()
+                    If Save_Changes() Then
+                        Me.btnBeginCollection.Checked = False
+                        chkVisited.CheckState = CheckState.Unchecked
+                        ' The save point is taken after the button and checkbox are reset, so those
+                        ' resets are not reported as unsaved changes.
+                        SetNewSavePoint()
+                    End If
                 End If
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInHandler(ex, False)
