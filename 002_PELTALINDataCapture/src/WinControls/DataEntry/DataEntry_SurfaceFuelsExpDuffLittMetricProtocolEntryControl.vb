@@ -238,7 +238,7 @@ Namespace WinControls.DataEntry
             Try
 
                 If Me.Save_Changes() Then
-                    Dim FuelConstantsExpDLBuilder As New DataCapture.FuelConstants.FuelConstants_ExpDL_Builder
+                    Using FuelConstantsExpDLBuilder As New DataCapture.FuelConstants.FuelConstants_ExpDL_Builder
 
                     FuelConstantsExpDLBuilder.ShowDialog()
 
@@ -276,6 +276,7 @@ Namespace WinControls.DataEntry
                         End If
 
                     End If
+                    End Using
 
                 End If
 
