@@ -711,12 +711,13 @@ Namespace WinControls.DataEntry
                     ' saved.
                     ClearTable(_SurfaceFuelsExpDuffLittTableAdapter.MethodAttributeDataTable)
                     ClearTable(_SurfaceFuelsExpDuffLittTableAdapter.SampleAttributeDataTable)
-                    Me.Save_Changes()
-                    ' After clearing, the collection flag and Visited are reset and a new save
-                    ' point is set, so the emptied state becomes the baseline.
-                    btnBeginCollection.Checked = False
-                    chkVisited.CheckState = CheckState.Unchecked
-                    SetNewSavePoint()
+                    If Me.Save_Changes() Then
+                        ' After clearing, the collection flag and Visited are reset and a new save
+                        ' point is set, so the emptied state becomes the baseline.
+                        btnBeginCollection.Checked = False
+                        chkVisited.CheckState = CheckState.Unchecked
+                        SetNewSavePoint()
+                    End If
                 End If
 
             Catch ex As Exception
