@@ -279,7 +279,7 @@ Namespace WinControls.DataEntry
                 ' not opened.
                 If Save_Changes() Then
 
-                    Dim builderForm As New FuelConstants_FWD_Builder
+                    Using builderForm As New FuelConstants_FWD_Builder
                     builderForm.ShowDialog()
                     If builderForm.ChangesSaved Then
 
@@ -323,6 +323,7 @@ Namespace WinControls.DataEntry
                         Exit Sub
 
                     End If
+                    End Using
                 End If
             Catch ex As Exception
                 ExceptionHandling.LogExceptionInHandler(ex)
