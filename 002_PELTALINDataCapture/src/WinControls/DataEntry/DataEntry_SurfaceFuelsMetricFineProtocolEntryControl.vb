@@ -511,9 +511,9 @@ Namespace WinControls.DataEntry
 
         Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles chkVisited.Validating
             If Me._FineSampleBindingSource.Current IsNot Nothing Then
-                ' The CheckState value is written into Visited: Unchecked is 0, Checked is 1 and
-                ' Indeterminate is 2.
-                CType(Me._FineSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+                ' The check state is written into Visited: Unchecked is False, Checked is True and
+                ' Indeterminate is null.
+                CType(Me._FineSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
             End If
             ShowErrors()
 
