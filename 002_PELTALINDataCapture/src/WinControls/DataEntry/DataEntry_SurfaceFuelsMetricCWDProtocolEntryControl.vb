@@ -747,7 +747,8 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             ' If the user has entered attributes and the Visisted flag has not been changed- set it to true
             If Me._1000HrTableAdapter.SampleAttributeDataTable.Rows.Count = 1 AndAlso _
                     Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0).RowState <> DataRowState.Deleted AndAlso _
-                    CBool(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False Then
+                    (IsDBNull(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) OrElse _
+                    CBool(Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited")) = False) Then
                 Me._1000HrTableAdapter.SampleAttributeDataTable.Rows(0)("Visited") = True
             End If
 
