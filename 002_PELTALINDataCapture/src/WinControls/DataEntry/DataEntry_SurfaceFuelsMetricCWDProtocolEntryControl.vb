@@ -525,12 +525,12 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
     End Sub
 
     ''' <summary>
-    ''' Writes the CheckState value into Visited: Unchecked is 0, Checked is 1 and Indeterminate is
-    ''' 2. ShowErrors then refreshes the error shown on the checkbox.
+    ''' Writes the check state into Visited: Unchecked is False, Checked is True and Indeterminate is
+    ''' null. ShowErrors then refreshes the error shown on the checkbox.
     ''' </summary>
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If _1000HrSampleBindingSource.Current IsNot Nothing Then
-            CType(_1000HrSampleBindingSource.Current, DataRowView)("Visited") = chkVisited.CheckState
+            CType(_1000HrSampleBindingSource.Current, DataRowView)("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         ShowErrors()
     End Sub
