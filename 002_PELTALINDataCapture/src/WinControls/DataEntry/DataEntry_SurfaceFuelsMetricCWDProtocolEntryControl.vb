@@ -314,7 +314,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             ' The constants editor opens only after the current edits save successfully. If the
             ' save fails, nothing opens and the method rows are left untouched.
             If Save_Changes() Then
-                Dim CWDFuelConstantsFuelsFrm As New FuelConstants_CWD_Builder
+                Using CWDFuelConstantsFuelsFrm As New FuelConstants_CWD_Builder
                 CWDFuelConstantsFuelsFrm.ShowDialog()
                 If CWDFuelConstantsFuelsFrm.ChangesSaved Then
                     ' Rows.Clear removes the rows outright rather than marking them Deleted. The
@@ -347,6 +347,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
                         End Try
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
