@@ -879,13 +879,14 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
                         ClearTable(Me._1000HrTableAdapter.MethodAttributeDataTable)
                         ClearTable(Me._1000HrTableAdapter.SampleAttributeDataTable)
 
-                        ' Save_Changes writes the deletions to the database. The toggle, checkbox
-                        ' and save point are then reset so the panel reads as an unchanged,
-                        ' unstarted visit.
-                        Me.Save_Changes()
-                        Me.btnBeginCollection.Checked = False
-                        Me.chkVisited.CheckState = CheckState.Unchecked
-                        Me.SetNewSavePoint()
+                        ' Save_Changes writes the deletions to the database. When it succeeds, the
+                        ' toggle, checkbox and save point are then reset so the panel reads as an
+                        ' unchanged, unstarted visit.
+                        If Me.Save_Changes() Then
+                            Me.btnBeginCollection.Checked = False
+                            Me.chkVisited.CheckState = CheckState.Unchecked
+                            Me.SetNewSavePoint()
+                        End If
                     End If
                 Catch ex As Exception
                     ExceptionHandling.LogExceptionInHandler(ex, False)
