@@ -160,4 +160,43 @@ Public Class SurfaceFuelsTests
         Assert.Equal({"Default=log-2"}, ShownAgain(logs, visit, "CWDFuConSt", "Note"))
     End Sub
 
+    ''' <summary>A visit with Surface Fuels - CWD whose sample row is stored with Visited left null (the attribute allows null).</summary>
+    Private Shared Function VisitWithNullVisitedCWD() As PELTALINDataSet.SampleEventRow
+        Dim visit = VisitWithSampleProtocols("Surface Fuels - CWD")
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
+        Dim method = pm.DataSet.Method.Single(Function(m) m.Method_Name = "Surface Fuels - CWD")
+        Dim adapter = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, method, visit, App.CurrentPELTALINDataInstance)
+        Dim sample As DataRow = adapter.SampleAttributeDataTable.NewRow()
+        sample("Visited") = DBNull.Value
+        adapter.SampleAttributeDataTable.Rows.Add(sample)
+        Assert.True(adapter.updateDataTables())
+        Return visit
+    End Function
+
+    <Fact>
+    Public Sub CWDFuels_SavedWhileTheStoredVisitedIsNull_IsSavedAsVisited()
+        Dim visit = VisitWithNullVisitedCWD()
+        Dim cwd = DataEntryTests.OpenTab(Of DataEntry_SurfaceFuelsCWDProtocolEntryControl)(visit)
+        Assert.Equal("Null", cwd.chkVisited.Text)
+        Assert.Empty(Saving(cwd))
+        Assert.False(cwd.HasChanges())
+        cwd.FindForm().Close()
+        DataEntryTests.ReopenProject()
+        Dim again = DataEntryTests.OpenTab(Of DataEntry_SurfaceFuelsCWDProtocolEntryControl)(visit)
+        Assert.Equal("Yes", again.chkVisited.Text)
+        again.FindForm().Close()
+    End Sub
+
+    <Fact>
+    Public Sub CWDFuels_VisitedLeftAtNull_StaysNull()
+        Dim cwd = DataEntryTests.OpenTab(Of DataEntry_SurfaceFuelsCWDProtocolEntryControl)(VisitWithNullVisitedCWD())
+        ' The user tabs through the Visited box without clicking it.
+        cwd.chkVisited.Focus()
+        Application.DoEvents()
+        Grid(cwd).Focus()
+        Application.DoEvents()
+        Assert.Equal("Null", cwd.chkVisited.Text)
+        cwd.FindForm().Close()
+    End Sub
+
 End Class
