@@ -581,7 +581,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
     Private Sub mnbFuelConstantsFWD_Edit_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbFuelConstantsFWD_Edit.Activate
         Try
             If Save_Changes() Then
-                Dim FWD As New DataCapture.FuelConstants.FuelConstants_FWD_Builder
+                Using FWD As New DataCapture.FuelConstants.FuelConstants_FWD_Builder
                 FWD.ShowDialog()
                 ' Reload happens only when the dialog reports saved changes. Otherwise the grid
                 ' keeps its rows.
@@ -621,6 +621,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                         End Try
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
@@ -633,7 +634,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
     Private Sub mnbFuelContstantsCWD_Edit_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbFuelContstantsCWD_Edit.Activate
         Try
             If Save_Changes() Then
-                Dim CWD As New DataCapture.FuelConstants.FuelConstants_CWD_Builder
+                Using CWD As New DataCapture.FuelConstants.FuelConstants_CWD_Builder
                 CWD.ShowDialog()
                 If CWD.ChangesSaved Then
                     ' Flush the method attribute data
@@ -663,6 +664,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                         End Try
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
@@ -676,7 +678,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
     Private Sub mnbFuelConstantsDL_Edit_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbFuelConstantsDL_Edit.Activate
         Try
             If Save_Changes() Then
-                Dim DL As New DataCapture.FuelConstants.FuelConstants_DL_Builder
+                Using DL As New DataCapture.FuelConstants.FuelConstants_DL_Builder
                 DL.ShowDialog()
                 If DL.ChangesSaved Then
                     ' Flush the method attribute data
@@ -706,6 +708,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
                         End Try
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False)
