@@ -1135,9 +1135,9 @@ Public Class DataEntry_PhotoProtocolEntryControl
                     Me.ClearTable(_PhotoTableAdapter.SampleAttributeDataTable)
 
 
-                    ' The steps that follow run whatever Save_Changes returns. The flag and
-                    ' checkbox are reset, and the save point is moved, even if the update failed.
-                    Me.Save_Changes()
+                    ' The steps that follow run whatever Save_Changes returns, but the save point
+                    ' is moved only when the update succeeded.
+                    Dim saved As Boolean = Me.Save_Changes()
                     ' Unchecking the collection flag means a later BEGIN COLLECTION adds a new
                     ' blank sample row.
                     btnBeginCollection.Checked = False
@@ -1145,7 +1145,7 @@ Public Class DataEntry_PhotoProtocolEntryControl
                     Me.chkVisited.CheckState = CheckState.Unchecked
                     ' Setting Unchecked a few lines up raises CheckStateChanged, which sets the
                     ' text to "No" and calls EndEdit before this save point is taken.
-                    Me.SetNewSavePoint()
+                    If saved Then Me.SetNewSavePoint()
 
                 End If
 
