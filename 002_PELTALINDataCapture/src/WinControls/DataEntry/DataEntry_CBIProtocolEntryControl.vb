@@ -1107,33 +1107,33 @@ Public Class DataEntry_CBIProtocolEntryControl
 
         If Not Me._CBIInfoSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIInfoSampleBindingSource.Current
-            ' The CheckState value is stored as its number: Unchecked 0, Checked 1, Indeterminate
-            ' 2. The same value goes to every section that has a current row.
-            iDRV("Visited") = chkVisited.CheckState
+            ' Unchecked is stored as False, Checked as True and Indeterminate as DBNull. The same
+            ' value goes to every section that has a current row.
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If Not Me._CBIaSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIaSampleBindingSource.Current
-            iDRV("Visited") = chkVisited.CheckState
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If Not Me._CBIbSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIbSampleBindingSource.Current
-            iDRV("Visited") = chkVisited.CheckState
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If Not Me._CBIcSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIcSampleBindingSource.Current
-            iDRV("Visited") = chkVisited.CheckState
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If Not Me._CBIdSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIdSampleBindingSource.Current
-            iDRV("Visited") = chkVisited.CheckState
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If Not Me._CBIeSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIeSampleBindingSource.Current
-            iDRV("Visited") = chkVisited.CheckState
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         If Not Me._CBIfSampleBindingSource.Current Is Nothing Then
             Dim iDRV As DataRowView = Me._CBIfSampleBindingSource.Current
-            iDRV("Visited") = chkVisited.CheckState
+            iDRV("Visited") = If(chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(chkVisited.Checked))
         End If
         ' The Visited error icon is refreshed after writing, because the new value can set or
         ' clear column errors.
