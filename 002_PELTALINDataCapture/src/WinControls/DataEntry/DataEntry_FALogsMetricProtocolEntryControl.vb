@@ -315,7 +315,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
             ' method table is cleared and refilled from the database, which would drop any unsaved
             ' rows.
             If Me.Save_Changes Then
-                Dim oCWD_FuelConstantsBuilder As New PELTALIN.DataCapture.FuelConstants.FuelConstants_CWD_Builder
+                Using oCWD_FuelConstantsBuilder As New PELTALIN.DataCapture.FuelConstants.FuelConstants_CWD_Builder
                 Call oCWD_FuelConstantsBuilder.ShowDialog()
                 If oCWD_FuelConstantsBuilder.ChangesSaved Then
                     ' The table is emptied before Fill so the rows are reloaded rather than merged
@@ -355,6 +355,7 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
                         End Try
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             ErrorModule.ExceptionHandling.LogExceptionInHandler(ex, False)
