@@ -520,9 +520,8 @@ Public Class DataEntry_FALogsMetricProtocolEntryControl
     Private Sub chkVisited_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkVisited.Validating
         If Me._FALogsTableAdapter Is Nothing Then Return ' Mono validates the box of a tab never shown (never loaded) when its window closes
         If Me._FALogsSampleBindingSource.Current IsNot Nothing Then
-            ' The value written is the CheckState enum, whose numbers are Unchecked 0, Checked 1
-            ' and Indeterminate 2. The column's type decides how that is stored.
-            CType(Me._FALogsSampleBindingSource.Current, DataRowView)("Visited") = Me.chkVisited.CheckState
+            ' Unchecked is stored as False, Checked as True and Indeterminate as DBNull.
+            CType(Me._FALogsSampleBindingSource.Current, DataRowView)("Visited") = If(Me.chkVisited.CheckState = CheckState.Indeterminate, CObj(DBNull.Value), CObj(Me.chkVisited.Checked))
         End If
         ShowErrors()
     End Sub
