@@ -396,4 +396,68 @@ Public Class DataEntryTests
             End Sub)
     End Sub
 
+    ''' <summary>The visit's sample row of the method saved with Visited empty, which its tab shows as Null.</summary>
+    Private Shared Sub SaveSampleRowVisitedNull(ByVal visit As PELTALINDataSet.SampleEventRow, ByVal methodName As String)
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
+        Dim method = pm.DataSet.Method.Single(Function(m) m.Method_Name = methodName)
+        Dim adapter = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, method, visit, App.CurrentPELTALINDataInstance)
+        Dim row As DataRow = adapter.SampleAttributeDataTable.NewRow()
+        row("Visited") = DBNull.Value
+        adapter.SampleAttributeDataTable.Rows.Add(row)
+        Assert.True(adapter.updateDataTables())
+    End Sub
+
+    <Fact>
+    Public Sub PlotDescription_OfAVisitStoredWithVisitedNull_SavesAValueTypedIn()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Plot Description")
+        SaveSampleRowVisitedNull(visit, "Plot Description")
+        AnsweringMessages(
+            Sub()
+                Dim plot = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PlotDescriptionProtocolEntryControl)(visit)
+                Assert.Equal("Null", plot.chkVisited.Text)
+                TypeInto(plot, "F_BFD0AC86", "Granite")
+                Dim again = SavedAndReopened(plot, visit)
+                Assert.Equal("Granite", Box(again, "F_BFD0AC86").Text)
+                Assert.Equal("Yes", again.chkVisited.Text)
+                again.FindForm().Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FixedAreaLogs_OfAVisitStoredWithVisitedNull_SavesALogEnteredInIt()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Fixed Area Logs")
+        App.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.AddFuelConstants_CWDRow("Default", 0.4, 0.4, 0.4, 0.4, 0.3)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateFuelConstantsCWD())
+        SaveSampleRowVisitedNull(visit, "Fixed Area Logs")
+        AnsweringMessages(
+            Sub()
+                Dim logs = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_FALogsProtocolEntryControl)(visit)
+                Assert.Equal("Null", logs.chkVisited.Text)
+                Dim table = GridTable(logs.pnlSurfaceFuelsVegMethAttr)
+                Dim row As DataRow = table.NewRow()
+                row("CWDFuConSt") = "Default" : row("Note") = "charred"
+                table.Rows.Add(row)
+                Dim again = SavedAndReopened(logs, visit)
+                Assert.Equal({"Default=charred"}, ShownRows(again.pnlSurfaceFuelsVegMethAttr, "CWDFuConSt", "Note"))
+                Assert.Equal("Yes", again.chkVisited.Text)
+                again.FindForm().Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DataEntry_LeavingAVisitWithUnsavedChanges_TellsTheUserToSaveOrCancelFirst()
+        Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
+        ImportSampleProtocols(visit, "Plot Description")
+        Dim plot = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_PlotDescriptionProtocolEntryControl)(visit)
+        TypeInto(plot, "F_BFD0AC86", "Granite")
+        Dim detail = Descendants(plot.FindForm()).OfType(Of DataCaptureDetail)().Single()
+        Dim left As Boolean = True
+        Dim messages = ProjectManagementTests.AsUser(plot.FindForm(), Function(f) False, Sub() left = detail.VerifySwitch())
+        Assert.Equal({"You must save or cancel changes first"}, messages)
+        Assert.False(left)
+        AnsweringMessages(Sub() plot.FindForm().Close())
+    End Sub
+
 End Class
