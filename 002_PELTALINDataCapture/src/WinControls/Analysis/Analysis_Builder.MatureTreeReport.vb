@@ -272,15 +272,13 @@ Partial Public Class Analysis_Builder
                 ir_RecNew.DBH2Sum = mtc.dr_D2(I) / mtc.drN_D2(I)
                 If isOutputMetric() = True Then
                     Inch_to_Centimeter(ir_RecNew.DBH2Sum)
+                    Inch_to_Centimeter(ir_RecNew.DBH2Sum)
                 End If
             End If
 
             ir_RecNew.QMD = 0.0#
             If mtc.dN_Plots > 0.0# Then
                 ir_RecNew.QMD = Math.Sqrt(ir_RecNew.DBH2Sum)
-                If isOutputMetric() = True Then
-                    Inch_to_Centimeter(ir_RecNew.QMD)
-                End If
             End If
 
             ' A class with no measured heights leaves Height unassigned rather than 0.
