@@ -639,6 +639,7 @@ Partial Public Class Analysis_Builder
         s_SaveDirectory = s_Root
 
         Dim sw_RptFile As New System.IO.StreamWriter(s_RptFile)
+        Try
 
         Dim s_StrataSettings As String
         Dim s_MacroPlot As String
@@ -726,7 +727,9 @@ Partial Public Class Analysis_Builder
 
         Next
 
-        sw_RptFile.Close()
+        Finally
+            sw_RptFile.Close()
+        End Try
 
         Return 0
     End Function
