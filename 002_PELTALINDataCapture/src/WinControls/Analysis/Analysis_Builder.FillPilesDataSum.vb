@@ -150,13 +150,13 @@ Partial Public Class Analysis_Builder
                     Dim pilearea3d As Double = 0
                     ' Shape codes are compared exactly, case-sensitive. For example, Width1 10,
                     ' Height1 5, PileCnt 1 gives area 3.1416*25 = 78.54 and volume
-                    ' 4*3.1416*5*100/6 = 1047.2.
+                    ' 3.1416*5*100/6 = 261.8.
                     If CStr(dr("PileShp")) = "HS" Then
                         If dr.IsNull("Width1") = False And dr.IsNull("Height1") = False Then
                             'Half sphere
                             'does not use hte "Major axes diameter (Width2)
                             pilearea2d = 3.1416 * (CDbl(dr("Width1")) / 2) ^ 2 * CDbl(dr("PileCnt"))
-                            pilearea3d = ((4 * (3.1416 * CDbl(dr("Height1")) * CDbl(dr("Width1")) ^ 2)) / 6) * CDbl(dr("PileCnt"))
+                            pilearea3d = (((3.1416 * CDbl(dr("Height1")) * CDbl(dr("Width1")) ^ 2)) / 6) * CDbl(dr("PileCnt"))
                         End If
                     End If
                     If CStr(dr("PileShp")) = "PA" Then
