@@ -106,6 +106,7 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
         If rb_GroupMacroplots.Checked Then
             If i_Row.IsNull("Strata") Then
                 s_StrMac = ""
+                s_Str = ""
             Else
                 s_StrMac = i_Row.Item("Strata")
                 s_Str = i_Row.Item("Strata")
