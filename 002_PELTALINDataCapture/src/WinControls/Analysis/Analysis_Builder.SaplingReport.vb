@@ -159,10 +159,9 @@ Partial Public Class Analysis_Builder
             If rb_GroupMacroplots.Checked Then
                 If drow.IsNull("Strata") Then
                     s_Strata = ""
+                    s_StrataSettings = ""
                 Else
                     s_Strata = CStr(drow.Item("Strata"))
-                    ' s_StrataSettings is not reset per row. A row with null Strata keeps the
-                    ' value from the row before it.
                     s_StrataSettings = CStr(drow.Item("Strata"))
                 End If
             Else
@@ -170,6 +169,7 @@ Partial Public Class Analysis_Builder
                     s_Strata = ""
                 Else
                     s_Strata = CStr(drow.Item("Macroplot"))
+                    s_StrataSettings = ""
                     If Not drow.IsNull("Strata") Then s_StrataSettings = CStr(drow.Item("Strata"))
                 End If
 
