@@ -550,18 +550,19 @@ Namespace WinControls.Analysis
                 '       or species.)
                 If rb_GroupMacroplots.Checked = True Then
                     ' With rb_GroupMacroplots checked the break key is Strata; otherwise it is
-                    ' Macroplot. A null Strata leaves MP_Strata with the value from an earlier
-                    ' row.
+                    ' Macroplot. A null Strata leaves MP_Strata empty.
                     If Not dr_Cur.IsNull("Strata") Then
                         z_Strata_Tmp = CType(dr_Cur("Strata"), String)
                         MP_Strata = CType(dr_Cur("Strata"), String)
                     Else
                         z_Strata_Tmp = ""
+                        MP_Strata = ""
                     End If
                 Else
                     ' In Macroplot formatting, you are using 
                     If Not dr_Cur.IsNull("Macroplot") Then
                         z_Strata_Tmp = CType(dr_Cur("Macroplot"), String)
+                        MP_Strata = ""
                         If Not dr_Cur.IsNull("Strata") Then
                             MP_Strata = CType(dr_Cur("Strata"), String)
                         End If
