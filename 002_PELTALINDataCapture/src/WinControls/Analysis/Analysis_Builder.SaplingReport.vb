@@ -177,7 +177,8 @@ Partial Public Class Analysis_Builder
             s_MonStatus = CStr(drow.Item("MonStatus"))
 
             iMonStatusOrd = CInt(drow.Item("MonStatusOrd"))
-            s_Plot = CStr(drow.Item("MacroPlot"))
+            s_Plot = ""
+            If Not drow.IsNull("MacroPlot") Then s_Plot = CStr(drow.Item("MacroPlot"))
             d_MacroPlotSzHec = -1.0
             If Not drow.IsNull("MacroPlotSize") Then d_MacroPlotSzHec = CDbl(drow.Item("MacroPlotSize"))
             d_SubFrac = -1.0
