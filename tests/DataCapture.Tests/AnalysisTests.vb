@@ -404,4 +404,62 @@ Public Class AnalysisTests
         builder.ParentForm.Close()
     End Sub
 
+    ''' <summary>
+    ''' The custom tree report's CSV of the default classes for the stratum of Plot 1 (two live trees of
+    ''' 10 in) and Plot 2 (one), each visit recorded with the tree protocol: the fields of each line by
+    ''' class name.
+    ''' </summary>
+    Private Shared Function CustomTreeReportOfTwoPlots(ByVal eachClass As Boolean, ByVal metric As Boolean) As Dictionary(Of String, String())
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        Dim visit2 = AddPlot2(projectUnit, visit)
+        AddTwoLiveTrees(visit)
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [Trees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, MacroPlotSize, SnagPlotSize) VALUES (@0, @1, 0.1, 0.1)", sampleGuid, visit2.SampleEvent_GUID)
+        Execute("INSERT INTO [Trees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, SubFrac, DBH) VALUES (@0, @1, 1, 'L', 1, 10)", Guid.NewGuid(), sampleGuid)
+        For Each plotVisit In {visit, visit2}
+            App.CurrentPELTALINDataInstance.DataSet.MM_SampleEvent_Protocol.AddMM_SampleEvent_ProtocolRow(plotVisit, New Guid("cabe8884-ddfa-40e2-b2bc-70c92540314a"))
+        Next
+        Dim builder = ShowBuilder(projectUnit)
+        builder.cboStratification.SelectedItem = "All Selected Macroplots"
+        builder.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab = builder.SizeClassReport
+        builder.SCW_Load_Species()
+        builder.SCW_Load_Controls()
+        builder.SCW_Load_Default()
+        builder.rb_GroupMacroplots.Checked = True
+        builder.rb_RowEach.Checked = eachClass
+        builder.rb_AvgAll.Checked = Not eachClass
+        builder.radMetric.Checked = metric
+        builder.ch_IncludeSapling.Checked = False
+        builder.ch_IncludeSeedling.Checked = False
+        Dim file As String = Path.Combine(Path.GetTempPath(), "CTR_" & Guid.NewGuid().ToString("N") & ".csv")
+        ReportsTests.AnsweringFileDialog(builder, file, AddressOf builder.mndCSV_Activate)
+        builder.ParentForm.Close()
+        Dim lines = IO.File.ReadAllLines(file).Skip(2).Select(Function(line) line.Split(","c).Select(Function(field) field.Trim()).ToArray())
+        Dim header = lines.First()
+        Return lines.Skip(1).ToDictionary(Function(fields) fields(Array.IndexOf(header, "ClassName")), Function(fields) header.Zip(fields, Function(name, value) name & "=" & value).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub CustomTreeReport_AveragedOverTheClassesOfAStratumOfTwoPlots_GivesTheQMDOfItsTrees()
+        Assert.Contains("QMD=10", CustomTreeReportOfTwoPlots(False, False)("All Classes"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomTreeReport_InMetricUnits_AveragedOverTheClasses_GivesTheQMDInCentimetres()
+        Assert.Contains("QMD=25.4", CustomTreeReportOfTwoPlots(False, True)("All Classes"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomTreeReport_ForEachClassOfAStratumOfTwoPlots_GivesTheQMDOfItsTreesAndZeroForAnEmptyClass()
+        Dim classes = CustomTreeReportOfTwoPlots(True, False)
+        Assert.Contains("QMD=10", classes("Large"))
+        Assert.Contains("DBH=0", classes("Small"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomTreeReport_InMetricUnits_ForEachClass_GivesTheQMDInCentimetres()
+        Assert.Contains("QMD=25.4", CustomTreeReportOfTwoPlots(True, True)("Large"))
+    End Sub
+
 End Class
