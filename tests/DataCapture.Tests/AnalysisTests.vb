@@ -462,4 +462,24 @@ Public Class AnalysisTests
         Assert.Contains("QMD=25.4", CustomTreeReportOfTwoPlots(True, True)("Large"))
     End Sub
 
+    <Fact>
+    Public Sub CustomTreeReportTab_MoveAllOfMoreThan51Species_SelectsEveryOne()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        For index As Integer = 1 To 60 : builder.lb_SpeciesMaster.Items.Add("SP" & index) : Next
+        builder.SCW_SpeciesMoveAll()
+        Assert.Equal(60, builder.lb_SpeciesSelected.Items.Count)
+        builder.ParentForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CustomTreeReportTab_RemoveAllOfMoreThan51Species_LeavesNoneSelected()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim builder = ShowBuilder(NewProject(visit))
+        For index As Integer = 1 To 60 : builder.lb_SpeciesSelected.Items.Add("SP" & index) : Next
+        builder.SCW_SpeciesRemoveAll()
+        Assert.Empty(builder.lb_SpeciesSelected.Items)
+        builder.ParentForm.Close()
+    End Sub
+
 End Class
