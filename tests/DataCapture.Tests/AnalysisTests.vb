@@ -482,4 +482,35 @@ Public Class AnalysisTests
         builder.ParentForm.Close()
     End Sub
 
+    ''' <summary>The piles report of the visit's one machine pile, a half sphere 4 ft wide and 2 ft high of packing ratio 0.2 and specific gravity 0.5, on 1 acre sampled: the table it shows.</summary>
+    Private Shared Function PilesReportOfAHalfSphere(ByVal stratification As String) As DataTable
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        AddMethod("f26dc2cd-5727-4608-af56-5a106a6c4759", "Piles", {"NumPlotsAc"}, {"Index", "PileNum", "PileType", "PileShp", "PileCnt", "Width1", "Width2", "Height1", "Height2", "Length1", "Length2", "PackRatio", "SpecGrav", "PileComp", "SoilCont"}, {"PileType", "PileShp", "PileComp", "SoilCont"})
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [Piles_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, NumPlotsAc) VALUES (@0, @1, 1)", sampleGuid, visit.SampleEvent_GUID)
+        Execute("INSERT INTO [Piles_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, PileNum, PileType, PileShp, PileCnt, Width1, Height1, PackRatio, SpecGrav) VALUES (@0, @1, 1, 'Machine', 'HS', 1, 4, 2, 0.2, 0.5)", Guid.NewGuid(), sampleGuid)
+        Dim builder = ShowBuilder(projectUnit)
+        builder.cboStratification.SelectedItem = stratification
+        builder.chkBoxSurfaceFuelsPiles.Checked = True
+        AnsweringMessages(builder, Sub() builder.mndReportsReport_Activate(Nothing, EventArgs.Empty))
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim piles = CType(shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single().LocalReport.DataSources(0).Value, DataTable)
+        shown.Close()
+        builder.ParentForm.Close()
+        Return piles
+    End Function
+
+    ''' <summary>Volume 3.1416 x 2 x 16 / 6 = 16.755 cu ft, x 0.2 x 0.5 / 0.016026 lb / 2000 = 0.05228 t.</summary>
+    <Fact>
+    Public Sub StratifiedPilesReport_OfAHalfSpherePile_GivesTheMassOfHalfAnEllipsoid()
+        Assert.Equal(0.05228, CDbl(PilesReportOfAHalfSphere("All Selected Macroplots").Rows(0)("MachinePileMass")), 4)
+    End Sub
+
+    <Fact>
+    Public Sub PilesReport_OfAHalfSpherePile_GivesTheMassOfHalfAnEllipsoid()
+        Assert.Equal(0.05228, CDbl(PilesReportOfAHalfSphere("No Stratification").Rows(0)("MachinePileMass")), 4)
+    End Sub
+
 End Class
