@@ -345,14 +345,7 @@ Public Class DataEntryTests
     Public Sub TreeDataTab_VisitWhoseStoredVisitedIsNull_SavesTheTreesEnteredThere()
         Dim visit = ProjectManagementTests.NewProject(withUnit:=True, withVisit:=True).SampleEvent.Single()
         ImportSampleProtocols(visit, "Tree Data")
-        ' The visit's single-tree sample row is stored with Visited left empty.
-        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
-        Dim individuals = pm.DataSet.Method.Single(Function(m) m.Method_Name = "Tree Data - Individual")
-        Dim stored = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, individuals, visit, App.CurrentPELTALINDataInstance)
-        Dim sample As DataRow = stored.SampleAttributeDataTable.NewRow()
-        sample("Visited") = DBNull.Value
-        stored.SampleAttributeDataTable.Rows.Add(sample)
-        Assert.True(stored.updateDataTables())
+        SaveSampleRowVisitedNull(visit, "Tree Data - Individual")
         AnsweringMessages(
             Sub()
                 Dim trees = OpenTab(Of PELTALIN.DataCapture.WinControls.DataEntry.DataEntry_TreeDataProtocolMethodEntryControl)(visit)
@@ -397,7 +390,7 @@ Public Class DataEntryTests
     End Sub
 
     ''' <summary>The visit's sample row of the method saved with Visited empty, which its tab shows as Null.</summary>
-    Private Shared Sub SaveSampleRowVisitedNull(ByVal visit As PELTALINDataSet.SampleEventRow, ByVal methodName As String)
+    Friend Shared Sub SaveSampleRowVisitedNull(ByVal visit As PELTALINDataSet.SampleEventRow, ByVal methodName As String)
         Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
         Dim method = pm.DataSet.Method.Single(Function(m) m.Method_Name = methodName)
         Dim adapter = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, method, visit, App.CurrentPELTALINDataInstance)

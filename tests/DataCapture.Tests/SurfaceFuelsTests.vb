@@ -163,13 +163,7 @@ Public Class SurfaceFuelsTests
     ''' <summary>A visit with Surface Fuels - CWD whose sample row is stored with Visited left null (the attribute allows null).</summary>
     Private Shared Function VisitWithNullVisitedCWD() As PELTALINDataSet.SampleEventRow
         Dim visit = VisitWithSampleProtocols("Surface Fuels - CWD")
-        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance
-        Dim method = pm.DataSet.Method.Single(Function(m) m.Method_Name = "Surface Fuels - CWD")
-        Dim adapter = App.CurrentPELTALINDataInstance.DataTableFactory.GetDataTableTableAdapter(pm, method, visit, App.CurrentPELTALINDataInstance)
-        Dim sample As DataRow = adapter.SampleAttributeDataTable.NewRow()
-        sample("Visited") = DBNull.Value
-        adapter.SampleAttributeDataTable.Rows.Add(sample)
-        Assert.True(adapter.updateDataTables())
+        DataEntryTests.SaveSampleRowVisitedNull(visit, "Surface Fuels - CWD")
         Return visit
     End Function
 

@@ -156,7 +156,7 @@ Partial Public Class Analysis_Builder
                             'Half sphere
                             'does not use hte "Major axes diameter (Width2)
                             pilearea2d = 3.1416 * (CDbl(dr("Width1")) / 2) ^ 2 * CDbl(dr("PileCnt"))
-                            pilearea3d = (((3.1416 * CDbl(dr("Height1")) * CDbl(dr("Width1")) ^ 2)) / 6) * CDbl(dr("PileCnt"))
+                            pilearea3d = ((3.1416 * CDbl(dr("Height1")) * CDbl(dr("Width1")) ^ 2) / 6) * CDbl(dr("PileCnt"))
                         End If
                     End If
                     If CStr(dr("PileShp")) = "PA" Then
