@@ -551,9 +551,9 @@ Namespace PELTALINDataAccess
             Try
                 ' The method is looked up again by GUID in ProtocolDataInstance, so the given row
                 ' must exist there. Otherwise the lookup gives Nothing and the call on it throws.
-                Dim listOfSampleAttributessInMethod As New List(Of PMDataSet.SampleAttributeRow)(ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(methodRow.Method_GUID).GetSampleAttributeRows())
+                Dim listOfSampleAttributesInMethod As New List(Of PMDataSet.SampleAttributeRow)(ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(methodRow.Method_GUID).GetSampleAttributeRows())
 
-                For Each sampleAttributeRow As PMDataSet.SampleAttributeRow In listOfSampleAttributessInMethod
+                For Each sampleAttributeRow As PMDataSet.SampleAttributeRow In listOfSampleAttributesInMethod
                     ' Counts sample data rows whose sample row carries this attribute's GUID. The
                     ' first attribute with data returns True.
                     Dim count As Object = DatabaseTools.ExecuteSQLAgainstDatabaseGetResult("SELECT count(*) FROM SAMPLEDATA sa JOIN SampleRow sr ON sa.SampleData_SampleRow_ID = sr.SampleRow_ID WHERE sr.SampleRow_DataRow_GUID = '" & sampleAttributeRow.SampleAtt_GUID.ToString() & "'", Me.ConnectionString())
