@@ -68,7 +68,7 @@ Partial Public Class FFIMTDataInstance
                 Dim MMMethodReferenceByMethodAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Method_ReferenceByMethod, SqlCEConnection)
                 Dim MMOrganizationMethodadapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_OrganizationMethodByMethod, SqlCEConnection)
                 Dim OrganizationByMethodAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.OrganizationByMethod, SqlCEConnection)
-                Dim OrganizationGroupByMEthodAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.OrganizationGroupByMethod, SqlCEConnection)
+                Dim OrganizationGroupByMethodAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.OrganizationGroupByMethod, SqlCEConnection)
                 Dim MMProtocolMethodAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Protocol_MethodByMethod, SqlCEConnection)
                 Dim ProtocolAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.ProtocolByProtocol, SqlCEConnection)
                 Dim MMProjectProtocolAdapter As SqlCeDataAdapter = SqlCeDataAdapters.CreateDataAdapter(SqlCeDataAdapters.AdapterType.MM_Project_ProtocolByProtocol, SqlCEConnection)
@@ -97,7 +97,7 @@ Partial Public Class FFIMTDataInstance
                                           SampleEventAdapter, MMSampleEventProtocolAdapter, SampleAttributeByMethodAdapter, MethodAttributeByMethodAdapter,
                                           LUDataLevelByMethodAdapter, LUUnitByMethodAdapter, LUDataTypeByMethodAdapter, MethodAttributeCodeByMethodAdapter,
                                           SampleAttributeCodeByMethodAdapter, MethodByMethodAdapter, MethodVersionByMethodAdapter, MMMethodReferenceByMethodAdapter,
-                                          MMOrganizationMethodadapter, OrganizationByMethodAdapter, OrganizationGroupByMEthodAdapter, MMProtocolMethodAdapter,
+                                          MMOrganizationMethodadapter, OrganizationByMethodAdapter, OrganizationGroupByMethodAdapter, MMProtocolMethodAdapter,
                                           ProtocolAdapter, MMProjectProtocolAdapter, ProjectAdapter, ProgramAdapter, LUContactAdapter, ProtocolVersionAdapter,
                                           ReferenceBookByMethodAdapter, ReferenceJournalByMethodAdapter, ReferenceWebsiteByMethodAdapter, DataGridViewSettingsAdapter,
                                           CWDFuelConstAdapter, DLFuelConstAdapter, ExpDLFuelConstAdapter, FWDFuelConstAdapter, VegFuelConstAdapter,
@@ -377,7 +377,7 @@ Partial Public Class FFIMTDataInstance
                     SetAdapterGuidParameterCE(MMMethodReferenceByMethodAdapter, MethodIDparam, TempGuid)
                     SetAdapterGuidParameterCE(MMOrganizationMethodadapter, MethodIDparam, TempGuid)
                     SetAdapterGuidParameterCE(OrganizationByMethodAdapter, MethodIDparam, TempGuid)
-                    SetAdapterGuidParameterCE(OrganizationGroupByMEthodAdapter, MethodIDparam, TempGuid)
+                    SetAdapterGuidParameterCE(OrganizationGroupByMethodAdapter, MethodIDparam, TempGuid)
                     SetAdapterGuidParameterCE(MMProtocolMethodAdapter, MethodIDparam, TempGuid)
                     SetAdapterGuidParameterCE(ReferenceBookByMethodAdapter, MethodIDparam, TempGuid)
                     SetAdapterGuidParameterCE(ReferenceJournalByMethodAdapter, MethodIDparam, TempGuid)
@@ -396,7 +396,7 @@ Partial Public Class FFIMTDataInstance
                     MMMethodReferenceByMethodAdapter.Fill(_ExportData.MM_Method_Reference)
                     MMOrganizationMethodadapter.Fill(_ExportData.MM_Organization_Method)
                     OrganizationByMethodAdapter.Fill(_ExportData.Organization)
-                    OrganizationGroupByMEthodAdapter.Fill(_ExportData.OrganizationGroup)
+                    OrganizationGroupByMethodAdapter.Fill(_ExportData.OrganizationGroup)
                     MMProtocolMethodAdapter.Fill(_ExportData.MM_Protocol_Method)
                     ReferenceBookByMethodAdapter.Fill(_ExportData.Reference_Book)
                     ReferenceJournalByMethodAdapter.Fill(_ExportData.Reference_Journal)
