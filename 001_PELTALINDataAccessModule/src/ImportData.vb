@@ -32,7 +32,7 @@ Partial Public Class ImportData
                            ByVal RegistrationUnitGuids As String, ByVal ProjectUnitGuids As String, _
                            ByVal MacroPlotGuids As String, ByVal RegistrationUnitGUID As Guid, _
                            ByVal ProjectUnitGUID As Guid, ByVal EntireDataSet As Boolean, _
-                           ByVal ExcludeSampleEventGuids As String, ByVal noChangeOrigianlGuids As String, _
+                           ByVal ExcludeSampleEventGuids As String, ByVal noChangeOriginalGuids As String, _
                            ByVal appendOriginalGuids As String, ByVal replaceOriginalGuids As String, _
                            ByVal prjUnitImport As Boolean, Optional ByVal appendMacroPlotGuids As String = Nothing, _
                            Optional ByVal replaceMacroPlotGuids As String = Nothing, _
@@ -88,7 +88,7 @@ Partial Public Class ImportData
                     Next
                 Next
 
-                Dim iResult As Short = CShort(Import(dataSet, dataInstance, RegistrationUnitGUID, ProjectUnitGUID, noChangeOrigianlGuids, _
+                Dim iResult As Short = CShort(Import(dataSet, dataInstance, RegistrationUnitGUID, ProjectUnitGUID, noChangeOriginalGuids, _
                        appendOriginalGuids, replaceOriginalGuids, appendMacroPlotGuids, replaceMacroPlotGuids, importSettings, auditingEnabled))
                 ' Any result other than 1 ends the import here. The temp data set is not cleared
                 ' and NotImportedStr stays empty.
