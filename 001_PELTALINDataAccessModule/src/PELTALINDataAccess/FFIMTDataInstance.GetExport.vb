@@ -86,7 +86,7 @@ Namespace PELTALINDataAccess
                     Dim sa_ProjByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProjectByProtocol)
                     Dim sa_ProgByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProgramByProtocol)
                     Dim sa_LUcontactByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_ContactByProtocol)
-                    Dim sa_ProtVwrsionByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProtocolVersionByProtocol)
+                    Dim sa_ProtVersionByProt As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_ProtocolVersionByProtocol)
 
                     Dim sa_RefByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Reference_BookByMethod)
                     Dim sa_JouByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Reference_JournalByMethod)
@@ -102,7 +102,7 @@ Namespace PELTALINDataAccess
                     Dim sa_LU_macroPlotType As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_MacroPlot_Type)
                     Dim sa_LU_shapeByMeth As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_LU_ShapeByMethod)
                     Dim sa_MSLastModified As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_MasterSpecies_LastModified)
-                    Dim sa_Settiings As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Settings)
+                    Dim sa_Settings As SqlDataAdapter = InitAdapter(projectConnection, SqlMTQuery.Sel_Settings)
 
                     Dim macroPlotGuidsList As List(Of Guid) _
                         = DataViewTools.TransformGuidStringsToList(macroPlotGuids)
@@ -583,14 +583,14 @@ Namespace PELTALINDataAccess
                         SetAdapterGuidParameter(sa_ProjByProt, projectUnitGuidParameterName, protocolGuid)
                         SetAdapterGuidParameter(sa_ProgByProt, projectUnitGuidParameterName, protocolGuid)
                         SetAdapterGuidParameter(sa_LUcontactByProt, projectUnitGuidParameterName, protocolGuid)
-                        SetAdapterGuidParameter(sa_ProtVwrsionByProt, projectUnitGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_ProtVersionByProt, projectUnitGuidParameterName, protocolGuid)
 
                         sa_ProtByProt.Fill(dSet.Protocol)
                         sa_MM_ProtProjByProt.Fill(dSet.MM_Project_Protocol)
                         sa_ProjByProt.Fill(dSet.Project)
                         sa_ProgByProt.Fill(dSet.Program)
                         sa_LUcontactByProt.Fill(dSet.LU_Contact)
-                        sa_ProtVwrsionByProt.Fill(dSet.ProtocolVersion)
+                        sa_ProtVersionByProt.Fill(dSet.ProtocolVersion)
 
                     Next
 
@@ -716,7 +716,7 @@ Namespace PELTALINDataAccess
                     sa_LU_lifeCycle.Fill(dSet.LU_LifeCycle)
                     sa_LU_macroPlotType.Fill(dSet.LU_MacroPlot_Type)
                     sa_MSLastModified.Fill(dSet.MasterSpecies_LastModified)
-                    sa_Settiings.Fill(dSet.Settings)
+                    sa_Settings.Fill(dSet.Settings)
 
                     projectConnection.Close()
 
