@@ -165,14 +165,14 @@ Partial Public Class PELTALINDataInstance
                         End If
 
                         'get the added rows
-                        Dim rowscollMonitoringStatusSampleEventAdded_UpdateMonitoringStatus() As DataRow = _dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.Added)
+                        Dim rowscolMonitoringStatusSampleEventAdded_UpdateMonitoringStatus() As DataRow = _dataset.MM_MonitoringStatus_SampleEvent.Select(Nothing, Nothing, DataViewRowState.Added)
 
                         'update the database with the added rows by calling the Update method of the data adapter
-                        mmMonitoringStatusSampleEventTableAdapter.Update(rowscollMonitoringStatusSampleEventAdded_UpdateMonitoringStatus)
+                        mmMonitoringStatusSampleEventTableAdapter.Update(rowscolMonitoringStatusSampleEventAdded_UpdateMonitoringStatus)
 
                         If auditingEnabled Then
 
-                            For Each rowMM_MonitoringStatus_SampleEvent As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In rowscollMonitoringStatusSampleEventAdded_UpdateMonitoringStatus
+                            For Each rowMM_MonitoringStatus_SampleEvent As PELTALINDataSet.MM_MonitoringStatus_SampleEventRow In rowscolMonitoringStatusSampleEventAdded_UpdateMonitoringStatus
 
                                 'loop through the columns for each row
                                 For Each col As DataColumn In _dataset.MM_MonitoringStatus_SampleEvent.Columns
