@@ -210,7 +210,7 @@ Namespace PELTALINDataAccess
             Dim cbiGradMethod = ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("12a0b964-b2c4-4a35-95b3-9246a16b4cfa"))
             Dim cbiFtTrainMethod = ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("389a6356-5149-4295-8f08-33d42bf878ca"))
             Dim cbiUnderGradMethod = ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("dbbb2b8b-b74d-4db3-af45-d78a3487f392"))
-            Dim challPropSumMethod = ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("10234887-951c-4a78-bfab-5d5969594a62"))
+            Dim cbiSumMethod = ProtocolDataInstance.DataSet.Method.FindByMethod_GUID(New Guid("10234887-951c-4a78-bfab-5d5969594a62"))
 
             Dim emplUSSum As Decimal = 0
             Dim emplUSNum As Int16 = 0
@@ -254,8 +254,8 @@ Namespace PELTALINDataAccess
                         undergradTA = DataTableFactory.GetDataTableTableAdapter(Me.ProtocolDataInstance, cbiUnderGradMethod, sampleEventRow, Me)
                     End If
 
-                    If Not challPropSumMethod Is Nothing Then
-                        sampleEventAttrTA = DataTableFactory.GetDataTableTableAdapter(Me.ProtocolDataInstance, challPropSumMethod, sampleEventRow, Me)
+                    If Not cbiSumMethod Is Nothing Then
+                        sampleEventAttrTA = DataTableFactory.GetDataTableTableAdapter(Me.ProtocolDataInstance, cbiSumMethod, sampleEventRow, Me)
                         ' These GUIDs are the same values as the method GUIDs looked up above,
                         ' since Guid parsing ignores case. Keep both lists in step, or the related
                         ' adapters will be keyed to different methods.
