@@ -174,7 +174,7 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
         Dim nm_sum As New Decimal 'Method 106
         Dim nm_nrated As Int16 = 0
         Dim mi_plus_nm_sum As New Decimal
-        Dim mi_plus_nm_nurated As Int16 = 0
+        Dim mi_plus_nm_nrated As Int16 = 0
         Dim mi_mean As New Decimal
         Dim f_plus_nm_sum As New Decimal
         Dim f_plus_nm_nrated As Int16 = 0
@@ -238,19 +238,19 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                             ' Example: 102 has sum 2.5 with 1 rated, 103 has 3.0 with 2, and 104
                             ' has 0 with 0. That gives US sum 5.5, US count 3 and US mean 1.833.
                             mi_plus_nm_sum = mi_sum + mo_sum + mt_sum
-                            mi_plus_nm_nurated = mi_nrated + mo_nrated + mt_nrated
+                            mi_plus_nm_nrated = mi_nrated + mo_nrated + mt_nrated
                             ' Continuing: 105 has 4.0 with 2 and 106 has 0 with 0. That gives OS
                             ' 4.0 with 2 and a mean of 2. PT is then 9.5 with 5 and a mean of 1.9.
                             f_plus_nm_sum = ni_sum + nm_sum
                             f_plus_nm_nrated = ni_nrated + nm_nrated
                             allsum = mi_plus_nm_sum + f_plus_nm_sum
-                            all_Nrated = mi_plus_nm_nurated + f_plus_nm_nrated
+                            all_Nrated = mi_plus_nm_nrated + f_plus_nm_nrated
 
                             ' Decimal division by zero throws, so each mean is computed only
                             ' when its group has a rated item. Otherwise that mean is zero.
                             If all_Nrated > 0 Then all_mean = allsum / all_Nrated Else all_mean = 0
                             If f_plus_nm_nrated > 0 Then f_mean = f_plus_nm_sum / f_plus_nm_nrated Else f_mean = 0
-                            If mi_plus_nm_nurated > 0 Then mi_mean = mi_plus_nm_sum / mi_plus_nm_nurated Else mi_mean = 0
+                            If mi_plus_nm_nrated > 0 Then mi_mean = mi_plus_nm_sum / mi_plus_nm_nrated Else mi_mean = 0
 
                             Dim datarow As DataRow
                             ' An event that already has an attribute row is edited in place.
@@ -266,7 +266,7 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                             ' Sums are rounded to 2 places and means to 3. Math.Round on Decimal
                             ' rounds halves to even, so 2.125 becomes 2.12.
                             datarow("US_Sum") = Math.Round(mi_plus_nm_sum, 2)
-                            datarow("US_Nrated") = mi_plus_nm_nurated
+                            datarow("US_Nrated") = mi_plus_nm_nrated
                             datarow("US_Mean") = Math.Round(mi_mean, 3)
                             datarow("OS_Sum") = Math.Round(f_plus_nm_sum, 2)
                             datarow("OS_Nrated") = f_plus_nm_nrated
