@@ -337,8 +337,8 @@ Partial Public Class FFIMTDataInstance
                 ' unit.
                 For Each TempRow As PELTALINExportImport.SampleEventRow In _ExportData.SampleEvent.Rows
                     SampleEventGuidList.Add(TempRow.SampleEvent_GUID)
-                    Dim MacroPlotIDparam As String = "@SampleEvent"
-                    SetAdapterGuidParameterCE(MMMonitoringStatusSampleEventAdapter, MacroPlotIDparam, TempRow.SampleEvent_GUID)
+                    Dim SampleEventIdparam As String = "@SampleEvent"
+                    SetAdapterGuidParameterCE(MMMonitoringStatusSampleEventAdapter, SampleEventIdparam, TempRow.SampleEvent_GUID)
                     Dim ProjUnitIdparam As String = "@ProjUnit"
                     For Each TempGuid In TempProjectUnitGuidList
                         SetAdapterGuidParameterCE(MMMonitoringStatusSampleEventAdapter, ProjUnitIdparam, TempGuid)
