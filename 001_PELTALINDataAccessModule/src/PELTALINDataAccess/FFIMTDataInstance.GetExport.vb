@@ -565,9 +565,9 @@ Namespace PELTALINDataAccess
 
                     For Each protocolGuid As Guid In protocolGuidList
 
-                        Dim projectUnitGuidParameterName As String = "@ProtocolGuid"
+                        Dim protocolGuidParameterName As String = "@ProtocolGuid"
 
-                        SetAdapterGuidParameter(sa_MM_SampPro, projectUnitGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_MM_SampPro, protocolGuidParameterName, protocolGuid)
 
                         Dim sampleGuidParameterName As String = "@SampleEvent"
                         ' Link rows are fetched per pair of protocol and kept sample event.
@@ -578,12 +578,12 @@ Namespace PELTALINDataAccess
                             sa_MM_SampPro.Fill(dSet.MM_SampleEvent_Protocol)
                         Next
 
-                        SetAdapterGuidParameter(sa_ProtByProt, projectUnitGuidParameterName, protocolGuid)
-                        SetAdapterGuidParameter(sa_MM_ProtProjByProt, projectUnitGuidParameterName, protocolGuid)
-                        SetAdapterGuidParameter(sa_ProjByProt, projectUnitGuidParameterName, protocolGuid)
-                        SetAdapterGuidParameter(sa_ProgByProt, projectUnitGuidParameterName, protocolGuid)
-                        SetAdapterGuidParameter(sa_LUcontactByProt, projectUnitGuidParameterName, protocolGuid)
-                        SetAdapterGuidParameter(sa_ProtVersionByProt, projectUnitGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_ProtByProt, protocolGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_MM_ProtProjByProt, protocolGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_ProjByProt, protocolGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_ProgByProt, protocolGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_LUcontactByProt, protocolGuidParameterName, protocolGuid)
+                        SetAdapterGuidParameter(sa_ProtVersionByProt, protocolGuidParameterName, protocolGuid)
 
                         sa_ProtByProt.Fill(dSet.Protocol)
                         sa_MM_ProtProjByProt.Fill(dSet.MM_Project_Protocol)
