@@ -562,12 +562,12 @@ Partial Public Class PELTALINDataInstance
 
                     Dim sampleEventGuidString As String = "@SampleEvent"
                     SetAdapterGuidParameterCE(mmMonitoringStatusSampleEventExportAdapter, sampleEventGuidString, sampleEvent.SampleEvent_GUID)
-                    Dim projecteventGuidString As String = "@ProjUnit"
+                    Dim projUnitGuidString As String = "@ProjUnit"
                     ' This uses the same pairing as the macroplot loop: one fill per sample event
                     ' and project unit. Example: 20 kept sample events and 2 project units give 40
                     ' fills.
                     For Each projUnitGuid In passedInProjUnitGuids
-                        SetAdapterGuidParameterCE(mmMonitoringStatusSampleEventExportAdapter, projecteventGuidString, projUnitGuid)
+                        SetAdapterGuidParameterCE(mmMonitoringStatusSampleEventExportAdapter, projUnitGuidString, projUnitGuid)
                         mmMonitoringStatusSampleEventExportAdapter.Fill(result.MM_MonitoringStatus_SampleEvent)
                     Next
 
