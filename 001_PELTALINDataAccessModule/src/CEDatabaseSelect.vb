@@ -120,11 +120,11 @@ Public Class CEDatabaseSelect
             ' The "More Files..." item is a plain ListViewItem, so it has to be excluded before
             ' the cast to MruListViewItem.
             If listView1.SelectedItems.Count = 1 AndAlso Not lviMoreFiles.Equals(listView1.SelectedItems(0)) Then
-                Dim selectdDbFile As String = Nothing
+                Dim selectedDbFile As String = Nothing
                 Dim selectedDb As MruListView.MruListViewItem = listView1.SelectedItems(0)
-                selectdDbFile = If(selectedDb IsNot Nothing, selectedDb.Filename, Nothing)
-                If ((Not String.IsNullOrEmpty(selectdDbFile)) AndAlso (IO.File.Exists(selectdDbFile))) Then
-                    Dim ci As PELTALINDataAccess.SqlCEDatabaseInfoObject = New PELTALINDataAccess.SqlCEDatabaseInfoObject(selectdDbFile)
+                selectedDbFile = If(selectedDb IsNot Nothing, selectedDb.Filename, Nothing)
+                If ((Not String.IsNullOrEmpty(selectedDbFile)) AndAlso (IO.File.Exists(selectedDbFile))) Then
+                    Dim ci As PELTALINDataAccess.SqlCEDatabaseInfoObject = New PELTALINDataAccess.SqlCEDatabaseInfoObject(selectedDbFile)
                     If ci.LastModifiedDate <> Nothing Then
                         Me.lblLastModified.Visible = True
                         Me.lblLastModifiedDate.Visible = True
