@@ -481,7 +481,7 @@ Public Module DatabaseTools
     ''' the steps run, whatever error text they return.
     ''' </summary>
     Private Function GrantImportExportAccess(ByVal UserName As String, ByVal Password As String, ByVal SqlInfo As SqlDatabaseInfoObject, ByVal connStr As String) As Boolean
-        Dim VertificationSQL As String
+        Dim VerificationSQL As String
         Dim CreateSQL As String
         Dim GrantSQL As String
         Dim RoleSQL As String
@@ -501,8 +501,8 @@ Public Module DatabaseTools
         End If
 
         Try
-            VertificationSQL = "EXEC SP_HELPLOGINS '" + EscapeSqlString(UserName) + "'"
-            table = ExecuteSQLAgainstDatabaseGetDataTable(VertificationSQL, connection)
+            VerificationSQL = "EXEC SP_HELPLOGINS '" + EscapeSqlString(UserName) + "'"
+            table = ExecuteSQLAgainstDatabaseGetDataTable(VerificationSQL, connection)
 
             If table Is Nothing Then
                 Return False
