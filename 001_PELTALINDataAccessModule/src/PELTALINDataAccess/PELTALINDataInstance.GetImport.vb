@@ -628,27 +628,27 @@ Partial Public Class PELTALINDataInstance
                 'more importantly the mm_protocol_method information, this is how we actually connect
                 ' the various methods to the various protocols. 
                 For Each method In methodGuidsInRegUnit
-                    Dim methodParametGuid As String = "@MethodGuid"
-                    SetAdapterGuidParameterCE(sampleAttributeExportAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(methodAttributeExportAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(luDataLevelByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(luUnitByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(luDataTypeByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(methodAttributeCodeByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(sampleAttributeCodeByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(methodsByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(methodVersionByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(mMMethodReferenceByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(mMOrganizationMethodByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(OrganizationByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(organizationGroupByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(mmProtocolMethodByMethodAdapter, methodParametGuid, method)
+                    Dim methodParameterGuid As String = "@MethodGuid"
+                    SetAdapterGuidParameterCE(sampleAttributeExportAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(methodAttributeExportAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(luDataLevelByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(luUnitByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(luDataTypeByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(methodAttributeCodeByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(sampleAttributeCodeByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(methodsByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(methodVersionByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(mMMethodReferenceByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(mMOrganizationMethodByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(OrganizationByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(organizationGroupByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(mmProtocolMethodByMethodAdapter, methodParameterGuid, method)
 
-                    SetAdapterGuidParameterCE(referenceBookByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(referenceJournalByMethodAdapter, methodParametGuid, method)
-                    SetAdapterGuidParameterCE(referenceWebSiteByMethodAdapter, methodParametGuid, method)
+                    SetAdapterGuidParameterCE(referenceBookByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(referenceJournalByMethodAdapter, methodParameterGuid, method)
+                    SetAdapterGuidParameterCE(referenceWebSiteByMethodAdapter, methodParameterGuid, method)
 
-                    SetAdapterGuidParameterCE(luShapeByMethodAdapter, methodParametGuid, method)
+                    SetAdapterGuidParameterCE(luShapeByMethodAdapter, methodParameterGuid, method)
 
 
                     sampleAttributeExportAdapter.Fill(result.SampleAttribute)
