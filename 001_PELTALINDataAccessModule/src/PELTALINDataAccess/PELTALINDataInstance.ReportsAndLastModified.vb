@@ -183,7 +183,7 @@ Partial Public Class PELTALINDataInstance
     Public Function UpdateLastModified() As Boolean Implements IDataInstance.UpdateLastModified
         Dim bReturn As Boolean = True
         Try
-            Dim dtEDit As Date = DateTime.Now
+            Dim dtEdit As Date = DateTime.Now
             Dim comp As String = My.Computer.Name
             Dim usr As String = My.User.Name
             ' The delete followed by the insert keeps the table at a single row. If the insert
@@ -191,7 +191,7 @@ Partial Public Class PELTALINDataInstance
             Dim qry As String = "Delete from [dbo].[Last_Modified_Date]"
             ' Single quotes are doubled so machine or user names containing an apostrophe stay
             ' inside their string literals. The date uses the culture-independent sortable format.
-            Dim qry2 As String = "Insert into [dbo].[Last_Modified_Date] (Last_Edit_Date, Machine_Name, User_Name) VALUES ('" + dtEDit.ToString("s", System.Globalization.CultureInfo.InvariantCulture) + "', '" + comp.Replace("'", "''") + "', '" + usr.Replace("'", "''") + "')"
+            Dim qry2 As String = "Insert into [dbo].[Last_Modified_Date] (Last_Edit_Date, Machine_Name, User_Name) VALUES ('" + dtEdit.ToString("s", System.Globalization.CultureInfo.InvariantCulture) + "', '" + comp.Replace("'", "''") + "', '" + usr.Replace("'", "''") + "')"
             ExecuteSQLAgainstDatabase(qry, Me.ConnectionString)
 
             ExecuteSQLAgainstDatabase(qry2, Me.ConnectionString)
@@ -205,7 +205,7 @@ Partial Public Class PELTALINDataInstance
     Public Function GetLastModified() As DataRow Implements IDataInstance.GetLastModified
         Dim dr As DataRow
         Try
-            Dim dtEDit As Date = DateTime.Now
+            Dim dtEdit As Date = DateTime.Now
             Dim comp As String = My.Computer.Name
             Dim usr As String = My.User.Name
 
