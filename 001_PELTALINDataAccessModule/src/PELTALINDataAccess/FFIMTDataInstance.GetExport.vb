@@ -650,7 +650,7 @@ Namespace PELTALINDataAccess
 
                                         ' The event parent is looked up in the export's own
                                         ' SampleEvent table, which by now holds only kept events.
-                                        dSet.SampleData.AddSampleDataRow(CInt(sampleAttributeRow.SampleAtt_ID), _
+                                        dSet.SampleData.AddSampleDataRow(sampleAttributeRow.SampleAtt_ID, _
                                            sampleRowRowRow, _
                                            dSet.SampleEvent.FindBySampleEvent_GUID(CType(sampleData.Item("SampleData_SampleEvent_GUID"), Guid)), _
                                            sampleData.Item(sampleAttributeRow.SampleAtt_FieldName).ToString)
@@ -693,7 +693,7 @@ Namespace PELTALINDataAccess
                                             ' Each attribute value points both at its attribute
                                             ' row and at the sample row it belongs to.
                                             dSet.AttributeData.AddAttributeDataRow( _
-                                               CInt(methodAttributeRow.MethodAtt_ID), _
+                                               methodAttributeRow.MethodAtt_ID, _
                                                attributeRowRowRow, _
                                                sampleRowRowRow, _
                                                attData.Item(methodAttributeRow.MethodAtt_FieldName).ToString)
