@@ -134,7 +134,7 @@ Namespace PELTALINDataAccess
                                 ' A missing value and the all-zero GUID both mean no project, so
                                 ' no link row is created.
                                 If (projectUnit_GUID.HasValue AndAlso
-                                    projectUnit_GUID.Value <> New Guid("00000000-0000-0000-0000-000000000000")) Then
+                                    projectUnit_GUID.Value <> Guid.Empty) Then
                                     Dim mmMacroPlotProjectUnitNew As PELTALINDataSet.MM_ProjectUnit_MacroPlotRow =
                                         local_dataset.MM_ProjectUnit_MacroPlot.NewMM_ProjectUnit_MacroPlotRow
                                     With mmMacroPlotProjectUnitNew

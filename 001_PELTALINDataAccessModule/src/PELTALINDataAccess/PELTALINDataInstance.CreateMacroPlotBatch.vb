@@ -133,7 +133,7 @@ Namespace PELTALINDataAccess
 
                                 ' An empty GUID is treated the same as no value: the plot gets no
                                 ' project link.
-                                If projectUnit_GUID.HasValue AndAlso projectUnit_GUID.Value <> New Guid("00000000-0000-0000-0000-000000000000") Then
+                                If projectUnit_GUID.HasValue AndAlso projectUnit_GUID.Value <> Guid.Empty Then
                                     Dim _thisMM_ProjectUnit_MacroPlotRow As PELTALINDataSet.MM_ProjectUnit_MacroPlotRow
                                     _thisMM_ProjectUnit_MacroPlotRow = tableData.MM_ProjectUnit_MacroPlot.NewMM_ProjectUnit_MacroPlotRow
                                     With _thisMM_ProjectUnit_MacroPlotRow

@@ -205,7 +205,7 @@ Namespace PELTALINDataAccess
                                 ds.MacroPlot.AddMacroPlotRow(macroPlotRow)
 
                                 ' macro plot to project unit table
-                                If projectUnit_GUID.HasValue AndAlso projectUnit_GUID.Value <> New Guid("00000000-0000-0000-0000-000000000000") Then
+                                If projectUnit_GUID.HasValue AndAlso projectUnit_GUID.Value <> Guid.Empty Then
                                     Dim mmpm = ds.MM_ProjectUnit_MacroPlot.NewMM_ProjectUnit_MacroPlotRow()
                                     With mmpm
                                         .MM_ProjectUnit_GUID = projectUnit_GUID.Value
