@@ -643,16 +643,16 @@ Partial Public Class PELTALINDataInstance
                                     Next
 
                                     'Using this row find matching from the opposite PU 
-                                    Dim rowCollMonitoringStatusSkipped As PELTALINDataSet.MonitoringStatusRow()
+                                    Dim rowColMonitoringStatusSkipped As PELTALINDataSet.MonitoringStatusRow()
                                     ' The name is not Null because of the first region, so Trim is
                                     ' safe to call.
-                                    rowCollMonitoringStatusSkipped = _
+                                    rowColMonitoringStatusSkipped = _
                                         DirectCast(_dataset.MonitoringStatus.Select(
                                         "CONVERT(MonitoringStatus_ProjectUnit_GUID, 'System.String') = '" & iProjectUnitRow.ProjectUnit_GUID.ToString & "' AND " &
                                         "TRIM(MonitoringStatus_Name) = '" & monitoringStatusOther.MonitoringStatus_Name.Trim().Replace("'", "''") & "'",
                                         "MonitoringStatus_Order ASC"), PELTALINDataSet.MonitoringStatusRow())
 
-                                    For Each row In rowCollMonitoringStatusSkipped
+                                    For Each row In rowColMonitoringStatusSkipped
                                         'Exclude deleted records
                                         If row.RowState <> DataRowState.Deleted AndAlso
                                            row.RowState <> DataRowState.Detached Then
