@@ -24,7 +24,7 @@ Namespace WinControls.Analysis
             ' checked once, after all rows are written and the connection is closed.
             Dim Len26 As Boolean = False
             Dim myCommand As SQLiteCommand = New SQLiteCommand
-            Dim myConnevtion As SQLiteConnection = New SQLiteConnection
+            Dim myConnection As SQLiteConnection = New SQLiteConnection
             Try
                 ' strFvsKey collects the stand-level keyword block and strGrpAddFile the
                 ' plot-level one. Both are stored as plain text in FVS_GroupAddFilesAndKeywords
@@ -52,8 +52,8 @@ Namespace WinControls.Analysis
                 ' TABLE and CREATE INDEX statements below do not meet tables from an earlier
                 ' export. From here on the file exists on disk, even if a later step throws.
                 SQLiteConnection.CreateFile(DBLocation)
-                myConnevtion.ConnectionString = ConString
-                myCommand.Connection = myConnevtion
+                myConnection.ConnectionString = ConString
+                myCommand.Connection = myConnection
                 ' One connection and one command serve every statement that follows. Each
                 ' statement replaces CommandText, and the parameters are cleared after each
                 ' insert.
@@ -1420,7 +1420,7 @@ Namespace WinControls.Analysis
                 LogExceptionInFunction(ex, False)
             Finally
                 myCommand.Dispose()
-                myConnevtion.Dispose()
+                myConnection.Dispose()
             End Try
         End Sub
 
