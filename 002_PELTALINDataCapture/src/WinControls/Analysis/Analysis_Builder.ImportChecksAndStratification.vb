@@ -476,11 +476,11 @@ Partial Public Class Analysis_Builder
         Dim _CSVData As New DataAccessModule.PELTALINDataAccess.PELTALINSummaryDataSet
         Dim InOrOut As String
         Dim SpeciesSelectedCount As Integer
-        Dim CurrentSlectedTabName As String
+        Dim CurrentSelectedTabName As String
 
-        CurrentSlectedTabName = Me.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab.Name
+        CurrentSelectedTabName = Me.tabcMonitoringStatusAssignmentAndSettingsTabs.SelectedTab.Name
 
-        Select Case CurrentSlectedTabName
+        Select Case CurrentSelectedTabName
 
             Case "SizeClassReport"
                 SpeciesSelectedCount = Me.lb_SpeciesSelected.Items.Count
