@@ -59,7 +59,7 @@ Namespace WinControls.Analysis
                     ' Each flag is set by exactly one section: CBI_RowAvail by plot information,
                     ' pfWoodCov_RowAvail by substrate, pfScorLichFerm_RowAvail by herbs,
                     ' midScorch_RowAvail by tall shrubs, midCanopyMort_RowAvail by intermediate
-                    ' trees, overallInfo_RowAvail by large trees and Summmary_RowAvail by the
+                    ' trees, overallInfo_RowAvail by large trees and Summary_RowAvail by the
                     ' overall section.
                     Dim CBI_RowAvail As Boolean = False
                     Dim pfWoodCov_RowAvail As Boolean = False
@@ -67,7 +67,7 @@ Namespace WinControls.Analysis
                     Dim midScorch_RowAvail As Boolean = False
                     Dim midCanopyMort_RowAvail As Boolean = False
                     Dim overallInfo_RowAvail As Boolean = False
-                    Dim Summmary_RowAvail As Boolean = False
+                    Dim Summary_RowAvail As Boolean = False
 
 
                     Dim newCBI_Data As PELTALINSummaryDataSet.CBI_DataRow
@@ -642,7 +642,7 @@ Namespace WinControls.Analysis
                         For Each SDR As DataRow In spDataAdapter.GetSampleDataGivenSampleEvent(My.Application.CurrentPELTALINDataInstance.DataSet.SampleEvent.FindBySampleEvent_GUID(EVR.SampleEvent_GUID))
                             ' Set on the first overall sample row, whether or not its attributes
                             ' hold values.
-                            Summmary_RowAvail = True
+                            Summary_RowAvail = True
 
                             For Each ADR As DataRow In spDataAdapter.GetAttributeDataGivenSampleData(SDR)
                                 With newCBI_Data
@@ -693,7 +693,7 @@ Namespace WinControls.Analysis
                     (Not midScorch_RowAvail) And _
                     (Not midCanopyMort_RowAvail) And _
                     (Not overallInfo_RowAvail) And _
-                    (Not Summmary_RowAvail) Then
+                    (Not Summary_RowAvail) Then
                         'Don't record any info - this is out of scope for current run
                     Else
                         ' Every section has written its columns before the row is added. Sections
