@@ -734,7 +734,7 @@ Namespace WinControls.Analysis
          Next
       End Sub
 
-      Private Sub dgv_Saping_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Sapling.EditingControlShowing
+      Private Sub dgv_Sapling_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Sapling.EditingControlShowing
          RemoveHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Sapling_KeyDown)
          AddHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Sapling_KeyDown)
          ' Records that the sapling grid has been edited.
@@ -756,7 +756,7 @@ Namespace WinControls.Analysis
 
       End Sub
 
-      Private Sub dgv_Seeding_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Seedling.EditingControlShowing
+      Private Sub dgv_Seedling_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Seedling.EditingControlShowing
          RemoveHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Seedling_KeyDown)
          AddHandler e.Control.KeyDown, New KeyEventHandler(AddressOf Seedling_KeyDown)
          ' Records that the seedling grid has been edited.
