@@ -83,10 +83,8 @@ Partial Public Class Analysis_Builder
         Dim tmpTh_20_35_Rot As Double
         Dim tmpTh_35_50_Rot As Double
         Dim tmpTh_GT_50_Rot As Double
-        Dim tmpTotalWood As Double
         Dim tmpDuff As Double
         Dim tmpLitter As Double
-        Dim tmpTotalAll As Double
         Dim tmpDuffDep As Double
         Dim tmpLittDep As Double
         Dim tmpTotDep As Double
@@ -419,10 +417,8 @@ Partial Public Class Analysis_Builder
                     tmpTh_20_35_Rot = 0
                     tmpTh_35_50_Rot = 0
                     tmpTh_GT_50_Rot = 0
-                    tmpTotalWood = 0
                     tmpDuff = 0
                     tmpLitter = 0
-                    tmpTotalAll = 0
                     tmpDuffDep = 0
                     tmpLittDep = 0
                     tmpTotDep = 0
@@ -479,28 +475,22 @@ Partial Public Class Analysis_Builder
                     countTotDep = 0
                     countFuelBedDep = 0
                 End If
-                ' OneHr, TenHr, HunHr, ThSound and ThRotten each feed three sums (their own,
-                ' TotalWood and TotalAll) and add one to each matching count.
+                ' OneHr, TenHr, HunHr, ThSound and ThRotten each feed their own sum and add one to
+                ' each matching count, including those of TotalWood and TotalAll.
                 If Not SourceRow.IsNull("OneHr") Then
                     tmpOneHr += CType(SourceRow.Item("OneHr"), Double)
-                    tmpTotalWood += CType(SourceRow.Item("OneHr"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("OneHr"), Double)
                     countOneHr += 1
                     countTotalWood += 1
                     countTotalAll += 1
                 End If
                 If Not SourceRow.IsNull("TenHr") Then
                     tmpTenHr += CType(SourceRow.Item("TenHr"), Double)
-                    tmpTotalWood += CType(SourceRow.Item("TenHr"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("TenHr"), Double)
                     countTenHr += 1
                     countTotalWood += 1
                     countTotalAll += 1
                 End If
                 If Not SourceRow.IsNull("HunHr") Then
                     tmpHunHr += CType(SourceRow.Item("HunHr"), Double)
-                    tmpTotalWood += CType(SourceRow.Item("HunHr"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("HunHr"), Double)
                     countHunHr += 1
                     countTotalWood += 1
                     countTotalAll += 1
@@ -512,16 +502,12 @@ Partial Public Class Analysis_Builder
                 End If
                 If Not SourceRow.IsNull("ThSound") Then
                     tmpThSound += CType(SourceRow.Item("ThSound"), Double)
-                    tmpTotalWood += CType(SourceRow.Item("ThSound"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("ThSound"), Double)
                     countThSound += 1
                     countTotalWood += 1
                     countTotalAll += 1
                 End If
                 If Not SourceRow.IsNull("ThRotten") Then
                     tmpThRotten += CType(SourceRow.Item("ThRotten"), Double)
-                    tmpTotalWood += CType(SourceRow.Item("ThRotten"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("ThRotten"), Double)
                     countThRotten += 1
                     countTotalWood += 1
                     countTotalAll += 1
@@ -680,13 +666,11 @@ Partial Public Class Analysis_Builder
                 ' Duff and Litter enter TotalAll but not TotalWood.
                 If Not SourceRow.IsNull("Duff") Then
                     tmpDuff += CType(SourceRow.Item("Duff"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("Duff"), Double)
                     countDuff += 1
                     countTotalAll += 1
                 End If
                 If Not SourceRow.IsNull("Litter") Then
                     tmpLitter += CType(SourceRow.Item("Litter"), Double)
-                    tmpTotalAll += CType(SourceRow.Item("Litter"), Double)
                     countLitter += 1
                     countTotalAll += 1
                 End If
