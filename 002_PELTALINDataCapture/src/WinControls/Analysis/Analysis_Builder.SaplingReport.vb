@@ -179,21 +179,21 @@ Partial Public Class Analysis_Builder
             iMonStatusOrd = CInt(drow.Item("MonStatusOrd"))
             s_Plot = ""
             If Not drow.IsNull("MacroPlot") Then s_Plot = CStr(drow.Item("MacroPlot"))
-            d_MacroPlotSzHec = -1.0
+            d_MacroPlotSzHec = eD_Missing
             If Not drow.IsNull("MacroPlotSize") Then d_MacroPlotSzHec = CDbl(drow.Item("MacroPlotSize"))
-            d_SubFrac = -1.0
+            d_SubFrac = eD_Missing
             If Not drow.IsNull("SubFrac") Then d_SubFrac = CDbl(drow.Item("SubFrac"))
             s_Spe = eS_Missing
             If Not drow.IsNull("Species") Then s_Spe = CStr(drow.Item("Species"))
             s_Status = eS_Missing
             If Not drow.IsNull("Status") Then s_Status = CStr(drow.Item("Status"))
-            d_SizeClDia = -1.0 'missing juniper size class in sapling file
+            d_SizeClDia = eD_Missing 'missing juniper size class in sapling file
             If Not drow.IsNull("SizeClDia") Then d_SizeClDia = CDbl(drow.Item("SizeClDia"))
-            d_TreeCount = -1.0
+            d_TreeCount = eD_Missing
             If Not drow.IsNull("Count") Then d_TreeCount = CDbl(drow.Item("Count"))
-            d_Hgt = -1.0
+            d_Hgt = eD_Missing
             If Not drow.IsNull("AvgHt") Then d_Hgt = CDbl(drow.Item("AvgHt"))
-            d_Hgt_Rto = -1.0
+            d_Hgt_Rto = eD_Missing
             If Not drow.IsNull("AvgCrwnRto") Then d_Hgt_Rto = CDbl(drow.Item("AvgCrwnRto"))
             'current table sorted on macroplot then monstatus
             'if new macroplot and monstatus then add this record and reinit the vars
@@ -260,21 +260,21 @@ Partial Public Class Analysis_Builder
             ' Density is count / subplot fraction / plot size. For example, count 3, fraction 0.5
             ' and size 0.1 gives 60. If any of the three is missing, the weight stays 0, so this
             ' row's height and crown ratio also add no weight.
-            If d_MacroPlotSzHec <> -1.0 And d_SubFrac <> -1.0 And d_TreeCount <> -1.0 Then
+            If d_MacroPlotSzHec <> eD_Missing And d_SubFrac <> eD_Missing And d_TreeCount <> eD_Missing Then
                 d_TreeCountOcc = d_TreeCount / d_SubFrac
                 d_TreeCountOcc /= d_MacroPlotSzHec
                 Sap.dr_TPA(i_SzClInd) = Sap.dr_TPA(i_SzClInd) + d_TreeCountOcc
             End If
 
 
-            If d_Hgt <> -1.0 Then
+            If d_Hgt <> eD_Missing Then
                 ' Height and crown ratio are summed as value × density. Sapling_PutRepRec divides
                 ' by the summed density to get a density-weighted mean.
                 Sap.dr_Hgt(i_SzClInd) = Sap.dr_Hgt(i_SzClInd) + (d_Hgt * d_TreeCountOcc)
                 Sap.drN_Hgt(i_SzClInd) = Sap.drN_Hgt(i_SzClInd) + d_TreeCountOcc
             End If
 
-            If d_Hgt_Rto <> -1.0 Then
+            If d_Hgt_Rto <> eD_Missing Then
                 Sap.dr_AvgCrwnRto(i_SzClInd) = Sap.dr_AvgCrwnRto(i_SzClInd) + d_Hgt_Rto * d_TreeCountOcc
                 Sap.drN_AvgCrwnRto(i_SzClInd) = Sap.drN_AvgCrwnRto(i_SzClInd) + d_TreeCountOcc
             End If

@@ -128,10 +128,10 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
         s_ClsMac = ""
         If Not i_Row.IsNull("MacroPlot") Then s_ClsMac = i_Row.Item("MacroPlot")
 
-        d_MicroPlotSize = -1
+        d_MicroPlotSize = eD_Missing
         If Not i_Row.IsNull("MicroPlotSize") Then d_MicroPlotSize = i_Row.Item("MicroPlotSize")
 
-        d_SubPlotSize = -1
+        d_SubPlotSize = eD_Missing
         If Not i_Row.IsNull("SubFrac") Then d_SubPlotSize = i_Row.Item("SubFrac")
 
         s_Spe = eS_Missing
@@ -140,19 +140,19 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
         s_Status = eS_Missing
         If Not i_Row.IsNull("Status") Then s_Status = i_Row.Item("Status")
 
-        d_SizeClDia = -1.0
+        d_SizeClDia = eD_Missing
         If Not i_Row.IsNull("SizeClHt") Then d_SizeClDia = i_Row.Item("SizeClHt")
 
-        d_DIA = -1.0
+        d_DIA = eD_Missing
         If Not i_Row.IsNull("AvgDia") Then d_DIA = i_Row.Item("AvgDia")
 
-        d_AvgCrwnRto = -1.0
+        d_AvgCrwnRto = eD_Missing
         If Not i_Row.IsNull("AvgCrwnRto") Then d_AvgCrwnRto = i_Row.Item("AvgCrwnRto")
 
         s_AgeClass = eS_Missing
         If Not i_Row.IsNull("AgeCl") Then s_AgeClass = i_Row.Item("AgeCl")
 
-        d_SpeTPA = -1
+        d_SpeTPA = eD_Missing
         If Not i_Row.IsNull("Count") Then d_SpeTPA = i_Row.Item("Count")
 
         'Force an accumulation when we are at the at the first valid record in the process
@@ -219,14 +219,14 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
         ' Density per area is Count / SubFrac / MicroPlotSize, e.g. 3 / 0.5 / 0.01 = 600. A value
         ' of -1 marks a null field, so any row with a null count or plot size adds nothing. A zero
         ' size gives Infinity, because Double division does not throw.
-        If d_MicroPlotSize <> -1 And d_SubPlotSize <> -1 And d_SpeTPA <> -1 Then
+        If d_MicroPlotSize <> eD_Missing And d_SubPlotSize <> eD_Missing And d_SpeTPA <> eD_Missing Then
             d_SeedlingTPA = d_SpeTPA / d_SubPlotSize
             d_SeedlingTPA = d_SeedlingTPA / d_MicroPlotSize
             Seed.dr_TPA(i_Cnt) = Seed.dr_TPA(i_Cnt) + d_SeedlingTPA
         End If
 
         'Do the diameter average
-        If d_DIA <> -1 And d_SeedlingTPA > 0.0 Then
+        If d_DIA <> eD_Missing And d_SeedlingTPA > 0.0 Then
             ' Diameter is weighted by density. For example, 2 in at 100/ac and 4 in at 300/ac give
             ' (200 + 1200) / 400 = 3.5 in.
             Seed.dr_Dia(i_Cnt) = Seed.dr_Dia(i_Cnt) + d_DIA * d_SeedlingTPA
@@ -234,7 +234,7 @@ Private Function Seedling_Report(ByRef WorkingDataset As PELTALINSummaryDataSet,
         End If
 
         'Do the Crown Ratio average
-        If d_AvgCrwnRto <> -1 And d_SeedlingTPA > 0.0 Then
+        If d_AvgCrwnRto <> eD_Missing And d_SeedlingTPA > 0.0 Then
             Seed.dr_AvgCroRat(i_Cnt) = Seed.dr_AvgCroRat(i_Cnt) + d_AvgCrwnRto * d_SeedlingTPA
             Seed.drN_AvgCroRat(i_Cnt) = Seed.drN_AvgCroRat(i_Cnt) + d_SeedlingTPA
         End If

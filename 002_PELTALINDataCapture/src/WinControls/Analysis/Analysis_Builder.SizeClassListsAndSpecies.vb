@@ -583,32 +583,32 @@ Namespace WinControls.Analysis
 
                     ' -1 marks a missing measurement for this and the numeric fields below. A
                     ' value actually recorded as -1 is treated as missing too.
-                    zCD_DBH = -1
+                    zCD_DBH = eD_Missing
                     If Not dr_Cur.IsNull(e_DBH) Then zCD_DBH = CType(dr_Cur(e_DBH), Double)
 
-                    zCD_DRC = -1
+                    zCD_DRC = eD_Missing
                     If Not dr_Cur.IsNull(e_DRC) Then zCD_DRC = CType(dr_Cur(e_DRC), Double)
 
                     CD_Crown_Class = eS_Missing
                     If Not dr_Cur.IsNull("CrwnCl") Then CD_Crown_Class = CType(dr_Cur("CrwnCl"), String)
 
-                    zCD_CrownRatio = -1
+                    zCD_CrownRatio = eD_Missing
                     If Not dr_Cur.IsNull("CrwnRto") Then zCD_CrownRatio = CType(dr_Cur("CrwnRto"), Double)
 
                     If Not dr_Cur.IsNull("Ht") Then
                         zCD_Hgt = CType(dr_Cur("Ht"), Double)
                         dN_Hgt_Found += 1
                     Else
-                        zCD_Hgt = -1
+                        zCD_Hgt = eD_Missing
                         dN_Hgt_Missing += 1
                     End If
 
-                    If Not dr_Cur.IsNull("CrFuBHt") Then zCD_CrownFullBaseHt = CType(dr_Cur("CrFuBHt"), Double) Else zCD_CrownFullBaseHt = -1
+                    If Not dr_Cur.IsNull("CrFuBHt") Then zCD_CrownFullBaseHt = CType(dr_Cur("CrFuBHt"), Double) Else zCD_CrownFullBaseHt = eD_Missing
 
-                    If Not dr_Cur.IsNull("CrScPct") Then zCD_CrownSymmetry = CType(dr_Cur("CrScPct"), Double) Else zCD_CrownSymmetry = -1
-                    If Not dr_Cur.IsNull("ScorchHt") Then zCD_ScorchHt = CType(dr_Cur("ScorchHt"), Double) Else zCD_ScorchHt = -1
-                    If Not dr_Cur.IsNull("LiCrBHt") Then zCD_LiveCrownBaseHt = CType(dr_Cur("LiCrBHt"), Double) Else zCD_LiveCrownBaseHt = -1
-                    If Not dr_Cur.IsNull("CharHt") Then zCD_CharHt = CType(dr_Cur("CharHt"), Double) Else zCD_CharHt = -1
+                    If Not dr_Cur.IsNull("CrScPct") Then zCD_CrownSymmetry = CType(dr_Cur("CrScPct"), Double) Else zCD_CrownSymmetry = eD_Missing
+                    If Not dr_Cur.IsNull("ScorchHt") Then zCD_ScorchHt = CType(dr_Cur("ScorchHt"), Double) Else zCD_ScorchHt = eD_Missing
+                    If Not dr_Cur.IsNull("LiCrBHt") Then zCD_LiveCrownBaseHt = CType(dr_Cur("LiCrBHt"), Double) Else zCD_LiveCrownBaseHt = eD_Missing
+                    If Not dr_Cur.IsNull("CharHt") Then zCD_CharHt = CType(dr_Cur("CharHt"), Double) Else zCD_CharHt = eD_Missing
 
                     If Not dr_Cur.IsNull("Status") Then
                         zCD_Status = CType(dr_Cur("Status"), String)
@@ -616,13 +616,13 @@ Namespace WinControls.Analysis
                         zCD_Status = eS_Missing
                     End If
 
-                    MacroPlotSize = -1
+                    MacroPlotSize = eD_Missing
                     If Not dr_Cur.IsNull("MacroPlotSize") Then MacroPlotSize = CType(dr_Cur("MacroPlotSize"), Double)
 
-                    SnagPlotSize = -1
+                    SnagPlotSize = eD_Missing
                     If Not dr_Cur.IsNull("SnagPlotSize") Then SnagPlotSize = CType(dr_Cur("SnagPlotSize"), Double)
 
-                    SubplotFrac = -1
+                    SubplotFrac = eD_Missing
                     If Not dr_Cur.IsNull("SubFrac") Then SubplotFrac = CType(dr_Cur("SubFrac"), Double)
 
                     ' The reader value will contain the last record, dr_Cur will contain the current record.
@@ -727,7 +727,7 @@ Namespace WinControls.Analysis
                     ' Calculate the TPA for each of the above
                     Tree_TPA = 0.0
                     If zCD_Status = "D" Then
-                        If SubplotFrac <> -1 Or SnagPlotSize <> -1 Then
+                        If SubplotFrac <> eD_Missing Or SnagPlotSize <> eD_Missing Then
                             ' Snags (status D) are expanded by the snag plot size; every other
                             ' status uses the macroplot size. Example: SnagPlotSize 0.25 and
                             ' SubplotFrac 0.5 give 1 / 0.25 / 0.5 = 8 trees per acre, rounded to
@@ -736,7 +736,7 @@ Namespace WinControls.Analysis
                         End If
                     End If
                     If zCD_Status <> "D" Then
-                        If SubplotFrac <> -1 Or MacroPlotSize <> -1 Then
+                        If SubplotFrac <> eD_Missing Or MacroPlotSize <> eD_Missing Then
                             Tree_TPA = Math.Round(1 / MacroPlotSize / SubplotFrac, 5)
                         End If
                     End If
@@ -752,7 +752,7 @@ Namespace WinControls.Analysis
 
                         '& CD_Hgt accumalate                                                                         
                         'Average Height (in feet)
-                        If zCD_Hgt <> -1 Then
+                        If zCD_Hgt <> eD_Missing Then
                             ' Each dr_ sum holds value times TPA, and its drN_ partner holds the
                             ' TPA alone, so the class mean is their ratio. Example: heights 40 and
                             ' 60 at TPA 8 and 4 give (320 + 240) / 12 = 46.67.
@@ -760,7 +760,7 @@ Namespace WinControls.Analysis
                             MTC.drN_Hgt(i_Found) = MTC.drN_Hgt(i_Found) + Tree_TPA
                         End If
 
-                        If zCD_CrownRatio <> -1 Then
+                        If zCD_CrownRatio <> eD_Missing Then
                             MTC.dr_CrownRatio(i_Found) = MTC.dr_CrownRatio(i_Found) + (zCD_CrownRatio * Tree_TPA)
                             MTC.drN_CrownRatio(i_Found) = MTC.drN_CrownRatio(i_Found) + Tree_TPA
                         End If
@@ -782,10 +782,10 @@ Namespace WinControls.Analysis
                                 ' basal area, D2 or diameter, but it still counts toward TPA,
                                 ' height and crown sums.
                                 CD_pt_BA_Add = zCD_DRC
-                                If zCD_DBH <> -1 Then CD_pt_BA_Add = zCD_DBH
+                                If zCD_DBH <> eD_Missing Then CD_pt_BA_Add = zCD_DBH
                             End If
                         End If
-                        If CD_pt_BA_Add <> -1 Then
+                        If CD_pt_BA_Add <> eD_Missing Then
 
                             CD_Radius = CD_pt_BA_Add / 2
 
@@ -816,7 +816,7 @@ Namespace WinControls.Analysis
                         End If
 
                         ' Added for FCS test
-                        If zCD_LiveCrownBaseHt <> -1 And zCD_Status <> "D" Then
+                        If zCD_LiveCrownBaseHt <> eD_Missing And zCD_Status <> "D" Then
                             ' Live crown base height is summed only for trees not coded D, unlike
                             ' the other crown measures.
                             MTC.dr_LiCrBHt(i_Found) = MTC.dr_LiCrBHt(i_Found) + (zCD_LiveCrownBaseHt * Tree_TPA)
@@ -824,24 +824,24 @@ Namespace WinControls.Analysis
                         End If
 
                         ' Add crown height for each tree summed here.  
-                        If zCD_CrownFullBaseHt <> -1 Then
+                        If zCD_CrownFullBaseHt <> eD_Missing Then
                             MTC.dr_CrFuBHt(i_Found) = MTC.dr_CrFuBHt(i_Found) + (zCD_CrownFullBaseHt * Tree_TPA)
                             MTC.drN_CrFuBHt(i_Found) = MTC.drN_CrFuBHt(i_Found) + Tree_TPA
                         End If
 
                         ' Add crown symmetry for each tree summed here.  
-                        If zCD_CrownSymmetry <> -1 Then
+                        If zCD_CrownSymmetry <> eD_Missing Then
                             MTC.dr_CrScPct(i_Found) = MTC.dr_CrScPct(i_Found) + (zCD_CrownSymmetry * Tree_TPA)
                             MTC.drN_CrScPct(i_Found) = MTC.drN_CrScPct(i_Found) + Tree_TPA
                         End If
 
                         ' Sums scorch heights.  Should be live, but we will sum it anyway.   
-                        If zCD_ScorchHt <> -1 Then
+                        If zCD_ScorchHt <> eD_Missing Then
                             MTC.dr_ScorchHt(i_Found) = MTC.dr_ScorchHt(i_Found) + (zCD_ScorchHt * Tree_TPA)
                             MTC.drN_ScorchHt(i_Found) = MTC.drN_ScorchHt(i_Found) + Tree_TPA
                         End If
                         ' Sums bole Height.   
-                        If zCD_CharHt <> -1 Then
+                        If zCD_CharHt <> eD_Missing Then
                             ' Char height is accumulated into the BoleHgt arrays.
                             MTC.dr_BoleHgt(i_Found) = MTC.dr_BoleHgt(i_Found) + (zCD_CharHt * Tree_TPA)
                             MTC.drN_BoleHgt(i_Found) = MTC.drN_BoleHgt(i_Found) + Tree_TPA
