@@ -52,7 +52,7 @@ Partial Public Class Analysis_Builder
         Dim fuelNum As Integer
         Dim plotpOneStandPlot As Integer
         Dim sp As String
-        Dim isThereTheshold As Boolean
+        Dim isThereThreshold As Boolean
 
         Dim macPlotsInStrata As New Dictionary(Of String, Double)
         Dim snagPlotsInStrata As New Dictionary(Of String, Double)
@@ -295,7 +295,7 @@ Partial Public Class Analysis_Builder
                             row = WorkingDataset.FVS_Tree.NewFVS_TreeRow()
                             ' This flag is reset for every tree so that excluding one tree does
                             ' not carry over to the next.
-                            isThereTheshold = True
+                            isThereThreshold = True
 
                             With row
                                 ' Stand and plot ids follow the grouping choice: "OneStand" for
@@ -574,7 +574,7 @@ Partial Public Class Analysis_Builder
                                     ' individual-tree methods apply this rule; BAF and size-class
                                     ' rows are always added.
                                     If Not IsDBNull(ax("Status")) AndAlso (sp = "D" Or sp = "X") And (.CrwnCl = "CUS" Or .CrwnCl = "DD") Then
-                                        isThereTheshold = False
+                                        isThereThreshold = False
                                     End If
                                 End If
 
@@ -742,7 +742,7 @@ Partial Public Class Analysis_Builder
 
                             ' An excluded tree's row is never added, so it is simply dropped and
                             ' never reaches the table.
-                            If isThereTheshold Then
+                            If isThereThreshold Then
                                 WorkingDataset.FVS_Tree.AddFVS_TreeRow(row)
                             End If
                         Next
@@ -1419,7 +1419,7 @@ Partial Public Class Analysis_Builder
                             row = WorkingDataset.FVS_Tree.NewFVS_TreeRow()
                             ' The flag is reset for each metric tree so an earlier exclusion does
                             ' not carry over.
-                            isThereTheshold = True
+                            isThereThreshold = True
                             With row
                                 If radFVSOneStand.Checked Then
                                     .Stand_CN = "OneStand"
@@ -1624,7 +1624,7 @@ Partial Public Class Analysis_Builder
                                     ' Metric individual trees follow the same exclusion: "D" or
                                     ' "X" with crown class "CUS" or "DD" is not added.
                                     If Not IsDBNull(ax("Status")) AndAlso (sp = "D" Or sp = "X") And (.CrwnCl = "CUS" Or .CrwnCl = "DD") Then
-                                        isThereTheshold = False
+                                        isThereThreshold = False
                                     End If
                                 End If
 
@@ -1773,7 +1773,7 @@ Partial Public Class Analysis_Builder
 
                             ' An excluded metric tree's detached row is dropped without being
                             ' added.
-                            If isThereTheshold Then
+                            If isThereThreshold Then
                                 WorkingDataset.FVS_Tree.AddFVS_TreeRow(row)
                             End If
                         Next
