@@ -495,18 +495,18 @@ Partial Public Class Analysis_Builder
         Try
             'We need to group it by some common columns therefore easier to group the data table first
 
-            Dim GroupColums As New List(Of String)
+            Dim GroupColumns As New List(Of String)
 
             'Common columns in EVERY Table:
-            GroupColums.Add(WorkingDataset.Piles_Data.StrataColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.StrataColumn.ColumnName)
             ' PlotCount is a grouping column here, so rows that differ only in PlotCount land in
             ' separate groups.
-            GroupColums.Add(WorkingDataset.Piles_Data.PlotCountColumn.ColumnName)
-            GroupColums.Add(WorkingDataset.Piles_Data.RegUnitColumn.ColumnName)
-            GroupColums.Add(WorkingDataset.Piles_Data.ProjUnitColumn.ColumnName)
-            GroupColums.Add(WorkingDataset.Piles_Data.MacroplotColumn.ColumnName)
-            GroupColums.Add(WorkingDataset.Piles_Data.MonStatusOrdColumn.ColumnName)
-            GroupColums.Add(WorkingDataset.Piles_Data.MonStatusColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.PlotCountColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.RegUnitColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.ProjUnitColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.MacroplotColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.MonStatusOrdColumn.ColumnName)
+            GroupColumns.Add(WorkingDataset.Piles_Data.MonStatusColumn.ColumnName)
 
             ' The data definition is filled before the pile data table, and both are filled before
             ' either summary method reads them.
@@ -519,9 +519,9 @@ Partial Public Class Analysis_Builder
             ' StrataReport picks both the summary method and which summary table is converted
             ' below. The two choices must stay paired.
             If StrataReport = False Then
-                FillPiles_DataSum(WorkingDataset, GroupColums)
+                FillPiles_DataSum(WorkingDataset, GroupColumns)
             Else
-                FillPiles_DataSumStrata(WorkingDataset, GroupColums)
+                FillPiles_DataSumStrata(WorkingDataset, GroupColumns)
             End If
 
             'Convert to metric
