@@ -32,7 +32,7 @@ Namespace WinControls.Analysis
             Try
                 Dim sortExpression As New System.Text.StringBuilder
                 Dim WorkingPOTran_DataSumRow As PELTALINSummaryDataSet.DataSumPOTranRow = Nothing
-                Dim mergeToPreviouse As Boolean = False
+                Dim mergeToPrevious As Boolean = False
 
                 'Remove the group columns that are related to the data
                 If (groupColumns.Contains(WorkingDataset.POTran_TranSum.NumTranColumn.ColumnName)) Then
@@ -80,18 +80,18 @@ Namespace WinControls.Analysis
                 For Each currentDataRow As DataRow In dtWorking.Rows
                     ' A group continues only if every group column matches the open summary row.
                     ' The first mismatch ends the check.
-                    mergeToPreviouse = False
+                    mergeToPrevious = False
                     If (WorkingPOTran_DataSumRow IsNot Nothing) Then
-                        mergeToPreviouse = True
+                        mergeToPrevious = True
                         For Each col As String In groupColumns
-                            mergeToPreviouse = CompareColumnValues(currentDataRow.Item(col), CType(WorkingPOTran_DataSumRow, DataRow).Item(col))
-                            If (mergeToPreviouse = False) Then
+                            mergeToPrevious = CompareColumnValues(currentDataRow.Item(col), CType(WorkingPOTran_DataSumRow, DataRow).Item(col))
+                            If (mergeToPrevious = False) Then
                                 Exit For
                             End If
                         Next
 
                         ' Need to add the new row
-                        If (mergeToPreviouse = False) Then
+                        If (mergeToPrevious = False) Then
 
                             ' Need to do the averages here ?
                             If (NumTransect = 0) Then
@@ -119,7 +119,7 @@ Namespace WinControls.Analysis
                     End If
 
                     ' This also runs for the very first row, when no summary row is open yet.
-                    If (mergeToPreviouse = False) Then
+                    If (mergeToPrevious = False) Then
                         ' Create new row events.
                         WorkingPOTran_DataSumRow = WorkingDataset.DataSumPOTran.NewDataSumPOTranRow
                         For Each col As String In groupColumns
@@ -189,7 +189,7 @@ Namespace WinControls.Analysis
             Try
                 Dim sortExpression As New System.Text.StringBuilder
                 Dim WorkingPOTran_DataSumRow As PELTALINSummaryDataSet.DataSumPOTran_StrataRow = Nothing
-                Dim mergeToPreviouse As Boolean = False
+                Dim mergeToPrevious As Boolean = False
 
                 'Remove the group columns that are related to the data
                 If (groupColumns.Contains(WorkingDataset.CF_Data.MacroplotColumn.ColumnName)) Then
@@ -234,18 +234,18 @@ Namespace WinControls.Analysis
                 'Go through each row in the sorted table. 
                 'It will add a new row as soon as there is a change in data from one row.
                 For Each currentDataRow As DataRow In dtWorking.Rows
-                    mergeToPreviouse = False
+                    mergeToPrevious = False
                     If (WorkingPOTran_DataSumRow IsNot Nothing) Then
-                        mergeToPreviouse = True
+                        mergeToPrevious = True
                         For Each col As String In groupColumns
-                            mergeToPreviouse = CompareColumnValues(currentDataRow.Item(col), CType(WorkingPOTran_DataSumRow, DataRow).Item(col))
-                            If (mergeToPreviouse = False) Then
+                            mergeToPrevious = CompareColumnValues(currentDataRow.Item(col), CType(WorkingPOTran_DataSumRow, DataRow).Item(col))
+                            If (mergeToPrevious = False) Then
                                 Exit For
                             End If
                         Next
 
                         ' Need to add the new row
-                        If (mergeToPreviouse = False) Then
+                        If (mergeToPrevious = False) Then
 
                             ' Need to do the averages here ?
                             If (NumTransect = 0 OrElse MacroCount = 0) Then
@@ -269,7 +269,7 @@ Namespace WinControls.Analysis
                         End If
                     End If
 
-                    If (mergeToPreviouse = False) Then
+                    If (mergeToPrevious = False) Then
                         ' Create new row events.
                         WorkingPOTran_DataSumRow = WorkingDataset.DataSumPOTran_Strata.NewDataSumPOTran_StrataRow
                         For Each col As String In groupColumns
