@@ -45,8 +45,8 @@ Namespace WinControls.Analysis
 				Dim liveCbht_Sum_SubFrac_Times_Cnt As Double
 				Dim crFuBtHtSubfracSum As Double
 				Dim crFuBHt_Sum_Subfrac_Times_Cnt As Double
-				Dim crwnScorchtPctSubfracSum As Double
-				Dim crwnScorchtPctSum_Subfrac_Times_Cnt As Double
+				Dim crwnScorchPctSubfracSum As Double
+				Dim crwnScorchPctSum_Subfrac_Times_Cnt As Double
 				Dim crwnScorchHtSubfracSum As Double
 				Dim crwnScorchHtSum_Subfrac_Times_Cnt As Double
 				Dim crwnCharHtSubfracSum As Double
@@ -134,9 +134,9 @@ Namespace WinControls.Analysis
 							Else
 								summaryRow.CrFuBHt = crFuBHt_Sum_Subfrac_Times_Cnt / crFuBtHtSubfracSum
 							End If
-							If crwnScorchtPctSubfracSum = 0 Then
+							If crwnScorchPctSubfracSum = 0 Then
 							Else
-								summaryRow.CrScPct = crwnScorchtPctSum_Subfrac_Times_Cnt / crwnScorchtPctSubfracSum
+								summaryRow.CrScPct = crwnScorchPctSum_Subfrac_Times_Cnt / crwnScorchPctSubfracSum
 							End If
 							If crwnScorchHtSubfracSum = 0 Then
 							Else
@@ -180,8 +180,8 @@ Namespace WinControls.Analysis
 						liveCbht_Sum_SubFrac_Times_Cnt = 0
 						crFuBHt_Sum_Subfrac_Times_Cnt = 0
 						crFuBtHtSubfracSum = 0
-						crwnScorchtPctSum_Subfrac_Times_Cnt = 0
-						crwnScorchtPctSubfracSum = 0
+						crwnScorchPctSum_Subfrac_Times_Cnt = 0
+						crwnScorchPctSubfracSum = 0
 						crwnScorchHtSum_Subfrac_Times_Cnt = 0
 						crwnScorchHtSubfracSum = 0
 						crwnCharHtSum_SubFrac_Times_Cnt = 0
@@ -260,8 +260,8 @@ Namespace WinControls.Analysis
 						crFuBtHtSubfracSum += (1 / CDbl(currentRow("SubFrac")))
 					End If
 					If Not currentRow.IsNull("CrScPct") And Not currentRow.IsNull("Status") And Not currentRow.IsNull("SubFrac") Then
-						crwnScorchtPctSum_Subfrac_Times_Cnt += (CDbl(currentRow("CrScPct")) * (1 / CDbl(currentRow("SubFrac"))))
-						crwnScorchtPctSubfracSum += (1 / CDbl(currentRow("SubFrac")))
+						crwnScorchPctSum_Subfrac_Times_Cnt += (CDbl(currentRow("CrScPct")) * (1 / CDbl(currentRow("SubFrac"))))
+						crwnScorchPctSubfracSum += (1 / CDbl(currentRow("SubFrac")))
 					End If
 					If Not currentRow.IsNull("ScorchHt") And Not currentRow.IsNull("Status") And Not currentRow.IsNull("SubFrac") Then
 						crwnScorchHtSum_Subfrac_Times_Cnt += (CDbl(currentRow("ScorchHt")) * (1 / CDbl(currentRow("SubFrac"))))
@@ -307,9 +307,9 @@ Namespace WinControls.Analysis
 					Else
 						summaryRow.CrFuBHt = crFuBHt_Sum_Subfrac_Times_Cnt / crFuBtHtSubfracSum
 					End If
-					If crwnScorchtPctSubfracSum = 0 Then
+					If crwnScorchPctSubfracSum = 0 Then
 					Else
-						summaryRow.CrScPct = crwnScorchtPctSum_Subfrac_Times_Cnt / crwnScorchtPctSubfracSum
+						summaryRow.CrScPct = crwnScorchPctSum_Subfrac_Times_Cnt / crwnScorchPctSubfracSum
 					End If
 					If crwnScorchHtSubfracSum = 0 Then
 					Else
