@@ -53,7 +53,7 @@ Namespace StatisticsReports.AnalysisCharts
                 fontBrush = New SolidBrush(Color.Black)
                 Dim rect As Rectangle
                 Dim Rotate270 As Boolean = False
-                Dim CIppresent As Boolean = False
+                Dim CIpresent As Boolean = False
                 Dim orgX As Double
                 Dim orgY As Double
                 Dim maxX As Double
@@ -244,7 +244,7 @@ Namespace StatisticsReports.AnalysisCharts
                             ' is only enabled when the mean exists.
                             g.DrawString("X", XFont, fontBrush, rect.X + rect.Width / 2, (_Mean(j) - xTicks(0)) / yTicks)
                             If Not _Mean(j) = -999 Then
-                                CIppresent = True
+                                CIpresent = True
                             End If
                         End If
                         ' This leaves a 1-unit gap between neighbouring bars.
@@ -317,7 +317,7 @@ Namespace StatisticsReports.AnalysisCharts
 
                 Next
 
-                If CIppresent Then
+                If CIpresent Then
                     ' This line goes just below the last legend entry.
                     g.DrawString("X  N = 1, no CI calculated", s2, fontBrush, topRect.X, (statusCount * 6 + 1))
                 End If
