@@ -120,7 +120,7 @@ Namespace WinControls.Analysis
                 Dim duffdepthplotcount As Integer
                 Dim littdepthplotcount As Integer
                 Dim totdepthplotcount As Integer
-                Dim fulebeddepthplotcount As Integer
+                Dim fuelbeddepthplotcount As Integer
 
                 ' Running sums for the current stratum, reset at each change of group.
                 Dim sumfromonehr As Double
@@ -305,7 +305,7 @@ Namespace WinControls.Analysis
                                 Then newDataSumRow.LittDep = sumfromlittrdepth / dufflittplotCount
                             If totdepthplotcount > 0 _
                                 Then newDataSumRow.TotDep = sumfromtotaldepth / dufflittplotCount
-                            If fulebeddepthplotcount > 0 _
+                            If fuelbeddepthplotcount > 0 _
                                 Then newDataSumRow.FuelBedDep = sumfromfuelbeddepth / dufflittplotCount
 
                             ' PlotCount is the distinct macroplot count, the same number TotalAll
@@ -426,7 +426,7 @@ Namespace WinControls.Analysis
                         duffdepthplotcount = 0
                         littdepthplotcount = 0
                         totdepthplotcount = 0
-                        fulebeddepthplotcount = 0
+                        fuelbeddepthplotcount = 0
                         fineplotCount = 0
                         coarseplotCount = 0
                         dufflittplotCount = 0
@@ -746,7 +746,7 @@ Namespace WinControls.Analysis
 
                     If Not DSRow.IsNull("FuelBedDep") Then
                         sumfromfuelbeddepth += CDbl(DSRow("FuelBedDep"))
-                        fulebeddepthplotcount = fulebeddepthplotcount + 1
+                        fuelbeddepthplotcount = fuelbeddepthplotcount + 1
                     End If
 
                     If DSRow.IsNull("Duff") And Not (DSRow.IsNull("Litter") And DSRow.IsNull("DuffDep") And _
@@ -810,7 +810,7 @@ Namespace WinControls.Analysis
                     If duffdepthplotcount > 0 Then newDataSumRow.DuffDep = sumfromduffdepth / dufflittplotCount
                     If littdepthplotcount > 0 Then newDataSumRow.LittDep = sumfromlittrdepth / dufflittplotCount
                     If totdepthplotcount > 0 Then newDataSumRow.TotDep = sumfromtotaldepth / dufflittplotCount
-                    If fulebeddepthplotcount > 0 _
+                    If fuelbeddepthplotcount > 0 _
                         Then newDataSumRow.FuelBedDep = sumfromfuelbeddepth / dufflittplotCount
 
                     newDataSumRow.PlotCount = plotCount
