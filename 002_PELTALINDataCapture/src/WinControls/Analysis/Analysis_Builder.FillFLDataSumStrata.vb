@@ -106,7 +106,7 @@ Namespace WinControls.Analysis
                 Dim th12_20plotCount As Integer
                 Dim th20_35plotCount As Integer
                 Dim th35_50plotCount As Integer
-                Dim thGT_50lotCount As Integer
+                Dim thGT_50plotCount As Integer
                 Dim th3_6RtnplotCount As Integer
                 Dim th6_12RtnplotCount As Integer
                 Dim th12_20RtnplotCount As Integer
@@ -271,7 +271,7 @@ Namespace WinControls.Analysis
                                 Then newDataSumRow.Th_20_35_Snd = sumfrom20_35wdht / coarseplotCount
                             If th35_50plotCount > 0 _
                                 Then newDataSumRow.Th_35_50_Snd = sumfrom35_50wdht / coarseplotCount
-                            If thGT_50lotCount > 0 _
+                            If thGT_50plotCount > 0 _
                                 Then newDataSumRow.Th_GT_50_Snd = sumfromGT_50wdht / coarseplotCount
                             If th3_6RtnplotCount > 0 _
                                 Then newDataSumRow.Th_3_6_Rot = sumfrom3_6rotwdht / coarseplotCount
@@ -412,7 +412,7 @@ Namespace WinControls.Analysis
                         th12_20plotCount = 0
                         th20_35plotCount = 0
                         th35_50plotCount = 0
-                        thGT_50lotCount = 0
+                        thGT_50plotCount = 0
                         th3_6RtnplotCount = 0
                         th6_12RtnplotCount = 0
                         th12_20RtnplotCount = 0
@@ -678,7 +678,7 @@ Namespace WinControls.Analysis
 
                     If Not DSRow.IsNull("Th_Gt_50_Snd") Then
                         sumfromGT_50wdht += CDbl(DSRow("Th_Gt_50_Snd"))
-                        thGT_50lotCount = thGT_50lotCount + 1
+                        thGT_50plotCount = thGT_50plotCount + 1
                     End If
 
                     If Not DSRow.IsNull("Th_3_6_Rot") Then
@@ -796,7 +796,7 @@ Namespace WinControls.Analysis
                     If th12_20plotCount > 0 Then newDataSumRow.Th_12_20_Snd = sumfrom12_20wdht / coarseplotCount
                     If th20_35plotCount > 0 Then newDataSumRow.Th_20_35_Snd = sumfrom20_35wdht / coarseplotCount
                     If th35_50plotCount > 0 Then newDataSumRow.Th_35_50_Snd = sumfrom35_50wdht / coarseplotCount
-                    If thGT_50lotCount > 0 Then newDataSumRow.Th_GT_50_Snd = sumfromGT_50wdht / coarseplotCount
+                    If thGT_50plotCount > 0 Then newDataSumRow.Th_GT_50_Snd = sumfromGT_50wdht / coarseplotCount
                     If th3_6RtnplotCount > 0 Then newDataSumRow.Th_3_6_Rot = sumfrom3_6rotwdht / coarseplotCount
                     If th6_12RtnplotCount > 0 Then newDataSumRow.Th_6_12_Rot = sumfrom6_12rotwdht / coarseplotCount
                     If th12_20RtnplotCount > 0 Then newDataSumRow.Th_12_20_Rot = sumfrom12_20rotwdht / coarseplotCount
