@@ -43,7 +43,7 @@ Namespace WinControls.Analysis
 				Dim htTimesSFpresent As Double
 				Dim liveCBHt_Sum_Subfrac As Double
 				Dim liveCbht_Sum_SubFrac_Times_Cnt As Double
-				Dim crFuBtHtSubfracSum As Double
+				Dim crFuBHtSubfracSum As Double
 				Dim crFuBHt_Sum_Subfrac_Times_Cnt As Double
 				Dim crwnScorchPctSubfracSum As Double
 				Dim crwnScorchPctSum_Subfrac_Times_Cnt As Double
@@ -130,9 +130,9 @@ Namespace WinControls.Analysis
 							Else
 								summaryRow.LiCrBHt = liveCbht_Sum_SubFrac_Times_Cnt / liveCBHt_Sum_Subfrac
 							End If
-							If crFuBtHtSubfracSum = 0 Then
+							If crFuBHtSubfracSum = 0 Then
 							Else
-								summaryRow.CrFuBHt = crFuBHt_Sum_Subfrac_Times_Cnt / crFuBtHtSubfracSum
+								summaryRow.CrFuBHt = crFuBHt_Sum_Subfrac_Times_Cnt / crFuBHtSubfracSum
 							End If
 							If crwnScorchPctSubfracSum = 0 Then
 							Else
@@ -179,7 +179,7 @@ Namespace WinControls.Analysis
 						liveCBHt_Sum_Subfrac = 0
 						liveCbht_Sum_SubFrac_Times_Cnt = 0
 						crFuBHt_Sum_Subfrac_Times_Cnt = 0
-						crFuBtHtSubfracSum = 0
+						crFuBHtSubfracSum = 0
 						crwnScorchPctSum_Subfrac_Times_Cnt = 0
 						crwnScorchPctSubfracSum = 0
 						crwnScorchHtSum_Subfrac_Times_Cnt = 0
@@ -257,7 +257,7 @@ Namespace WinControls.Analysis
 						' Unlike height and live crown base, this sum and the scorch and char sums
 						' below include dead trees. Status only has to be present.
 						crFuBHt_Sum_Subfrac_Times_Cnt += (CDbl(currentRow("CrFuBHt")) * (1 / CDbl(currentRow("SubFrac"))))
-						crFuBtHtSubfracSum += (1 / CDbl(currentRow("SubFrac")))
+						crFuBHtSubfracSum += (1 / CDbl(currentRow("SubFrac")))
 					End If
 					If Not currentRow.IsNull("CrScPct") And Not currentRow.IsNull("Status") And Not currentRow.IsNull("SubFrac") Then
 						crwnScorchPctSum_Subfrac_Times_Cnt += (CDbl(currentRow("CrScPct")) * (1 / CDbl(currentRow("SubFrac"))))
@@ -303,9 +303,9 @@ Namespace WinControls.Analysis
 					Else
 						summaryRow.LiCrBHt = liveCbht_Sum_SubFrac_Times_Cnt / liveCBHt_Sum_Subfrac
 					End If
-					If crFuBtHtSubfracSum = 0 Then
+					If crFuBHtSubfracSum = 0 Then
 					Else
-						summaryRow.CrFuBHt = crFuBHt_Sum_Subfrac_Times_Cnt / crFuBtHtSubfracSum
+						summaryRow.CrFuBHt = crFuBHt_Sum_Subfrac_Times_Cnt / crFuBHtSubfracSum
 					End If
 					If crwnScorchPctSubfracSum = 0 Then
 					Else
