@@ -103,7 +103,7 @@ Partial Public Class Macroplot_Builder
     ''' Both flags start False until set.
     ''' </summary>
     Private _NonNumberEntered As Boolean
-    Private _BadTextEnterd As Boolean
+    Private _BadTextEntered As Boolean
 
 #End Region
 

@@ -249,7 +249,7 @@ Partial Public Class Macroplot_Builder
         Try
             ' The flag is reset on every key so that one rejected key does not block the keys
             ' after it.
-            _BadTextEnterd = False
+            _BadTextEntered = False
             If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) _
             AndAlso (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) _
             AndAlso (e.KeyCode < Keys.A OrElse e.KeyCode > Keys.Z) _
@@ -260,7 +260,7 @@ Partial Public Class Macroplot_Builder
             AndAlso (e.KeyCode <> Keys.Back) _
             AndAlso (e.KeyCode <> Keys.Decimal) _
             AndAlso (e.KeyCode <> Keys.OemPeriod) Then
-                _BadTextEnterd = True
+                _BadTextEntered = True
             End If
 
         Catch ex As Exception
@@ -272,7 +272,7 @@ Partial Public Class Macroplot_Builder
         Try
             ' Relies on KeyDown for the same key having set the flag. Marking the event handled
             ' keeps the character out of the box.
-            If _BadTextEnterd Then
+            If _BadTextEntered Then
                 e.Handled = True
             End If
         Catch ex As Exception
