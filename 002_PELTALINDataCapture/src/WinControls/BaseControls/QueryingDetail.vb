@@ -348,7 +348,7 @@ Public Class QueryingDetail
 
             queryBuilder = CType(Me.Controls.Item("pnlBase").Controls.Item("QueryBuilder"), QueryBuilder)
             If queryDataSet.Tables.Item("MonitoringStatus") IsNot Nothing Then
-                If queryDataSet.Tables.Item("MonitoringStatus").Rows.Count > 0 Then queryBuilder.SetMonitoringStatues(queryDataSet.Tables.Item("MonitoringStatus"))
+                If queryDataSet.Tables.Item("MonitoringStatus").Rows.Count > 0 Then queryBuilder.SetMonitoringStatuses(queryDataSet.Tables.Item("MonitoringStatus"))
             End If
 
             queryBuilder = CType(Me.Controls.Item("pnlBase").Controls.Item("QueryBuilder"), QueryBuilder)

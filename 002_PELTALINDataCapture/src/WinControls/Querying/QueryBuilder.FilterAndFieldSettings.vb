@@ -93,7 +93,7 @@ Namespace WinControls.Querying
         End Sub
 #End Region
 #Region "Setting: Monitoring Status"
-        Public Sub SetMonitoringStatues(ByVal table As DataTable)
+        Public Sub SetMonitoringStatuses(ByVal table As DataTable)
 
             ' There is no Exit For, so every list item whose GUID equals a stored GUID is
             ' selected. The cost is stored rows times list items, and the stored GUID is parsed
