@@ -75,7 +75,7 @@ Public Class SpeciesAddUnknowns
                     Throw New Exception("This would result in an unknown with a number higher than 999")
                 End If
 
-                AddUnknows(f_Start, f_Count)
+                AddUnknowns(f_Start, f_Count)
                 ' Reached only after every row is added; Cancel closes through the form's
                 ' CancelButton instead.
                 Me.Close()
@@ -150,8 +150,8 @@ Public Class SpeciesAddUnknowns
 
 #End Region
 
-#Region " Code to add/define unknows "
-    Private Sub AddUnknows(ByVal Start As Integer, ByVal Count As Integer)
+#Region " Code to add/define unknowns "
+    Private Sub AddUnknowns(ByVal Start As Integer, ByVal Count As Integer)
         Try
 
             Dim f_AuxSpeciesGuid As Guid
