@@ -553,14 +553,14 @@ Namespace Utils
                 MM_Project_ProtocolMarkDeleted(Protocol_GUID)
                 MM_Protocol_MethodMarkDeleted(Protocol_GUID)
 
-                For Each ProtcolVersionGUID As Guid In _
+                For Each ProtocolVersionGUID As Guid In _
                     PELTALIN.Utilities.RelationshipTools.GetRelatedGUIDs( _
                         My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.ProtocolVersion, _
                         My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.ProtocolVersion.ProtocolVersion_Protocol_GUIDColumn.ColumnName, _
                         Protocol_GUID, _
                         My.Application.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet.ProtocolVersion.ProtocolVersion_GUIDColumn.ColumnName)
 
-                    ProtocolVersionMarkDeleted(ProtcolVersionGUID)
+                    ProtocolVersionMarkDeleted(ProtocolVersionGUID)
 
                 Next
 
