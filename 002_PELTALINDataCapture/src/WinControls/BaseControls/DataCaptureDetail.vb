@@ -25,7 +25,7 @@ Public Class DataCaptureDetail
             ' this combo and not in the loop below.
             Dim newrow As PELTALINDataSet.SpeciesPickListRow = My.Application.CurrentPELTALINDataInstance.DataSet.SpeciesPickList.NewRow
             newrow.SpeciesPickList_Name = "Local Species"
-            newrow.SpeciesPickList_GUID = New Guid("00000000-0000-0000-0000-000000000000")
+            newrow.SpeciesPickList_GUID = Guid.Empty
             Dim localpicklist As New PickListItem(newrow)
             Me.cboSpeciesPickLists.Items.Add(localpicklist)
 
