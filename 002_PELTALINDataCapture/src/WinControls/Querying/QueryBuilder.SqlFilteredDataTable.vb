@@ -212,15 +212,15 @@ Partial Public Class QueryBuilder
                 strMethodAttSelectFields &= vbCrLf & AttHashTable(KeyValue) & ","
             Next
 
-            Dim CalcullateFields As List(Of String) = New List(Of String)
-            CalcullateFields.Add("CalcArea")
-            CalcullateFields.Add("NumSubsamples")
-            CalcullateFields.Add("DBH^2")
+            Dim CalculateFields As List(Of String) = New List(Of String)
+            CalculateFields.Add("CalcArea")
+            CalculateFields.Add("NumSubsamples")
+            CalculateFields.Add("DBH^2")
 
             Dim speciesMap As Hashtable = GetSpeciesMap()
 
             For Each myField As String In GetMoreFields(False, False)
-                If Not CalcullateFields.Contains(myField) Then
+                If Not CalculateFields.Contains(myField) Then
                     If myField.StartsWith("LSParent") Or myField.StartsWith("LSparent") Or myField.StartsWith("LocalSpecies_") Then
                         If myField.StartsWith("LSParent") Or myField.StartsWith("LSparent") Or myField.ToUpper.Contains("LIFEFORM") Then
 
@@ -464,7 +464,7 @@ Partial Public Class QueryBuilder
             Dim arr1 = MakeFieldString(GetMoreFields(False, False)).Split(",")
             For myIndex = 0 To arr1.Length - 1
                 Dim myField = arr1(myIndex)
-                If (Not CalcullateFields.Contains(myField.Trim)) Then
+                If (Not CalculateFields.Contains(myField.Trim)) Then
 
                     If myField.ToUpper.Contains("LSPARENT") Then
                         _SQLGuidGroupConcatString &= myField.Trim & ","
