@@ -231,13 +231,13 @@ Partial Public Class QueryBuilder
         seMinDateDataTable.Columns.Add("Checked")
         seMinDateDataTable.Columns.Add("Value")
 
-        Dim seMinDaateDataRow As DataRow = seMinDateDataTable.NewRow
+        Dim seMinDateDataRow As DataRow = seMinDateDataTable.NewRow
         ' Checked and Value are both stored, and Value is kept even when the picker is unchecked.
         ' Checked decides whether the date limits the query. Both date tables are always written
         ' with exactly one row.
-        seMinDaateDataRow.Item("Checked") = Me.dtpSampleEvent_MinDate.Checked
-        seMinDaateDataRow.Item("Value") = Me.dtpSampleEvent_MinDate.Value
-        seMinDateDataTable.Rows.Add(seMinDaateDataRow)
+        seMinDateDataRow.Item("Checked") = Me.dtpSampleEvent_MinDate.Checked
+        seMinDateDataRow.Item("Value") = Me.dtpSampleEvent_MinDate.Value
+        seMinDateDataTable.Rows.Add(seMinDateDataRow)
 
         ds.Tables.Add(seMinDateDataTable)
 
@@ -245,10 +245,10 @@ Partial Public Class QueryBuilder
         seMaxDateDataTable.Columns.Add("Checked")
         seMaxDateDataTable.Columns.Add("Value")
 
-        Dim seMaxDaateDataRow As DataRow = seMaxDateDataTable.NewRow
-        seMaxDaateDataRow.Item("Checked") = Me.dtpSampleEvent_MaxDate.Checked
-        seMaxDaateDataRow.Item("Value") = Me.dtpSampleEvent_MaxDate.Value
-        seMaxDateDataTable.Rows.Add(seMaxDaateDataRow)
+        Dim seMaxDateDataRow As DataRow = seMaxDateDataTable.NewRow
+        seMaxDateDataRow.Item("Checked") = Me.dtpSampleEvent_MaxDate.Checked
+        seMaxDateDataRow.Item("Value") = Me.dtpSampleEvent_MaxDate.Value
+        seMaxDateDataTable.Rows.Add(seMaxDateDataRow)
 
         ds.Tables.Add(seMaxDateDataTable)
 
