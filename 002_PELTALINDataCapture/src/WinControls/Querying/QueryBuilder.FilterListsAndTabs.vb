@@ -195,7 +195,7 @@ Partial Public Class QueryBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the genus list as one row per distinct LSparent_Genus value. When _SpeiesGuids is
+    ''' Builds the genus list as one row per distinct LSparent_Genus value. When _SpeciesGuids is
     ''' Nothing the filter stays empty and every local species counts.
     ''' </summary>
     Private Sub BindGenusControl()
@@ -208,8 +208,8 @@ Partial Public Class QueryBuilder
             Dim GenusDT As DataTable
             Dim filter As String = ""
 
-            If _SpeiesGuids IsNot Nothing Then
-                filter = DataViewTools.GetFilterStringByGuids(My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.LocalSpecies_GUIDColumn.ColumnName, _SpeiesGuids, False)
+            If _SpeciesGuids IsNot Nothing Then
+                filter = DataViewTools.GetFilterStringByGuids(My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.LocalSpecies_GUIDColumn.ColumnName, _SpeciesGuids, False)
             End If
             GenusDT = helper.SelectGroupByInto("", My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies, "LSparent_Genus", filter, "LSparent_Genus", False)
 

@@ -54,19 +54,19 @@ Namespace WinControls.Querying
                         "", _
                         _SpeciesAttributeDataColumnName, False)
 
-                    _SpeiesGuids = New List(Of Guid)
+                    _SpeciesGuids = New List(Of Guid)
                     For Each row As DataRow In speciesTable.Rows
                         ' Rows with no species value are skipped so the GUID list holds only real
                         ' GUIDs.
                         If Not IsDBNull(row(0)) Then
-                            _SpeiesGuids.Add(row(0))
+                            _SpeciesGuids.Add(row(0))
                         End If
                     Next
 
                     ' Limits species to those present in the method data; every later clause
                     ' narrows this further with AND.
                     speciesFilter.Append(GetFilterStringByGuids(My.Application.CurrentPELTALINDataInstance.DataSet.LocalSpecies.LocalSpecies_GUIDColumn.ColumnName, _
-                                                                 _SpeiesGuids))
+                                                                 _SpeciesGuids))
                     speciesFilter.Append(_AndString)
 
                     Dim dr As DataRow

@@ -33,7 +33,7 @@ Partial Public Class QueryBuilder
     ''' Nothing until a list is created, so Add, Contains or Count on it before then throws
     ''' NullReferenceException.
     ''' </summary>
-    Private _SpeiesGuids As List(Of System.Guid)
+    Private _SpeciesGuids As List(Of System.Guid)
     Private _SpeciesAttributeDataColumnName As String
 
 #Region "Classify Fields"
