@@ -52,15 +52,15 @@ Public Class RegistrationUnit_Import
         _dset = newFile
 
         'Create a checkbox for imorting into view settings to group all registration units together
-        Dim cbVimportViewSettings As CheckBox = New CheckBox
-        cbVimportViewSettings.Name = "ImportSettings"
-        cbVimportViewSettings.Text = "Import view settings?"
-        cbVimportViewSettings.Padding = New Padding(5, 3, 5, 3)
-        pnlRegUnits.Controls.Add(cbVimportViewSettings)
+        Dim cbImportViewSettings As CheckBox = New CheckBox
+        cbImportViewSettings.Name = "ImportSettings"
+        cbImportViewSettings.Text = "Import view settings?"
+        cbImportViewSettings.Padding = New Padding(5, 3, 5, 3)
+        pnlRegUnits.Controls.Add(cbImportViewSettings)
         ' Docked controls lay out in reverse z-order. Bringing each new control to the front makes
         ' the panel show them top-down in the order they were added.
-        cbVimportViewSettings.BringToFront()
-        cbVimportViewSettings.Dock = DockStyle.Top
+        cbImportViewSettings.BringToFront()
+        cbImportViewSettings.Dock = DockStyle.Top
 
         'Create a radiobutton for each registration unit
         For Each rvRegUnit As PELTALIN.DataAccessModule.PELTALINExportImport.RegistrationUnitRow In newFile.RegistrationUnit.Rows
