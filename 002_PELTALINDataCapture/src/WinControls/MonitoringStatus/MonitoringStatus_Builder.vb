@@ -83,7 +83,7 @@ Namespace WinControls.MonitoringStatus
                 ' A new record starts with its original GUID equal to its own GUID.
                 _MonitoringStatusRow.MonitoringStatus_Original_GUID = _MonitoringStatusRow.MonitoringStatus_GUID
                 _MonitoringStatusRow.MonitoringStatus_ProjectUnit_GUID = _ProjectUnitRow.ProjectUnit_GUID
-                ' Orders are read before the new row is added at 533, so the new row is not
+                ' Orders are read before the new row is added below, so the new row is not
                 ' counted among the children. The last child's order is used, not the largest.
                 ' With children ordered 0, 1, 2 the new row gets 3; with no children it gets 0.
                 If _ProjectUnitRow.GetMonitoringStatusRows.Length > 0 Then

@@ -287,7 +287,7 @@ Partial Public Class QueryBuilder
                                 ' The preferred lifeform comes from this row's own
                                 ' LocalSpecies_PreferedLifeform_GUID, not from the master list.
                                 ' This branch also matches fields that contain PREFERRED but not
-                                ' NAME. The auxiliary branch at 328 does not.
+                                ' NAME. The auxiliary branch below does not.
                                 If ItCol.ToUpper = "referedLifeform_GUID".ToUpper Or ItCol.ToUpper.Contains("REFERED") Or (it.ToUpper.Contains("PREFERRED") And Not (it.ToUpper.Contains("NAME"))) Then
                                     Dim preferredLifeFormGuid As String = rw("LocalSpecies_PreferedLifeform_GUID").ToString
                                     lifeFormRows = LifeFormLookup.Select("LU_Lifeform_GUID = '" & preferredLifeFormGuid & "'")
@@ -395,7 +395,7 @@ Partial Public Class QueryBuilder
             'For DBH^2
 
             If _dataColumn.ColumnName.Contains("DBH^2") Then
-                ' Compute at 445 uses the column name without brackets, so "^" cannot appear in
+                ' Compute below uses the column name without brackets, so "^" cannot appear in
                 ' it. This renames the column in the caller's source table. Each table is renamed
                 ' only while it still has a column named "DBH^2", and the grouped table only has
                 ' one if DBH^2 is a group-by column.
@@ -465,7 +465,7 @@ Partial Public Class QueryBuilder
                 _aggFunction.ColumnName & "])" & _filterExpression
 
                 If _aggFunction.ColumnName.Contains("DBH^2") Then
-                    ' The rename happens after the expression at 437 is built and before the
+                    ' The rename happens after the expression above is built and before the
                     ' Compute calls below, which use the renamed column.
                     _aggFunction.ColumnName = "DBH_SQ"
                 End If
