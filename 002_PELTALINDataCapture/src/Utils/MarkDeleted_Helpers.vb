@@ -104,8 +104,8 @@ Namespace Utils
                     MM_ProjectUnit_MacroPlotMarkDeleted(mm_pumRow)
                 Next
 
-                For Each SameplEventRow As PELTALINDataSet.SampleEventRow In MacroPlotRow.GetSampleEventRows()
-                    SampleEventMarkDeleted(SameplEventRow)
+                For Each SampleEventRow As PELTALINDataSet.SampleEventRow In MacroPlotRow.GetSampleEventRows()
+                    SampleEventMarkDeleted(SampleEventRow)
                 Next
 
                 MacroPlotRow.Delete()
