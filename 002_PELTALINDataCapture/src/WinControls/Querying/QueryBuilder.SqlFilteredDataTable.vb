@@ -84,7 +84,7 @@ Partial Public Class QueryBuilder
             Dim AttFieldList As List(Of String) = New List(Of String)
 
             Dim AttHashTable As Hashtable = New Hashtable
-            Dim MacthodAttHashTableWithConvert As Hashtable = New Hashtable
+            Dim MethodAttHashTableWithConvert As Hashtable = New Hashtable
 
             Dim LastMethod As String = ""
 
@@ -124,11 +124,11 @@ Partial Public Class QueryBuilder
                 ' In the sample half, method attribute fields are NULL placeholders. Fields whose
                 ' type guid equals _CovDataType are typed float, so the UNION column type agrees
                 ' with the real values from the attribute half.
-                If MacthodAttHashTableWithConvert(row("MethodAtt_FieldName")) Is Nothing Then
+                If MethodAttHashTableWithConvert(row("MethodAtt_FieldName")) Is Nothing Then
                     If Not isNumeric Then
-                        MacthodAttHashTableWithConvert.Add(row("MethodAtt_FieldName"), "NULL [" & row("MethodAtt_FieldName") & "]")
+                        MethodAttHashTableWithConvert.Add(row("MethodAtt_FieldName"), "NULL [" & row("MethodAtt_FieldName") & "]")
                     Else
-                        MacthodAttHashTableWithConvert.Add(row("MethodAtt_FieldName"), "CONVERT (float, null) As [" & row("MethodAtt_FieldName") & "]")
+                        MethodAttHashTableWithConvert.Add(row("MethodAtt_FieldName"), "CONVERT (float, null) As [" & row("MethodAtt_FieldName") & "]")
                     End If
                 End If
 
@@ -177,8 +177,8 @@ Partial Public Class QueryBuilder
                 ' For sample attributes the roles flip: the real column goes in the sample half
                 ' and a NULL placeholder goes in the attribute half. Only fields first seen here
                 ' join the GROUP BY, because only the sample half reads them from the tables.
-                If MacthodAttHashTableWithConvert(row("SampleAtt_FieldName")) Is Nothing Then
-                    MacthodAttHashTableWithConvert.Add(row("SampleAtt_FieldName"), " [" & row("SampleAtt_FieldName") & "]")
+                If MethodAttHashTableWithConvert(row("SampleAtt_FieldName")) Is Nothing Then
+                    MethodAttHashTableWithConvert.Add(row("SampleAtt_FieldName"), " [" & row("SampleAtt_FieldName") & "]")
                     strWhereClause_Classification &= ", [" & row("SampleAtt_FieldName") & "]"
                 End If
 
@@ -206,8 +206,8 @@ Partial Public Class QueryBuilder
             ' must be appended to the other in the same order, or columns shift or the column
             ' counts differ.
             For Each KeyValue As String In strFieldList
-                If MacthodAttHashTableWithConvert(KeyValue) <> "" Then
-                    strMethodAttDBTypeValues &= vbCrLf & MacthodAttHashTableWithConvert(KeyValue) & ","
+                If MethodAttHashTableWithConvert(KeyValue) <> "" Then
+                    strMethodAttDBTypeValues &= vbCrLf & MethodAttHashTableWithConvert(KeyValue) & ","
                 End If
                 strMethodAttSelectFields &= vbCrLf & AttHashTable(KeyValue) & ","
             Next
