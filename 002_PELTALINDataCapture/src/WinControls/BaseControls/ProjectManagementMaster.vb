@@ -107,11 +107,11 @@ Partial Public Class ProjectManagementMaster
             mnbBoth.Checked = False
             ' A view preference other than 0, 1 or 2 leaves all three view items unchecked.
             ' Exactly one of the two status-filter items is always checked.
-            If My.Application.gbl_ViewPreference = 0 Then
+            If My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Date Then
                 mnbSampleEventDate.Checked = True
-            ElseIf My.Application.gbl_ViewPreference = 1 Then
+            ElseIf My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Name Then
                 mnbSampleEventMonitoringStatus.Checked = True
-            ElseIf My.Application.gbl_ViewPreference = 2 Then
+            ElseIf My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Both Then
                 mnbBoth.Checked = True
             End If
 
@@ -380,7 +380,7 @@ Partial Public Class ProjectManagementMaster
     End Sub
     Private Sub mnSampleEventDate_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbSampleEventDate.Activate
         Try
-            My.Application.gbl_ViewPreference = 0
+            My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Date
 
             ' The setting is stored as "0", "1" or "2" under MONITORING_STATUS_VIEW before the
             ' tree is redrawn.
@@ -392,7 +392,7 @@ Partial Public Class ProjectManagementMaster
     End Sub
     Private Sub mnbSampleEventMonitoringStatus_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbSampleEventMonitoringStatus.Activate
         Try
-            My.Application.gbl_ViewPreference = 1
+            My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Name
 
             My.Application.CurrentPELTALINDataInstance.UpdateSetting("MONITORING_STATUS_VIEW", Nothing, Nothing, My.Application.gbl_ViewPreference.ToString, Nothing, Nothing)
 
@@ -402,7 +402,7 @@ Partial Public Class ProjectManagementMaster
     End Sub
     Private Sub mnBoth_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbBoth.Activate
         Try
-            My.Application.gbl_ViewPreference = 2
+            My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Both
 
             My.Application.CurrentPELTALINDataInstance.UpdateSetting("MONITORING_STATUS_VIEW", Nothing, Nothing, My.Application.gbl_ViewPreference.ToString, Nothing, Nothing)
 
