@@ -1417,7 +1417,7 @@ Partial Public Class ProjectManagementMaster
             localPMDVersion.Schema_Name = "Protocol Manager"
             localPMDVersion.Schema_Version = "1.05.14.00"
 
-            MsgBox("PELTALIN will import only Production Protocols and Methods" + Chr(13) + Chr(10) + "PELTALIN will not import Protocols and Methods that are already in PELTALIN")
+            MsgBox("PELTALIN will import only Production Protocols and Methods" + vbCrLf + "PELTALIN will not import Protocols and Methods that are already in PELTALIN")
             Dim Result As String = Import_Helpers.ImportPMDFile(My.Application.CurrentPELTALINDataInstance, localPMDVersion)
             ' ImportPMDFile reports a version conflict as the text "VersionMismatch", which is
             ' turned into a readable message here.

@@ -181,8 +181,8 @@ Partial Public Class Macroplot_Builder
             If _MacroPlotRow.GetSampleEventRows.Length > 0 Then
                 ' The plot's sample events must be deleted first, so a plot is never removed with
                 ' sampling data still attached.
-                MsgBox("This Macro Plot has Sample Events." + Chr(13) + Chr(10) + _
-                        "You must, first, delete all" + Chr(13) + Chr(10) + _
+                MsgBox("This Macro Plot has Sample Events." + vbCrLf + _
+                        "You must, first, delete all" + vbCrLf + _
                         "Sample Events for this Macro Plot.", vbExclamation, "Can not delete")
                 ' Leaves with the default False and does not touch the row.
                 Exit Function
