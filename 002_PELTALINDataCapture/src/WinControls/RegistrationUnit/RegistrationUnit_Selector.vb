@@ -238,7 +238,7 @@ Public Class RegistrationUnit_Selector
         End Try
     End Sub
 
-    Private Sub btnQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Setting DialogResult closes the modal dialog and reports Cancel to the caller.
         DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
