@@ -385,7 +385,7 @@ Partial Public Class QueryBuilder
         End Try
     End Sub
 
-    Private Sub CalcDBH2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cboCalcDBH2Field.SelectedIndexChanged
+    Private Sub CalcDBH2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCalcDBH2Field.SelectedIndexChanged
         Try
 
 
@@ -412,7 +412,7 @@ Partial Public Class QueryBuilder
         End Try
     End Sub
 
-    Private Sub CalcArea_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cboCalcAreaLength.SelectedIndexChanged, cboCalcAreaNumQuadTran.SelectedIndexChanged, cboCalcAreaWidth.SelectedIndexChanged, cboCalcAreaNumTran.SelectedIndexChanged
+    Private Sub CalcArea_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCalcAreaLength.SelectedIndexChanged, cboCalcAreaNumQuadTran.SelectedIndexChanged, cboCalcAreaWidth.SelectedIndexChanged, cboCalcAreaNumTran.SelectedIndexChanged
         Try
             ' The area box needs both a length and a width shown. GetMoreFields also requires both
             ' selected values.
@@ -438,11 +438,11 @@ Partial Public Class QueryBuilder
         End Try
     End Sub
 
-    Private Sub cbxCalcSubSamp_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cboCalcAreaNumQuadTran.SelectedIndexChanged, cboCalcAreaNumTran.SelectedIndexChanged
+    Private Sub CalcSubSamp_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCalcAreaNumQuadTran.SelectedIndexChanged, cboCalcAreaNumTran.SelectedIndexChanged
         Try
 
             ' Per-subsample output needs the number of transects. This combo is also handled by
-            ' CalcArea_CheckedChanged, which recomputes the area box.
+            ' CalcArea_SelectedIndexChanged, which recomputes the area box.
             If Me.cboCalcAreaNumTran.Text <> "" Then
                 Me.cbxCalcSubSamp.Enabled = True
             Else
