@@ -378,7 +378,7 @@ Partial Public Class ProjectManagementMaster
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub mnSampleEventDate_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbSampleEventDate.Activate
+    Private Sub mnbSampleEventDate_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbSampleEventDate.Activate
         Try
             My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Period_By_Date
 
@@ -400,7 +400,7 @@ Partial Public Class ProjectManagementMaster
         Catch ex As Exception
             ExceptionHandling.LogExceptionInHandler(ex, False) : End Try
     End Sub
-    Private Sub mnBoth_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbBoth.Activate
+    Private Sub mnbBoth_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbBoth.Activate
         Try
             My.Application.gbl_ViewPreference = DataCaptureManagerTools.ViewPreference.View_Both
 

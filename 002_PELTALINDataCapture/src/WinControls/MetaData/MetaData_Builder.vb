@@ -465,7 +465,7 @@ Public Class MetaData_Builder
 
 #Region " Custom Controls "
 
-    Private Sub lnklbl_Hyperlink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblHyperlink.LinkClicked
+    Private Sub lnklblHyperlink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnklblHyperlink.LinkClicked
         Try
             ' In Visual Basic an empty string equals Nothing, so both an empty and an unset box
             ' give the message.
