@@ -564,7 +564,7 @@ Public Class GenerateExportDataSet
             newcolumn.ColumnName = "PKEY"
             myDataSet.Tables("Schema_Def").Columns.Add(newcolumn)
 
-            Dim dbaMyDataAdapater As New SqlClient.SqlDataAdapter
+            Dim dbaMyDataAdapter As New SqlClient.SqlDataAdapter
             Dim scMyCommand As New SqlClient.SqlCommand
             Dim i As Integer = myDataSet.Tables("Schema_Def").Rows.Count
 
@@ -584,9 +584,9 @@ Public Class GenerateExportDataSet
                     scMyCommand.CommandText = "exec sp_pkeys @table_name = @TableName"
                     scMyCommand.Parameters.Clear()
                     scMyCommand.Parameters.AddWithValue("@TableName", dr("Table_Name"))
-                    dbaMyDataAdapater.SelectCommand = scMyCommand
-                    dbaMyDataAdapater.SelectCommand.Connection = sqlconnection
-                    dbaMyDataAdapater.Fill(dtMyDataTable)
+                    dbaMyDataAdapter.SelectCommand = scMyCommand
+                    dbaMyDataAdapter.SelectCommand.Connection = sqlconnection
+                    dbaMyDataAdapter.Fill(dtMyDataTable)
                     For Each drRow As DataRow In dtMyDataTable.Rows
                         If drRow("COLUMN_NAME").Equals(dr("COLUMN_NAME")) Then
                             dr("PKEY") = True
