@@ -19,7 +19,6 @@ Namespace WinControls.MethodEntryControls.AttributeGridColumns
             Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
             ' Use the default row value when Value property is null.
             Dim s As String = Me.Value.ToString()
-            Dim cellValue As Decimal = 0
             If TypeOf Me.Value Is DateTime Then
                 ctl.Value = CType(Me.Value, DateTime)
             Else
