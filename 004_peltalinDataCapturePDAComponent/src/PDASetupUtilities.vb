@@ -42,7 +42,7 @@ Public Class PDASetupUtilities
             Dim strOperationGUID As String
             Dim DS As DataSet
             Dim lngSamplesAdded As Integer
-            Dim lgnSamplesUpdated As Integer
+            Dim lngSamplesUpdated As Integer
             Dim lngAttributes As Integer
             Dim blnKeepData As Boolean
 
@@ -131,7 +131,7 @@ Public Class PDASetupUtilities
             'read the new data set
             DS = XMLTools.ReadXML(strWorkingDirectory & "\" & strOperationGUID.ToString)
             lngSamplesAdded = 0
-            lgnSamplesUpdated = 0
+            lngSamplesUpdated = 0
             lngAttributes = 0
             blnKeepData = False
             Dim MethodsToTransfer As String = ""
@@ -250,7 +250,7 @@ Public Class PDASetupUtilities
                                         End If
 
                                     Next
-                                    lgnSamplesUpdated += 1
+                                    lngSamplesUpdated += 1
                                 Next
                             Else
                                 AddNewRows = dt.SampleAttributeDataTable.NewRow
@@ -339,7 +339,7 @@ Public Class PDASetupUtilities
                 DeleteUsedFiles(strDefaultFileName, strOperationGUID.ToString.Substring(0, strOperationGUID.ToString.Length - 4), strWorkingDirectory, True)
             End If
 
-            MsgBox("Database Successfully retrieved from the PDA (" & lngSamplesAdded & " sample rows added, " & lgnSamplesUpdated & " updated and " & lngAttributes & " attribute rows)")
+            MsgBox("Database Successfully retrieved from the PDA (" & lngSamplesAdded & " sample rows added, " & lngSamplesUpdated & " updated and " & lngAttributes & " attribute rows)")
         Catch ex As Exception
             ' Every failure above ends here and is logged, and the success message is not shown.
             LogExceptionInHandler(ex, False)
