@@ -138,7 +138,7 @@ Public Class PDASetupUtilities
             Dim protocolsToTransfer As String = ""
             Dim methods As New List(Of System.Guid)
             Dim AskedUserAboutTrees As Boolean = False
-            Dim DoTreeAppend As Boolean = False
+            Dim DoTreeOverwrite As Boolean = False
 
             ' This collects every protocol that contains either of the two fixed method GUIDs.
             ' Each GUID is quoted and comma separated so the list can go inside the IN clause
@@ -176,10 +176,10 @@ Public Class PDASetupUtilities
                         Dim GetUserChoice As New CustomDialog("The data to be imported contains tree data. Press ""Yes"" to overwrite the existing tree data (if any). Press ""No"" to append to the existing tree data. If you press yes all existing tree data will be lost and the data from the PDA will be used instead.", "Yes - Overwrite", "No - Append")
                         GetUserChoice.ShowDialog()
                         If GetUserChoice.DialogResult = DialogResult.OK Then
-                            ' An OK result sets DoTreeAppend. For the methods in the list, that
+                            ' An OK result sets DoTreeOverwrite. For the methods in the list, that
                             ' later deletes the existing method attribute rows before the PDA rows
                             ' are added.
-                            DoTreeAppend = True
+                            DoTreeOverwrite = True
                         End If
                         AskedUserAboutTrees = True
                     End If
@@ -222,7 +222,7 @@ Public Class PDASetupUtilities
 
                         'Instantiate the protocol
                         If (createDT And createProtocol) Then
-                            If DoTreeAppend And methods.Contains(methodGuid) Then
+                            If DoTreeOverwrite And methods.Contains(methodGuid) Then
                                 ' Emptying the attributeData table so no duplicate data comes in
                                 For Each EmptiedDT As DataRow In dt.MethodAttributeDataTable.Rows()
                                     EmptiedDT.Delete()
