@@ -24,7 +24,6 @@ Public Class PDASetupUtilities
     ''' <param name="PELTALINDataInstance">The database to which the data is written from the PDA</param>
     ''' <remarks></remarks>
     Public Shared Sub RetrieveDataFromPDA(ByVal PELTALINDataInstance As PELTALINDataInstance)
-        Dim ofdLogFile As OpenFileDialog
         Dim PDAConnection As New RAPI
 
         'Given the Registration Unit's GUID Tries to Retrieve the data from the PDA, Throws Exceptions on any errors
@@ -741,13 +740,10 @@ Public Class PDASetupUtilities
     ''' <remarks></remarks>
     Private Shared Sub logFile(ByVal FileToLog As String)
         Dim sr As StreamReader
-        Dim strLine As String
         Dim sbLogFile As New StringBuilder
-        Dim myFileNumbers As String
         Try
 
             sr = New StreamReader(FileToLog)
-            myFileNumbers = 0
             LogWarning("$$$$$PDA TRANSFER STARTED$$$$$")
             While sr.Peek <> -1
                 sbLogFile.AppendLine(sr.ReadLine)
