@@ -427,7 +427,6 @@ Public Class PDASetup
     Sub CopyNInstallStep7()
 
         Dim MyRapi As New RAPI
-        Dim iRap As Integer
 
         Try
             btnNext.Enabled = False
