@@ -636,7 +636,7 @@ namespace AnalysisCalculations
         public void MultCompTest(int MaxPlots, int MonEvents, string[] MonEventHeaders, 
          double[] Rvalues, ref double[] MCPvalues, ref string[] MCPValuesStr, ref int[] MCPvaluesSig)
         { 
-            int j, ii;
+            int j;
             // insig records which branch set each p-value: 0 = exact table, 1 = p <= 0.01, 2 =
             // between 0.01 and 0.05, 3 = above 0.05. It chooses the text format and the
             // significance flag below.
