@@ -402,7 +402,6 @@ Public Class DataGridViewExtender
           dgvColumn.DisplayIndex = mDataGridView.Columns.Count - 1
         End If
 
-        'BugFix
         Try
           ' A null column_width or a width the column rejects falls back to 100.
           dgvColumn.Width = setting_row.column_width
