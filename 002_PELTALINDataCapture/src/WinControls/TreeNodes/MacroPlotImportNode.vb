@@ -131,7 +131,7 @@ Namespace WinControls.TreeNodes
                 For Each sampleEventRow As PELTALINExportImport.SampleEventRow In _DataRow.GetSampleEventRows
                     If sampleEventRow.RowState = DataRowState.Deleted OrElse sampleEventRow.RowState = DataRowState.Detached Then Continue For
                     If Not existing.Remove(sampleEventRow.SampleEvent_GUID) Then
-                        Me.Nodes.Add(New SampleEventImportNode(sampleEventRow, _ProjNavTreeView3, _ProjectUnitGUID))
+                        Me.Nodes.Add(New SampleEventImportNode(sampleEventRow, _ProjNavTreeView, _ProjectUnitGUID))
                     End If
                 Next
             End If

@@ -177,7 +177,7 @@ Public Class ProjectUnitImportNode
                             If ExistingMacroPlotGuids.ContainsKey(MacroPlotRow.MacroPlot_GUID) Then
                                 ExistingMacroPlotGuids.Remove(MacroPlotRow.MacroPlot_GUID)
                             Else
-                                Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView3, _DataRow.ProjectUnit_GUID))
+                                Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView, _DataRow.ProjectUnit_GUID))
                             End If
                         End If
                     End If
@@ -192,7 +192,7 @@ Public Class ProjectUnitImportNode
                     If ExistingMacroPlotGuids.ContainsKey(MacroPlotRow.MacroPlot_GUID) Then
                         ExistingMacroPlotGuids.Remove(MacroPlotRow.MacroPlot_GUID)
                     Else
-                        Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView3, Nothing))
+                        Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView, Nothing))
                     End If
                 Next
             End If
@@ -228,7 +228,7 @@ Public Class ProjectUnitImportNode
                         If JunctionRow.RowState <> DataRowState.Deleted AndAlso JunctionRow.RowState <> DataRowState.Detached Then
                             Dim MacroPlotRow = JunctionRow.MacroPlotRow
                             If MacroPlotRow.RowState <> DataRowState.Deleted AndAlso MacroPlotRow.RowState <> DataRowState.Detached Then
-                                Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView3, _DataRow.ProjectUnit_GUID))
+                                Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView, _DataRow.ProjectUnit_GUID))
                             End If
                         End If
                     Next
@@ -236,7 +236,7 @@ Public Class ProjectUnitImportNode
                     Dim MacroPlotRows = New HashSet(Of Guid)((From JunctionRow In _PELTALINDataSet.MM_ProjectUnit_MacroPlot Where JunctionRow.RowState <> DataRowState.Deleted AndAlso JunctionRow.RowState <> DataRowState.Detached Select JunctionRow.MM_MacroPlot_GUID).Distinct)
                     Dim UnimportedJunctions = New HashSet(Of PELTALINExportImport.MacroPlotRow)(From MacroPlotRow In _PELTALINDataSet.MacroPlot Where MacroPlotRow.RowState <> DataRowState.Deleted AndAlso MacroPlotRow.RowState <> DataRowState.Detached AndAlso Not MacroPlotRows.Contains(MacroPlotRow.MacroPlot_GUID))
                     For Each MacroPlotRow In UnimportedJunctions
-                        Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView3, Nothing))
+                        Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView, Nothing))
                     Next
                 End If
             End If
@@ -265,7 +265,7 @@ Public Class ProjectUnitImportNode
                         If JunctionRow.RowState <> DataRowState.Deleted AndAlso JunctionRow.RowState <> DataRowState.Detached Then
                             Dim MacroPlotRow = JunctionRow.MacroPlotRow
                             If MacroPlotRow.RowState <> DataRowState.Deleted AndAlso MacroPlotRow.RowState <> DataRowState.Detached Then
-                                Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView3, _DataRow.ProjectUnit_GUID))
+                                Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView, _DataRow.ProjectUnit_GUID))
                             End If
                         End If
                     Next
@@ -273,7 +273,7 @@ Public Class ProjectUnitImportNode
                     Dim MacroPlotRows = New HashSet(Of Guid)((From JunctionRow In _PELTALINDataSet.MM_ProjectUnit_MacroPlot Where JunctionRow.RowState <> DataRowState.Deleted AndAlso JunctionRow.RowState <> DataRowState.Detached Select JunctionRow.MM_MacroPlot_GUID).Distinct)
                     Dim UnimportedJunctions = New HashSet(Of PELTALINExportImport.MacroPlotRow)(From MacroPlotRow In _PELTALINDataSet.MacroPlot Where MacroPlotRow.RowState <> DataRowState.Deleted AndAlso MacroPlotRow.RowState <> DataRowState.Detached AndAlso Not MacroPlotRows.Contains(MacroPlotRow.MacroPlot_GUID))
                     For Each MacroPlotRow In UnimportedJunctions
-                        Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView3, Nothing))
+                        Me.Nodes.Add(New MacroPlotImportNode(MacroPlotRow, _ProjNavTreeView, Nothing))
                     Next
                 End If
             End If

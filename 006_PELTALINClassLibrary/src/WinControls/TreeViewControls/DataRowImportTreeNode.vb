@@ -10,7 +10,7 @@ Namespace WinControls.TreeViewControls
     Public MustInherit Class DataRowImportTreeNode
         Inherits TreeNode
 
-        Protected _ProjNavTreeView3 As ProjectNavigationImportTreeView
+        Protected _ProjNavTreeView As ProjectNavigationImportTreeView
 
         Protected _PKGuid As Guid
 
@@ -46,7 +46,7 @@ Namespace WinControls.TreeViewControls
         End Property
 
         Sub New(ByVal NodeRow As Data.DataRow, ByRef ProjNavTreeView As ProjectNavigationImportTreeView)
-            _ProjNavTreeView3 = ProjNavTreeView
+            _ProjNavTreeView = ProjNavTreeView
         End Sub
 
         ''' <summary>
@@ -55,7 +55,7 @@ Namespace WinControls.TreeViewControls
         ''' </summary>
         Public Function ChildType() As ProjectNavigationImportTreeView.PELTALINInputElement
             Try
-                If Not _ProjNavTreeView3 Is Nothing Then Return _ProjNavTreeView3.GetPELTALINElementAtIndex(Level + 1)
+                If Not _ProjNavTreeView Is Nothing Then Return _ProjNavTreeView.GetPELTALINElementAtIndex(Level + 1)
             Catch ex As Exception
                 LogExceptionInFunction(ex, False)
             End Try
