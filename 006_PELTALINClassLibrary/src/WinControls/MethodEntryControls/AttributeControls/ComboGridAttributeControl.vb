@@ -588,7 +588,7 @@ Partial Public Class ComboGridAttributeControl
     End Sub
 #End Region
 
-#Region "Control Proterties"
+#Region "Control Properties"
     'DataSource
     <Category("Data")> _
     <Description("Gets or sets the data source for this ComboGrid")> _
