@@ -748,7 +748,7 @@ Public MustInherit Class ExceptionHandling
         xform.TopMost = True
         ' This blocks the message thread until OK is pressed; the helper form is disposed only
         ' after that.
-        Dim result As DialogResult = MessageBox.Show(xform, msg.ToString, "PELTALIN Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        MessageBox.Show(xform, msg.ToString, "PELTALIN Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         xform.Dispose()
     End Sub
 
@@ -764,7 +764,7 @@ Public MustInherit Class ExceptionHandling
         xform.TopMost = True
         ' Unlike ShowMessage, this runs on the caller's thread and blocks it until the user
         ' presses OK.
-        Dim result As DialogResult = MessageBox.Show(xform, msg, "PELTALIN Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(xform, msg, "PELTALIN Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         xform.Dispose()
     End Sub
 
