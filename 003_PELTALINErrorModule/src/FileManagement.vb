@@ -183,7 +183,7 @@ Friend Class FileManagement
                    Dim bufferGZIP(CType(ToStream.Length, Int32) - 1) As Byte ' ToStream declaration and length
 
                    ' Read in the existing compressed backup data.
-                   Dim numread As Int32 = ToStream.Read(bufferGZIP, 0, CType(ToStream.Length, Int32))
+                   ToStream.Read(bufferGZIP, 0, CType(ToStream.Length, Int32))
                    ' Rewinds so the recompressed data is written from the start of the file.
                    ToStream.Position = 0
 
