@@ -531,7 +531,6 @@ Public Class GenerateExportDataSet
             'declare variables
             Dim daMyDataAdapter As New SqlClient.SqlDataAdapter
             Dim scMyCommand As New SqlClient.SqlCommand
-            Dim dtMyDataTable As New DataTable
 
             'create the SQL command that will extract the schema of the table above
             scMyCommand.CommandText = "exec sp_columns @table_name = @TableName"
