@@ -199,11 +199,9 @@ Namespace Utils
                                                 Dim found As Boolean = False
                                                 Dim values As New System.Text.StringBuilder("(")
 
-                                                ' i counts every code, active or not. A separator is
-                                                ' added only after a code already in the listed values.
-                                                Dim i As Integer = 0
+                                                ' A separator is added only after a code already in the
+                                                ' listed values.
                                                 For Each limitingListCode As PMDataSet.MethodAttributeCodeRow In listCodeRows
-                                                    i += 1
                                                     ' Inactive codes never match and are left out of the
                                                     ' list in the message.
                                                     If limitingListCode.MethodAttributeCode_Active Then
