@@ -44,7 +44,7 @@ Public Class FuelConstants_CWD_Builder
                 lblSGTh5Display.Text = _DefaultRow.SGTh5.ToString
             End If
 
-            SetFuelConstants_CDW_BindingSources()
+            SetFuelConstants_CWD_BindingSources()
         Catch ex As Exception
             LogExceptionInFormNew(ex, False)
         End Try
@@ -102,7 +102,7 @@ Public Class FuelConstants_CWD_Builder
 
     End Sub
 
-    Private Sub SetFuelConstants_CDW_BindingSources()
+    Private Sub SetFuelConstants_CWD_BindingSources()
         Try
             FuelConstants_CWD_BindingSource.DataMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.TableName
             FuelConstants_CWD_BindingSource.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet
