@@ -42,7 +42,7 @@ Public Class FuelConstants_FWD_Builder
                 lblSG10Display.Text = _DefaultRow.SG10.ToString
                 lblSG100Display.Text = _DefaultRow.SG100.ToString
             End If
-            SetFuelConstants_FDW_BindingSources()
+            SetFuelConstants_FWD_BindingSources()
         Catch ex As Exception
             LogExceptionInFormNew(ex, False)
         End Try
@@ -111,7 +111,7 @@ Public Class FuelConstants_FWD_Builder
 
     End Sub
 
-    Private Sub SetFuelConstants_FDW_BindingSources()
+    Private Sub SetFuelConstants_FWD_BindingSources()
         Try
             FuelConstants_FWD_BindingSource.DataMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.TableName
             FuelConstants_FWD_BindingSource.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet
