@@ -41,7 +41,7 @@ Namespace WinControls.DataEntry
 
         End Sub
 
-        Private Sub DataEntry_Buider_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Private Sub DataEntry_Builder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Dim _SaveControlCursor As Cursor
             Dim tempConn As IDbConnection
             ' InstanceType SQLCE opens a SQL Server Compact connection, and any other value uses
