@@ -580,21 +580,21 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             Next
             If Not FWDFuConStColumn Is Nothing Then
                 'Create the new column
-                Dim fuelContantsColumn As New DataGridViewComboBoxColumn
-                fuelContantsColumn.Name = FWDFuConStColumn.Name
-                fuelContantsColumn.DataPropertyName = FWDFuConStColumn.DataPropertyName
-                fuelContantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD
-                fuelContantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.FWDFuConStColumn.ColumnName
-                fuelContantsColumn.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.FWDFuConStColumn.ColumnName
+                Dim fuelConstantsColumn As New DataGridViewComboBoxColumn
+                fuelConstantsColumn.Name = FWDFuConStColumn.Name
+                fuelConstantsColumn.DataPropertyName = FWDFuConStColumn.DataPropertyName
+                fuelConstantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD
+                fuelConstantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.FWDFuConStColumn.ColumnName
+                fuelConstantsColumn.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.FWDFuConStColumn.ColumnName
 
                 'Add it to the column collection
-                attributeGrid.Columns.Add(fuelContantsColumn)
+                attributeGrid.Columns.Add(fuelConstantsColumn)
 
                 'Set the Display Index
-                fuelContantsColumn.DisplayIndex = FWDFuConStColumn.DisplayIndex
+                fuelConstantsColumn.DisplayIndex = FWDFuConStColumn.DisplayIndex
 
                 'Set the tag
-                fuelContantsColumn.Tag = True
+                fuelConstantsColumn.Tag = True
 
                 attributeGrid.Columns.Remove(FWDFuConStColumn)
             End If
@@ -618,21 +618,21 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             Next
             If Not CWDFuConStColumn Is Nothing Then
                 'Create the new column
-                Dim fuelContantsColumn As New DataGridViewComboBoxColumn
-                fuelContantsColumn.Name = CWDFuConStColumn.Name
-                fuelContantsColumn.DataPropertyName = CWDFuConStColumn.DataPropertyName
-                fuelContantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD
-                fuelContantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName
-                fuelContantsColumn.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName
+                Dim fuelConstantsColumn As New DataGridViewComboBoxColumn
+                fuelConstantsColumn.Name = CWDFuConStColumn.Name
+                fuelConstantsColumn.DataPropertyName = CWDFuConStColumn.DataPropertyName
+                fuelConstantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD
+                fuelConstantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName
+                fuelConstantsColumn.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName
 
                 'Add it to the column collection
-                attributeGrid.Columns.Add(fuelContantsColumn)
+                attributeGrid.Columns.Add(fuelConstantsColumn)
 
                 'Set the Display Index
-                fuelContantsColumn.DisplayIndex = CWDFuConStColumn.DisplayIndex
+                fuelConstantsColumn.DisplayIndex = CWDFuConStColumn.DisplayIndex
 
                 'Set the tag
-                fuelContantsColumn.Tag = True
+                fuelConstantsColumn.Tag = True
 
                 attributeGrid.Columns.Remove(CWDFuConStColumn)
 
@@ -657,21 +657,21 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             Next
             If Not DLFuConStColumn Is Nothing Then
                 'Create the new column
-                Dim fuelContantsColumn As New DataGridViewComboBoxColumn
-                fuelContantsColumn.Name = DLFuConStColumn.Name
-                fuelContantsColumn.DataPropertyName = DLFuConStColumn.DataPropertyName
-                fuelContantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL
-                fuelContantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.DLFuConStColumn.ColumnName
-                fuelContantsColumn.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.DLFuConStColumn.ColumnName
+                Dim fuelConstantsColumn As New DataGridViewComboBoxColumn
+                fuelConstantsColumn.Name = DLFuConStColumn.Name
+                fuelConstantsColumn.DataPropertyName = DLFuConStColumn.DataPropertyName
+                fuelConstantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL
+                fuelConstantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.DLFuConStColumn.ColumnName
+                fuelConstantsColumn.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.DLFuConStColumn.ColumnName
 
                 'Add it to the column collection
-                attributeGrid.Columns.Add(fuelContantsColumn)
+                attributeGrid.Columns.Add(fuelConstantsColumn)
 
                 'Set the Display Index
-                fuelContantsColumn.DisplayIndex = DLFuConStColumn.DisplayIndex
+                fuelConstantsColumn.DisplayIndex = DLFuConStColumn.DisplayIndex
 
                 'Set the tag
-                fuelContantsColumn.Tag = True
+                fuelConstantsColumn.Tag = True
 
                 attributeGrid.Columns.Remove(DLFuConStColumn)
             End If
