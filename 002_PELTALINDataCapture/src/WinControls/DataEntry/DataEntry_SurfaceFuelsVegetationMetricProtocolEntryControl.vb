@@ -548,10 +548,10 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
     ''' absent, the grid is left as built.
     ''' </summary>
     Private Sub ModifySurfaceFuelsVeg(ByVal VegControl As Control)
-        Dim vDataGridVeiw As DataGridView = GetDataGridViewInControl(VegControl)
+        Dim vDataGridView As DataGridView = GetDataGridViewInControl(VegControl)
         Dim vAcreColumn As DataGridViewColumn
         Try
-            For Each vCol As DataGridViewColumn In vDataGridVeiw.Columns
+            For Each vCol As DataGridViewColumn In vDataGridView.Columns
                 If vCol.Name = "VegFuCon" Then
                     vAcreColumn = vCol
                 End If
@@ -565,10 +565,10 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
                 vComboBox.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg.VegFuConColumn.ColumnName
                 ' The new column is added before the old one is removed and takes over its
                 ' DisplayIndex, so it sits where the old column was.
-                vDataGridVeiw.Columns.Add(vComboBox)
+                vDataGridView.Columns.Add(vComboBox)
                 vComboBox.DisplayIndex = vAcreColumn.DisplayIndex
                 vComboBox.Tag = True
-                vDataGridVeiw.Columns.Remove(vAcreColumn)
+                vDataGridView.Columns.Remove(vAcreColumn)
             End If
         Catch ex As Exception
             LogExceptionInFunction(ex)
