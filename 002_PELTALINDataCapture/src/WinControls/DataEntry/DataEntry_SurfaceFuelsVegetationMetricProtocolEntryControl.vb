@@ -549,26 +549,26 @@ Public Class DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl
     ''' </summary>
     Private Sub ModifySurfaceFuelsVeg(ByVal VegControl As Control)
         Dim vDataGridView As DataGridView = GetDataGridViewInControl(VegControl)
-        Dim vAcreColumn As DataGridViewColumn
+        Dim vVegFuConColumn As DataGridViewColumn
         Try
             For Each vCol As DataGridViewColumn In vDataGridView.Columns
                 If vCol.Name = "VegFuCon" Then
-                    vAcreColumn = vCol
+                    vVegFuConColumn = vCol
                 End If
             Next
-            If vAcreColumn IsNot Nothing Then
+            If vVegFuConColumn IsNot Nothing Then
                 Dim vComboBox As New DataGridViewComboBoxColumn
-                vComboBox.Name = vAcreColumn.Name
-                vComboBox.DataPropertyName = vAcreColumn.DataPropertyName
+                vComboBox.Name = vVegFuConColumn.Name
+                vComboBox.DataPropertyName = vVegFuConColumn.DataPropertyName
                 vComboBox.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg
                 vComboBox.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg.VegFuConColumn.ColumnName
                 vComboBox.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_Veg.VegFuConColumn.ColumnName
                 ' The new column is added before the old one is removed and takes over its
                 ' DisplayIndex, so it sits where the old column was.
                 vDataGridView.Columns.Add(vComboBox)
-                vComboBox.DisplayIndex = vAcreColumn.DisplayIndex
+                vComboBox.DisplayIndex = vVegFuConColumn.DisplayIndex
                 vComboBox.Tag = True
-                vDataGridView.Columns.Remove(vAcreColumn)
+                vDataGridView.Columns.Remove(vVegFuConColumn)
             End If
         Catch ex As Exception
             LogExceptionInFunction(ex)
