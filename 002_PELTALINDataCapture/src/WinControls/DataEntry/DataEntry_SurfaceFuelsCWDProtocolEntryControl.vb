@@ -665,23 +665,23 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
     Private Sub ModifySurfaceFuelsCWD(ByVal CWDControl As Control)
 
         Dim CWDDataGrid As DataGridView = GetDataGridViewInControl(CWDControl)
-        Dim DiameterToMeasureColDefault As DataGridViewColumn
+        Dim CWDFuConStColumn As DataGridViewColumn
         Dim FuelConstantsColumn As DataGridViewComboBoxColumn
         Try
 
             'find CWDFuConSt column
             For Each col As DataGridViewColumn In CWDDataGrid.Columns
                 If col.Name = "CWDFuConSt" Then
-                    DiameterToMeasureColDefault = col
+                    CWDFuConStColumn = col
                 End If
             Next
 
-            If Not DiameterToMeasureColDefault Is Nothing Then
+            If Not CWDFuConStColumn Is Nothing Then
 
                 'Fuel Constant
                 FuelConstantsColumn = New DataGridViewComboBoxColumn
-                FuelConstantsColumn.Name = DiameterToMeasureColDefault.Name
-                FuelConstantsColumn.DataPropertyName = DiameterToMeasureColDefault.DataPropertyName
+                FuelConstantsColumn.Name = CWDFuConStColumn.Name
+                FuelConstantsColumn.DataPropertyName = CWDFuConStColumn.DataPropertyName
                 FuelConstantsColumn.DataSource = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD
                 FuelConstantsColumn.ValueMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName
                 ' ValueMember and DisplayMember are the same column, so the value stored in the
@@ -692,11 +692,11 @@ Public Class DataEntry_SurfaceFuelsCWDProtocolEntryControl
                 CWDDataGrid.Columns.Add(FuelConstantsColumn)
                 ' The position is copied while the old column is still in the grid, so the new
                 ' column takes its place.
-                FuelConstantsColumn.DisplayIndex = DiameterToMeasureColDefault.DisplayIndex
+                FuelConstantsColumn.DisplayIndex = CWDFuConStColumn.DisplayIndex
                 FuelConstantsColumn.Tag = True
 
                 'remove the old column
-                CWDDataGrid.Columns.Remove(DiameterToMeasureColDefault)
+                CWDDataGrid.Columns.Remove(CWDFuConStColumn)
 
             End If
 
