@@ -659,7 +659,7 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
         Try
             ' Access level 3 and above is treated as Reader and may not save. The same rule guards
             ' Delete Visit.
-            If CInt(My.Application.gbl_UserAccessLevel) >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
@@ -811,7 +811,7 @@ Public Class DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl
     'Purpose:   Handler to clear all data for this method.
     Private Sub btnClearMethod_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
         ' This uses the same Reader rule as Save_Changes.
-        If CInt(My.Application.gbl_UserAccessLevel) >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
             Try

@@ -1191,7 +1191,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
             ' Access levels below 3 get the Reader message and False before any other check. That
             ' also stops the fuel constant editors and the CSV import and export, all of which
             ' call this first.
-            If CInt(My.Application.gbl_UserAccessLevel) < 3 Then
+            If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
@@ -1477,7 +1477,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl1
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearMethod.Activate
 
         ' The access check runs before the confirmation, so Reader users are never asked.
-        If CInt(My.Application.gbl_UserAccessLevel) < 3 Then
+        If My.Application.gbl_UserAccessLevel < PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
         End If

@@ -1298,7 +1298,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
             ' Access levels of 3 and above are treated as the Reader role. Returning False here
             ' also stops CSV import, CSV export and the fuel-constant editors, because each of
             ' them calls Save_Changes first.
-            If CInt(My.Application.gbl_UserAccessLevel) >= 3 Then
+            If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
                 MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", _
                     "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
@@ -1578,7 +1578,7 @@ Partial Public Class DataEntry_SurfaceFuelsProtocolEntryControl1
     ''' </summary>
     Private Sub btnClearMethod_Activate(ByVal sender As Object, ByVal e As EventArgs) _
     Handles btnClearMethod.Activate
-        If CInt(My.Application.gbl_UserAccessLevel) >= 3 Then
+        If My.Application.gbl_UserAccessLevel >= PELTALIN.Utilities.UserAccessLevel.Reader Then
             MessageBox.Show("Users assigned the Reader role cannot save changes to the database.", _
                 "User Assigned Reader Role", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
