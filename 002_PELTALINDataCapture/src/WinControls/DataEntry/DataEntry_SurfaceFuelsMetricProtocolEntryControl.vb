@@ -950,7 +950,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
                 newCol.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_FWD.FWDFuConStColumn.ColumnName
                 dgv.Columns.Add(newCol)
                 newCol.DisplayIndex = FuelConstCol.DisplayIndex
-                newCol.Tag = CType(True, Object)
+                newCol.Tag = True
 
                 dgv.Columns.Remove(FuelConstCol)
             End If
@@ -984,7 +984,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
                 newCol.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_CWD.CWDFuConStColumn.ColumnName
                 dgv.Columns.Add(newCol)
                 newCol.DisplayIndex = FuelConstCol.DisplayIndex
-                newCol.Tag = CType(True, Object)
+                newCol.Tag = True
 
                 dgv.Columns.Remove(FuelConstCol)
             End If
@@ -1019,7 +1019,7 @@ Public Class DataEntry_SurfaceFuelsMetricProtocolEntryControl
                 newCol.DisplayMember = My.Application.CurrentPELTALINDataInstance.DataSet.FuelConstants_DL.DLFuConStColumn.ColumnName
                 dgv.Columns.Add(newCol)
                 newCol.DisplayIndex = FuelConstCol.DisplayIndex
-                newCol.Tag = CType(True, Object)
+                newCol.Tag = True
 
                 dgv.Columns.Remove(FuelConstCol)
             End If
