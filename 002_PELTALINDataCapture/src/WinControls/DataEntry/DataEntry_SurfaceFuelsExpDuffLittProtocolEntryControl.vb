@@ -751,8 +751,7 @@ Public Class DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl
         Try
             EndEdit()
 
-            Dim ComputedHasChanges As Boolean = MyBase.HasChanges
-            If ComputedHasChanges = False Then
+            If MyBase.HasChanges = False Then
                 Return False
             Else
                 Return True
