@@ -458,8 +458,7 @@ Public Class DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl
             '   iterate through the row collection and Update the error provider with any existing error
             For Each drv As DataRowView In Me._1000HrSampleBindingSource
                 For Each col As DataColumn In drv.Row.Table.Columns
-                    Dim colName As String = col.ColumnName
-                    Select Case colName
+                    Select Case col.ColumnName
                         Case "Visited"
                             Me.ErrorProvider.SetError(Me.chkVisited, drv.Row.GetColumnError(col))
 
