@@ -81,15 +81,15 @@ Namespace WinControls.DataEntry
                         Dim tabPlotHeader As New TabPage(SampleEventProtocolRow.Protocol_Name)
                         ' The constructor sits outside the inner Try. If it throws, the outer
                         ' handler catches it, and no later protocols or methods are loaded.
-                        Dim PlotHeaderData_OnUtilizationPageHTEntryControlProt As New DataEntry_PlotDescriptionProtocolEntryControl(_SampleEventRow, tempConn)
-                        PlotHeaderData_OnUtilizationPageHTEntryControlProt.Dock = DockStyle.Fill
-                        tabPlotHeader.Controls.Add(PlotHeaderData_OnUtilizationPageHTEntryControlProt)
+                        Dim PlotHeaderDataProt As New DataEntry_PlotDescriptionProtocolEntryControl(_SampleEventRow, tempConn)
+                        PlotHeaderDataProt.Dock = DockStyle.Fill
+                        tabPlotHeader.Controls.Add(PlotHeaderDataProt)
                         ' Only adding the page and pausing the control are guarded. If either
                         ' fails, the page is taken back out, the user is told, and loading goes on
                         ' with the next protocol.
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabPlotHeader)
-                            PlotHeaderData_OnUtilizationPageHTEntryControlProt.PauseTape()
+                            PlotHeaderDataProt.PauseTape()
                         Catch ex As Exception
                             ' The message uses fixed text, while the tab caption comes from
                             ' Protocol_Name.
@@ -98,180 +98,180 @@ Namespace WinControls.DataEntry
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("33D08062-0FB2-4555-BD9F-53AB5F73D98E") Then
                         Dim tabPlotHeader As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim PlotHeaderData_OnUtilizationPageHTEntryControlProt As New DataEntry_PlotDescriptionMetricProtocolEntryControl(_SampleEventRow, tempConn)
-                        PlotHeaderData_OnUtilizationPageHTEntryControlProt.Dock = DockStyle.Fill
-                        tabPlotHeader.Controls.Add(PlotHeaderData_OnUtilizationPageHTEntryControlProt)
+                        Dim PlotHeaderDataProt As New DataEntry_PlotDescriptionMetricProtocolEntryControl(_SampleEventRow, tempConn)
+                        PlotHeaderDataProt.Dock = DockStyle.Fill
+                        tabPlotHeader.Controls.Add(PlotHeaderDataProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabPlotHeader)
-                            PlotHeaderData_OnUtilizationPageHTEntryControlProt.PauseTape()
+                            PlotHeaderDataProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Plot Description - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabPlotHeader)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("CABE8884-DDFA-40E2-B2BC-70C92540314A") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim TreeData_OnSuccessionPAgeHTEntryControlProt As New DataEntry_TreeDataProtocolMethodEntryControl(_SampleEventRow, tempConn)
-                        TreeData_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(TreeData_OnSuccessionPAgeHTEntryControlProt)
+                        Dim TreeDataProt As New DataEntry_TreeDataProtocolMethodEntryControl(_SampleEventRow, tempConn)
+                        TreeDataProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(TreeDataProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            TreeData_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            TreeDataProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Tree Data is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("387705C2-A62A-44BD-AEB7-FC1EB634A718") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim TreeData_OnSuccessionPAgeHTEntryControlProt As New DataEntry_TreeDataMetricProtocolEntryControl(_SampleEventRow, tempConn)
-                        TreeData_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(TreeData_OnSuccessionPAgeHTEntryControlProt)
+                        Dim TreeDataProt As New DataEntry_TreeDataMetricProtocolEntryControl(_SampleEventRow, tempConn)
+                        TreeDataProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(TreeDataProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            TreeData_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            TreeDataProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Tree Data - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("23190256-4a21-41a7-a83c-620c4baaf542") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuels_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsProtocolEntryControl1(_SampleEventRow, tempConn)
-                        SurfaceFuels_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuels_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsProt As New DataEntry_SurfaceFuelsProtocolEntryControl1(_SampleEventRow, tempConn)
+                        SurfaceFuelsProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuels_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("21a86e4a-447d-468d-ac59-d7e2ce9504f6") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsFine_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsFineProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsFine_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsFine_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsFineProt As New DataEntry_SurfaceFuelsFineProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsFineProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsFineProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsFine_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsFineProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Fine is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("770e735b-c64c-40aa-9990-557b4cb2ff33") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsCWD_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsCWDProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsCWD_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsCWD_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsCWDProt As New DataEntry_SurfaceFuelsCWDProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsCWDProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsCWDProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsCWD_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsCWDProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - CWD is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("89b0a2cc-3f83-4b97-91ea-8d68e29e07b6") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsdufflitt_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsDuffLittProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsdufflitt_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsdufflitt_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsdufflittProt As New DataEntry_SurfaceFuelsDuffLittProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsdufflittProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsdufflittProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsdufflitt_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsdufflittProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Duff/Litt is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("95745AED-3E79-47C7-99C4-E184246AEAD9") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsMetric_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsMetricProtocolEntryControl1(_SampleEventRow, tempConn)
-                        SurfaceFuelsMetric_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsMetric_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsMetricProt As New DataEntry_SurfaceFuelsMetricProtocolEntryControl1(_SampleEventRow, tempConn)
+                        SurfaceFuelsMetricProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsMetricProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsMetric_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsMetricProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("fec6419e-7a9c-434a-b506-e41f5a496e05") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsFineMetric_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsMetricFineProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsFineMetric_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsFineMetric_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsFineMetricProt As New DataEntry_SurfaceFuelsMetricFineProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsFineMetricProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsFineMetricProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsFineMetric_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsFineMetricProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Fine - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("27f1505f-97c8-4e81-b9dd-f11530f66b1c") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsCWDMetric_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsCWDMetric_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsCWDMetric_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsCWDMetricProt As New DataEntry_SurfaceFuelsMetricCWDProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsCWDMetricProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsCWDMetricProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsCWDMetric_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsCWDMetricProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - CWD - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("f17b7230-cc48-4870-9ae0-290afcb1a08f") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsDuffLittMetric_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsDuffLittMetric_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsDuffLittMetric_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsDuffLittMetricProt As New DataEntry_SurfaceFuelsMetricDuffLittProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsDuffLittMetricProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsDuffLittMetricProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsDuffLittMetric_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsDuffLittMetricProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Duff/Litt - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("01fa0540-7e5a-4369-a943-7435f4d77af9") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsVeg_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsVegetationProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsVeg_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsVeg_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsVegProt As New DataEntry_SurfaceFuelsVegetationProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsVegProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsVegProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsVeg_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsVegProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Vegetation is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("BB000678-6868-4ADA-8F24-CA8AD2B50655") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsVegMetric_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsVegMetric_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsVegMetric_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsVegMetricProt As New DataEntry_SurfaceFuelsVegetationMetricProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsVegMetricProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsVegMetricProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsVegMetric_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsVegMetricProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Vegetation - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("5ceefc2d-c60f-45d9-8cc2-5496c81f81d1") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsExpDufflitt_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsExpDufflitt_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsExpDufflitt_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsExpDufflittProt As New DataEntry_SurfaceFuelsExpDuffLittProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsExpDufflittProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsExpDufflittProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsExpDufflitt_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsExpDufflittProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Expanded Duff and Litter is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
                         End Try
                     ElseIf SampleEventProtocolRow.Protocol_GUID = New Guid("AFA5F5BC-1A7A-40BB-A617-4FF7DEDD0559") Then
                         Dim tabAssociate As New TabPage(SampleEventProtocolRow.Protocol_Name)
-                        Dim SurfaceFuelsExpDufflittMetric_OnSuccessionPAgeHTEntryControlProt As New DataEntry_SurfaceFuelsExpDuffLittMetricProtocolEntryControl(_SampleEventRow, tempConn)
-                        SurfaceFuelsExpDufflittMetric_OnSuccessionPAgeHTEntryControlProt.Dock = DockStyle.Fill
-                        tabAssociate.Controls.Add(SurfaceFuelsExpDufflittMetric_OnSuccessionPAgeHTEntryControlProt)
+                        Dim SurfaceFuelsExpDufflittMetricProt As New DataEntry_SurfaceFuelsExpDuffLittMetricProtocolEntryControl(_SampleEventRow, tempConn)
+                        SurfaceFuelsExpDufflittMetricProt.Dock = DockStyle.Fill
+                        tabAssociate.Controls.Add(SurfaceFuelsExpDufflittMetricProt)
                         Try
                             Me.tabMethodTabControl.TabPages.Add(tabAssociate)
-                            SurfaceFuelsExpDufflittMetric_OnSuccessionPAgeHTEntryControlProt.PauseTape()
+                            SurfaceFuelsExpDufflittMetricProt.PauseTape()
                         Catch ex As Exception
                             MsgBox("The method Surface Fuels - Expanded Duff and Litter - Metric is corrupted and could not be added")
                             Me.tabMethodTabControl.TabPages.Remove(tabAssociate)
