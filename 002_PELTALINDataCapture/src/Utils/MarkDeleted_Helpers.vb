@@ -221,8 +221,8 @@ Namespace Utils
             Try
                 If LocalSpeciesRow Is Nothing Then Exit Sub
 
-                For Each msseRow As PELTALINDataSet.MM_LocalSpecies_SpeciesPickListRow In LocalSpeciesRow.GetMM_LocalSpecies_SpeciesPickListRows()
-                    MM_LocalSpecies_SpeciesPickListMarkDeleted(msseRow)
+                For Each mmRow As PELTALINDataSet.MM_LocalSpecies_SpeciesPickListRow In LocalSpeciesRow.GetMM_LocalSpecies_SpeciesPickListRows()
+                    MM_LocalSpecies_SpeciesPickListMarkDeleted(mmRow)
                 Next
 
                 LocalSpeciesRow.Delete()
@@ -239,8 +239,8 @@ Namespace Utils
             Try
                 If SpeciesPickListRow Is Nothing Then Exit Sub
 
-                For Each msseRow As PELTALINDataSet.MM_LocalSpecies_SpeciesPickListRow In SpeciesPickListRow.GetMM_LocalSpecies_SpeciesPickListRows()
-                    MM_LocalSpecies_SpeciesPickListMarkDeleted(msseRow)
+                For Each mmRow As PELTALINDataSet.MM_LocalSpecies_SpeciesPickListRow In SpeciesPickListRow.GetMM_LocalSpecies_SpeciesPickListRows()
+                    MM_LocalSpecies_SpeciesPickListMarkDeleted(mmRow)
                 Next
 
                 SpeciesPickListRow.Delete()
