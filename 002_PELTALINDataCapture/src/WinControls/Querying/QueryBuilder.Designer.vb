@@ -168,7 +168,7 @@ Partial Class QueryBuilder
         Me.FilterLifeFormBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.FilterLifeCycleBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.FilterGenusBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.ErrorProviderQueryBuider = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.ErrorProviderQueryBuilder = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.ClassifyMethodAttributeBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.ClassifyBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.SumSampleAttributeBindingSource = New System.Windows.Forms.BindingSource(Me.components)
@@ -254,7 +254,7 @@ Partial Class QueryBuilder
         CType(Me.FilterLifeFormBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.FilterLifeCycleBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.FilterGenusBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ErrorProviderQueryBuider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ErrorProviderQueryBuilder, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClassifyMethodAttributeBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ClassifyBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SumSampleAttributeBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -2127,9 +2127,9 @@ Partial Class QueryBuilder
         Me.dtgFilter.Size = New System.Drawing.Size(1389, 175)
         Me.dtgFilter.TabIndex = 0
         '
-        'ErrorProviderQueryBuider
+        'ErrorProviderQueryBuilder
         '
-        Me.ErrorProviderQueryBuider.ContainerControl = Me
+        Me.ErrorProviderQueryBuilder.ContainerControl = Me
         '
         'QueryBuilder
         '
@@ -2222,7 +2222,7 @@ Partial Class QueryBuilder
         CType(Me.FilterLifeFormBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.FilterLifeCycleBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.FilterGenusBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ErrorProviderQueryBuider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ErrorProviderQueryBuilder, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ClassifyMethodAttributeBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ClassifyBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SumSampleAttributeBindingSource, System.ComponentModel.ISupportInitialize).EndInit()

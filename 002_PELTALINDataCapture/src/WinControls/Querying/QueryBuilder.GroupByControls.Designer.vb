@@ -4,7 +4,7 @@ Namespace WinControls.Querying
 Partial Class QueryBuilder
     Inherits System.Windows.Forms.UserControl
     Friend WithEvents btnClassifyClear As System.Windows.Forms.Button
-    Friend WithEvents ErrorProviderQueryBuider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ErrorProviderQueryBuilder As System.Windows.Forms.ErrorProvider
     Friend WithEvents ClassifyMethodAttributeBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents ClassifyBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents hdcGroupByFields As TD.Eyefinder.HeaderControl
