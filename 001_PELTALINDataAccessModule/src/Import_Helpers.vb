@@ -205,7 +205,7 @@ Public Module Import_Helpers
                 filterv.Item(0).Delete()
             End While
 
-            'Collect the Reference GUID's
+            'Collect the Reference GUID's still cited by the remaining methods; the others are deleted below
             Dim RefGUID As New List(Of Guid)
             For Each row As PMDataSet.MM_Method_ReferenceRow In DataSet.MM_Method_Reference
                 RefGUID.Add(row.MM_Reference_GUID)
@@ -214,21 +214,21 @@ Public Module Import_Helpers
             'Deletes the rows in the Table Reference_Book 
             Dim bookFilterv As New DataView
             bookFilterv.Table = DataSet.Reference_Book
-            bookFilterv.RowFilter = GetFilterStringByGuids(DataSet.Reference_Book.Book_GUIDColumn.ColumnName, RefGUID, False)
+            bookFilterv.RowFilter = GetFilterStringByGuids(DataSet.Reference_Book.Book_GUIDColumn.ColumnName, RefGUID, True)
             While bookFilterv.Count > 0
                 bookFilterv.Item(0).Delete()
             End While
             'Deletes the rows in Reference_Journal 
             Dim journalFilterv As New DataView
             journalFilterv.Table = DataSet.Reference_Journal
-            journalFilterv.RowFilter = GetFilterStringByGuids(DataSet.Reference_Journal.Journal_GUIDColumn.ColumnName, RefGUID, False)
+            journalFilterv.RowFilter = GetFilterStringByGuids(DataSet.Reference_Journal.Journal_GUIDColumn.ColumnName, RefGUID, True)
             While journalFilterv.Count > 0
                 journalFilterv.Item(0).Delete()
             End While
             'Deletes the rows in Reference_WebSite
             Dim webSiteFilterv As New DataView
             webSiteFilterv.Table = DataSet.Reference_WebSite
-            webSiteFilterv.RowFilter = GetFilterStringByGuids(DataSet.Reference_WebSite.WebSite_GUIDColumn.ColumnName, RefGUID, False)
+            webSiteFilterv.RowFilter = GetFilterStringByGuids(DataSet.Reference_WebSite.WebSite_GUIDColumn.ColumnName, RefGUID, True)
             While webSiteFilterv.Count > 0
                 webSiteFilterv.Item(0).Delete()
             End While

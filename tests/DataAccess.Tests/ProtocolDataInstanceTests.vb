@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports PELTALIN.DataAccessModule.PELTALINDataAccess
 Imports PELTALIN.DataAccessModule.ProtocolManagerDataAccess
 Imports Xunit
@@ -37,5 +38,28 @@ Public Class ProtocolDataInstanceTests
         Assert.True(instance.UpdateEntireDataset())
 
         Assert.Equal({"Height"}, New PMLiteDataInstance(info).DataSet.MethodAttribute.Select(Function(r) r.MethodAtt_FieldName))
+    End Sub
+
+    <Fact>
+    Public Sub ProtocolFileImport_DropsOnlyTheReferencesOfADevelopmentMethod()
+        ' A protocol file with a production and a development method, each citing its own book.
+        Dim file As New PMDataSet
+        Dim books As New List(Of Guid)
+        For Each production As Boolean In {True, False}
+            Dim method As PMDataSet.MethodRow = file.Method.NewMethodRow()
+            method.Method_GUID = Guid.NewGuid() : method.Method_Name = "Method" : method("Method_Shape_GUID") = Guid.NewGuid()
+            method("Method_Production") = production : method("Method_Retired") = False
+            file.Method.AddMethodRow(method)
+            Dim book As PMDataSet.Reference_BookRow = file.Reference_Book.NewReference_BookRow()
+            book.Book_GUID = Guid.NewGuid()
+            file.Reference_Book.AddReference_BookRow(book)
+            file.MM_Method_Reference.AddMM_Method_ReferenceRow(book.Book_GUID, method, True, 0)
+            books.Add(book.Book_GUID)
+        Next
+
+        Dim filter As MethodInfo = GetType(PMDataSet).Assembly.GetType("PELTALIN.DataAccessModule.Import_Helpers").GetMethod("FilterDataSet", BindingFlags.Static Or BindingFlags.NonPublic)
+        Dim imported As PMDataSet = CType(filter.Invoke(Nothing, {file, New PMDataSet, "", ""}), PMDataSet)
+
+        Assert.Equal({books(0)}, imported.Reference_Book.Select(Function(r) r.Book_GUID))
     End Sub
 End Class
