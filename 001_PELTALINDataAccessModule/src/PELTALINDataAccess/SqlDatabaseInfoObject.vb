@@ -425,6 +425,8 @@ Namespace PELTALINDataAccess
           Select Case groupIds(0)
             Case Utilities.UserAccessLevel.dbOwner
               Return Utilities.UserAccessLevel.Admin
+            Case Utilities.UserAccessLevel.dbWriter
+              Return Utilities.UserAccessLevel.User
             Case Utilities.UserAccessLevel.dbReader
               Return Utilities.UserAccessLevel.ReadOnly
             Case Else

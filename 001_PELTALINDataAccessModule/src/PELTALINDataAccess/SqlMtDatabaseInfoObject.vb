@@ -545,6 +545,9 @@ Public Class SqlMtDatabaseInfoObject
                 Case UserAccessLevel.dbOwner
                     'return 1 to indicate user is at owner/manager level.
                     Return UserAccessLevel.dbOwner
+                Case UserAccessLevel.dbWriter
+                    'return 2 to indicate user is at writer level.
+                    Return UserAccessLevel.dbWriter
                 Case UserAccessLevel.dbReader
                     'return 3 to indicate user is at reader
                     Return UserAccessLevel.dbReader
