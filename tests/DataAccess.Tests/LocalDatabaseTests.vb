@@ -69,6 +69,20 @@ Public Class LocalDatabaseTests
         Assert.Equal(unit.RegistrationUnit_GUID, stored.ProjectUnit_RegistrationUnitGUID)
     End Sub
 
+    <Fact>
+    Public Sub DeletedRegistrationUnit_IsDeletedFromTheFile()
+        Dim info As SqlCEDatabaseInfoObject = NewProjectFile()
+        Dim instance As IDataInstance = OpenWithUnit(info, "Unit D")
+
+        instance.DataSet.RegistrationUnit.Single().Delete()
+        Assert.True(instance.UpdateDatabase())
+
+        Using connection As New SqlCeConnection(info.ConnectionString)
+            connection.Open()
+            Assert.Equal(0, CInt(New SqlCeCommand("SELECT COUNT(*) FROM RegistrationUnit", connection).ExecuteScalar()))
+        End Using
+    End Sub
+
     Private Shared Sub AddAttribute(ByVal table As DataTable, ByVal prefix As String, ByVal methodGuid As Guid, ByVal fieldName As String, ByVal dataType As String, ByVal order As Integer)
         Dim row As DataRow = table.NewRow()
         row(prefix & "GUID") = Guid.NewGuid()

@@ -268,6 +268,7 @@ Namespace PELTALINDataAccess
                                     daMM_ProjectUnit_MacroPlot.Update(_dataset.MM_ProjectUnit_MacroPlot.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                     daMacroPlot.Update(_dataset.MacroPlot.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                     daProjectUnit.Update(_dataset.ProjectUnit.Select(Nothing, Nothing, DataViewRowState.Deleted))
+                                    daRegistrationUnit.Update(_dataset.RegistrationUnit.Select(Nothing, Nothing, DataViewRowState.Deleted))
                                 End If
                                 'Now do the adds
 
