@@ -83,6 +83,32 @@ Public Class LocalDatabaseTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ProjectUnitRow_StaysToBeSaved_WhenALaterTableOfItsSaveFails()
+        Dim info As SqlCEDatabaseInfoObject = NewProjectFile()
+        Dim instance As IDataInstance = OpenWithUnit(info, "Unit E")
+        Dim unit As PELTALINDataSet.RegistrationUnitRow = instance.DataSet.RegistrationUnit.Single()
+        ' A plot already in the file under the key of the plot added below.
+        Dim plotGuid As Guid = Guid.NewGuid()
+        Using connection As New SqlCeConnection(info.ConnectionString)
+            connection.Open()
+            Dim command As New SqlCeCommand("INSERT INTO MacroPlot (MacroPlot_GUID, MacroPlot_RegistrationUnit_GUID, MacroPlot_Name) VALUES (@0, @1, 'Plot 1')", connection)
+            command.Parameters.AddWithValue("@0", plotGuid)
+            command.Parameters.AddWithValue("@1", unit.RegistrationUnit_GUID)
+            command.ExecuteNonQuery()
+        End Using
+
+        Dim projectUnit As PELTALINDataSet.ProjectUnitRow = instance.DataSet.ProjectUnit.NewProjectUnitRow()
+        projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = unit.RegistrationUnit_GUID : projectUnit.ProjectUnit_Name = "Burn unit 8"
+        instance.DataSet.ProjectUnit.AddProjectUnitRow(projectUnit)
+        Dim plot As PELTALINDataSet.MacroPlotRow = instance.DataSet.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = plotGuid : plot.MacroPlot_RegistrationUnit_GUID = unit.RegistrationUnit_GUID : plot.MacroPlot_Name = "Plot 1"
+        instance.DataSet.MacroPlot.AddMacroPlotRow(plot)
+        Assert.False(instance.UpdateProjectUnit())
+
+        Assert.Equal(DataRowState.Added, projectUnit.RowState)
+    End Sub
+
     Private Shared Sub AddAttribute(ByVal table As DataTable, ByVal prefix As String, ByVal methodGuid As Guid, ByVal fieldName As String, ByVal dataType As String, ByVal order As Integer)
         Dim row As DataRow = table.NewRow()
         row(prefix & "GUID") = Guid.NewGuid()

@@ -37,14 +37,22 @@ Namespace PELTALINDataAccess
                     Using lTransaction As SqlServerCe.SqlCeTransaction = lConnection.BeginTransaction()
                         'Assign adapter transactions
                         SqlCeTools.SetAdapterTransactions(lProjectUnitAdapter, lTransaction)
+                        lProjectUnitAdapter.AcceptChangesDuringUpdate = False
                         ' Every adapter gets the same transaction so all twenty-one Update calls
-                        ' commit or roll back together.
+                        ' commit or roll back together, and none accepts its rows before the
+                        ' commit.
                         SqlCeTools.SetAdapterTransactions(lMetaDataAdapter, lTransaction)
+                        lMetaDataAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lMonitoringStatusAdapter, lTransaction)
+                        lMonitoringStatusAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lCandidatePlotAdapter, lTransaction)
+                        lCandidatePlotAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lMacroPlotAdapter, lTransaction)
+                        lMacroPlotAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lMM_MonitoringStatus_SampleEventAdapter, lTransaction)
+                        lMM_MonitoringStatus_SampleEventAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lMM_ProjectUnit_MacroPlotAdapter, lTransaction)
+                        lMM_ProjectUnit_MacroPlotAdapter.AcceptChangesDuringUpdate = False
 
                         Try ' to Update the DataTables in the correct order
 
@@ -416,8 +424,11 @@ Namespace PELTALINDataAccess
 
                         'Assign adapter transactions
                         SqlCeTools.SetAdapterTransactions(lSampleEventAdapter, lTransaction)
+                        lSampleEventAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lMM_SampleEvent_ProtocolAdapter, lTransaction)
+                        lMM_SampleEvent_ProtocolAdapter.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(lMM_MonitoringStatus_SampleEventAdapter, lTransaction)
+                        lMM_MonitoringStatus_SampleEventAdapter.AcceptChangesDuringUpdate = False
 
                         Try ' to Update the DataTables in the correct order
                             ' Junction rows are deleted before SampleEvent rows, following the

@@ -215,27 +215,46 @@ Namespace PELTALINDataAccess
 
                             'Set the transaction.
                             SqlCeTools.SetAdapterTransactions(daDGVSettings, sqlTrans)
+                            daDGVSettings.AcceptChangesDuringUpdate = False
                             ' Every adapter is bound to the one transaction so the Rollback below
                             ' covers all of them. A new adapter added to this save needs the same
                             ' call, or its writes fall outside the transaction.
                             SqlCeTools.SetAdapterTransactions(daFuelConstants_CWD, sqlTrans)
+                            daFuelConstants_CWD.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daFuelConstants_DL, sqlTrans)
+                            daFuelConstants_DL.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daFuelConstants_ExpDL, sqlTrans)
+                            daFuelConstants_ExpDL.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daFuelConstants_FWD, sqlTrans)
+                            daFuelConstants_FWD.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daFuelConstants_Veg, sqlTrans)
+                            daFuelConstants_Veg.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daLu_LifeCycle, sqlTrans)
+                            daLu_LifeCycle.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daLu_LifeForm, sqlTrans)
+                            daLu_LifeForm.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daLu_MacroPlot_Type, sqlTrans)
+                            daLu_MacroPlot_Type.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daRegistrationUnit, sqlTrans)
+                            daRegistrationUnit.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daProjectUnit, sqlTrans)
+                            daProjectUnit.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daMetaData, sqlTrans)
+                            daMetaData.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daMonitoringStatus, sqlTrans)
+                            daMonitoringStatus.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daCandidatePlot, sqlTrans)
+                            daCandidatePlot.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daMacroPlot, sqlTrans)
+                            daMacroPlot.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daMM_MonitoringStatus_SampleEvent, sqlTrans)
+                            daMM_MonitoringStatus_SampleEvent.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daMM_ProjectUnit_MacroPlot, sqlTrans)
+                            daMM_ProjectUnit_MacroPlot.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daSampleEvent, sqlTrans)
+                            daSampleEvent.AcceptChangesDuringUpdate = False
                             SqlCeTools.SetAdapterTransactions(daMM_SampleEvent_Protocol, sqlTrans)
+                            daMM_SampleEvent_Protocol.AcceptChangesDuringUpdate = False
 
 
                             Try
