@@ -90,21 +90,6 @@ Partial Public Class ImportData
                 listSampleDataIDsNotToImport.Clear()
                 listAttributeDataIDsNotToImport.Clear()
 
-                ' Delete sample events originally not deleted on site
-
-                If Not auditingEnabled AndAlso listReplaceGuids.Count > 0 Then
-                    ' Without auditing, the local copies of events to be replaced are deleted
-                    ' first. A GUID whose delete fails is taken off the replace list that is
-                    ' passed to UpdatePELTALINDatabase.
-                    Dim rowSampleEvent As PELTALINDataAccess.PELTALINDataSet.SampleEventRow
-                    For Each rowSampleEvent In dataInstance.DataSet.SampleEvent.Select(Utilities.DataViewTools.GetFilterStringByGuids(dataInstance.DataSet.SampleEvent.SampleEvent_GUIDColumn.ColumnName, _
-                                                                                                                                      listReplaceGuids, False))
-                        If Not dataInstance.DeleteSampleEvent(rowSampleEvent.SampleEvent_GUID) Then
-                            listReplaceGuids.Remove(rowSampleEvent.SampleEvent_GUID)
-                        End If
-                    Next
-                End If
-
                 ' Create registration unit row
 
                 If dsImport.RegistrationUnit.FindByRegistrationUnit_GUID(registrationUnitGUID) Is Nothing Then
@@ -444,8 +429,8 @@ Partial Public Class ImportData
                     rowProjectUnitImp.ProjectUnit_RegistrationUnitGUID <> rowProjectUnit.ProjectUnit_RegistrationUnitGUID Then
 
                         ErrorModule.ExceptionHandling.ShowInfoMessage("A different Admin Unit in your PELTALIN database already contains a Project Unit you are trying to import. Import halted.")
-                        ' Halting returns 1, the same value as a completed import. Sample events
-                        ' deleted and local species edited above stay changed in dataInstance.
+                        ' Halting returns 1, the same value as a completed import. Local species
+                        ' edited above stay changed in dataInstance.
                         Import = 1
                         Exit Function
                     End If
@@ -492,6 +477,21 @@ Partial Public Class ImportData
                         End If
                     End If
                 Next
+
+                ' Delete sample events originally not deleted on site
+
+                If Not auditingEnabled AndAlso listReplaceGuids.Count > 0 Then
+                    ' Without auditing, the local copies of events to be replaced are deleted
+                    ' once the ownership checks above have passed. A GUID whose delete fails is
+                    ' taken off the replace list that is passed to UpdatePELTALINDatabase.
+                    Dim rowSampleEvent As PELTALINDataAccess.PELTALINDataSet.SampleEventRow
+                    For Each rowSampleEvent In dataInstance.DataSet.SampleEvent.Select(Utilities.DataViewTools.GetFilterStringByGuids(dataInstance.DataSet.SampleEvent.SampleEvent_GUIDColumn.ColumnName, _
+                                                                                                                                      listReplaceGuids, False))
+                        If Not dataInstance.DeleteSampleEvent(rowSampleEvent.SampleEvent_GUID) Then
+                            listReplaceGuids.Remove(rowSampleEvent.SampleEvent_GUID)
+                        End If
+                    Next
+                End If
 
                 ' Check the sample data of each method already in the database.
 

@@ -153,6 +153,34 @@ Public Class ExportImportTests
     End Sub
 
     <Fact>
+    Public Sub ReplaceImport_HaltedOnAProjectUnitOfAnotherUnit_KeepsTheVisitsData()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = AnalysisTests.NewProject(visit)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        AnalysisTests.AddTwoLiveTrees(visit)
+        ' An export of another administrative unit that holds the same project unit.
+        Dim import As New PELTALIN.DataAccessModule.PELTALINExportImport
+        Dim otherUnit = import.RegistrationUnit.AddRegistrationUnitRow(Guid.NewGuid(), "Other unit", Nothing, Nothing, Nothing, Nothing)
+        Dim importedUnit = import.ProjectUnit.NewProjectUnitRow()
+        importedUnit.ProjectUnit_GUID = projectUnit.ProjectUnit_GUID : importedUnit.ProjectUnit_RegistrationUnitGUID = otherUnit.RegistrationUnit_GUID : importedUnit.ProjectUnit_Name = "Burn 7"
+        import.ProjectUnit.AddProjectUnitRow(importedUnit)
+
+        Using host As New Form
+            host.Show()
+            Dim messages = ProjectManagementTests.AsUser(host, Function(f) False,
+                Sub()
+                    Dim importer As New PELTALIN.DataAccessModule.ImportData(import, App.CurrentPELTALINDataInstance, Nothing, Nothing, Nothing, otherUnit.RegistrationUnit_GUID, Guid.Empty, True,
+                                                                            Nothing, Nothing, Nothing, visit.SampleEvent_GUID.ToString(), False)
+                End Sub)
+            Assert.EndsWith("Import halted.", messages.Single())
+        End Using
+        Using connection As New System.Data.SqlServerCe.SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
+            connection.Open()
+            Assert.Equal(1, CInt(New System.Data.SqlServerCe.SqlCeCommand("SELECT COUNT(*) FROM [Trees_Sample]", connection).ExecuteScalar()))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SampleEventCsv_ListsTheVisitsOfTheUnitBeingEdited_WithOrWithoutAStatus()
         Dim data As PELTALINDataSet = NewProject(Guid.NewGuid(), True)
         ' A second visit of the plot, given no monitoring status.
