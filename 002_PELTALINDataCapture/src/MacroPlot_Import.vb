@@ -855,14 +855,14 @@ Partial Public Class MacroPlot_Import
     End Function
     ''' <summary>
     ''' Click handler for sample checkboxes. Checking one ticks its plot's checkbox, and unchecking
-    ''' copies the state to checkboxes holding the same row object. Only controls placed directly on
-    ''' pnlImportMacroPlots are scanned.
+    ''' copies the state to checkboxes holding the same row object. The checkboxes sit inside the row
+    ''' panels, so the controls of each row panel are scanned.
     ''' </summary>
     Private Sub SampleEventChecked(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim chkSampleEvent As CheckBox = sender
         Dim drSample As PELTALINExportImport.SampleEventRow = chkSampleEvent.Tag
 
-        For Each ctl In pnlImportMacroPlots.Controls
+        For Each ctl In pnlImportMacroPlots.Controls.OfType(Of Panel)().SelectMany(Function(pnl) pnl.Controls.Cast(Of Control)())
             Dim chkMP As CheckBox
             If TypeOf ctl Is CheckBox Then
                 chkMP = ctl

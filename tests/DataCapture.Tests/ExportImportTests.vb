@@ -181,6 +181,45 @@ Public Class ExportImportTests
     End Sub
 
     <Fact>
+    Public Sub ExportedMacroPlot_TickingOnlyItsVisit_ImportsThePlotWithTheVisit()
+        Dim unitGuid As Guid = Guid.NewGuid()
+        NewProject(unitGuid, True)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Export_" & Guid.NewGuid().ToString("N") & ".xml")
+        Assert.True(ProjectUnit_Export.WriteExport(file, New List(Of Guid) From {App.CurrentPELTALINDataInstance.DataSet.ProjectUnit(0).ProjectUnit_GUID}, New List(Of Guid)))
+
+        Dim data = NewProject(unitGuid, False)
+        Dim projectUnit = data.ProjectUnit.NewProjectUnitRow()
+        projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = unitGuid : projectUnit.ProjectUnit_Name = "Burn 8" : projectUnit.ProjectUnit_DateIn = New Date(2020, 1, 1)
+        data.ProjectUnit.AddProjectUnitRow(projectUnit)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        Using host As New Form
+            Dim master = ProjectManagementTests.ShowPane(host)
+            master.trvProjectNavigation.SelectedNode = master.trvProjectNavigation.Nodes(0)
+            Dim chooseFile = ProjectManagementTests.ChoosingFile(file)
+            Dim messages = ProjectManagementTests.AsUser(host,
+                Function(f)
+                    If TypeOf f Is PELTALIN.Utilities.ProgressBar Then Return True
+                    Dim dialog = TryCast(f, MacroPlot_Import)
+                    If dialog Is Nothing Then Return chooseFile(f)
+                    If Not dialog.Enabled Then dialog.Enabled = True : Return False
+                    Dim visit = ReportsTests.Descendants(dialog.pnlImportMacroPlots).OfType(Of CheckBox).FirstOrDefault(Function(c) TypeOf c.Tag Is PELTALIN.DataAccessModule.PELTALINExportImport.SampleEventRow)
+                    If visit Is Nothing Then Return True
+                    ' Still open with the visit ticked: the import did not start; reported and closed.
+                    If visit.Checked Then Return False
+                    ' The user's click on the visit's box.
+                    GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(visit, {EventArgs.Empty})
+                    dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.btnImport.PerformClick))
+                    Return True
+                End Function,
+                Sub() ProjectManagementTests.ClickMenu(master, "Utilities", "Import Macro Plot(s)"))
+            Assert.Empty(messages)
+        End Using
+        Dim reopened = DataInstanceFactory.GetFactory(DatabaseInstanceType.SQLCE).CreateNew(App.gbl_SqlDatabaseInfoObject, App.gbl_RegistrationUnitRow, True)
+        Assert.Equal("Plot 1", reopened.DataSet.MacroPlot.Single().MacroPlot_Name)
+        Assert.Equal(New Date(2020, 7, 1), reopened.DataSet.SampleEvent.Single().SampleEvent_Date)
+    End Sub
+
+    <Fact>
     Public Sub SampleEventCsv_ListsTheVisitsOfTheUnitBeingEdited_WithOrWithoutAStatus()
         Dim data As PELTALINDataSet = NewProject(Guid.NewGuid(), True)
         ' A second visit of the plot, given no monitoring status.
