@@ -404,6 +404,27 @@ Public Class AnalysisTests
         builder.ParentForm.Close()
     End Sub
 
+    ''' <summary>One live tree of 10 in on a BAF 10 point stands for 10 / (100 x 0.00545415) = 18.3347 trees per acre, of DBH² 100 each.</summary>
+    <Fact>
+    Public Sub VariableRadiusReport_OfOneLiveTree_SumsItsDBHSquaredOnce()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim projectUnit = NewProject(visit)
+        AddMethod("3875d0a0-727a-44e3-8e9c-bdf924028a05", "VRTrees", {"BAF"}, {"Index", "TagNo", "Spp_GUID", "Status", "CrwnCl", "DBH", "Ht", "LiCrBHt", "CrFuBHt", "CrScPct", "ScorchHt", "CharHt", "NuLiStems"}, {"Status", "CrwnCl"})
+        Dim sampleGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO [VRTrees_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, BAF) VALUES (@0, @1, 10)", sampleGuid, visit.SampleEvent_GUID)
+        Execute("INSERT INTO [VRTrees_Attribute] (AttributeData_DataRow_GUID, AttributeData_SampleRow_GUID, TagNo, Status, DBH, NuLiStems) VALUES (@0, @1, 1, 'L', 10, 1)", Guid.NewGuid(), sampleGuid)
+        Dim builder = ShowBuilder(projectUnit)
+        builder.chkBoxTreesVariableRadius.Checked = True
+        AnsweringMessages(builder, Sub() builder.mndReportsReport_Activate(Nothing, EventArgs.Empty))
+
+        Dim shown = Application.OpenForms.OfType(Of ReportDisplay)().Last()
+        Dim trees = CType(shown.Controls.OfType(Of Microsoft.Reporting.WinForms.ReportViewer)().Single().LocalReport.DataSources(0).Value, PELTALINSummaryDataSet.DataSum_VRTreeDataTable).Single()
+        Assert.Equal(18.3347, trees.DBH2SumCount, 4)
+        Assert.Equal(1833.47, trees.DBH2Sum, 2)
+        shown.Close()
+        builder.ParentForm.Close()
+    End Sub
+
     ''' <summary>
     ''' The custom tree report's CSV of the default classes for the stratum of Plot 1 (two live trees of
     ''' 10 in) and Plot 2 (one), each visit recorded with the tree protocol: the fields of each line by

@@ -174,11 +174,6 @@ Partial Public Class Analysis_Builder
                         ' ≈ 18.33, while DBH 20 gives ≈ 4.58.
                         maturetreecount = maturetreecount + (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415))
                         maturesizecount = maturesizecount + 1
-                        ' DBH^2 times the expansion factor reduces to BAF / 0.00545415. With one
-                        ' BAF in use, every tree adds the same amount here, e.g. ≈ 1833.5 for BAF
-                        ' 10.
-                        sumDBH2MultiNuliStems = sumDBH2MultiNuliStems + ((newStratum.Item(e_DBH)) ^ 2 * (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415)))
-                        sumTreeBADBH2 = sumTreeBADBH2 + (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415))
                     ElseIf newStratum.Item("Status") = "D" And mature <> False Then
                         'deads
                         snagCount = snagCount + (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415))
@@ -436,8 +431,6 @@ Partial Public Class Analysis_Builder
                     If newStratum.Item("Status") <> "D" And mature <> False Then
                         maturetreecount = (maturetreecount + (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415)))
                         maturesizecount = maturesizecount + 1
-                        sumDBH2MultiNuliStems = sumDBH2MultiNuliStems + ((newStratum.Item(e_DBH)) ^ 2 * (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415)))
-                        sumTreeBADBH2 = (sumTreeBADBH2 + (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415)))
                     ElseIf newStratum.Item("Status") = "D" And mature <> False Then
                         'deads
                         sumSnags = sumSnags + (newStratum.Item("BAF") / ((newStratum.Item(e_DBH) ^ 2) * 0.00545415))

@@ -180,8 +180,6 @@ Partial Public Class Analysis_Builder
           If (CStr(dr("Status")) <> "D" And boolIsCrwnCl = True) Then
             dblBAFTPACurrent = dblBAFTPACurrent + (CType(dr("BAF"), Double) / ((CType(dr(e_DBH), Double) ^ 2) * 0.00545415))
             intTreeCountTPACurrent = intTreeCountTPACurrent + 1
-            dblBAFTPAQMDLive = dblBAFTPAQMDLive + ((CType(dr(e_DBH), Double) ^ 2) * (CType(dr("BAF"), Double) / ((CType(dr(e_DBH), Double) ^ 2) * 0.00545415)))
-            dblTreeTPACurrent = dblTreeTPACurrent + CType(dr("BAF"), Double) / ((CType(dr(e_DBH), Double) ^ 2) * 0.00545415)
           ElseIf CStr(dr("Status")) = "D" And boolIsCrwnCl = True Then
             'TPA.DEAD.TPA = Œ(BAF/((DBH^2)*0.00545415)) (Œ: for status sum up)
             'NO conditions as above
@@ -489,9 +487,6 @@ Partial Public Class Analysis_Builder
           If (CStr(dr("Status")) <> "D" And boolIsCrwnCl = True) Then
             dblMature = dblMature + CType(dr("BAF"), Double) / ((CType(dr(e_DBH), Double) ^ 2) * 0.00545415)
             intMature = intMature + 1
-
-            DBH2SumTPACount = DBH2SumTPACount + ((CType(dr(e_DBH), Double) ^ 2) * (CType(dr("BAF"), Double) / ((CType(dr(e_DBH), Double) ^ 2) * 0.00545415)))
-            dblTreeTPAQMD = dblTreeTPAQMD + (CType(dr("BAF"), Double) / ((CType(dr(e_DBH), Double) ^ 2) * 0.00545415))
           ElseIf CStr(dr("Status")) = "D" And boolIsCrwnCl = True Then
             'TPA.DEAD.TPA = Œ(BAF/((DBH^2)*0.00545415)) (Œ: for status sum up)
             'NO conditions as above
