@@ -267,7 +267,8 @@ Partial Public Class Analysis_Builder
             WorkingDataset.DataSumFL.Clear()
             WorkingDataset.DataSum_PD.Clear()
 
-            ' The relations must be removed here, or the Add calls above fail on the next run.
+            ' The relations are removed here. A run that stops before this leaves them, and the next
+            ' run removes them before its Add calls above.
             WorkingDataset.Relations.Remove("DataDef_FVS_Relation")
             WorkingDataset.Relations.Remove("DataDef_PD_Relation")
 
