@@ -274,6 +274,30 @@ Public Class SpeciesTests
     End Sub
 
     <Fact>
+    Public Sub ReplaceSpecies_OfAVisit_AlsoReplacesTheSpeciesHeldInItsSampleRows()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        AnalysisTests.NewProject(visit)
+        ' A method whose species is a sample attribute, with one sample row of the old species.
+        Dim pm = App.CurrentPELTALINDataInstance.ProtocolDataInstance.DataSet
+        pm.EnforceConstraints = False
+        Dim method = pm.Method.AddMethodRow(Guid.NewGuid(), Nothing, "Quadrat", "", 0, False, "English", True, False, 1)
+        Dim field = pm.SampleAttribute.NewSampleAttributeRow()
+        field.SampleAtt_GUID = Guid.NewGuid() : field.SampleAtt_Method_GUID = method.Method_GUID : field.SampleAtt_FieldName = "Spp_GUID"
+        field.SampleAtt_DataType_GUID = New Guid("80859F74-8B8D-4D47-9110-BF154E06F5F1") : field.SampleAtt_Order = 1
+        pm.SampleAttribute.AddSampleAttributeRow(field)
+        Assert.Equal(0, App.CurrentPELTALINDataInstance.InitializeDatabaseProtocolStructure())
+        Dim oldSpecies As Guid = Guid.NewGuid(), newSpecies As Guid = Guid.NewGuid()
+        Using connection As New SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString()), command As New SqlCeCommand("INSERT INTO [Quadrat_Sample] (SampleData_SampleRow_GUID, SampleData_SampleEvent_GUID, Spp_GUID) VALUES (@p0, @p1, @p2)", connection)
+            connection.Open()
+            command.Parameters.AddWithValue("@p0", Guid.NewGuid()) : command.Parameters.AddWithValue("@p1", visit.SampleEvent_GUID) : command.Parameters.AddWithValue("@p2", oldSpecies)
+            command.ExecuteNonQuery()
+            Assert.Equal(1, App.CurrentPELTALINDataInstance.ReplaceGuidInMethodAndSampleEvent(method.Method_GUID, visit.SampleEvent_GUID, oldSpecies, newSpecies, field.SampleAtt_DataType_GUID))
+            command.CommandText = "SELECT Spp_GUID FROM [Quadrat_Sample]"
+            Assert.Equal(newSpecies, command.ExecuteScalar())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImportedSpeciesFile_LinksTheSpeciesInEachOfItsNewPickLists()
         Dim data As PELTALINDataSet = NewProject()
         AddFromMasterList("PIPO")

@@ -382,12 +382,34 @@ Namespace PELTALINDataAccess
                                     attSqlCommand.Parameters.Add(New SqlParameter("@FilterGUID", filterGuid))
 
                                     ' This adds up rows updated across all matching attribute
-                                    ' tables, not the number of tables, despite the variable name.
+                                    ' and sample tables, not the number of tables, despite the
+                                    ' variable name.
                                     tablesChanged += attSqlCommand.ExecuteNonQuery()
                                 End Using
                             Next
 
-                            ' Commit only after every matching attribute table has been updated.
+                            ' Sample attributes of the same type hold the species in the sample
+                            ' table itself, filtered the same way through its own rows.
+                            Dim sampleAttributes As DataView = New DataView(ProtocolDataInstance.DataSet.SampleAttribute)
+                            sampleAttributes.RowFilter = DataViewTools.GetFilterStringByGuid(ProtocolDataInstance.DataSet.SampleAttribute.SampleAtt_DataType_GUIDColumn.ColumnName, speciesTypeGUID)
+                            If methodGuid.HasValue Then
+                                sampleAttributes.RowFilter &= " AND " & DataViewTools.GetFilterStringByGuid(ProtocolDataInstance.DataSet.SampleAttribute.SampleAtt_Method_GUIDColumn.ColumnName, methodGuid.Value)
+                            End If
+                            For Each sampleAttItem As DataRowView In sampleAttributes
+                                Dim sampleAttributeRow As PMDataSet.SampleAttributeRow = sampleAttItem.Row
+                                Dim sampleTableName As String = ProtocolDataInstance.GetDataBaseSampleTableName(sampleAttributeRow.MethodRow)
+                                Dim sampleCommand As String = String.Format("UPDATE {0} SET {1} = @NewSpeciesGUID WHERE {1} = @OldSpeciesGUID AND {2} IN (Select {2} FROM {0} {3} = @FilterGUID)",
+                                                                sampleTableName, sampleAttributeRow.SampleAtt_FieldName, SampleDataPrimaryKeyName, sampleEventFilter)
+
+                                Using sampleSqlCommand As New SqlCommand(sampleCommand, connection, sqlTransaction)
+                                    sampleSqlCommand.Parameters.Add(New SqlParameter("@NewSpeciesGUID", newSpeciesGuid))
+                                    sampleSqlCommand.Parameters.Add(New SqlParameter("@OldSpeciesGUID", oldSpeciesGuid))
+                                    sampleSqlCommand.Parameters.Add(New SqlParameter("@FilterGUID", filterGuid))
+                                    tablesChanged += sampleSqlCommand.ExecuteNonQuery()
+                                End Using
+                            Next
+
+                            ' Commit only after every matching attribute and sample table has been updated.
                             ' Any failure rolls back all updates made in this call and is logged,
                             ' not rethrown.
                             sqlTransaction.Commit()

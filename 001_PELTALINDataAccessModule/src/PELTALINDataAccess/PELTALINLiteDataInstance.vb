@@ -340,9 +340,9 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
     End Function
 
     ''' <summary>
-    ''' Replaces oldSpeciesGuid with newSpeciesGuid in every method attribute field of the given
-    ''' species data type, or of one method when methodGuid is set. Only attribute rows whose sample
-    ''' row passes the filter are changed.
+    ''' Replaces oldSpeciesGuid with newSpeciesGuid in every method and sample attribute field of the
+    ''' given species data type, or of one method when methodGuid is set. Only attribute rows whose
+    ''' sample row passes the filter, and sample rows that pass it, are changed.
     ''' </summary>
     Private Function ReplaceGuidInMethodTables(ByVal oldSpeciesGuid As Guid, ByVal newSpeciesGuid As Guid, ByVal speciesTypeGUID As Guid, ByVal sampleEventFilter As String, ByVal filterGuid As Guid, Optional ByVal methodGuid As Nullable(Of Guid) = Nothing) As Integer
         Dim rowsReplace As Integer = 0
@@ -383,11 +383,35 @@ Partial Public Class PELTALINLiteDataInstance : Implements IDataInstance
                                 sceCommand.Parameters.Add(New SqlCeParameter("@OldSpeciesGUID", oldSpeciesGuid))
                                 sceCommand.Parameters.Add(New SqlCeParameter("@FilterGUID", filterGuid))
 
-                                ' The count adds up the affected rows across all method tables.
+                                ' The count adds up the affected rows across all method and sample tables.
                                 rowsReplace += sceCommand.ExecuteNonQuery
                             End Using
 
 
+                        Next
+
+                        ' Sample attributes of the same type hold the species in the sample table
+                        ' itself, filtered the same way through its own rows.
+                        Dim sampleAttrView As New DataView(ProtocolDataInstance.DataSet.SampleAttribute)
+                        sampleAttrView.RowFilter = DataViewTools.GetFilterStringByGuid(ProtocolDataInstance.DataSet.SampleAttribute.SampleAtt_DataType_GUIDColumn.ColumnName, speciesTypeGUID)
+                        If methodGuid.HasValue Then
+                            sampleAttrView.RowFilter &= " AND " & DataViewTools.GetFilterStringByGuid(ProtocolDataInstance.DataSet.SampleAttribute.SampleAtt_Method_GUIDColumn.ColumnName, methodGuid.Value)
+                        End If
+                        For Each drv As DataRowView In sampleAttrView
+                            Dim sampleAttributeRow As ProtocolManagerDataAccess.PMDataSet.SampleAttributeRow = drv.Row
+                            Dim sampleTableName As String = ProtocolDataInstance.GetDataBaseSampleTableName(sampleAttributeRow.MethodRow)
+                            Dim updateSql As String = String.Format("UPDATE {0} SET {1} = @NewSpeciesGUID WHERE {1} = @OldSpeciesGUID AND {2} IN (Select {2} FROM {0} {3} = @FilterGUID)",
+                                    sampleTableName,
+                                    sampleAttributeRow.SampleAtt_FieldName,
+                                    SampleDataPrimaryKeyName,
+                                    sampleEventFilter)
+
+                            Using sceCommand As New SqlCeCommand(updateSql, sceConnection, sceTransaction)
+                                sceCommand.Parameters.Add(New SqlCeParameter("@NewSpeciesGUID", newSpeciesGuid))
+                                sceCommand.Parameters.Add(New SqlCeParameter("@OldSpeciesGUID", oldSpeciesGuid))
+                                sceCommand.Parameters.Add(New SqlCeParameter("@FilterGUID", filterGuid))
+                                rowsReplace += sceCommand.ExecuteNonQuery
+                            End Using
                         Next
 
 
