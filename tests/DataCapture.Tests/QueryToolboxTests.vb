@@ -362,4 +362,18 @@ Public Class QueryToolboxTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CopyOfAVisit_RefusedAtItsProtocolLinks_LeavesNoCopiedRows()
+        Dim data As PELTALINDataSet = NewProjectWithTree(Nothing)
+        Dim visit = data.SampleEvent.Single()
+        Dim nextVisit = data.SampleEvent.NewSampleEventRow()
+        nextVisit.SampleEvent_GUID = Guid.NewGuid() : nextVisit.SampleEvent_Plot_GUID = visit.SampleEvent_Plot_GUID : nextVisit.SampleEvent_Date = New Date(2021, 7, 1)
+        data.SampleEvent.AddSampleEventRow(nextVisit)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateDatabase())
+        ' The database refuses the protocol link, the last step of the copy.
+        Assert.True(App.CurrentPELTALINDataInstance.ExecuteSQLAgainstDatabase("CREATE TRIGGER RefuseLink BEFORE INSERT ON MM_SampleEvent_Protocol BEGIN SELECT RAISE(ABORT, 'refused'); END", App.CurrentPELTALINDataInstance.ConnectionString))
+        Assert.ThrowsAny(Of Exception)(Sub() App.CurrentPELTALINDataInstance.CopyPreviousSampleEventData(visit, nextVisit))
+        Assert.Equal(0, CInt(ReadColumn("SELECT COUNT(*) FROM TreeCount_Sample WHERE SampleData_SampleEvent_GUID = '" & nextVisit.SampleEvent_GUID.ToString & "'")))
+    End Sub
+
 End Class

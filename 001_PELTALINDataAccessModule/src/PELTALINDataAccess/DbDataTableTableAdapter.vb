@@ -176,6 +176,21 @@ Namespace PELTALINDataAccess
             End Try
         End Function
 
+        ''' <summary>
+        ''' Saves both tables as updateDataTables does, but within the caller's connection and
+        ''' transaction, which the caller commits or rolls back. A failure reaches the caller, and
+        ''' the rows' changes are not accepted.
+        ''' </summary>
+        Friend Sub SaveDataTables(ByVal connection As DbConnection, ByVal transaction As DbTransaction, ByVal auditingEnabled As Boolean)
+            If auditingEnabled Then
+                StampAudit(_SampleAttributeDataTable, "SampleData", Nothing)
+                StampAudit(_MethodAttributeDataTable, "AttributeData", Nothing)
+            End If
+            SaveRows(_SampleAttributeDataTable, _DataInstance.SampleDataPrimaryKeyName, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent, connection, transaction)
+            SaveRows(_MethodAttributeDataTable, _DataInstance.AttributePrimaryKeyName, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent Or DataViewRowState.Deleted, connection, transaction)
+            SaveRows(_SampleAttributeDataTable, _DataInstance.SampleDataPrimaryKeyName, DataViewRowState.Deleted, connection, transaction)
+        End Sub
+
         Private Sub StampAudit(ByVal table As DataTable, ByVal prefix As String, ByVal auditDate As Nullable(Of DateTime))
             Dim stamp As DateTime = If(auditDate.HasValue, auditDate.Value, DateTime.Now)
             For Each row As DataRow In table.Rows

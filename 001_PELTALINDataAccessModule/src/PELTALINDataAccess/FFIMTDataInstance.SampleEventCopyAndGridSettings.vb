@@ -62,6 +62,8 @@ Namespace PELTALINDataAccess
 
                                 sqlAuditConnect = sampleAttributeDataAdapter.InsertCommand.Connection
                                 If sqlAuditConnect.State = ConnectionState.Closed Then sqlAuditConnect.Open()
+                                sampleAttributeDataAdapter.InsertCommand.Connection = _sqlConnect
+                                sampleAttributeDataAdapter.InsertCommand.Transaction = _sqlTrans
 
                                 For Each RowOfData As DataRow In sampleAttributeDataTable.Rows
                                     Dim newGuid As Guid = Guid.NewGuid
@@ -109,12 +111,14 @@ Namespace PELTALINDataAccess
                                             ' audit. Each logged value has Nothing as its previous
                                             ' value, because the row is new.
                                             If Not sampleDataCorePropertyNames.Contains(propName) Then
-                                                sqlAudit.LogSampleAttribute(sqlAuditConnect, newSampleEventRow, _instancePMRow, propName, auditDateToPass, Nothing, RowOfData(col))
+                                                sqlAudit.LogSampleAttribute(_sqlTrans, newSampleEventRow, _instancePMRow, propName, auditDateToPass, Nothing, RowOfData(col))
                                             End If
                                         Next
 
                                     End If
                                 Next
+                                sampleAttributeDataAdapter.InsertCommand.Transaction = Nothing
+                                sampleAttributeDataAdapter.InsertCommand.Connection = CType(sqlAuditConnect, SqlConnection)
                                 ' The merge puts the inserted rows into the new visit's cache.
                                 ' AcceptChanges then marks them saved, so a later Update does not
                                 ' insert them again.
@@ -130,6 +134,8 @@ Namespace PELTALINDataAccess
 
                                     sqlAuditConnect = methodAttributeDataAdapter.InsertCommand.Connection
                                     If sqlAuditConnect.State = ConnectionState.Closed Then sqlAuditConnect.Open()
+                                    methodAttributeDataAdapter.InsertCommand.Connection = _sqlConnect
+                                    methodAttributeDataAdapter.InsertCommand.Transaction = _sqlTrans
 
                                     For Each RowOfData As DataRow In methodAttributeDataTable.Rows
                                         Dim newID As Guid = Guid.NewGuid
@@ -163,12 +169,14 @@ Namespace PELTALINDataAccess
                                             For Each col As DataColumn In methodAttributeDataTable.Columns
                                                 Dim propName As String = col.ColumnName
                                                 If Not attributeDataCorePropertyNames.Contains(propName) Then
-                                                    sqlAudit.LogMethodAttribute(sqlAuditConnect, newSampleEventRow, _instancePMRow, attributeValue, propName, auditDateToPass, Nothing, RowOfData(col))
+                                                    sqlAudit.LogMethodAttribute(_sqlTrans, newSampleEventRow, _instancePMRow, attributeValue, propName, auditDateToPass, Nothing, RowOfData(col))
                                                 End If
                                             Next
 
                                         End If
                                     Next
+                                    methodAttributeDataAdapter.InsertCommand.Transaction = Nothing
+                                    methodAttributeDataAdapter.InsertCommand.Connection = CType(sqlAuditConnect, SqlConnection)
                                     newPELTALINAdpt.MethodAttributeDataTable.Merge(methodAttributeDataTable)
                                     newPELTALINAdpt.MethodAttributeDataTable.AcceptChanges()
                                 End If

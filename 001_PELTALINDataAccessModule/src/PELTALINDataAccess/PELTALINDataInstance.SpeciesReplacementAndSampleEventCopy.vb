@@ -336,7 +336,7 @@ Namespace PELTALINDataAccess
                                             Dim columnName As String = c.ColumnName
                                             ' The old value is Nothing because every logged value
                                             ' belongs to a newly inserted row.
-                                            auditLog.LogSampleAttribute(transConn, newSampleEventRow, protocolRow, columnName, currentDateTime, Nothing, r(c))
+                                            auditLog.LogSampleAttribute(tran, newSampleEventRow, protocolRow, columnName, currentDateTime, Nothing, r(c))
                                         Next
                                     End If
                                 Next
@@ -378,7 +378,7 @@ Namespace PELTALINDataAccess
                                             Dim attGuidAsString As String = r(AttributeRowGuidField).ToString
                                             For Each c As DataColumn In attributeTable.Columns
                                                 Dim columnName As String = c.ColumnName
-                                                auditLog.LogMethodAttribute(transConn, newSampleEventRow, protocolRow, attGuidAsString, columnName, currentDateTime, Nothing, r(c))
+                                                auditLog.LogMethodAttribute(tran, newSampleEventRow, protocolRow, attGuidAsString, columnName, currentDateTime, Nothing, r(c))
                                             Next
                                         End If
                                     Next

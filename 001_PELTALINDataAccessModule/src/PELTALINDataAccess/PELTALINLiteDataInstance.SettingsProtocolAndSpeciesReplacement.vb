@@ -538,8 +538,9 @@ Namespace PELTALINDataAccess
                                 ' Old Sample Attribute Data
                                 newData.SampleAttributeDataTable.Merge(newDataTable)
 
-                                ' Save the data.
-                                newData.updateDataTables(False, auditingEnabled)
+                                ' Save the data within this transaction, so a later failure
+                                ' rolls back the rows copied for every method.
+                                DirectCast(newData, DbDataTableTableAdapter).SaveDataTables(connection, transaction, auditingEnabled)
                             End If
 
                         Next
