@@ -174,6 +174,8 @@ Public Class ExportImportTests
                 End Sub)
             Assert.EndsWith("Import halted.", messages.Single())
         End Using
+        ' The made-up tree method has no shape, so saving the protocols fails and its error box opens.
+        ProjectManagementTests.ClosingTheErrorBox()
         Using connection As New System.Data.SqlServerCe.SqlCeConnection(App.CurrentPELTALINDataInstance.ConnectionString())
             connection.Open()
             Assert.Equal(1, CInt(New System.Data.SqlServerCe.SqlCeCommand("SELECT COUNT(*) FROM [Trees_Sample]", connection).ExecuteScalar()))

@@ -85,6 +85,19 @@ Public Class ProjectManagementTests
         Return messages
     End Function
 
+    ''' <summary>
+    ''' Closes the box of a logged error, which opens on a thread of its own, as the user's OK does;
+    ''' waits for it up to 10 seconds.
+    ''' </summary>
+    Friend Shared Sub ClosingTheErrorBox()
+        Dim waited = Stopwatch.StartNew()
+        Do While waited.Elapsed.TotalSeconds < 10
+            Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = "PELTALIN Error")
+            If box IsNot Nothing Then box.Invoke(New MethodInvoker(AddressOf box.Close)) : Return
+            Threading.Thread.Sleep(50)
+        Loop
+    End Sub
+
     ''' <summary>An answer for AsUser: presses the button of the given text on a message box.</summary>
     Private Shared Function Pressing(ByVal text As String) As Func(Of Form, Boolean)
         Return Function(f)

@@ -373,6 +373,7 @@ Public Class QueryToolboxTests
         ' The database refuses the protocol link, the last step of the copy.
         Assert.True(App.CurrentPELTALINDataInstance.ExecuteSQLAgainstDatabase("CREATE TRIGGER RefuseLink BEFORE INSERT ON MM_SampleEvent_Protocol BEGIN SELECT RAISE(ABORT, 'refused'); END", App.CurrentPELTALINDataInstance.ConnectionString))
         Assert.ThrowsAny(Of Exception)(Sub() App.CurrentPELTALINDataInstance.CopyPreviousSampleEventData(visit, nextVisit))
+        ProjectManagementTests.ClosingTheErrorBox()
         Assert.Equal(0, CInt(ReadColumn("SELECT COUNT(*) FROM TreeCount_Sample WHERE SampleData_SampleEvent_GUID = '" & nextVisit.SampleEvent_GUID.ToString & "'")))
     End Sub
 
