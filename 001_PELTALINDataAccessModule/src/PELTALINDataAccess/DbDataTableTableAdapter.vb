@@ -147,17 +147,11 @@ Namespace PELTALINDataAccess
         ''' </summary>
         Public Overrides Function updateDataTables(Optional ByVal import As Boolean = False, Optional ByVal auditingEnabled As Boolean = False, Optional ByVal auditDate As Nullable(Of DateTime) = Nothing) As Boolean
             Try
-                If auditingEnabled Then
-                    StampAudit(_SampleAttributeDataTable, "SampleData", auditDate)
-                    StampAudit(_MethodAttributeDataTable, "AttributeData", auditDate)
-                End If
                 Using connection As DbConnection = NewConnection(_DataInstance.ConnectionString())
                     connection.Open()
                     Using transaction As DbTransaction = connection.BeginTransaction()
                         Try
-                            SaveRows(_SampleAttributeDataTable, _DataInstance.SampleDataPrimaryKeyName, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent, connection, transaction)
-                            SaveRows(_MethodAttributeDataTable, _DataInstance.AttributePrimaryKeyName, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent Or DataViewRowState.Deleted, connection, transaction)
-                            SaveRows(_SampleAttributeDataTable, _DataInstance.SampleDataPrimaryKeyName, DataViewRowState.Deleted, connection, transaction)
+                            SaveDataTables(connection, transaction, auditingEnabled, auditDate)
                             transaction.Commit()
                         Catch
                             transaction.Rollback()
@@ -177,14 +171,14 @@ Namespace PELTALINDataAccess
         End Function
 
         ''' <summary>
-        ''' Saves both tables as updateDataTables does, but within the caller's connection and
-        ''' transaction, which the caller commits or rolls back. A failure reaches the caller, and
-        ''' the rows' changes are not accepted.
+        ''' Saves both tables within the caller's connection and transaction, which the caller
+        ''' commits or rolls back. A failure reaches the caller, and the rows' changes are not
+        ''' accepted.
         ''' </summary>
-        Friend Sub SaveDataTables(ByVal connection As DbConnection, ByVal transaction As DbTransaction, ByVal auditingEnabled As Boolean)
+        Friend Sub SaveDataTables(ByVal connection As DbConnection, ByVal transaction As DbTransaction, ByVal auditingEnabled As Boolean, ByVal auditDate As Nullable(Of DateTime))
             If auditingEnabled Then
-                StampAudit(_SampleAttributeDataTable, "SampleData", Nothing)
-                StampAudit(_MethodAttributeDataTable, "AttributeData", Nothing)
+                StampAudit(_SampleAttributeDataTable, "SampleData", auditDate)
+                StampAudit(_MethodAttributeDataTable, "AttributeData", auditDate)
             End If
             SaveRows(_SampleAttributeDataTable, _DataInstance.SampleDataPrimaryKeyName, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent, connection, transaction)
             SaveRows(_MethodAttributeDataTable, _DataInstance.AttributePrimaryKeyName, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent Or DataViewRowState.Deleted, connection, transaction)

@@ -540,7 +540,7 @@ Namespace PELTALINDataAccess
 
                                 ' Save the data within this transaction, so a later failure
                                 ' rolls back the rows copied for every method.
-                                DirectCast(newData, DbDataTableTableAdapter).SaveDataTables(connection, transaction, auditingEnabled)
+                                DirectCast(newData, DbDataTableTableAdapter).SaveDataTables(connection, transaction, auditingEnabled, Nothing)
                             End If
 
                         Next
