@@ -63,7 +63,7 @@ Public Class MetaData_Builder
 
             _ProjectUnitRow = ProjectUnitRow
 
-            ' AddNew raises AddingNew, which creates and stores _MetaDataRow from _ProjectUnitRow,
+            ' The AddingNew handler creates and stores _MetaDataRow from _ProjectUnitRow,
             ' so the project unit must be assigned and the bindings set before this call, and the
             ' filter below must come after it.
             MetaDataBindingSource_AddingNew(MetaDataBindingSource, New System.ComponentModel.AddingNewEventArgs) ' the handler adds the row; Mono's AddNew refuses a handed-back row
@@ -183,8 +183,8 @@ Public Class MetaData_Builder
             _MetaDataRow.MetaData_Date = Now
             _MetaDataRow.MetaData_lock = False
 
-            ' The row is added to the table before it is handed back, so the GUID filter set after
-            ' AddNew can find it.
+            ' The row is added to the table before it is handed back, so the GUID filter set after this
+            ' handler can find it.
             My.Application.CurrentPELTALINDataInstance.DataSet.MetaData.AddMetaDataRow(_MetaDataRow)
             e.NewObject = _MetaDataRow
         Catch ex As Exception

@@ -30,7 +30,7 @@ Public Class RegistrationUnit_Builder
 
         InitializeComponent()
 
-        ' These steps run in order: bindings are added first, then AddNew raises AddingNew, which
+        ' These steps run in order: bindings are added first, then the AddingNew handler
         ' sets _RegistrationUnitRow that the filter line reads.
         Try
             'Set the table
@@ -102,8 +102,8 @@ Public Class RegistrationUnit_Builder
 #Region " Binding source Adding New "
 
     ''' <summary>
-    ''' Raised by AddNew in the first constructor. The row goes into the table before it is handed
-    ''' back as e.NewObject, so the table already holds it when the binding source uses it.
+    ''' Called by the first constructor. The row goes into the table before it is handed
+    ''' back as e.NewObject, so the table already holds it when the constructor sets the filter.
     ''' </summary>
     Private Sub RegistrationUnitBindingSource_AddingNew(ByVal sender As Object, _
               ByVal e As System.ComponentModel.AddingNewEventArgs) _
