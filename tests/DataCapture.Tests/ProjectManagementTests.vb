@@ -538,4 +538,18 @@ Public Class ProjectManagementTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MacroPlotBuilder_ForAPlotNotInTheProject_EditsNoOtherPlot()
+        Dim data = NewProject(withUnit:=True, withVisit:=True)
+        Using host As New Form
+            Dim plot As New WinControls.MacroPlot.Macroplot_Builder(Guid.NewGuid())
+            host.Controls.Add(plot)
+            host.Show()
+            ' Its load finds no plot either, and logs that.
+            ClosingTheErrorBox()
+            Type(plot.txtName, "Plot 2")
+        End Using
+        Assert.Equal("Plot 1", data.MacroPlot.Single().MacroPlot_Name)
+    End Sub
+
 End Class

@@ -55,7 +55,9 @@ Namespace WinControls.MacroPlot
 
         If _MacroPlotRow Is Nothing Then
           ' This throw lands in the Catch below, which logs it. The control is still built, but
-          ' _MacroPlotRow stays Nothing.
+          ' _MacroPlotRow stays Nothing, and the filter on the GUID asked for leaves it no plot to
+          ' show or edit.
+          Me.MacroPlotBindingSource.Filter = GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.MacroPlot.MacroPlot_GUIDColumn.ColumnName, MacroPlotGUID)
           Throw New Exception("The Macro Plot you are attempting to edit does not exist in the database you are connected to.")
         End If
 
