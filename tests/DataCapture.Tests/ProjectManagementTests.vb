@@ -552,4 +552,20 @@ Public Class ProjectManagementTests
         Assert.Equal("Plot 1", data.MacroPlot.Single().MacroPlot_Name)
     End Sub
 
+    <Fact>
+    Public Sub MetadataBuilder_ForMetadataNotInTheProject_EditsNoOtherMetadata()
+        Dim data = NewProject(withUnit:=True)
+        Dim plan = data.MetaData.NewMetaDataRow()
+        plan.MetaData_GUID = Guid.NewGuid() : plan.MetaData_Original_GUID = plan.MetaData_GUID : plan.MetaData_ProjectUnit_GUID = data.ProjectUnit.Single().ProjectUnit_GUID
+        plan.MetaData_Name = "Plan 2020" : plan.MetaData_Date = New Date(2020, 1, 1) : plan.MetaData_lock = False
+        data.MetaData.AddMetaDataRow(plan)
+        Using builder As New WinControls.MetaData.MetaData_Builder(Guid.NewGuid())
+            builder.Show()
+            ' Its load finds no metadata either, and logs that.
+            ClosingTheErrorBox()
+            Type(builder.txtName, "Plan 2021")
+        End Using
+        Assert.Equal("Plan 2020", plan.MetaData_Name)
+    End Sub
+
 End Class

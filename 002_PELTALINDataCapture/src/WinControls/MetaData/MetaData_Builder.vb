@@ -99,6 +99,8 @@ Public Class MetaData_Builder
             _MetaDataRow = My.Application.CurrentPELTALINDataInstance.DataSet.MetaData.FindByMetaData_GUID(MetaData_GUID)
 
             If _MetaDataRow Is Nothing Then
+                ' The filter on the GUID asked for leaves the form no metadata to show or edit.
+                Me.MetaDataBindingSource.Filter = DataViewTools.GetFilterStringByGuid(My.Application.CurrentPELTALINDataInstance.DataSet.MetaData.MetaData_GUIDColumn.ColumnName, MetaData_GUID)
                 Throw New Exception("The Metadata you are attempting to edit does not exist in the database you are connected to.")
             End If
 
