@@ -188,6 +188,37 @@ Public Class SpeciesTests
     End Sub
 
     <Fact>
+    Public Sub IdentifyingAnUnknown_WithNoSpeciesOrOneWithoutALifeForm_KeepsTheUnknownAndItsAuxSpecies()
+        Dim data As PELTALINDataSet = NewProject()
+        Using dialog As New SpeciesAddUnknowns()
+            dialog.Show()
+            dialog.Controls.Find("txtCount", True)(0).Text = "2"
+            Click(dialog, "btnOK")
+        End Using
+        Dim unknown = data.LocalSpecies.Single(Function(row) row.LocalSpecies_Symbol = "UNK_002")
+        data.MasterSpecies.Single(Function(row) row.MasterSpecies_Symbol = "BRTE").SetMasterSpecies_DefaultLifeFormGUIDNull()
+        Using creator As New LocalSpecies_Creator(unknown)
+            creator.Show()
+            Dim grid As DataGridView = CType(creator.Controls.Find("dtgMasterSpecies", True)(0), DataGridView)
+            ' Apply with no species chosen, then with one that has no life form.
+            grid.ClearSelection()
+            Click(creator, "btnSave")
+            ProjectManagementTests.ClosingTheErrorBox()
+            grid.Rows.Cast(Of DataGridViewRow).Single(Function(row) CType(CType(row.DataBoundItem, DataRowView).Row, PELTALINDataSet.MasterSpeciesRow).MasterSpecies_Symbol = "BRTE").Selected = True
+            Click(creator, "btnSave")
+            ProjectManagementTests.ClosingTheErrorBox()
+            Assert.True(creator.Visible)
+        End Using
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateLocalSpecies())
+
+        Dim reopened As PELTALINDataSet = Saved()
+        Dim kept = reopened.LocalSpecies.Single(Function(row) row.LocalSpecies_Symbol = "UNK_002")
+        Assert.True(kept.IsLocalSpecies_MasterSpeciesGUIDNull())
+        Assert.Equal("UNK_002", kept.AuxSpeciesRow.AuxSpecies_Symbol)
+        Assert.Equal(2, reopened.AuxSpecies.Count)
+    End Sub
+
+    <Fact>
     Public Sub SpeciesAssignedInThePickListBuilder_AreSavedInThePickList()
         Dim data As PELTALINDataSet = NewProject()
         AddFromMasterList("ABCO")

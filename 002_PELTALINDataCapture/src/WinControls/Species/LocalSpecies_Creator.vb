@@ -150,10 +150,13 @@ Public Class LocalSpecies_Creator
                 'Can only identify a unknown (which is an aux species related to localspecies) once
                 ' Taken first: the update unlinks the row from its aux species.
                 Dim auxSpeciesRow As PELTALINDataAccess.PELTALINDataSet.AuxSpeciesRow = _LocalSpeciesRowToModify.AuxSpeciesRow
-                UpdateExistingSpecies()
-                'Mark physically deletes the auxspecies with no existing children
-                MarkDeleted_Helpers.AuxSpeciesMarkDeleted(auxSpeciesRow)
-                Me.Close()
+                ' A failed update leaves the unknown and its aux species as they were and the form
+                ' open.
+                If UpdateExistingSpecies() Then
+                    'Mark physically deletes the auxspecies with no existing children
+                    MarkDeleted_Helpers.AuxSpeciesMarkDeleted(auxSpeciesRow)
+                    Me.Close()
+                End If
             End If
             Cursor.Current = Cursors.Default
         Catch ex As Exception
@@ -322,12 +325,20 @@ Public Class LocalSpecies_Creator
             ExceptionHandling.LogExceptionInFunction(ex, False)
         End Try
     End Sub
-    Private Sub UpdateExistingSpecies()
+    ''' <summary>
+    ''' False when no master species is selected or it lacks a symbol or life form; the row then
+    ''' keeps its old values.
+    ''' </summary>
+    Private Function UpdateExistingSpecies() As Boolean
         Try
             ' Only the first selected row is used. MultiSelect is off in this mode.
             Dim masterSpeciesRow As DataRow = DirectCast(DirectCast(Me.dtgMasterSpecies.SelectedRows(0).DataBoundItem, Data.DataRowView).Row, PELTALINDataAccess.PELTALINDataSet.MasterSpeciesRow)
             Dim dRow As PELTALINDataAccess.PELTALINDataSet.MasterSpeciesRow = DirectCast(masterSpeciesRow, PELTALINDataAccess.PELTALINDataSet.MasterSpeciesRow)
             Dim lsRow As PELTALINDataAccess.PELTALINDataSet.LocalSpeciesRow = _LocalSpeciesRowToModify
+            ' An edit the builder left open is ended first, so a failed update cancels only its
+            ' own changes.
+            lsRow.EndEdit()
+            lsRow.BeginEdit()
             With lsRow
                 .LocalSpecies_MasterSpeciesGUID = dRow.MasterSpecies_GUID
                 ' Once linked to a master species, the row no longer points at an auxiliary
@@ -362,10 +373,14 @@ Public Class LocalSpecies_Creator
                 .LocalSpecies_Concern = False
                 .LocalSpecies_Retired = False
             End With
+            lsRow.EndEdit()
+            Return True
         Catch ex As Exception
+            _LocalSpeciesRowToModify.CancelEdit()
             ExceptionHandling.LogExceptionInFunction(ex, False)
+            Return False
         End Try
-    End Sub
+    End Function
 #End Region
 End Class
 End Namespace
