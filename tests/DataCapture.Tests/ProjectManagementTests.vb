@@ -430,6 +430,26 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAnAdministrativeUnit_WithABackupWhoseSaveIsCancelled_KeepsTheUnit()
+        NewProject()
+        Dim others As New PELTALINDataSet.RegistrationUnitDataTable
+        others.AddRegistrationUnitRow(Guid.NewGuid(), "Other", Nothing, Nothing, Nothing, Nothing)
+        Assert.True(App.CurrentPELTALINDataInstance.UpdateRegistrationUnit(others, App.gbl_SqlDatabaseInfoObject.ConnectionString))
+        Dim units As New PELTALINDataSet
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(units.RegistrationUnit)
+        Using selector As New WinControls.RegistrationUnit.RegistrationUnit_Selector(units, App.gbl_SqlDatabaseInfoObject.ConnectionString)
+            selector.Show()
+            selector.pnlRegistrationUnitSelection.Controls.OfType(Of CheckBox)().Single(Function(c) c.Text = "Other").Checked = True
+            ' Yes to deleting it, Yes to a backup first; the save dialog of the backup is closed.
+            Dim answers As New Queue(Of String)({"Yes", "Yes"})
+            AsUser(selector, Function(f) answers.Count > 0 AndAlso Pressing(answers.Dequeue())(f), Sub() selector.btnDelete.PerformClick())
+        End Using
+        Dim saved As New PELTALINDataSet
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(saved.RegistrationUnit)
+        Assert.Contains("Other", saved.RegistrationUnit.Select(Function(u) u.RegistrationUnit_Name))
+    End Sub
+
+    <Fact>
     Public Sub CancelOnANewProjectUnit_DiscardsIt_OnceTheUserAgrees()
         Dim data = NewProject()
         Using host As New Form

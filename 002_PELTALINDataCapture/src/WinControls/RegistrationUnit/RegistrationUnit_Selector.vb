@@ -13,6 +13,7 @@ Public Class RegistrationUnit_Selector
     Private _ProgressText As String
     Private _LoadingList As Boolean
     Private _ImportPath As String = Nothing
+    Private _ExportWritten As Boolean
 
     Public Sub New(ByVal RegistrationUnitDataSet As DataSet, ByVal RegistrationUnitConnectionString As String)
         'initialize components within form
@@ -299,6 +300,7 @@ Public Class RegistrationUnit_Selector
 
             'Write Data to the file
             PELTALINRegData.WriteXml(FilePath)
+            _ExportWritten = True
 
             'close progress bar
             _LoadingList = False
@@ -349,9 +351,12 @@ Public Class RegistrationUnit_Selector
             Result = MsgBox("Would you like to create a backup of this administration unit before deleting?", MsgBoxStyle.YesNoCancel)
             'Return is 'Yes', export data
             If Result = MsgBoxResult.Yes Then
-                ' The export handler shows its own save dialog and returns nothing, so the delete
-                ' below still runs if the user cancels that dialog or the export fails.
+                ' The export handler shows its own save dialog and returns nothing; it sets the
+                ' flag once the file is written, so the unit is kept when the user cancels that
+                ' dialog or the export fails.
+                _ExportWritten = False
                 btnExportAdminUnits_Click(Nothing, Nothing)
+                If Not _ExportWritten Then Return
                 'Return is 'Cancel', stop processing immediately
             ElseIf Result = MsgBoxResult.Cancel Then
                 ' Cancel stops everything, while No skips the backup and still deletes.
