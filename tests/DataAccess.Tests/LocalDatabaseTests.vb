@@ -109,6 +109,19 @@ Public Class LocalDatabaseTests
         Assert.Equal(DataRowState.Added, projectUnit.RowState)
     End Sub
 
+    <Fact>
+    Public Sub Export_ThatFailsMidway_IsNotReturnedAsComplete()
+        Dim info As SqlCEDatabaseInfoObject = NewProjectFile()
+        Dim instance As IDataInstance = OpenWithUnit(info, "Unit F")
+        ' The settings are the last table an export reads; the units and plots are read before.
+        Using connection As New SqlCeConnection(info.ConnectionString)
+            connection.Open()
+            Call New SqlCeCommand("DROP TABLE Settings", connection).ExecuteNonQuery()
+        End Using
+
+        Assert.ThrowsAny(Of Exception)(Function() instance.GetExport(info.ConnectionString, Nothing, Nothing, Nothing, Nothing))
+    End Sub
+
     Private Shared Sub AddAttribute(ByVal table As DataTable, ByVal prefix As String, ByVal methodGuid As Guid, ByVal fieldName As String, ByVal dataType As String, ByVal order As Integer)
         Dim row As DataRow = table.NewRow()
         row(prefix & "GUID") = Guid.NewGuid()

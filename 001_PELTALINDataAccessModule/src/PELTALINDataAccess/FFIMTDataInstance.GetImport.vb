@@ -9,8 +9,7 @@ Partial Public Class FFIMTDataInstance
     ''' first four arguments are GUID strings turned into lists by
     ''' DataViewTools.TransformGuidStringsToList. If no registration units, project units or macro
     ''' plots are selected, every registration unit is exported. Any exception ends collection
-    ''' early: it is logged and the partly filled data set is still returned. The result is never
-    ''' Nothing, so a failure shows only as missing rows.
+    ''' early: it is logged and rethrown, so a partly filled data set is never returned.
     ''' </summary>
     Public Function GetImport(ByVal myConnection As String,
                               ByVal registrationUnitGuids As String,
@@ -507,10 +506,11 @@ Partial Public Class FFIMTDataInstance
                 SqlCEConnection.Close()
             End Using
         Catch ex As Exception
-            ' This reports row errors in what was collected before the failure. The partial data
-            ' set is still returned below.
+            ' This reports row errors in what was collected before the failure. The error is then
+            ' rethrown, so the partial data set is not returned.
             Import_Helpers.PrintAllErrs(_ExportData)
             ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
+            Throw
         Finally
             For Each TempAdapter As SqlCeDataAdapter In CreatedAdapters
                 If TempAdapter.SelectCommand IsNot Nothing Then TempAdapter.SelectCommand.Dispose()
