@@ -122,6 +122,37 @@ Public Class LocalDatabaseTests
         Assert.ThrowsAny(Of Exception)(Function() instance.GetExport(info.ConnectionString, Nothing, Nothing, Nothing, Nothing))
     End Sub
 
+    <Fact>
+    Public Sub DeletedMonitoringStatus_StaysToBeDeleted_WhenALaterBatchOfItsSaveFails()
+        Dim info As SqlCEDatabaseInfoObject = NewProjectFile()
+        Dim instance As IDataInstance = OpenWithUnit(info, "Unit G")
+        Dim data As PELTALINDataSet = instance.DataSet
+        Dim projectUnit As PELTALINDataSet.ProjectUnitRow = data.ProjectUnit.NewProjectUnitRow()
+        projectUnit.ProjectUnit_GUID = Guid.NewGuid() : projectUnit.ProjectUnit_RegistrationUnitGUID = data.RegistrationUnit.Single().RegistrationUnit_GUID : projectUnit.ProjectUnit_Name = "Burn unit 9"
+        data.ProjectUnit.AddProjectUnitRow(projectUnit)
+        Dim preBurn As PELTALINDataSet.MonitoringStatusRow = data.MonitoringStatus.NewMonitoringStatusRow()
+        preBurn.MonitoringStatus_GUID = Guid.NewGuid() : preBurn.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID : preBurn.MonitoringStatus_Name = "PreBurn"
+        data.MonitoringStatus.AddMonitoringStatusRow(preBurn)
+        Assert.True(instance.UpdateDatabase())
+        ' A status already in the file under the key of the status added below.
+        Dim postBurnGuid As Guid = Guid.NewGuid()
+        Using connection As New SqlCeConnection(info.ConnectionString)
+            connection.Open()
+            Dim command As New SqlCeCommand("INSERT INTO MonitoringStatus (MonitoringStatus_GUID, MonitoringStatus_ProjectUnit_GUID, MonitoringStatus_Name) VALUES (@0, @1, 'PostBurn')", connection)
+            command.Parameters.AddWithValue("@0", postBurnGuid)
+            command.Parameters.AddWithValue("@1", projectUnit.ProjectUnit_GUID)
+            command.ExecuteNonQuery()
+        End Using
+
+        preBurn.Delete()
+        Dim postBurn As PELTALINDataSet.MonitoringStatusRow = data.MonitoringStatus.NewMonitoringStatusRow()
+        postBurn.MonitoringStatus_GUID = postBurnGuid : postBurn.MonitoringStatus_ProjectUnit_GUID = projectUnit.ProjectUnit_GUID : postBurn.MonitoringStatus_Name = "PostBurn"
+        data.MonitoringStatus.AddMonitoringStatusRow(postBurn)
+        Assert.False(instance.UpdateMonitoringStatus())
+
+        Assert.Equal(DataRowState.Deleted, preBurn.RowState)
+    End Sub
+
     Private Shared Sub AddAttribute(ByVal table As DataTable, ByVal prefix As String, ByVal methodGuid As Guid, ByVal fieldName As String, ByVal dataType As String, ByVal order As Integer)
         Dim row As DataRow = table.NewRow()
         row(prefix & "GUID") = Guid.NewGuid()

@@ -35,8 +35,9 @@ Namespace PELTALINDataAccess
                     Using tx As SqlCeTransaction = cn.BeginTransaction()
 
                         ' Binds the adapter's commands to tx so every statement below commits or
-                        ' rolls back together.
+                        ' rolls back together, and none accepts its rows before the commit.
                         SqlCeTools.SetAdapterTransactions(da_MM_MonitoringStatus_SampleEvent, tx)
+                        da_MM_MonitoringStatus_SampleEvent.AcceptChangesDuringUpdate = False
                         Try
                             ' Deleted rows are sent first, then added rows, then modified rows, so
                             ' earlier rows are removed before any new ones are inserted.
@@ -99,9 +100,11 @@ Namespace PELTALINDataAccess
                     Using tx As SqlCeTransaction = cn.BeginTransaction()
 
                         ' Both adapters share tx, so a status and its sample event links are saved
-                        ' or discarded together.
+                        ' or discarded together, and neither accepts its rows before the commit.
                         SqlCeTools.SetAdapterTransactions(da_MonitoringStatus, tx)
+                        da_MonitoringStatus.AcceptChangesDuringUpdate = False
                         SqlCeTools.SetAdapterTransactions(da_MM_MonitoringStatus_SampleEvent, tx)
+                        da_MM_MonitoringStatus_SampleEvent.AcceptChangesDuringUpdate = False
                         Try
                             ' Links are deleted before the statuses they reference, and statuses
                             ' are inserted before links that reference them. This way a link never
