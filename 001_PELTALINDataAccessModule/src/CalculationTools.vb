@@ -68,15 +68,21 @@ Public Module CalculationTools
                 End While
             End If
 
-            ' Two-character comparisons are split out first because _Operator tries ">" and
-            ' "<" before ">=", "<=" and "<>". This also gives them the lowest precedence: each
-            ' side is evaluated whole, so "1+1>=2" compares 2 with 2 and yields 1.
+            ' Two-character comparisons are split out first because the single-character
+            ' operators below would read ">=", "<=" and "<>" as two operators. This also gives
+            ' them the lowest precedence: each side is evaluated whole, so "1+1>=2" compares 2
+            ' with 2 and yields 1.
             l_regex = New System.Text.RegularExpressions.Regex(_TwoCharacterOperator)
             l_split = l_regex.Split(Text)
             Dim l_matchcollection = l_regex.Matches(Text)
             If l_split.Length = 1 And l_matchcollection.Count = 0 Then
-                l_regex = New System.Text.RegularExpressions.Regex(_Operator)
-                l_split = l_regex.Split(Text)
+                ' The text is split once, at the last operator of the loosest kind it holds, so
+                ' each side is evaluated whole and equal operators apply left to right.
+                For Each l_operator As String In _OperatorsByPrecedence
+                    l_regex = New System.Text.RegularExpressions.Regex(l_operator, RegexOptions.RightToLeft)
+                    If l_regex.IsMatch(Text) Then Exit For
+                Next
+                l_split = l_regex.Split(Text, 2)
                 l_matchcollection = l_regex.Matches(Text)
 
                 If l_split.Length = 1 And l_matchcollection.Count = 0 Then
@@ -89,9 +95,8 @@ Public Module CalculationTools
                 ' returns 0, and Calculations discards the value.
                 If f_stringbuilder.Length > 0 Then Return 0
 
-                ' All single-character operators share one precedence and are applied right to
-                ' left. Each left operand is combined with the running total of everything to
-                ' its right, so "10-3-2" yields 10-(3-2) = 9 and "2*3+4" yields 2*(3+4) = 14.
+                ' The left piece is combined with the right one, so "10-3-2" yields
+                ' (10-3)-2 = 5 and "2*3+4" yields (2*3)+4 = 10.
                 Dim j As Integer = l_split.Length - 1
                 While j > 0
                     j -= 1
@@ -337,6 +342,11 @@ Public Module CalculationTools
     ''' </summary>
     Dim _TableName As String = "(?:[a-zA-Z0-9][a-z A-Z_0-9]*)"
     Dim _Operator As String = "(?:\*|\/|\+|(?<=[0-9.\]])\-|\>|\<|\>\=|\<\=|\=|\<\>)"
+    ''' <summary>
+    ''' Single-character operators from loosest to tightest: comparisons, then + and -, then *
+    ''' and /. A minus counts as an operator only after a number or a field.
+    ''' </summary>
+    Dim _OperatorsByPrecedence() As String = {"(?:\>|\<|\=)", "(?:\+|(?<=[0-9.\]])\-)", "(?:\*|\/)"}
     Dim _TwoCharacterOperator As String = "(?:\>\=|\<\=|\<\>)"
     Dim _TableField As String = "(?:\[(?<TableName>" & _TableName & ")\.(?<FieldName>" & _TableName & ")\])"
     Dim _NonOperator As String = "(?:" & _TableField & "|" & _Calculation & "|\(.*\))"

@@ -208,6 +208,44 @@ Public Class LocalDatabaseTests
     End Sub
 
     <Fact>
+    Public Sub CalculatedAttribute_TakesProductsFirstAndOperatorsLeftToRight()
+        Dim instance As IDataInstance = OpenWithUnit(NewProjectFile(), "Unit F")
+        Dim protocol As PMDataSet = instance.ProtocolDataInstance.DataSet
+        protocol.EnforceConstraints = False
+        Dim method As PMDataSet.MethodRow = protocol.Method.NewMethodRow()
+        method.Method_GUID = Guid.NewGuid()
+        method.Method_Name = "Fuel Load"
+        method("Method_Production") = True
+        method("Method_Retired") = False
+        method("Method_Shape_GUID") = Guid.NewGuid()
+        method("Method_SingleRecord") = False
+        protocol.Method.AddMethodRow(method)
+        AddAttribute(protocol.SampleAttribute, "SampleAtt_", method.Method_GUID, "Visited", "429a3dd5-ffc9-48a9-9598-0a6abbc37e1c", 1)
+        AddAttribute(protocol.MethodAttribute, "MethodAtt_", method.Method_GUID, "Index", "6d218207-f099-4061-b051-6e30108f0e70", 1)
+        For Each field As String In {"A", "B", "C", "Net", "Load"}
+            AddAttribute(protocol.MethodAttribute, "MethodAtt_", method.Method_GUID, field, "8afa371f-6e79-44e2-aa53-a07d8c4e4bc9", protocol.MethodAttribute.Count + 1)
+        Next
+        ' Calculated fields of the method, as its protocol defines them.
+        Dim fields As String = "[" & method.Method_GUID.ToString("N") & "."
+        protocol.MethodAttribute.Single(Function(r) r.MethodAtt_FieldName = "Net").MethodAtt_Calculation = fields & "A]-" & fields & "B]-" & fields & "C]"
+        protocol.MethodAttribute.Single(Function(r) r.MethodAtt_FieldName = "Load").MethodAtt_Calculation = fields & "A]*" & fields & "B]+" & fields & "C]"
+        Assert.Equal(0, instance.InitializeDatabaseProtocolStructure())
+        Dim sampleEvent As PELTALINDataSet.SampleEventRow = New PELTALINDataSet().SampleEvent.NewSampleEventRow()
+        sampleEvent.SampleEvent_GUID = Guid.NewGuid()
+
+        ' A row entered through the method's table adapter gets its calculated fields.
+        Dim adapter As DataTableTableAdapter = instance.DataTableFactory.GetDataTableTableAdapter(instance.ProtocolDataInstance, method, sampleEvent, instance)
+        Dim row As DataRow = adapter.MethodAttributeDataTable.NewRow()
+        row("A") = 10
+        row("B") = 3
+        row("C") = 2
+        adapter.MethodAttributeDataTable.Rows.Add(row)
+
+        Assert.Equal(5.0, row("Net"))
+        Assert.Equal(32.0, row("Load"))
+    End Sub
+
+    <Fact>
     Public Sub PatchChain_GoesOnPastAVersionPartOfOneDigit()
         Dim info As SqlCEDatabaseInfoObject = NewProjectFile()
         Using connection As New SqlCeConnection(info.ConnectionString)
