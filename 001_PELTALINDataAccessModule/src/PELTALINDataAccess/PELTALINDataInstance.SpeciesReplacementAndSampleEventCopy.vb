@@ -237,7 +237,8 @@ Namespace PELTALINDataAccess
         ''' <summary>
         ''' Copies each method's sample rows from oldRow's event into newSampleEventRow's event,
         ''' plus attribute rows for two methods, then copies the event's protocol links. Any
-        ''' exception rolls back tran and is logged, not rethrown.
+        ''' exception rolls back tran, is logged and is rethrown, so the caller learns that nothing
+        ''' was copied.
         ''' </summary>
         Public Sub CopyPreviousSampleEventData(ByVal oldRow As PELTALINDataSet.SampleEventRow, ByVal newSampleEventRow As PELTALINDataSet.SampleEventRow, Optional auditingEnabled As Boolean = False, Optional auditDate As DateTime? = Nothing) Implements IDataInstance.CopyPreviousSampleEventData
 
@@ -411,6 +412,7 @@ Namespace PELTALINDataAccess
                     Catch ex As Exception
                         tran.Rollback()
                         ExceptionHandling.LogExceptionInFunction(ex, False)
+                        Throw
                     End Try
                 End Using
                 conn.Close()
