@@ -453,4 +453,37 @@ Public Class DataEntryTests
         AnsweringMessages(Sub() plot.FindForm().Close())
     End Sub
 
+    <Fact>
+    Public Sub DeleteVisit_RefusedByTheDatabase_StaysAnUnsavedChange()
+        Dim visit As PELTALINDataSet.SampleEventRow = Nothing
+        Dim entry As DataEntry_SingleMethodEntryControl = Nothing
+        AnsweringMessages(
+            Sub()
+                AnalysisTests.NewProject(visit)
+                App.gbl_UserAccessLevel = PELTALIN.Utilities.UserAccessLevel.Administrator
+                AddProtocol(visit)
+                entry = OpenVisit(visit)
+                Dim table = CType(GridRows(entry).DataSource, DataTable)
+                Dim row As DataRow = table.NewRow()
+                row("Height") = 12.5 : row("Comment") = "first"
+                table.Rows.Add(row)
+                Assert.True(entry.Save_Changes())
+            End Sub)
+        ' The database refuses to delete the method's rows.
+        Dim name As String = CType(GridRows(entry).DataSource, DataTable).TableName
+        Assert.True(App.CurrentPELTALINDataInstance.ExecuteSQLAgainstDatabase("CREATE TRIGGER RefuseDelete BEFORE DELETE ON [" & name & "] BEGIN SELECT RAISE(ABORT, 'refused'); END", App.CurrentPELTALINDataInstance.ConnectionString))
+        ProjectManagementTests.AsUser(entry.FindForm(),
+            Function(f)
+                If f.Text = "PELTALIN Error" Then f.Invoke(New MethodInvoker(AddressOf f.Close)) : Return True
+                Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                If yes IsNot Nothing Then yes.PerformClick()
+                Return yes IsNot Nothing
+            End Function,
+            Sub() ProjectManagementTests.ClickMenu(entry, "DELETE VISIT"))
+        ProjectManagementTests.ClosingTheErrorBox()
+        ' The deletion that was not stored is still a change the user is asked about.
+        Assert.True(entry.HasChanges())
+        AnsweringMessages(Sub() entry.FindForm().Close())
+    End Sub
+
 End Class

@@ -611,8 +611,7 @@ Partial Public Class DataEntry_SingleMethodEntryControl
                 ' Deleted, so the Visited step in Save_Changes skips it.
                 ClearTable(Me._DataTableTableAdapter.MethodAttributeDataTable)
                 ClearTable(Me._DataTableTableAdapter.SampleAttributeDataTable)
-                Save_Changes()
-                SetNewSavePoint()
+                If Save_Changes() Then SetNewSavePoint()
             End If
 
         Catch ex As System.Exception
