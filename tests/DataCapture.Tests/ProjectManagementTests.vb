@@ -210,6 +210,19 @@ Public Class ProjectManagementTests
     End Sub
 
     <Fact>
+    Public Sub NewAdministrativeUnit_ClosedAndSavedWithYes_ReturnsOK()
+        Using builder = ShowAdministrativeUnitBuilder()
+            Type(builder.txtName, "North")
+            Dim messages = AsUser(builder, Pressing("Yes"), Sub() builder.Close())
+            Assert.Empty(messages)
+            Assert.Equal(DialogResult.OK, builder.DialogResult)
+        End Using
+        Dim saved As New PELTALINDataSet.RegistrationUnitDataTable
+        App.CurrentPELTALINDataInstance.FillRegistrationUnitTable(saved)
+        Assert.Contains("North", saved.Select(Function(u) u.RegistrationUnit_Name))
+    End Sub
+
+    <Fact>
     Public Sub AdministrativeUnitBuilder_ShowsTheWholeNameBoxUnderItsIdentityHeader()
         Using builder = ShowAdministrativeUnitBuilder()
             ' The Name box lies within the header it belongs to, above the next header's band.

@@ -282,6 +282,7 @@ Public Class Abstract_Builder
                 Case Windows.Forms.DialogResult.Yes
                     If Save_Records() Then
                         WinControls.AbstractBuilderControl.AfterSave?.Invoke()
+                        _DialogResult = Windows.Forms.DialogResult.OK
                         Return True
                     Else
                         Return False
