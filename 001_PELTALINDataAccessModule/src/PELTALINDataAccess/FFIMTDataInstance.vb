@@ -111,9 +111,9 @@ Namespace PELTALINDataAccess
                                             command.ExecuteNonQuery()
                                         End With
                                     End Using
-                                    ' When FillDataset calls this, LocalSpecies has not been
-                                    ' filled yet, so this loop only visits rows already in
-                                    ' _dataset.LocalSpecies.
+                                    ' When FillDataset calls this, LocalSpecies has just been
+                                    ' filled, so this loop visits the LocalSpecies rows of that
+                                    ' load.
                                     For Each live As PELTALINDataSet.LocalSpeciesRow In _dataset.LocalSpecies
                                         If Not live.IsLocalSpecies_MasterSpeciesGUIDNull Then
                                             Dim mslr() As DataRow = _dataset.MasterSpecies.Select("MasterSpecies_Guid = " & GuidToSQL_String(live.LocalSpecies_MasterSpeciesGUID))
@@ -359,10 +359,10 @@ Namespace PELTALINDataAccess
                         Schema_VersionTableAdapter.Fill(.Schema_Version)
                         LU_LifeCycleTableAdapter.Fill(.LU_LifeCycle)
                         LU_LifeFormTableAdapter.Fill(.LU_LifeForm)
-                        'Get current list of MasterSpecies records.
-                        FillMasterSpecies()
                         AuxSpeciesTableAdapter.Fill(.AuxSpecies, RegistrationUnitGUID)
                         LocalSpeciesTableAdapter.Fill(.LocalSpecies, RegistrationUnitGUID)
+                        'Get current list of MasterSpecies records.
+                        FillMasterSpecies()
                         SpeciesPickListTableAdapter.Fill(.SpeciesPickList, RegistrationUnitGUID)
                         MM_LocalSpecies_SpeciesPickListTableAdapter.Fill(.MM_LocalSpecies_SpeciesPickList, RegistrationUnitGUID)
                         If RegistrationUnitGUID = Guid.Empty Then
