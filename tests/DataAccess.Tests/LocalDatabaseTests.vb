@@ -266,4 +266,27 @@ Public Class LocalDatabaseTests
         Assert.Equal("1.11.0.0", New SqlCEDatabaseInfoObject(info.DatabaseName).SchemaVersion)
     End Sub
 
+    <Fact>
+    Public Sub SampleDataSaveFailure_LogsItsOwnErrorAfterTheCommit()
+        Dim instance As IDataInstance = OpenWithUnit(NewProjectFile(), "Unit H")
+        Dim data As PELTALINDataSet = instance.DataSet
+        Dim plot As PELTALINDataSet.MacroPlotRow = data.MacroPlot.NewMacroPlotRow()
+        plot.MacroPlot_GUID = Guid.NewGuid() : plot.MacroPlot_RegistrationUnit_GUID = data.RegistrationUnit.Single().RegistrationUnit_GUID : plot.MacroPlot_Name = "Plot 2"
+        data.MacroPlot.AddMacroPlotRow(plot)
+        Dim sampleEvent As PELTALINDataSet.SampleEventRow = data.SampleEvent.NewSampleEventRow()
+        sampleEvent.SampleEvent_GUID = Guid.NewGuid() : sampleEvent.SampleEvent_Plot_GUID = plot.MacroPlot_GUID : sampleEvent.SampleEvent_Date = Date.Today
+        data.SampleEvent.AddSampleEventRow(sampleEvent)
+        ' The event's protocol is not among those the protocol data instance holds, so saving its
+        ' sample data fails after the main tables are committed.
+        data.MM_SampleEvent_Protocol.AddMM_SampleEvent_ProtocolRow(sampleEvent, Guid.NewGuid())
+        Dim log As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "PELTALIN", "ErrorLogs", Assembly.GetEntryAssembly().GetName().Name & "Log.txt")
+        Dim before As Integer = If(File.Exists(log), File.ReadAllText(log).Length, 0)
+
+        Assert.False(instance.UpdateDatabase())
+
+        Dim entry As String = File.ReadAllText(log).Substring(before)
+        Assert.Contains("TYPE: System.NullReferenceException", entry)
+        Assert.DoesNotContain("TYPE: System.InvalidOperationException", entry)
+    End Sub
+
 End Class

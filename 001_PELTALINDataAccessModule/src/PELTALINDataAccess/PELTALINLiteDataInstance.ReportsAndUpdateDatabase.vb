@@ -257,6 +257,7 @@ Namespace PELTALINDataAccess
                             daMM_SampleEvent_Protocol.AcceptChangesDuringUpdate = False
 
 
+                            Dim committed As Boolean = False
                             Try
 
                                 'Do Deletes First
@@ -346,6 +347,7 @@ Namespace PELTALINDataAccess
 
                                 'Commit the transaction.
                                 sqlTrans.Commit(CommitMode.Immediate)
+                                committed = True
 
                                 'Accept the datatable changes.
                                 _dataset.DataGridViewSettings.AcceptChanges()
@@ -403,8 +405,8 @@ Namespace PELTALINDataAccess
                                 ErrorModule.ExceptionHandling.LogPerformanceTrace("Finished saving sample and attribute data.")
                                 Return True
                             Catch ex As Exception
-                                'Rollback the transaction.
-                                sqlTrans.Rollback()
+                                'Rollback the transaction, unless it was already committed.
+                                If Not committed Then sqlTrans.Rollback()
                                 ErrorModule.ExceptionHandling.LogExceptionInFunction(ex, False)
                                 Return False
                             End Try
